@@ -1,0 +1,493 @@
+Partial Friend NotInheritable Class MainForm4
+    Inherits System.Windows.Forms.Form
+#Region "Original vars"
+    Private ProgressMinimum As Integer
+    Private ProgressMaximum As Integer
+    Private StopRequested As Boolean
+    Private SourceAlias As String
+#End Region
+#Region "Ping vars"
+    Friend ItemStates() As ProbeWorker.ItemStatus
+    Friend ItemValues() As Integer
+    Friend DocumentName As String
+#End Region
+#Region "Counters"
+    Private PercentPassed As Double
+    Private PercentSkipped As Double
+    Private PercentFailed As Double
+    Private BytesDone As Long
+    Private BytesTotal As Long
+    Private ItemsProcessed As Integer
+    Private FailedCount As Integer
+    Private PassedCount As Integer
+    Private SkippedCount As Integer
+    Private MinResult As Integer
+    Private MaxResult As Integer
+    Private CancelRequested As Boolean
+    Private _isPaused As Boolean
+    Private ItemScores As List(Of Double)
+    Private ItemKeys As List(Of String)
+    Private ChartValues() As Double
+#End Region
+
+    ''' <summary>
+    ''' Walks the addresses from ProgressMinimum to ProgressMaximum, waiting for each worker result,
+    ''' filling the list and the report, and keeping the counters.
+    ''' </summary>
+    Private Sub RunScan()
+        ' Any runtime error is skipped and execution resumes at the next statement, so a failing
+        ' step loses its output while the scan keeps running.
+        On Error Resume Next
+
+        ' Per-run counters are reset here; BytesDone and BytesTotal are not.
+        ItemList.Items.Clear()
+        ItemScores.Clear()
+        ItemKeys.Clear()
+        ItemsProcessed = 0
+        FailedCount = 0
+        PassedCount = 0
+        SkippedCount = 0
+        ' These start values lie outside any real reply time. UpdateCounters shows Min only below
+        ' 999999 and Max only above -1, so both labels keep their old text until an OK reply is
+        ' recorded.
+        MinResult = 99999999
+        MaxResult = -99999999
+
+        Dim MACLine_L() As String
+
+        Dim DumpListViewItem As System.Windows.Forms.ListViewItem
+        Dim Counter As Integer
+        Dim Counter2 As Integer
+        Dim Dump As System.Text.StringBuilder
+        Dim FirstTick, LastTick As Long
+        ' Dodaj naglowek
+        Dim NEHText As New System.Text.StringBuilder("")
+        NEHText.Append(DocumentName)
+        NEHText.Append(" "c)
+        NEHText.Append(ResourceStrings.Texts(555))
+        NEHText.Append(" "c)
+        NEHText.Append(HostNameTextBox.Text)
+        NEHText.Append(" "c)
+        NEHText.Append(ResourceStrings.Texts(556))
+        NEHText.Append(" "c)
+        NEHText.Append(HostStatusTextBox.Text)
+        NEHText.Append(vbCrLf)
+        NEHText.Append(vbCrLf)
+
+        ' An empty document name fills the &(IP) placeholder with a fixed word instead.
+        If DocumentName = String.Empty Then NEHText.Append(ResourceStrings.Texts(557).Replace("&(IP)", "sieci"))
+        If DocumentName <> String.Empty Then NEHText.Append(ResourceStrings.Texts(557).Replace("&(IP)", DocumentName))
+
+        ' With no source alias, only the header and a notice are written, the charts get
+        ' placeholder data, and the scan does not run.
+        If SourceAlias = String.Empty Then
+            NEHText.Append(vbCrLf)
+            NEHText.Append(vbCrLf)
+            If DocumentName = String.Empty Then NEHText.Append(ResourceStrings.Texts(558).Replace("&(IP)", "sieci"))
+            If DocumentName <> String.Empty Then NEHText.Append(ResourceStrings.Texts(558).Replace("&(IP)", DocumentName))
+            NEHText.Append(CChar("."))
+            NEHText.Append(vbCrLf)
+            NEHText.Append(ResourceStrings.Texts(559))
+            NEHText.Append(CChar("."))
+            NEHText.Append(vbCrLf)
+            NEHText.Append(vbCrLf)
+            NEHText.Append(StringLookup.GetString2(-118228699))
+            ReportTextBox.Text = NEHText.ToString
+            ReportTextBox.SelectionStart = ReportTextBox.TextLength
+            ReportTextBox.SelectionLength = 0
+
+            ' Adds ten empty keys with zero scores before the charts are redrawn; the loop runs
+            ' Counter from 1 to 10.
+            Counter = 1
+
+            Do
+                ItemKeys.Add(String.Empty)
+                ItemScores.Add(0R)
+                Counter += 1
+            Loop Until Counter > 10
+            UpdateHistogramChart()
+            ChartPicture.Size = New Size(350, 252)
+            UpdatePieChart()
+
+            Exit Sub
+
+        End If
+
+        ' The alias is shown in parentheses only when it differs from the document name.
+        If SourceAlias <> DocumentName Then NEHText.Append(" "c).Append("("c).Append(SourceAlias).Append(")"c)
+
+        NEHText.Append(":").Append(Environment.NewLine).Append(Environment.NewLine)
+        NEHText.Append(StringLookup.GetString2(-118258825)).Append(ResourceStrings.Texts(560)).Append(" | ").Append(" "c).Append(ResourceStrings.Texts(561)).Append(" | ").Append(" | ").Append(ResourceStrings.Texts(562)).Append(" | ").Append(ResourceStrings.Texts(563)).Append(Environment.NewLine)
+
+        ReportTextBox.Text = NEHText.ToString
+        NEHText = Nothing
+
+        ' Rozpocznij skanowanie/odświeżanie
+        LoadProgress.Minimum = ProgressMinimum
+        LoadProgress.Maximum = ProgressMaximum
+        LoadProgress.Value = ProgressMinimum
+        LoadProgress.Visible = True
+
+        FirstTick = Now.Ticks
+
+        Dim co As Integer
+
+        For co = ProgressMinimum To ProgressMaximum
+            LoadProgress.Value = co
+            ItemsProcessed += 1
+
+            Application.DoEvents()
+
+            StatusLabel.Text = co.ToString(StringLookup.GetString2(-118258837))
+
+            ' Blocks until the worker moves this address out of Awaiting. Each pass pumps messages
+            ' and sleeps 1 ms so the form stays responsive. ItemStates and ItemValues must cover
+            ' every index from ProgressMinimum to ProgressMaximum. Cancel leaves the sub at once:
+            ' no summary is written, the progress bar stays visible and the counters are not
+            ' refreshed.
+            Do Until ItemStates(co) <> ProbeWorker.ItemStatus.Awaiting
+
+                If CancelRequested Then Exit Sub
+                Application.DoEvents()
+                Threading.Thread.Sleep(1)
+
+            Loop
+
+
+            ' Add the items in listbox as listviewitem.
+
+            If ItemStates(co) = ProbeWorker.ItemStatus.OK Then
+                PassedCount += 1
+
+                ' Zbierz informację o Min i Max RTT
+                If ItemValues(co) < MinResult Then
+                    ' A negative reply value sets the minimum to 0 but is kept unchanged for the
+                    ' maximum. This report layout prints a fixed text instead of the negative
+                    ' number.
+                    If ItemValues(co) >= 0 Then
+                        MinResult = ItemValues(co)
+                    Else
+                        MinResult = 0
+                    End If
+                End If
+                If ItemValues(co) > MaxResult Then MaxResult = ItemValues(co)
+                ' Sprawdź czy słownik zawiera informację o Hoście
+                If SharedState.Entries.ContainsKey(co) Then
+                    ' Slownik zawiera dane o pingowanym Unicie
+                    MACLine_L = Split(SharedState.Entries(co).MACSplited()(1), Environment.NewLine)
+
+                    ItemList.SuspendLayout()
+                    If MACLine_L.Count > 0 Then
+                        ' Parts 2 and 3 are read with the same Counter2 as part 1, so each must
+                        ' hold at least as many lines as part 1.
+                        Dim RTSHs As String() = Split(SharedState.Entries(co).MACSplited()(2), Environment.NewLine)
+                        Dim RTTTs As String() = Split(SharedState.Entries(co).MACSplited()(3), Environment.NewLine)
+                        For Counter2 = 0 To MACLine_L.Length - 1
+                            DumpListViewItem = New ListViewItem(co.ToString, 0)
+                            With DumpListViewItem
+                                .SubItems.Add(MACLine_L(Counter2))
+                                .SubItems.Add(RTSHs(Counter2))
+                                ' Fixed status phrases are swapped for resource texts in the list
+                                ' only. The report line below uses the unreplaced text.
+                                .SubItems.Add(RTTTs(Counter2).Replace("(obniżona jakość usługi)", ResourceStrings.Texts(564)).Replace("(przekroczony czas oczekiwania)", ResourceStrings.Texts(565)))
+
+                                ItemList.Items.Add(DumpListViewItem)
+                                Dim NetAddressesListView As ListView = ItemList
+
+                                ' Assumes about 20 px per row plus two rows for the header. Once
+                                ' the rows overflow the height a vertical scrollbar appears, so
+                                ' column 1 takes the remaining width minus 4 px and the scrollbar
+                                ' width. With a height of 300 px the 14th row triggers it, because
+                                ' (14 + 2) * 20 = 320.
+                                If (NetAddressesListView.Items.Count + 2) * 20 > NetAddressesListView.Height Then
+                                    NetAddressesListView.Columns.Item(1).Width = ItemList.Width - 4 - (NetAddressesListView.Columns.Item(0).Width + NetAddressesListView.Columns.Item(2).Width + NetAddressesListView.Columns.Item(3).Width) - SystemInformation.VerticalScrollBarWidth
+
+                                End If
+                                ' Dodanie do raportu
+                                Dim MACLineTT As New System.Text.StringBuilder("")
+                                ' Each report cell takes the length of its header text as its
+                                ' width, so changing those header resources changes the report
+                                ' columns.
+                                MACLineTT.Append(PlaceholderA.StringFill(co.ToString, CChar(" "), ResourceStrings.Texts(560).Length, 1, 0))
+                                MACLineTT.Append(" | ")
+                                MACLineTT.Append(StringLookup.GetString2(-118258912))
+                                MACLineTT.Append(PlaceholderA.StringFill(ResourceStrings.Texts(566), CChar(" "), ResourceStrings.Texts(561).Length, 1, 0))
+                                MACLineTT.Append(" | ")
+                                If ItemValues(co) < 0 Then
+                                    MACLineTT.Append(PlaceholderA.StringFill(StringLookup.GetString2(-118234831), CChar(" "), ResourceStrings.Texts(562).Length, 1, 0))
+                                Else
+                                    MACLineTT.Append(PlaceholderA.StringFill(ItemValues(co).ToString, CChar(" "), ResourceStrings.Texts(562).Length, 1, 0))
+                                End If
+                                MACLineTT.Append(ResourceStrings.Texts(363))
+                                MACLineTT.Append(" | ")
+                                ' Characters left for the description column in an 84-character
+                                ' report line. For example, header widths 7, 6 and 8 leave 63.
+                                ' Longer text is wrapped onto continuation lines.
+                                Dim FirstText As Int32 = 84 - (ResourceStrings.Texts(560).Length + ResourceStrings.Texts(561).Length + ResourceStrings.Texts(562).Length)
+                                Dim Dump4sh As New System.Text.StringBuilder("")
+                                With Dump4sh
+                                    .Append(MACLine_L(Counter2))
+                                    ' Parentheses appear only when either extra field has text,
+                                    ' giving "x (a, b)", "x (a)" or "x (b)".
+                                    If RTSHs(Counter2) <> String.Empty Or RTTTs(Counter2) <> String.Empty Then
+                                        .Append(" (")
+                                    End If
+                                    If RTSHs(Counter2) <> String.Empty Then
+                                        .Append(RTSHs(Counter2))
+                                        If RTTTs(Counter2) <> String.Empty Then .Append(", ")
+                                    End If
+                                    If RTTTs(Counter2) <> String.Empty Then .Append(RTTTs(Counter2))
+                                    If RTSHs(Counter2) <> String.Empty Or RTTTs(Counter2) <> String.Empty Then
+                                        .Append(")")
+                                    End If
+                                End With
+                                Dim NextTexts As New List(Of String)
+                                NextTexts = TextWrapper.StringSplitIfNotFit(Dump4sh.ToString, FirstText)
+                                ' The first piece goes on the row itself, so the split must return
+                                ' at least one piece.
+                                MACLineTT.Append(NextTexts.Item(0))
+                                ' Continuation lines are indented by 13 plus the three header
+                                ' widths, so widths 7, 6 and 8 give 34 spaces.
+                                Dim CousToExpand As Int32 = 13 + ResourceStrings.Texts(560).Length + ResourceStrings.Texts(561).Length + ResourceStrings.Texts(562).Length
+                                For Counter4 As Integer = 1 To NextTexts.Count - 1
+                                    MACLineTT.Append(Environment.NewLine)
+                                    MACLineTT.Append(StrDup(CousToExpand, ChrW(32)))
+                                    MACLineTT.Append(NextTexts.Item(Counter4))
+                                Next
+                                MACLineTT.Append(Environment.NewLine)
+                                ReportTextBox.AppendText(MACLineTT.ToString)
+                                MACLineTT = Nothing
+
+                            End With
+
+
+                        Next
+                        ' Adds one score and one key per host, after all of that host's lines.
+                        ItemScores.Add(ItemValues(co))
+                        ItemKeys.Add(co.ToString)
+
+                    Else
+                        ' Ponieważ jest pusta, to należy ją zaktualizować, aby odzwierciedlała aktualny stan Hosta
+                        DumpListViewItem = New ListViewItem(co.ToString, 0)
+                        With DumpListViewItem
+                            .SubItems.Add(SharedState.Entries(co).MACSplited()(1))
+                            .SubItems.Add(SharedState.Entries(co).MACSplited()(2))
+                            .SubItems.Add(SharedState.Entries(co).MACSplited()(3))
+                            ItemList.Items.Add(DumpListViewItem)
+                            ' Dodanie do raportu
+                            Dim MACLineTT As New System.Text.StringBuilder("")
+                            MACLineTT.Append(PlaceholderA.StringFill(co.ToString, CChar(" "), ResourceStrings.Texts(560).Length, 1, 0))
+                            MACLineTT.Append(" | ")
+                            MACLineTT.Append(" | ")
+                            MACLineTT.Append(PlaceholderA.StringFill(ResourceStrings.Texts(566), CChar(" "), ResourceStrings.Texts(561).Length, 1, 0))
+                            MACLineTT.Append(" | ")
+                            MACLineTT.Append(PlaceholderA.StringFill(ItemValues(co).ToString, CChar(" "), ResourceStrings.Texts(562).Length, 1, 0))
+                            MACLineTT.Append(ResourceStrings.Texts(363))
+                            MACLineTT.Append(" | ")
+                            MACLineTT.Append(SharedState.Entries(co).MACSplited()(1))
+                            If SharedState.Entries(co).MACSplited()(2) <> String.Empty Or SharedState.Entries(co).MACSplited()(3) <> String.Empty Then MACLineTT.Append(" (")
+                            If SharedState.Entries(co).MACSplited()(2) <> String.Empty Then
+                                MACLineTT.Append(SharedState.Entries(co).MACSplited()(2))
+                                If SharedState.Entries(co).MACSplited()(3) <> String.Empty Then MACLineTT.Append(", ")
+                            End If
+                            If SharedState.Entries(co).MACSplited()(3) <> String.Empty Then MACLineTT.Append(SharedState.Entries(co).MACSplited()(3))
+                            If SharedState.Entries(co).MACSplited()(2) <> String.Empty Or SharedState.Entries(co).MACSplited()(3) <> String.Empty Then MACLineTT.Append(")")
+                            MACLineTT.Append(Environment.NewLine)
+                            ReportTextBox.AppendText(MACLineTT.ToString)
+                            MACLineTT = Nothing
+                        End With
+
+                    End If
+                    ListViewHelper.ResizeListView(ItemList)
+                    ItemList.ResumeLayout()
+
+                    If SignalQualityOption.Checked Then UpdateHistogramChart()
+                    If HostCountOption.Checked Then RenderPieSlices()
+
+                    Application.DoEvents()
+
+                Else
+                    ' A passed address with no entry in SharedState.Entries gets a placeholder row
+                    ' and a report line.
+                    ItemList.SuspendLayout()
+                    DumpListViewItem = New ListViewItem(co.ToString(), 0)
+                    With DumpListViewItem
+                        .SubItems.Add(ResourceStrings.Texts(567))
+                        .SubItems.Add(ResourceStrings.Texts(568))
+                        .SubItems.Add(ResourceStrings.Texts(568))
+                        ItemList.Items.Add(DumpListViewItem)
+                    End With
+                    ' Dodanie do raportu
+                    Dump = New System.Text.StringBuilder("")
+                    With Dump
+                        .Append(PlaceholderA.StringFill(co.ToString, CChar(" "), ResourceStrings.Texts(560).Length, 1, 0))
+                        .Append(" | ")
+                        .Append(" | ")
+                        .Append(PlaceholderA.StringFill(ResourceStrings.Texts(566), CChar(" "), ResourceStrings.Texts(561).Length, 1, 0))
+                        .Append(" | ")
+                        .Append(PlaceholderA.StringFill(ItemValues(co).ToString, CChar(" "), ResourceStrings.Texts(562).Length, 1, 0))
+                        .Append(ResourceStrings.Texts(363))
+                        .Append(" | ")
+                        .Append(ResourceStrings.Texts(567))
+                        .Append(Environment.NewLine)
+                        ReportTextBox.AppendText(Dump.ToString)
+                    End With
+                    ListViewHelper.ResizeListView(ItemList)
+                    ItemList.ResumeLayout()
+
+                    If SignalQualityOption.Checked = True Then UpdateHistogramChart()
+                    If HostCountOption.Checked = True Then RenderPieSlices()
+                    Application.DoEvents()
+
+                End If
+
+                ' Keeps the newest report line in view after each passed address.
+                With ReportTextBox
+                    .SelectionStart = .TextLength
+                    .ScrollToCaret()
+                    .Focus()
+                End With
+
+            ElseIf ItemStates(co) = ProbeWorker.ItemStatus.Timeout Then
+                ' Timeouts and unreachable addresses are only counted; they add no row and no
+                ' report line.
+                FailedCount += 1
+
+            ElseIf ItemStates(co) = ProbeWorker.ItemStatus.Unreachable Then
+                SkippedCount += 1
+            End If
+
+            If CountersOption.Checked Then UpdateCounters()
+            If HostCountOption.Checked Then UpdateChart()
+            Application.DoEvents()
+
+            If _isPaused Then
+
+                ' Stop breaks out of the pause, so the Exit For below still runs and the summary
+                ' is still written. Cancel exits without writing it.
+                Do Until _isPaused = False
+                    If CancelRequested Then Exit Sub
+                    Application.DoEvents()
+                    Threading.Thread.Sleep(1)
+                    If StopRequested Then Exit Do
+                Loop
+
+            End If
+
+            If StopRequested Then
+                Exit For
+            End If
+            ' Rozmiar listview
+            Dim NetAddressesListView1 As ListView = ItemList
+
+            If (ItemList.Items.Count + 2) * 20 > NetAddressesListView1.Height Then
+                NetAddressesListView1.Columns.Item(1).Width = NetAddressesListView1.Width - 4 - (NetAddressesListView1.Columns.Item(0).Width + NetAddressesListView1.Columns.Item(2).Width + NetAddressesListView1.Columns.Item(3).Width) - SystemInformation.VerticalScrollBarWidth
+
+            End If
+
+        Next
+
+        LastTick = Now.Ticks
+
+        ' Ticks are 100 ns units, so *0.0001 gives milliseconds and *0.001 gives seconds, rounded
+        ' to two places. For example, 25,000,000 ticks give 2.5.
+        Dim LastSecond As Double = Math.Round(((LastTick - FirstTick) * 0.0001 * 0.001), 2)
+
+        Dump = New System.Text.StringBuilder("")
+        With Dump
+            .Append(Environment.NewLine)
+            .Append(ResourceStrings.Texts(569)).Append(":"c)
+            .Append(Environment.NewLine)
+            .Append(ItemsProcessed).Append(" "c)
+            ' ItemsProcessed counts every address visited, not only replies, and selects the
+            ' singular or plural text.
+            If ItemsProcessed <> 1 Then
+                ' After a full loop co is ProgressMaximum + 1, so co - 1 is the last address
+                ' scanned.
+                .Append(ResourceStrings.Texts(570).Replace("&(_i0)", ProgressMinimum.ToString).Replace("&(_i)", (co - 1).ToString).Replace("&(s)", LastSecond.ToString))
+            Else
+                .Append(ResourceStrings.Texts(571).Replace("&(IP)", ProgressMinimum.ToString).Replace("&(s)", LastSecond.ToString))
+            End If
+            .Append(Environment.NewLine)
+            .Append(Environment.NewLine)
+            .Append(PassedCount.ToString)
+            .Append(" "c)
+            If PassedCount <> 1 Then .Append(ResourceStrings.Texts(572)) Else .Append(ResourceStrings.Texts(573))
+            .Append("."c)
+            .Append(Environment.NewLine).Append(Environment.NewLine)
+            .Append(StringLookup.GetString2(-118228699))
+            ReportTextBox.AppendText(Dump.ToString)
+
+        End With
+
+        Dim RichTextBox2 As RichTextBox = ReportTextBox
+        'Przywróć kursor na dół
+        RichTextBox2.SelectionStart = ReportTextBox.TextLength
+        RichTextBox2.SelectionLength = 0
+
+        RichTextBox2.ScrollToCaret()
+        RichTextBox2.Focus()
+        Dim ProgressBar2 As ProgressBar = LoadProgress
+        ProgressBar2.Visible = False
+        ProgressBar2 = Nothing
+
+        UpdateCounters()
+        UpdateChart()
+        UpdateHistogramChart()
+
+    End Sub
+
+    ''' <summary>
+    ''' Recomputes the three pie percentages from the counters and redraws the pie.
+    ''' </summary>
+    Private Sub UpdateChart()
+        On Error Resume Next
+
+        'Funkcja  sterująca otworzeniem, aktualizacją i generowaniem wykresu i jego współrzędnych
+
+        Dim Elem1, Elem2 As Double
+
+        If ItemsProcessed > 1 Then
+
+            ' Each counted item weighs 100 / (ItemsProcessed + 1) percent. With 4 processed, 3
+            ' passed and 1 failed, that gives 60 and 20. With one item or none, each counted item
+            ' counts as 100.
+            Elem1 = (100 / (ItemsProcessed + 1))
+            Elem2 = (CDbl(BytesDone) / CDbl(BytesTotal)) * 100
+
+        Else
+            Elem1 = 100
+            Elem2 = 100
+
+        End If
+
+        PercentPassed = PassedCount * Elem1
+        PercentSkipped = SkippedCount * Elem1
+        PercentFailed = FailedCount * Elem1
+
+        ' The slot order is passed, failed, skipped, so ChartValues needs at least three elements.
+        ChartValues(0) = PercentPassed
+        ChartValues(1) = PercentFailed
+        ChartValues(2) = PercentSkipped
+
+        RenderPieSlices()
+
+    End Sub
+
+    ''' <summary>
+    ''' Copies the counters to their labels.
+    ''' </summary>
+    Private Sub UpdateCounters()
+        On Error Resume Next
+
+        ProcessedCountLabel.Text = ItemsProcessed.ToString
+        PassedCountLabel.Text = PassedCount.ToString
+        SkippedCountLabel.Text = SkippedCount.ToString
+        FailedCountLabel.Text = FailedCount.ToString
+
+        If MinResult < 999999 Then MinResultLabel.Text = MinResult.ToString
+        If MaxResult > -1 Then MaxResultLabel.Text = MaxResult.ToString
+
+    End Sub
+
+End Class

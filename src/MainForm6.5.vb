@@ -1,0 +1,744 @@
+Imports System.Text
+Imports System.Threading
+
+Partial Friend NotInheritable Class MainForm6
+    Inherits Form
+
+    Private _showDescriptions As Boolean
+    Private _isBusy As Boolean
+    Private _lastMenuKey As String
+    Private _lastHost As String
+
+    Private Sub RunSearch(ByVal sender As Object, ByVal e As System.EventArgs)
+        On Error Resume Next
+        ' Captured once per run; OnResultMouseDown rebuilds search patterns from it, so it must
+        ' match the layout the report was written with. The checkbox is disabled next, so the
+        ' Checked reads inside the loop cannot change mid-run.
+        If DescriptionsCheck.Checked = True Then
+            _showDescriptions = True
+        Else
+            _showDescriptions = False
+        End If
+
+        DescriptionsCheck.Enabled = False
+
+        _stopRequested = False
+
+        ' Stops a second run from starting while DoEvents pumps messages inside the loop below.
+        If _running = True Or _isActive = True Then
+            Exit Sub
+        End If
+
+        ApplyButton.Enabled = False
+        ApplyButton.BackColor = Color.LightGray
+        NextButton.Enabled = False
+        OptionsMenuItem.Enabled = False
+        ClearButton.Enabled = False
+        ClearButton.BackColor = Color.LightGray
+        StartMenuItem.Enabled = False
+        StartToolButton.Enabled = False
+        ClearToolButton.Enabled = False
+        PauseButton.BackColor = Color.Cyan
+        PauseButton.Enabled = True
+        PauseMenuItem.Enabled = True
+        PauseToolButton.Enabled = True
+        StopButton.BackColor = Color.OrangeRed
+        StopButton.Enabled = True
+        StopMenuItem.Enabled = True
+        StopToolButton.Enabled = True
+        _running = True
+
+        ResultView.SuspendLayout()
+        ResultView.Items.Clear()
+
+
+        'Report time and prepare variables for display
+        Dim IPsegmentTitleCharacterCount As Integer
+        Dim TempIP As String
+        Dim TempPingTime As Double
+        Dim tempListViewItem_Host As ListViewItem
+        Dim templines As List(Of String)
+        Dim tempListViewItem_Hosts As List(Of ListViewItem)
+        Dim tempsegtsp As New StringBuilder(StringLookup.GetString2(-118228699))
+        tempsegtsp.Append(ResourceStrings.Texts(484))
+        Dim ticks As Long
+        Dim delta_ticks As Long
+        Dim p As Integer
+        Dim llines As Integer
+        Dim k As Integer
+        Dim kk As Integer
+        Dim tempsPingRunTime As String
+
+        With tempsegtsp
+            .Append(StringLookup.GetString2(-118243313))
+            .Append(StringLookup.GetString2(-118243313))
+            OutputTextBox.Text = .ToString
+            ' From here the report text is only buffered; it reaches OutputTextBox at a pause and
+            ' at the end.
+            tempsegtsp = New StringBuilder
+        End With
+
+        ticks = Now.Ticks
+
+        _matchCount = 0
+
+        IPsegmentTitleCharacterCount = 58
+
+        tempListViewItem_Hosts = New List(Of ListViewItem)
+
+        'Process each group and each of its items
+        For p = 1 To ItemCount
+
+            ' Abort returns at once: no footer, no control reset and no ResumeLayout, unlike Stop.
+            If _abortRequested = True Then
+                Exit Sub
+            End If
+
+            With tempsegtsp
+
+                ' DoEvents lets Pause, Stop and close clicks run during the loop; the flags they
+                ' set are checked here and after each host.
+                System.Windows.Forms.Application.DoEvents()
+
+                ' Group rows have one subitem and a LightCyan back color; OnResultMouseDown tells
+                ' them from host rows by these traits.
+                tempListViewItem_Hosts.Add(New ListViewItem(GroupNames(p), StringLookup.GetString2(-118297710)))
+                tempListViewItem_Hosts(tempListViewItem_Hosts.Count - 1).BackColor = Color.LightCyan
+                .Append(PlaceholderA.RightFixedLen(p.ToString, StringLookup.GetString2(-118236826), 2, 1, 0))
+                .Append("."c)
+                .Append(StringLookup.GetString2(-118258848))
+                .Append(GroupNames(p))
+                .Append(":"c)
+                .Append(StringLookup.GetString2(-118243313))
+
+                'Group description, wrapped, if that option is checked
+                If DescriptionsCheck.Checked = True Then
+                    templines = New List(Of String)
+                    ' templines(0) is read without a check, so Cwrapline must return at least one
+                    ' line, even for an empty description.
+                    templines = TextWrapper.Cwrapline(GroupDetails(p), IPsegmentTitleCharacterCount)
+
+                    .Append(StringLookup.GetString2(-118299546))
+                    .Append(templines(0))
+
+                    For llines = 1 To templines.Count - 1
+                        .Append(StringLookup.GetString2(-118243313))
+                        .Append(StringLookup.GetString2(-118299546))
+                        .Append(templines(llines))
+                    Next
+
+                    .Append(StringLookup.GetString2(-118243313))
+                    .Append(StringLookup.GetString2(-118243313))
+                Else
+                    .Append(StringLookup.GetString2(-118243313))
+                End If
+
+                For k = 0 To GroupItems(p).Count - 1
+
+                    If _abortRequested = True Then
+                        Exit Sub
+                    End If
+
+                    ' Counted before the stop check, so the host being listed when Stop is pressed
+                    ' is included.
+                    _matchCount += 1
+                    TempIP = GroupItems(p)(k)
+
+                    System.Windows.Forms.Application.DoEvents()
+
+                    .Append(StringLookup.GetString2(-118299546))
+                    .Append("["c)
+                    .Append(TempIP)
+                    .Append("]"c)
+                    .Append(StringLookup.GetString2(-118243313))
+
+                    If DescriptionsCheck.Checked = True Then
+                        templines = New List(Of String)
+                        ' Details is keyed by the lowercased address; index 1 of GetTerms() is the
+                        ' text shown as the host's description.
+                        templines = TextWrapper.Cwrapline(Details(LCase(TempIP)).GetTerms()(1), IPsegmentTitleCharacterCount)
+
+                        .Append(StringLookup.GetString2(-118299546))
+                        .Append(templines(0))
+
+                        For kk = 1 To templines.Count - 1
+                            .Append(StringLookup.GetString2(-118243313))
+                            .Append(StringLookup.GetString2(-118299546))
+                            .Append(templines(kk))
+                        Next
+
+                        .Append(StringLookup.GetString2(-118243313))
+                        .Append(StringLookup.GetString2(-118243313))
+                    ElseIf k = GroupItems(p).Count - 1 Then
+                        .Append(StringLookup.GetString2(-118243313))
+                    End If
+
+                    ' Host rows have an empty first column, then address and description;
+                    ' OnResultMouseDown builds its "[address]" patterns from subitems 1 and 2.
+                    tempListViewItem_Host = New ListViewItem(String.Empty, 0)
+                    With tempListViewItem_Host
+                        .SubItems.Add(TempIP)
+                        .SubItems.Add(Details(LCase(TempIP)).GetTerms()(1))
+                        .ImageKey = String.Empty
+                        tempListViewItem_Hosts.Add(tempListViewItem_Host)
+                    End With
+
+                    ' While paused, flushes the pending report text and rows so everything listed
+                    ' so far is visible, then waits in a DoEvents loop that Stop can also end.
+                    If _paused = True Then
+                        delta_ticks = Now.Ticks - ticks
+                        With ResultView
+                            ' Assumes 17 px per pending row plus 27 px for header and borders;
+                            ' when the rows would not fit, the last column is narrowed by the
+                            ' scroll bar width. E.g. 10 rows need 197 px, so a 190 px tall view
+                            ' loses the scroll bar width.
+                            If ResultView.Height <= tempListViewItem_Hosts.Count * 17 + 27 Then
+                                .Columns(2).Width = ResultView.Width - 4 - (.Columns(0).Width + .Columns(1).Width) - SystemInformation.VerticalScrollBarWidth
+                            Else
+                                .Columns(2).Width = ResultView.Width - 4 - (.Columns(0).Width + .Columns(1).Width)
+                            End If
+                        End With
+
+                        OutputTextBox.AppendText(tempsegtsp.ToString)
+                        ResultView.Items.AddRange(tempListViewItem_Hosts.ToArray)
+                        tempsegtsp.Clear()
+                        tempListViewItem_Hosts.Clear()
+
+                        ' Stop leaves the wait; the stop checks below then end both loops, and the
+                        ' footer is still written with the count so far.
+                        Do While _paused = True
+                            System.Windows.Forms.Application.DoEvents()
+                            System.Threading.Thread.Sleep(1)
+
+                            If _stopRequested = True Then
+                                Exit Do
+                            End If
+                        Loop
+
+                        ' Shifts the start mark forward by the paused time so the reported elapsed
+                        ' time leaves the pause out. E.g. 3 s listed before pausing and a resume
+                        ' at time R sets ticks to R minus 3 s, so 2 s later the report shows 5 s.
+                        ticks = Now.Ticks - delta_ticks
+                    End If
+
+                    If _stopRequested = True Then
+                        Exit For
+                    End If
+                Next k
+
+            End With
+
+            If _stopRequested = True Then
+                Exit For
+            End If
+        Next p
+
+        ' Ticks are 100 ns units: times 0.0001 gives milliseconds, times 0.001 gives seconds. E.g.
+        ' 25,000,000 ticks give 2.5, rounded to two decimals.
+        TempPingTime = Math.Round((Now.Ticks - ticks) * 0.0001 * 0.001, 2)
+
+        With ResultView
+            If ResultView.Height <= tempListViewItem_Hosts.Count * 17 + 27 Then
+                .Columns(2).Width = ResultView.Width - 4 - (.Columns(0).Width + .Columns(1).Width) - SystemInformation.VerticalScrollBarWidth
+            Else
+                .Columns(2).Width = ResultView.Width - 4 - (.Columns(0).Width + .Columns(1).Width)
+            End If
+        End With
+
+        With tempsegtsp
+            .Append(ResourceStrings.Texts(485))
+            .Append("."c)
+            .Append(StringLookup.GetString2(-118243313))
+            .Append(_matchCount)
+
+            ' The second wording is used only when the time is exactly 1.
+            If TempPingTime <> 1 Then
+                tempsPingRunTime = ResourceStrings.Texts(472)
+            Else
+                tempsPingRunTime = ResourceStrings.Texts(473)
+            End If
+
+            ' Same choice for the host count.
+            If _matchCount <> 1 Then
+                .Append(" "c)
+                .Append(ResourceStrings.Texts(486).Replace(StringLookup.GetString2(-118242308), TempPingTime.ToString).Replace(StringLookup.GetString2(-118258736), tempsPingRunTime))
+            Else
+                .Append(" "c)
+                .Append(ResourceStrings.Texts(487).Replace(StringLookup.GetString2(-118242308), TempPingTime.ToString).Replace(StringLookup.GetString2(-118258736), tempsPingRunTime))
+            End If
+            .Append("."c)
+            .Append(StringLookup.GetString2(-118243313))
+            .Append(StringLookup.GetString2(-118243313))
+            .Append(ResourceStrings.Texts(474))
+            .Append(":"c)
+            .Append(StringLookup.GetString2(-118243313))
+            .Append(StringLookup.GetString2(-118298087))
+            .Append(StringLookup.GetString2(-118243313))
+            .Append(StringLookup.GetString2(-118243313))
+            .Append(StringLookup.GetString2(-118228699))
+
+            OutputTextBox.AppendText(tempsegtsp.ToString)
+
+            ResultView.Items.AddRange(tempListViewItem_Hosts.ToArray)
+            tempListViewItem_Hosts.Clear()
+
+            ResultView.ResumeLayout()
+
+            With OutputTextBox
+                .SelectionStart = OutputTextBox.TextLength
+                .SelectionLength = 0
+                .Focus()
+            End With
+
+            ApplyButton.Enabled = True
+            ApplyButton.BackColor = Color.GreenYellow
+            NextButton.Enabled = True
+            OptionsMenuItem.Enabled = True
+            ClearButton.Enabled = True
+            ClearButton.BackColor = Color.GreenYellow
+            StartMenuItem.Enabled = True
+            StartToolButton.Enabled = True
+            ClearToolButton.Enabled = True
+            PauseMenuItem.Enabled = False
+            StopMenuItem.Enabled = False
+            StopButton.BackColor = Color.LightGray
+            PauseButton.BackColor = Color.LightGray
+            StopToolButton.Enabled = False
+            PauseToolButton.Enabled = False
+            PauseButton.Enabled = False
+            StopButton.Enabled = False
+            _running = False
+        End With
+
+        UpdateInputState(sender, e)
+
+        ' A close requested during the run is carried out only here, after the controls are reset.
+        If _closeRequested = True Then
+            Me.Close()
+        End If
+
+        DescriptionsCheck.Enabled = True
+
+    End Sub
+
+    Private Sub OnRunClick(ByVal sender As Object, ByVal e As System.EventArgs)
+        On Error Resume Next
+        RunSearch(sender, e)
+    End Sub
+
+    Private Sub OnRunMenuClick(ByVal sender As Object, ByVal e As System.EventArgs)
+        On Error Resume Next
+        RunSearch(sender, e)
+    End Sub
+
+    'Highlight the text of the clicked list entry in the report
+    Private Sub OnResultMouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+        On Error Resume Next
+        Dim iFrom As Integer
+        Dim tBgColor As Color
+        Dim iPos As Integer
+        Dim tS2 As SearchContext
+        Dim tSPattern As String
+        Dim p As Integer
+        Dim tS1 As String = OutputTextBox.Text
+        Dim tSbSeg As New StringBuilder
+        Dim Delims As Char() = {ControlChars.Quote, ControlChars.Lf, ControlChars.Cr, " "c, "="c, ControlChars.Quote}
+
+        ' A single subitem marks a group row; the pattern matches the group header RunSearch
+        ' wrote, ending in its colon.
+        If ResultView.SelectedItems(0).SubItems.Count = 1 Then
+            tSbSeg = New StringBuilder
+
+            With tSbSeg
+                If ResultView.SelectedItems(0).SubItems(0).Text <> String.Empty Then
+                    .Append(StringLookup.GetString2(-118298043))
+                    .Append(ResultView.SelectedItems(0).SubItems(0).Text)
+                    .Append(":"c)
+                End If
+            End With
+
+            tSPattern = tSbSeg.ToString
+
+            tS2 = New SearchContext(tS1, tSPattern, 10, Delims, 0, True)
+
+            If tS2.boolMatched = True Then
+
+                With tS2
+                    ' Widens the match backwards over characters IsBlockedWord accepts, stopping
+                    ' at the first it rejects.
+                    For iBack As Integer = .iFindPosition To 0 Step -1
+                        If RichTextHelper.IsBlockedWord(tS1.Substring(iBack, 1)) = True Then
+                            .iFindPosition = iBack
+                        Else
+                            Exit For
+                        End If
+                    Next
+
+                    p = 0
+                    If _showDescriptions = True Then
+                        If (ResultView.SelectedItems(0).BackColor = Color.Cyan) Or ((ResultView.SelectedItems(0).SubItems.Count = 1) And (ResultView.SelectedItems(0).BackColor = Color.LightCyan)) Then
+                            ' With descriptions shown, counts characters after the group header up
+                            ' to the first place where that lookup string occurs twice in a row,
+                            ' so the selection also covers the wrapped description. The count is
+                            ' then reduced by one, so 40 counted characters give a selection of
+                            ' header length plus 40.
+                            For iScan As Integer = .iFindPosition + .iFindLength To OutputTextBox.Text.Length - 1
+                                If iScan + 1 <= OutputTextBox.TextLength - 1 Then
+                                    If String.CompareOrdinal(OutputTextBox.Text.Substring(iScan, 1), StringLookup.GetString2(-118237532)) = 0 And String.CompareOrdinal(OutputTextBox.Text.Substring(iScan + 1, 1), StringLookup.GetString2(-118237532)) = 0 Then
+                                        Exit For
+                                    End If
+                                    p += 1
+                                End If
+                            Next
+                        End If
+                    End If
+                    If p > 0 Then
+                        p -= 1
+                    End If
+
+                    SelectRange(.iFindPosition, .iFindLength + 1 + p, tSPattern)
+
+                End With
+
+                Exit Sub
+            End If
+        End If
+
+        tSbSeg = New StringBuilder
+        With tSbSeg
+            If ResultView.SelectedItems(0).SubItems(1).Text <> String.Empty Then
+                .Append("["c)
+                .Append(ResultView.SelectedItems(0).SubItems(1).Text)
+                .Append("]"c)
+                If _showDescriptions = True Then
+                    .Append(StringLookup.GetString2(-118243313))
+                    .Append(ResultView.SelectedItems(0).SubItems(2).Text)
+                End If
+            End If
+        End With
+
+        tSPattern = tSbSeg.ToString
+        ' A host row without a description ends here, before any search.
+        If ResultView.SelectedItems(0).SubItems(2).Text = String.Empty Then
+            Exit Sub
+        End If
+
+        tS2 = New SearchContext(tS1, tSPattern, 10, Delims, 0, True)
+
+        If tS2.boolMatched = True Then
+            With tS2
+                SelectRange(.iFindPosition, .iFindLength, tSPattern)
+            End With
+            Exit Sub
+        End If
+
+        iPos = ResultView.SelectedIndices(0)
+        tBgColor = ResultView.SelectedItems(0).BackColor
+
+        ' For LightCyan rows, steps up to the first row of the contiguous LightCyan run and builds
+        ' the pattern from it plus, with descriptions, the descriptions of the following rows in
+        ' that run.
+        If tBgColor = Color.LightCyan Then
+
+            If iPos < ResultView.Items.Count Then
+                'Find the first entry of the group
+                If iPos > 0 Then
+                    For m As Integer = iPos To 0 Step -1
+                        If ResultView.Items(m).BackColor = tBgColor Then
+                            iPos = m
+                        Else
+                            Exit For
+                        End If
+                    Next m
+                End If
+
+                tSPattern = String.Empty
+
+                tSbSeg = New StringBuilder
+                With tSbSeg
+                    If ResultView.Items(iPos).SubItems(0).Text <> String.Empty Then
+                        .Append("["c)
+                        .Append(ResultView.Items(iPos).SubItems(0).Text)
+                        .Append("]"c)
+                        If _showDescriptions = True Then
+                            .Append(StringLookup.GetString2(-118243313))
+                        End If
+                    End If
+                End With
+
+                If _showDescriptions = True Then
+                    For m As Integer = iPos To ResultView.Items.Count - 1
+                        If ResultView.Items(m).BackColor = tBgColor Then
+                            If ResultView.Items(m).SubItems(0).Text <> String.Empty And ResultView.Items(m).SubItems(1).Text <> String.Empty Then
+                                Exit For
+                            End If
+                            tSbSeg.Append(" "c)
+                            tSbSeg.Append(ResultView.Items(m).SubItems(2).Text)
+                        Else
+                            Exit For
+                        End If
+                    Next m
+                End If
+            End If
+
+            tSPattern = tSbSeg.ToString
+            tS2 = New SearchContext(tS1, tSPattern, 10, Delims, 0, True)
+
+            With tS2
+                SelectRange(.iFindPosition, .iFindLength, tSPattern)
+            End With
+            Exit Sub
+        End If
+
+        tSPattern = String.Empty
+
+        ' Finds the nearest LightCyan row above that has text, and searches from its header so the
+        ' match lands inside that group; without one the search starts at 0.
+        If ResultView.SelectedItems(0).Index = 0 Then
+            tSPattern = ResultView.SelectedItems(0).Text
+        ElseIf ResultView.Items.Count > 1 Then
+            For n As Integer = ResultView.SelectedItems(0).Index To 0 Step -1
+                If ResultView.Items(n).BackColor = Color.LightCyan And ResultView.Items(n).SubItems(0).Text <> String.Empty Then
+                    tSPattern = ResultView.Items(n).SubItems(0).Text
+                    Exit For
+                End If
+            Next n
+        End If
+
+        If tSPattern <> String.Empty Then
+            tSbSeg = New StringBuilder
+            With tSbSeg
+                If ResultView.SelectedItems(0).SubItems(0).Text <> String.Empty Then
+                    .Append(StringLookup.GetString2(-118298043))
+                    .Append(tSPattern)
+                    .Append(":"c)
+                    tSPattern = tSbSeg.ToString
+                End If
+            End With
+
+            tS2 = New SearchContext(tS1, tSPattern, 10, Delims, 0, True)
+            If tS2.boolMatched = True Then
+                iFrom = tS2.iFindPosition
+            End If
+        Else
+            iFrom = 0
+        End If
+
+        tSbSeg = New StringBuilder
+        With tSbSeg
+            If ResultView.SelectedItems(0).SubItems(1).Text <> String.Empty And ResultView.SelectedItems(0).SubItems(2).Text <> String.Empty Then
+                .Append(ResultView.SelectedItems(0).SubItems(1).Text)
+                .Append(StringLookup.GetString2(-118371484))
+                .Append(ResultView.SelectedItems(0).SubItems(2).Text)
+                .Append(""""c)
+            End If
+        End With
+        tSPattern = tSbSeg.ToString
+
+        ' First tries the form joined by a lookup separator and closed by a quote, then the
+        ' "address=description" form; if neither matches, a message shows the pattern.
+        tS2 = New SearchContext(tS1, tSPattern, 10, Delims, iFrom, True)
+        If tS2.boolMatched = False Then
+            tSbSeg = New StringBuilder
+            With tSbSeg
+                If ResultView.SelectedItems(0).SubItems(1).Text <> String.Empty And ResultView.SelectedItems(0).SubItems(2).Text <> String.Empty Then
+                    .Append(ResultView.SelectedItems(0).SubItems(1).Text)
+                    .Append("="c)
+                    .Append(ResultView.SelectedItems(0).SubItems(2).Text)
+                End If
+            End With
+            tSPattern = tSbSeg.ToString
+        End If
+
+        tS2 = New SearchContext(tS1, tSPattern, 10, Delims, iFrom, True)
+
+        If tS2.boolMatched = True Then
+            With tS2
+                SelectRange(.iFindPosition, .iFindLength, tSPattern)
+            End With
+        Else
+            MsgBox(ResourceStrings.Texts(405).Replace(StringLookup.GetString2(-118242308), tSPattern), MsgBoxStyle.Information, ResourceStrings.Texts(488))
+        End If
+
+    End Sub
+
+    ''' <summary>
+    ''' Moves the caret to the end and then to the start of the range, scrolling each time, so the
+    ''' range is brought into view with its start shown last.
+    ''' </summary>
+    Private Function SelectRange(ByVal LocStart As Integer, ByVal Length As Integer, ByVal FullLine As String) As Boolean
+        On Error Resume Next
+
+        OutputTextBox.SelectionStart = LocStart + Length
+        OutputTextBox.ScrollToCaret()
+        OutputTextBox.SelectionStart = LocStart
+        OutputTextBox.ScrollToCaret()
+        OutputTextBox.SelectionLength = Length
+        OutputTextBox.Focus()
+        System.Windows.Forms.Application.DoEvents()
+
+    End Function
+
+    Private Sub OnTrayIconClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+        On Error Resume Next
+        TrayIcon.Visible = False
+        _isClosing = False
+        Me.Show()
+    End Sub
+
+    Private Sub HideToTray(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        On Error Resume Next
+        _isClosing = True
+        TrayIcon.Text = Me.Text
+        TrayIcon.Visible = True
+        Me.Hide()
+        ' This call does not return while hidden: the loop pumps messages until OnTrayIconClick
+        ' clears _isClosing, so the caller waits until the window is restored.
+        Do While _isClosing = True
+            Thread.Sleep(1)
+            Application.DoEvents()
+        Loop
+
+    End Sub
+
+    Private Sub OnMinimizeRequested(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        On Error Resume Next
+        HideToTray(sender, e)
+    End Sub
+
+    ''' <summary>
+    ''' Runs on every editor paint and every menu opening; _isBusy marks the menus as built, and
+    ''' they are rebuilt only when SharedState2._currentKey changes or the saved item count differs
+    ''' from the menu count.
+    ''' </summary>
+    Private Sub RebuildMenus()
+        Dim i As Integer, rtv As Integer
+        On Error Resume Next
+
+        ' Clearing the key forces a rebuild when the selection is empty or no longer equals
+        ' _lastHost.
+        If OutputTextBox.SelectionLength = 0 Or OutputTextBox.SelectedText <> _lastHost Then
+            _lastMenuKey = String.Empty
+        End If
+
+        If _isBusy = True Then
+            If (_lastMenuKey <> SharedState2._currentKey) Or (SharedState2._itemsByName.Count <> CustomMenu.DropDownItems.Count) Then
+                _isBusy = False
+                CustomMenu.DropDownItems.Clear()
+                CustomItem.DropDownItems.Clear()
+
+                _lastMenuKey = SharedState2._currentKey
+            End If
+        Else
+            _lastMenuKey = SharedState2._currentKey
+        End If
+
+        If _isBusy = False Then
+            _isBusy = True
+
+            Dim addrule As Boolean
+            Dim InputStr As String = String.Empty
+            Dim SearchCategory As Integer
+            Dim tFnsh As Integer
+            Dim tLoc As Integer
+            Dim s1 As CurrentWordInfo
+            Dim tLen As Integer
+            Dim sKey As String
+
+            'Classify the selected word: address, host name or other text
+            If OutputTextBox.SelectedText.Length > 0 Then
+                s1 = New CurrentWordInfo(OutputTextBox)
+                tLoc = s1.GetWordStart()
+                tFnsh = s1.GetWordStart() + s1.GetWordLength()
+                tLen = s1.GetWordLength()
+
+                InputStr = s1.GetWord()
+                ' The whole word at the caret is used unless it contains the selection, ignoring
+                ' case, in which case the selection itself is used.
+                If LCase(InputStr).Contains(LCase(OutputTextBox.SelectedText)) Then
+                    InputStr = OutputTextBox.SelectedText
+                End If
+
+                With OutputContextMenu.Items
+                    ' Category 1 is an address or one fixed lookup word, 2 a host name, 3 other
+                    ' text, 0 no selection.
+                    If TextPatterns.IpAddressPattern.IsMatch(InputStr) = True Or LCase(InputStr) = StringLookup.GetString2(-118236842) Then
+                        SearchCategory = 1
+                    ElseIf TextPatterns.HostNamePattern.IsMatch(InputStr) = True Then
+                        SearchCategory = 2
+                    Else
+                        SearchCategory = 3
+                    End If
+                End With
+            Else
+                SearchCategory = 0
+            End If
+
+            For Each sKey In SharedState2._itemsByName.Keys
+                Dim ifloop As SavedItem = SharedState2._itemsByName(sKey)
+
+                addrule = False
+
+                ' Both menus get the same entries in the same order, named by position i; the
+                ' menus must start empty so DropDownItems(i) below is the entry just added. The
+                ' placeholder is replaced by the word ignoring case, then two lookup strings are
+                ' removed.
+                CustomMenu.DropDownItems.Add(New ToolStripMenuItem(TextReplacer.ReplaceIgnoreCase(ifloop.Arguments, StringLookup.GetString2(-118242994), InputStr).Replace(StringLookup.GetString2(-118236818), String.Empty).Replace(StringLookup.GetString2(-118237532), String.Empty), ImageResources.GetBitmap47(), AddressOf OnContextMenuItemClick, i.ToString))
+                CustomItem.DropDownItems.Add(New ToolStripMenuItem(TextReplacer.ReplaceIgnoreCase(ifloop.Arguments, StringLookup.GetString2(-118242994), InputStr).Replace(StringLookup.GetString2(-118236818), String.Empty).Replace(StringLookup.GetString2(-118237532), String.Empty), ImageResources.GetBitmap47(), AddressOf OnContextMenuItemClick, i.ToString))
+
+                ' Always and Never ignore the selection; AnyText needs any selected word; Address
+                ' fits categories 1 and 2, IpAddress only 1, HostName only 2; category 3 enables
+                ' nothing else.
+                If ifloop.Kind = ItemKind.Always Then
+                    addrule = True
+                ElseIf ifloop.Kind = ItemKind.Never Then
+                    addrule = False
+                ElseIf InputStr <> String.Empty Then
+                    If ifloop.Kind = ItemKind.AnyText Then
+                        addrule = True
+                    Else
+                        Select Case SearchCategory
+                            Case 1
+                                If ifloop.Kind = ItemKind.Address Or ifloop.Kind = ItemKind.IpAddress Then
+                                    addrule = True
+                                End If
+                            Case 2
+                                If ifloop.Kind = ItemKind.Address Or ifloop.Kind = ItemKind.HostName Then
+                                    addrule = True
+                                End If
+                        End Select
+                    End If
+                End If
+
+                CustomMenu.DropDownItems(i).Enabled = addrule
+                CustomItem.DropDownItems(i).Enabled = addrule
+
+                If addrule = True Then
+                    rtv += 1
+                End If
+                i += 1
+                ifloop = Nothing
+            Next
+
+            ' Both parent menus are disabled when no entry is enabled.
+            If rtv > 0 Then
+                CustomMenu.Enabled = True
+                CustomItem.Enabled = True
+            Else
+                CustomMenu.Enabled = False
+                CustomItem.Enabled = False
+            End If
+        End If
+    End Sub
+
+    Private Sub OnMenuOpening(ByVal sender As Object, ByVal e As System.EventArgs)
+        On Error Resume Next
+        RebuildMenus()
+    End Sub
+
+    Private Sub OnEditorPaint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs)
+        On Error Resume Next
+        RebuildMenus()
+    End Sub
+
+End Class
