@@ -1,0 +1,2 @@
+Friend Class ChartRenderer
+End Class

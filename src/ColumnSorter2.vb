@@ -1,0 +1,2 @@
+Friend Class ColumnSorter2
+End Class

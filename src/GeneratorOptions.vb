@@ -1,0 +1,2 @@
+Friend Class GeneratorOptions
+End Class

@@ -1,0 +1,2 @@
+Friend Class ImageSource
+End Class

@@ -1,0 +1,2 @@
+Friend Class KeywordSet
+End Class

@@ -1,0 +1,2 @@
+Friend Class LabelValuePair
+End Class

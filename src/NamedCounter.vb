@@ -1,0 +1,2 @@
+Friend Class NamedCounter
+End Class

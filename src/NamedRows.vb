@@ -1,0 +1,2 @@
+Friend Class NamedRows
+End Class

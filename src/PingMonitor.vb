@@ -1,0 +1,2 @@
+Friend Class PingMonitor
+End Class

@@ -1,0 +1,2 @@
+Friend Class SavedItem
+End Class

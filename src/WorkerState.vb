@@ -1,0 +1,2 @@
+Friend Class WorkerState
+End Class
