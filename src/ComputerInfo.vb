@@ -160,17 +160,20 @@ Friend NotInheritable Class WhoisClient
     End Sub
 #Region "Private"
     ''' <summary>
-    ''' Sends the query plus a terminator string over TCP port 43, the WHOIS port, and reads until
-    ''' the server closes the connection.
+    ''' Sends the query plus a terminator string over TCP (port 43, the WHOIS port, unless the
+    ''' WhoisPort setting names another) and reads until the server closes the connection.
     ''' </summary>
-    Private Function QueryServer(ByVal query As String, ByVal server As String) As String
+    Friend Function QueryServer(ByVal query As String, ByVal server As String) As String
         ' _succeeded becomes True only after a complete read. An exception or an unusable stream
         ' leaves it False, and the caller counts that as a failure.
         _succeeded = False
         Try
             Dim sRes As String = String.Empty
             Dim tc As New Net.Sockets.TcpClient
-            tc.Connect(server, 43)
+            ' A WhoisServer setting, when given, stands in for every server the code names (a
+            ' whois server on this machine); WhoisPort defaults to 43, the WHOIS port.
+            If My.Settings.WhoisServer <> String.Empty Then server = My.Settings.WhoisServer
+            tc.Connect(server, My.Settings.WhoisPort)
             Dim ns As Net.Sockets.NetworkStream = tc.GetStream()
             If ns.CanWrite And ns.CanRead Then
                 Dim SendBytes() As Byte

@@ -41,31 +41,31 @@ Partial Friend NotInheritable Class MainForm
 		Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.None
 		ApplyLocalizedText()
 		'Menú de contexto
-		Me.ConsolaRichTextBox.ShortcutsEnabled = True
+		Me.TextBox1.ShortcutsEnabled = True
 		' Addresses in console output stay as plain text rather than becoming links.
-		Me.ConsolaRichTextBox.DetectUrls = False
+		Me.TextBox1.DetectUrls = False
 		'    Menú de Edición
-		Me.Menu_Guardar.Enabled = True
-		Me.MenuGhost.Enabled = True
-		ToolStripGuardar.Enabled = True
+		Me.ToolButton08.Enabled = True
+		Me.ToolButton04.Enabled = True
+		MenuItem65.Enabled = True
 		MenuItem16.Enabled = True
-		Me.ConsolaRichTextBox.Top = BarraMenu.Height + 10
-		Me.ConsolaRichTextBox.Left = 10
-		Me.ImpresionPrevia.Document = Me.Imprimir
+		Me.TextBox1.Top = MainMenu.Height + 10
+		Me.TextBox1.Left = 10
+		Me.PrintPreviewDialog1.Document = Me.PrintDocument1
 		Me.ToolButton02.Enabled = False
 		Me.MenuItem17.Enabled = False
 		Me.ToolButton03.Enabled = False
 		Me.MenuItem18.Enabled = False
 		' Moves the caret to the end with no selection, so _filePath is appended after any
 		' existing text.
-		Me.ConsolaRichTextBox.SelectionStart = Me.ConsolaRichTextBox.TextLength
-		Me.ConsolaRichTextBox.SelectionLength = 0
+		Me.TextBox1.SelectionStart = Me.TextBox1.TextLength
+		Me.TextBox1.SelectionLength = 0
 		If _filePath <> String.Empty Then
-			Me.ConsolaRichTextBox.AppendText(_filePath)
+			Me.TextBox1.AppendText(_filePath)
 		End If
 		' Clears undo history so the text added during load cannot be undone.
-		Me.ConsolaRichTextBox.ClearUndo()
-		With Imprimir.DefaultPageSettings
+		Me.TextBox1.ClearUndo()
+		With PrintDocument1.DefaultPageSettings
 			' Margins are in hundredths of an inch. These checks only lower margins wider than
 			' 0.35 in on the right and 0.7 in on the left, and never widen narrower ones.
 			If .Margins.Right > 35 Then
@@ -78,7 +78,7 @@ Partial Friend NotInheritable Class MainForm
 		' The saved RTF replaces the whole content, including any text appended from _filePath
 		' above. The backup box is disposed once it has been copied.
 		If _hasRtfBackup = True Then
-			Me.ConsolaRichTextBox.Rtf = _editorTextBox.Rtf
+			Me.TextBox1.Rtf = _editorTextBox.Rtf
 			_editorTextBox.Dispose()
 		End If
 		NotifyIcon.Visible = False
@@ -94,40 +94,40 @@ Partial Friend NotInheritable Class MainForm
 	Private Sub ApplyLocalizedText()
 		'Generamos el formato del titulo de la ventana  del shell
 		Text = StringLookup.GetString2(-118237672) & ResourceStrings.Texts(275)
-		Menu_Nuevo.Text = ResourceStrings.Texts(248)
+		ToolButton06.Text = ResourceStrings.Texts(248)
 		ToolButton02.Text = ResourceStrings.Texts(249)
 		ToolButton03.Text = ResourceStrings.Texts(250)
-		Menu_GuardarComo.Text = ResourceStrings.Texts(220)
-		Menu_Imprimir.Text = ResourceStrings.Texts(73)
-		Menu_Salir.Text = ResourceStrings.Texts(251)
-		Deshacer.Text = ResourceStrings.Texts(252)
-		Rehacer.Text = ResourceStrings.Texts(253)
-		Menu_Copiar.Text = ResourceStrings.Texts(254)
-		CambiarColor.Text = ResourceStrings.Texts(225)
+		ToolButton12.Text = ResourceStrings.Texts(220)
+		ToolButton14.Text = ResourceStrings.Texts(73)
+		ToolButton18.Text = ResourceStrings.Texts(251)
+		ToolButton19.Text = ResourceStrings.Texts(252)
+		ToolButton20.Text = ResourceStrings.Texts(253)
+		ToolButton07.Text = ResourceStrings.Texts(254)
+		ToolButton09.Text = ResourceStrings.Texts(225)
 		ToolButton05.Text = ResourceStrings.Texts(255)
-		Menu_Zoom_Positivo.Text = ResourceStrings.Texts(224)
-		Menu_PegarTexto.Text = ResourceStrings.Texts(241)
-		Menu_Guardar.Text = ResourceStrings.Texts(133)
-		MenuGhost.Text = ResourceStrings.Texts(256)
-		MenuAlinearDerecha.Text = ResourceStrings.Texts(226)
-		MenuCentrar.Text = ResourceStrings.Texts(238)
-		MenuAlinearIzquierda.Text = ResourceStrings.Texts(239)
-		ContextCortar.Text = ResourceStrings.Texts(257)
-		ContextSeleccionarTodo.Text = ResourceStrings.Texts(236)
-		ContextBorrar.Text = ResourceStrings.Texts(258)
-		AbrirNavegador.Text = ResourceStrings.Texts(259)
-		GuardarTexto.Text = ResourceStrings.Texts(260)
-		PegarTexto.Text = ResourceStrings.Texts(261)
-		ContextFuentes.Text = ResourceStrings.Texts(219)
-		ContextQueries.Text = ResourceStrings.Texts(262)
-		ContextCustomizados.Text = ResourceStrings.Texts(263)
+		ToolButton01.Text = ResourceStrings.Texts(224)
+		ToolButton26.Text = ResourceStrings.Texts(241)
+		ToolButton08.Text = ResourceStrings.Texts(133)
+		ToolButton04.Text = ResourceStrings.Texts(256)
+		ToolButton27.Text = ResourceStrings.Texts(226)
+		ToolButton17.Text = ResourceStrings.Texts(238)
+		ToolButton16.Text = ResourceStrings.Texts(239)
+		ToolButton13.Text = ResourceStrings.Texts(257)
+		ToolButton10.Text = ResourceStrings.Texts(236)
+		ToolButton25.Text = ResourceStrings.Texts(258)
+		ToolButton23.Text = ResourceStrings.Texts(259)
+		ToolButton24.Text = ResourceStrings.Texts(260)
+		ToolButton15.Text = ResourceStrings.Texts(261)
+		ToolButton11.Text = ResourceStrings.Texts(219)
+		ToolButton21.Text = ResourceStrings.Texts(262)
+		ToolButton22.Text = ResourceStrings.Texts(263)
 		BotSystemTrayButton.Text = ResourceStrings.Texts(244)
 		QueriesWmiMenuItem.Text = ResourceStrings.Texts(280)
 		CustomizedMenuItem.Text = ResourceStrings.Texts(246)
 		MenuQueriesWmi.Text = ResourceStrings.Texts(280)
 		PrintMenuItem.Text = ResourceStrings.Texts(225)
 		MenuItem29.Text = ResourceStrings.Texts(133)
-		With DialogoGuardarRichTexto
+		With SaveFileDialog1
 			' There are three filter entries. The second one is the one the save routines write as
 			' plain text.
 			.Filter = ResourceStrings.Texts(328) & StringLookup.GetString2(-118237456) & ResourceStrings.Texts(330) & StringLookup.GetString2(-118237466) & ResourceStrings.Texts(266) & StringLookup.GetString2(-118237476)
@@ -135,23 +135,23 @@ Partial Friend NotInheritable Class MainForm
 			.DefaultExt = StringLookup.GetString2(-118237489)
 			.FileName = String.Empty
 		End With
-		With DialogoAbrirFichero
+		With OpenFileDialog1
 			.Filter = ResourceStrings.Texts(264) & StringLookup.GetString2(-118237456) & ResourceStrings.Texts(265) & StringLookup.GetString2(-118237466) & ResourceStrings.Texts(266) & StringLookup.GetString2(-118237476)
 			.InitialDirectory = My.Application.Info.DirectoryPath
 			.DefaultExt = StringLookup.GetString2(-118237489)
 			.FileName = StringLookup.GetString2(-118237489)
 		End With
 		CheckForIllegalCrossThreadCalls = False
-		Context_AbrirFichero.Text = ResourceStrings.Texts(222)
-		Context_Borrar.Text = ResourceStrings.Texts(254)
-		Neogotica.Text = ResourceStrings.Texts(248)
-		ToolStripGuardar.Text = ResourceStrings.Texts(221)
+		MenuItem62.Text = ResourceStrings.Texts(222)
+		MenuItem64.Text = ResourceStrings.Texts(254)
+		MenuItem63.Text = ResourceStrings.Texts(248)
+		MenuItem65.Text = ResourceStrings.Texts(221)
 		MenuItem16.Text = ResourceStrings.Texts(256)
 		MenuItem19.Text = ResourceStrings.Texts(255)
-		Panel_Teclas.Text = ResourceStrings.Texts(225)
+		MenuItem66.Text = ResourceStrings.Texts(225)
 		MenuItem01.Text = ResourceStrings.Texts(224)
 		MenuItem02.Text = ResourceStrings.Texts(226)
-		QueriesWMI.Text = ResourceStrings.Texts(235)
+		MenuItem67.Text = ResourceStrings.Texts(235)
 		MenuItem17.Text = ResourceStrings.Texts(249)
 		MenuItem18.Text = ResourceStrings.Texts(250)
 		MenuItem03.Text = ResourceStrings.Texts(220)
@@ -160,15 +160,15 @@ Partial Friend NotInheritable Class MainForm
 		MenuItem06.Text = ResourceStrings.Texts(261)
 		MenuItem07.Text = ResourceStrings.Texts(219)
 		MenuItem13.Text = ResourceStrings.Texts(236)
-		AbrirFicheroToolStripButton.Text = ResourceStrings.Texts(237)
+		MenuItem68.Text = ResourceStrings.Texts(237)
 		MenuItem08.Text = ResourceStrings.Texts(238)
 		MenuItem09.Text = ResourceStrings.Texts(239)
-		DerechaToolStripButton.Text = ResourceStrings.Texts(267)
-		IzquierdaToolStripButton.Text = ResourceStrings.Texts(262)
-		JustificadoToolStripButton.Text = ResourceStrings.Texts(263)
-		EyDToolStripButton.Text = ResourceStrings.Texts(251)
-		EyDConcatenacionToolStripButton.Text = ResourceStrings.Texts(252)
-		EyDAlgebraToolStripButton.Text = ResourceStrings.Texts(253)
+		MenuItem69.Text = ResourceStrings.Texts(267)
+		MenuItem70.Text = ResourceStrings.Texts(262)
+		MenuItem71.Text = ResourceStrings.Texts(263)
+		MenuItem72.Text = ResourceStrings.Texts(251)
+		MenuItem73.Text = ResourceStrings.Texts(252)
+		MenuItem74.Text = ResourceStrings.Texts(253)
 		MenuItem10.Text = ResourceStrings.Texts(260)
 		MenuItem11.Text = ResourceStrings.Texts(259)
 		MenuItem12.Text = ResourceStrings.Texts(258)
@@ -189,11 +189,11 @@ Partial Friend NotInheritable Class MainForm
 		MenuItem49.Text = ResourceStrings.Texts(216)
 		MenuItem50.Text = ResourceStrings.Texts(217)
 		MenuItem51.Text = ResourceStrings.Texts(218)
-		GuardarTextoToolStripMenuItem.Text = ResourceStrings.Texts(240)
-		PegarTextoToolStripMenuItem.Text = ResourceStrings.Texts(241)
+		MenuItem75.Text = ResourceStrings.Texts(240)
+		MenuItem76.Text = ResourceStrings.Texts(241)
 		AboutMenuItem.Text = ResourceStrings.Texts(247)
 		SystemTrayMenuItem.Text = ResourceStrings.Texts(244)
-		With ContextMenuMenuPrincipal
+		With ContextMenuStrip1
 			MenuItem31.Text = ResourceStrings.Texts(210)
 			MenuItem33.Text = ResourceStrings.Texts(211)
 			MenuItem34.Text = ResourceStrings.Texts(212)
@@ -203,18 +203,18 @@ Partial Friend NotInheritable Class MainForm
 			MenuItem38.Text = ResourceStrings.Texts(216)
 			MenuItem39.Text = ResourceStrings.Texts(217)
 			MenuItem40.Text = ResourceStrings.Texts(218)
-			ToolStripPegarTexto.Text = ResourceStrings.Texts(219)
-			LimpiarTextoToolStripMenuItem.Text = ResourceStrings.Texts(220)
-			ContextoCortar.Text = ResourceStrings.Texts(257)
-			ContextoImprimir.Text = ResourceStrings.Texts(73)
-			ContextoPegarTexto.Text = ResourceStrings.Texts(261)
-			ContextoSalir.Text = ResourceStrings.Texts(251)
-			ContextoDeshacer.Text = ResourceStrings.Texts(252)
+			MenuItem58.Text = ResourceStrings.Texts(219)
+			MenuItem54.Text = ResourceStrings.Texts(220)
+			MenuItem55.Text = ResourceStrings.Texts(257)
+			MenuItem56.Text = ResourceStrings.Texts(73)
+			MenuItem57.Text = ResourceStrings.Texts(261)
+			MenuItem59.Text = ResourceStrings.Texts(251)
+			MenuItem60.Text = ResourceStrings.Texts(252)
 			MenuItem15.Text = ResourceStrings.Texts(253)
 			MenuItem29.Text = ResourceStrings.Texts(221)
 			MenuCustom.Text = ResourceStrings.Texts(246)
 			MenuItem14.Text = ResourceStrings.Texts(263)
-			ContextoQueriesWmi.Text = ResourceStrings.Texts(262)
+			MenuItem61.Text = ResourceStrings.Texts(262)
 		End With
 	End Sub
 
@@ -222,16 +222,16 @@ Partial Friend NotInheritable Class MainForm
 		On Error Resume Next
 		'Hacer que se vea correctamente los controles dentro de la  ventana
 		Me.SuspendLayout()
-		Me.BarraMenu.Width = Me.Width
-		With Me.ConsolaRichTextBox
+		Me.MainMenu.Width = Me.Width
+		With Me.TextBox1
 			.Left = 10
 			' Leaves 10 px on each side inside the frame. For example, an 800 px wide form with 4
 			' px borders gives 800 - 8 - 20 = 772.
 			.Width = Me.Width - System.Windows.Forms.SystemInformation.FrameBorderSize.Width * 2 - 20
-			.Top = BarraMenu.Height + Barra_Herramientas.Height + 10
+			.Top = MainMenu.Height + ToolStrip1.Height + 10
 			' Subtracts the menu bar, the toolbar, 20 px of padding, both frame borders and the
 			' caption. For example, 600 - (24 + 25 + 20 + 8) - 23 = 500.
-			.Height = Me.Height - (BarraMenu.Height + Barra_Herramientas.Height + 20 + System.Windows.Forms.SystemInformation.FrameBorderSize.Height * 2) - System.Windows.Forms.SystemInformation.CaptionHeight
+			.Height = Me.Height - (MainMenu.Height + ToolStrip1.Height + 20 + System.Windows.Forms.SystemInformation.FrameBorderSize.Height * 2) - System.Windows.Forms.SystemInformation.CaptionHeight
 		End With
 		Me.ResumeLayout()
 	End Sub
@@ -242,7 +242,7 @@ Partial Friend NotInheritable Class MainForm
 	''' </summary>
 	Private Sub SaveDocument()
 		Try
-			With DialogoGuardarRichTexto
+			With SaveFileDialog1
 				.InitialDirectory = .FileName
 				If .FileName = String.Empty Then
 					SaveDocumentAs()
@@ -252,12 +252,12 @@ Partial Friend NotInheritable Class MainForm
 				' Entry 2 is written as plain text and every other entry as RTF, so that entry
 				' must stay second.
 				If .FilterIndex = 2 Then
-					ConsolaRichTextBox.SaveFile(.FileName, RichTextBoxStreamType.PlainText)
+					TextBox1.SaveFile(.FileName, RichTextBoxStreamType.PlainText)
 				Else
-					ConsolaRichTextBox.SaveFile(.FileName, RichTextBoxStreamType.RichText)
+					TextBox1.SaveFile(.FileName, RichTextBoxStreamType.RichText)
 				End If
-				Menu_Guardar.Enabled = False
-				ToolStripGuardar.Enabled = False
+				ToolButton08.Enabled = False
+				MenuItem65.Enabled = False
 			End With
 		Catch ex As System.Exception
 			MsgBox(ResourceStrings.Texts(194), MsgBoxStyle.Critical, ResourceStrings.Texts(195))
@@ -266,7 +266,7 @@ Partial Friend NotInheritable Class MainForm
 	End Sub
 	Private Sub SaveDocumentAs()
 		Try
-			With DialogoGuardarRichTexto
+			With SaveFileDialog1
 				If .FileName = String.Empty Then
 					.FileName = ResourceStrings.Texts(268) & StringLookup.GetString2(-118237509)
 				End If
@@ -285,13 +285,13 @@ Partial Friend NotInheritable Class MainForm
 						Return
 					End If
 					If .FilterIndex = 2 Then
-						ConsolaRichTextBox.SaveFile(.FileName, RichTextBoxStreamType.PlainText)
+						TextBox1.SaveFile(.FileName, RichTextBoxStreamType.PlainText)
 					Else
-						ConsolaRichTextBox.SaveFile(.FileName, RichTextBoxStreamType.RichText)
+						TextBox1.SaveFile(.FileName, RichTextBoxStreamType.RichText)
 					End If
 
-					Menu_Guardar.Enabled = False
-					ToolStripGuardar.Enabled = False
+					ToolButton08.Enabled = False
+					MenuItem65.Enabled = False
 
 				End If
 
@@ -305,107 +305,107 @@ Partial Friend NotInheritable Class MainForm
 	Private Sub CopySelection()
 		On Error Resume Next
 		' Copy is skipped when nothing is selected.
-		If Me.ConsolaRichTextBox.SelectionLength > 0 Then Me.ConsolaRichTextBox.Copy()
+		If Me.TextBox1.SelectionLength > 0 Then Me.TextBox1.Copy()
 	End Sub
 	Private Sub PasteSelection()
 		On Error Resume Next
-		Me.ConsolaRichTextBox.Paste()
+		Me.TextBox1.Paste()
 	End Sub
-	Private Sub OnOpenClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub OnOpenClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolButton07.Click
 		On Error Resume Next
 		'Cerramos el fichero que hubiera antes  de guardar
 		ConfirmDiscardChanges()
-		If DialogoAbrirFichero.ShowDialog() = Windows.Forms.DialogResult.OK Then
-			Dim fParam As New FileStream(DialogoAbrirFichero.FileName, FileMode.Open, FileAccess.Read)
+		If OpenFileDialog1.ShowDialog() = Windows.Forms.DialogResult.OK Then
+			Dim fParam As New FileStream(OpenFileDialog1.FileName, FileMode.Open, FileAccess.Read)
 			Dim reader As New StreamReader(fParam)
 			reader.BaseStream.Seek(0, SeekOrigin.Begin)
 			' The file is read as plain lines, and each line is re-added followed by the separator
 			' string, so the original line endings are not kept.
-			Me.ConsolaRichTextBox.Text = String.Empty
+			Me.TextBox1.Text = String.Empty
 			Dim Linea As String = reader.ReadLine
 			Do While Not Linea Is Nothing
-				With Me.ConsolaRichTextBox
+				With Me.TextBox1
 					.Text &= (Linea & StringLookup.GetString2(-118237532))
 				End With
 				Linea = reader.ReadLine
 			Loop
 			reader.Close()
-			' A freshly opened file counts as unchanged, so Save stays off until the edit menu is
-			' opened.
-			Menu_Guardar.Enabled = False
-			ToolStripGuardar.Enabled = False
+			' A freshly opened file counts as unchanged, so Save stays off until the text is
+			' changed.
+			ToolButton08.Enabled = False
+			MenuItem65.Enabled = False
 		End If
 	End Sub
-	Private Sub OnCopyClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub OnCopyClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolButton12.Click
 		On Error Resume Next
-		Me.ConsolaRichTextBox.Copy()
+		Me.TextBox1.Copy()
 	End Sub
-	Private Sub OnPasteClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub OnPasteClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolButton14.Click
 		On Error Resume Next
-		Me.ConsolaRichTextBox.Paste()
+		Me.TextBox1.Paste()
 	End Sub
-	Private Sub OnBoldClick(ByVal sender As Object, ByVal e As System.EventArgs)
+	Private Sub OnBoldClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolButton18.Click, MenuItem72.Click
 		On Error Resume Next
-		Dim vRTB As RichTextBox = Me.ConsolaRichTextBox
+		Dim vRTB As RichTextBox = Me.TextBox1
 		'Comprobamos que el text está seleccionado
 		RichTextHelper.ApplyFontStyle(vRTB, StringLookup.GetString2(-118237524))
-		Test_CopiaImpresion_Visible(vRTB)
-		Control_Salto(Me.ConsolaRichTextBox)
+		RefreshEditorStatus(vRTB)
+		Control_Salto(Me.TextBox1)
 	End Sub
-	Private Sub OnItalicClick(ByVal sender As Object, ByVal e As System.EventArgs)
+	Private Sub OnItalicClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolButton19.Click, MenuItem73.Click
 		On Error Resume Next
-		Dim vRTB As RichTextBox = Me.ConsolaRichTextBox
+		Dim vRTB As RichTextBox = Me.TextBox1
 		'Comprobamos que el text está seleccionado
 		RichTextHelper.ApplyFontStyle(vRTB, StringLookup.GetString2(-118237539))
-		Test_CopiaImpresion_Visible(vRTB)
-		Control_Salto(Me.ConsolaRichTextBox)
+		RefreshEditorStatus(vRTB)
+		Control_Salto(Me.TextBox1)
 	End Sub
-	Private Sub OnUnderlineClick(ByVal sender As Object, ByVal e As System.EventArgs)
+	Private Sub OnUnderlineClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolButton20.Click, MenuItem74.Click
 		On Error Resume Next
-		Dim vRTB As RichTextBox = Me.ConsolaRichTextBox
+		Dim vRTB As RichTextBox = Me.TextBox1
 		RichTextHelper.ApplyFontStyle(vRTB, StringLookup.GetString2(-118237558))
-		Test_CopiaImpresion_Visible(vRTB)
-		Control_Salto(Me.ConsolaRichTextBox)
+		RefreshEditorStatus(vRTB)
+		Control_Salto(Me.TextBox1)
 	End Sub
-	Private Sub OnNewClick(ByVal sender As Object, ByVal e As System.EventArgs)
+	Private Sub OnNewClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolButton06.Click
 		On Error Resume Next
-		If Me.ConsolaRichTextBox.Text <> String.Empty Then
+		If Me.TextBox1.Text <> String.Empty Then
 			' Yes saves before clearing and No clears without saving. The box is cleared in both
 			' cases.
 			If MessageBox.Show(ResourceStrings.Texts(271), ResourceStrings.Texts(272), MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1) = Windows.Forms.DialogResult.Yes Then
 				SaveDocument()
 			End If
 		End If
-		Me.ConsolaRichTextBox.Clear()
-		Me.ConsolaRichTextBox.Focus()
+		Me.TextBox1.Clear()
+		Me.TextBox1.Focus()
 	End Sub
-	Private Sub OnSaveAsClick(ByVal sender As Object, ByVal e As System.EventArgs)
+	Private Sub OnSaveAsClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolButton04.Click
 		On Error Resume Next
 		SaveDocumentAs()
 	End Sub
 
-	Private Sub OnSaveClick(ByVal sender As Object, ByVal e As System.EventArgs)
+	Private Sub OnSaveClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolButton08.Click
 		On Error Resume Next
 		SaveDocument()
 	End Sub
-	Private Sub OnPrintClick(ByVal sender As Object, ByVal e As System.EventArgs)
+	Private Sub OnPrintClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolButton09.Click
 		On Error Resume Next
 		ImprimirTexto(sender, e)
 	End Sub
-	Private Sub OnExitClick(ByVal sender As Object, ByVal e As System.EventArgs)
+	Private Sub OnExitClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolButton27.Click
 		On Error Resume Next
 		ConfirmDiscardChanges()
 		' Clears the Save flag after the prompt, so the FormClosing handler that Close triggers
 		' does not ask a second time.
-		Menu_Guardar.Enabled = False
+		ToolButton08.Enabled = False
 		Me.Close()
 	End Sub
-	Private Sub OnUndoClick(ByVal sender As Object, ByVal e As System.EventArgs)
+	Private Sub OnUndoClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolButton02.Click
 		On Error Resume Next
-		Me.ConsolaRichTextBox.Undo()
+		Me.TextBox1.Undo()
 		' After an undo there is always something to redo, so redo is enabled without checking.
 		' Undo is disabled only once its history is empty.
-		If Me.ConsolaRichTextBox.CanUndo = False Then
+		If Me.TextBox1.CanUndo = False Then
 			Me.ToolButton02.Enabled = False
 			Me.MenuItem17.Enabled = False
 		End If
@@ -413,89 +413,89 @@ Partial Friend NotInheritable Class MainForm
 		Me.ToolButton03.Enabled = True
 		Me.MenuItem18.Enabled = True
 	End Sub
-	Private Sub OnRedoClick(ByVal sender As Object, ByVal e As System.EventArgs)
+	Private Sub OnRedoClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolButton03.Click
 		On Error Resume Next
-		Me.ConsolaRichTextBox.Redo()
-		If Me.ConsolaRichTextBox.CanRedo = False Then
+		Me.TextBox1.Redo()
+		If Me.TextBox1.CanRedo = False Then
 			Me.ToolButton03.Enabled = False
 			Me.MenuItem18.Enabled = False
 		End If
 	End Sub
 
-	Private Sub OnColorClick(ByVal sender As Object, ByVal e As System.EventArgs)
+	Private Sub OnColorClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolButton22.Click
 		Dim result As DialogResult
 		On Error Resume Next
-		With DialogoColor
+		With ColorDialog1
 			.AnyColor = True
 			.FullOpen = True
 			.ShowHelp = False
 			result = .ShowDialog()
 			If result = System.Windows.Forms.DialogResult.OK Then
-				Me.ConsolaRichTextBox.SelectionColor = .Color
+				Me.TextBox1.SelectionColor = .Color
 			End If
 		End With
 	End Sub
 
-	Private Sub OnZoomOutClick(ByVal sender As Object, ByVal e As System.EventArgs)
+	Private Sub OnZoomOutClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolButton16.Click
 		On Error Resume Next
 		' Zoom moves in whole steps between 1 and 10. Zooming out stops at 1, so this handler
 		' never shrinks the text below normal size.
-		If Me.ConsolaRichTextBox.ZoomFactor > 1 Then
-			Me.ConsolaRichTextBox.ZoomFactor = Me.ConsolaRichTextBox.ZoomFactor - 1
+		If Me.TextBox1.ZoomFactor > 1 Then
+			Me.TextBox1.ZoomFactor = Me.TextBox1.ZoomFactor - 1
 		End If
 	End Sub
-	Private Sub OnZoomInClick(ByVal sender As Object, ByVal e As System.EventArgs)
+	Private Sub OnZoomInClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolButton17.Click
 		On Error Resume Next
-		If Me.ConsolaRichTextBox.ZoomFactor < 10 Then
-			Me.ConsolaRichTextBox.ZoomFactor = Me.ConsolaRichTextBox.ZoomFactor + 1
+		If Me.TextBox1.ZoomFactor < 10 Then
+			Me.TextBox1.ZoomFactor = Me.TextBox1.ZoomFactor + 1
 		End If
 	End Sub
 	'    Manipulación de datos 
 	'    Alineamos al centro
-	Private Sub OnAlignCenterClick(ByVal sender As Object, ByVal e As System.EventArgs)
+	Private Sub OnAlignCenterClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolButton24.Click, MenuItem10.Click
 		On Error Resume Next
-		Me.ConsolaRichTextBox.SelectionAlignment = HorizontalAlignment.Center
+		Me.TextBox1.SelectionAlignment = HorizontalAlignment.Center
 	End Sub
 	'    Alineamos a Izquierda
-	Private Sub OnAlignLeftClick(ByVal sender As Object, ByVal e As System.EventArgs)
+	Private Sub OnAlignLeftClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolButton23.Click, MenuItem11.Click
 		On Error Resume Next
-		Me.ConsolaRichTextBox.SelectionAlignment = HorizontalAlignment.Left
+		Me.TextBox1.SelectionAlignment = HorizontalAlignment.Left
 	End Sub
 	'    Alineamos a Derecha
-	Private Sub OnAlignRightClick(ByVal sender As Object, ByVal e As System.EventArgs)
+	Private Sub OnAlignRightClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolButton25.Click, MenuItem12.Click
 		On Error Resume Next
-		Me.ConsolaRichTextBox.SelectionAlignment = HorizontalAlignment.Right
+		Me.TextBox1.SelectionAlignment = HorizontalAlignment.Right
 	End Sub
 
-	Private Sub OnCutClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub OnCutClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolButton13.Click
 		On Error Resume Next
-		Me.ConsolaRichTextBox.Cut()
+		Me.TextBox1.Cut()
 	End Sub
 
-	Private Sub OnSelectAllClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub OnSelectAllClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolButton11.Click
 		On Error Resume Next
-		Me.ConsolaRichTextBox.SelectAll()
+		Me.TextBox1.SelectAll()
 	End Sub
 
-	Private Sub OnDeleteClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+	Private Sub OnDeleteClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolButton15.Click
 		On Error Resume Next
-		Me.ConsolaRichTextBox.SelectedText = String.Empty
+		Me.TextBox1.SelectedText = String.Empty
 	End Sub
 
 	''' <summary>
-	''' Opening this menu always re-enables Save, so from then on the document counts as changed and
+	''' Any change of the text re-enables Save, so from then on the document counts as changed and
 	''' closing or opening a file will prompt. The undo and redo items are then matched to the box's
 	''' own CanUndo and CanRedo.
 	''' </summary>
-	Private Sub OnEditMenuOpening(ByVal sender As Object, ByVal e As System.EventArgs)
+	Private Sub OnEditMenuOpening(ByVal sender As Object, ByVal e As System.EventArgs) Handles TextBox1.TextChanged
 		On Error Resume Next
 		'Comprobamos que está cambiando
-		If Me.Menu_Guardar.Enabled = False Then
-			Me.Menu_Guardar.Enabled = True
-			Me.ToolStripGuardar.Enabled = True
+		If Me.ToolButton08.Enabled = False Then
+			Me.ToolButton08.Enabled = True
+			Me.MenuItem65.Enabled = True
 		End If
 		'Ahora comprobamos el undo y el rehacer
-		If Me.ConsolaRichTextBox.CanUndo = False Then
+		If Me.TextBox1.CanUndo = False Then
 			Me.ToolButton02.Enabled = False
 			Me.MenuItem17.Enabled = False
 		Else
@@ -503,7 +503,7 @@ Partial Friend NotInheritable Class MainForm
 			Me.MenuItem17.Enabled = True
 		End If
 
-		If Me.ConsolaRichTextBox.CanRedo = False Then
+		If Me.TextBox1.CanRedo = False Then
 			Me.ToolButton03.Enabled = False
 			Me.MenuItem18.Enabled = False
 		Else
@@ -514,41 +514,41 @@ Partial Friend NotInheritable Class MainForm
 	End Sub
 
 	''' <summary>
-	''' Prompts only while Menu_Guardar is enabled, which is how this form tracks unsaved changes.
+	''' Prompts only while ToolButton08 is enabled, which is how this form tracks unsaved changes.
 	''' Yes saves, and No leaves the text as it is. There is no option to cancel the action that
 	''' caused the prompt.
 	''' </summary>
 	Friend Function ConfirmDiscardChanges() As Boolean
 		On Error Resume Next
-		If Menu_Guardar.Enabled = True Then
+		If ToolButton08.Enabled = True Then
 			If MsgBox(ResourceStrings.Texts(273), MsgBoxStyle.YesNo, ResourceStrings.Texts(274)) = MsgBoxResult.Yes Then
 				SaveDocument()
 			End If
 		End If
 	End Function
 
-	Private Sub OnFindClick(ByVal sender As Object, ByVal e As System.EventArgs)
+	Private Sub OnFindClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolButton10.Click
 		On Error Resume Next
-		Me.ConsolaRichTextBox.Focus()
-		If Me.ConsolaRichTextBox.SelectedText <> String.Empty Then
+		Me.TextBox1.Focus()
+		If Me.TextBox1.SelectedText <> String.Empty Then
 			' The search form receives the selected text as its search term, or an empty string
 			' when nothing is selected, and is given this box and form to work on.
-			My.Forms.FichasWMI.TextBoxDescripcion.Text = Me.ConsolaRichTextBox.SelectedText
+			My.Forms.FichasWMI.TextBoxDescripcion.Text = Me.TextBox1.SelectedText
 		Else
 			My.Forms.FichasWMI.TextBoxDescripcion.Text = String.Empty
 		End If
-		My.Forms.FichasWMI.AsignaRichtextBox(Me.ConsolaRichTextBox)
+		My.Forms.FichasWMI.AsignaRichtextBox(Me.TextBox1)
 		My.Forms.FichasWMI.AsignaForm(Me)
-		Me.ConsolaRichTextBox.Focus()
+		Me.TextBox1.Focus()
 		' Keeps the search form above this window while both are in use.
 		My.Forms.FichasWMI.TopMost = True
 		My.Forms.FichasWMI.Show()
 		My.Forms.FichasWMI.TextBoxDescripcion.Focus()
 	End Sub
 
-	Private Sub OnFontDialogClick(ByVal sender As Object, ByVal e As System.EventArgs)
+	Private Sub OnFontDialogClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolButton21.Click
 		On Error Resume Next
-		With DialogoFuente
+		With FontDialog1
 			Dim MyFont As Font
 			Dim MyColor As Color
 			Dim result As DialogResult
@@ -566,35 +566,127 @@ Partial Friend NotInheritable Class MainForm
 			.ShowHelp = False
 			' Starts the dialog from the selection's current font and colour, and keeps those
 			' values so that Cancel can restore them.
-			.Color = Me.ConsolaRichTextBox.SelectionColor
-			.Font = Me.ConsolaRichTextBox.SelectionFont
+			.Color = Me.TextBox1.SelectionColor
+			.Font = Me.TextBox1.SelectionFont
 			MyFont = .Font
 			MyColor = .Color
 			result = .ShowDialog()
 			If result = Windows.Forms.DialogResult.OK Then
-				ApplyFont(ContextQueries, New EventArgs)
+				ApplyFont(ToolButton21, New EventArgs)
 			ElseIf result = Windows.Forms.DialogResult.Cancel Then
 				' Cancel puts back the font and colour read before the dialog opened, undoing
 				' anything applied while it was showing.
-				Me.ConsolaRichTextBox.SelectionFont = MyFont
-				Me.ConsolaRichTextBox.SelectionColor = MyColor
+				Me.TextBox1.SelectionFont = MyFont
+				Me.TextBox1.SelectionColor = MyColor
 			End If
 		End With
 	End Sub
-	Private Sub ApplyFont(ByVal sender As Object, ByVal e As System.EventArgs)
+	Private Sub ApplyFont(ByVal sender As Object, ByVal e As System.EventArgs) Handles FontDialog1.Apply
 		On Error Resume Next
-		With DialogoFuente
-			Me.ConsolaRichTextBox.SelectionFont = .Font
+		With FontDialog1
+			Me.TextBox1.SelectionFont = .Font
 			' The colour is copied only when the dialog offers colour choice, which
 			' OnFontDialogClick always turns on.
 			If .ShowColor Then
-				Me.ConsolaRichTextBox.SelectionColor = .Color
+				Me.TextBox1.SelectionColor = .Color
 			End If
 		End With
 	End Sub
-	Private Sub OnHelpClick(ByVal sender As Object, ByVal e As System.EventArgs)
+	Private Sub OnHelpClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolButton26.Click, MenuItem76.Click
 		On Error Resume Next
 		ProcessLauncher.OpenWindow(StringLookup.GetString2(-118236806), String.Empty)
+	End Sub
+
+	Private Sub OnAboutClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles AboutMenuItem.Click
+		On Error Resume Next
+		ProcessLauncher.OpenWindow(StringLookup.GetString2(-118237074), String.Empty)
+	End Sub
+
+	''' <summary>
+	''' Hides the window behind its tray icon; a click on the icon brings it back.
+	''' </summary>
+	Private Sub MinimizeToTray(ByVal sender As Object, ByVal e As System.EventArgs) Handles BotSystemTrayButton.Click, SystemTrayMenuItem.Click
+		On Error Resume Next
+		NotifyIcon.Text = Me.Text
+		NotifyIcon.Visible = True
+		Me.Hide()
+	End Sub
+
+	Private Sub OnTrayIconClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles NotifyIcon.MouseClick
+		On Error Resume Next
+		NotifyIcon.Visible = False
+		Me.Show()
+		Me.Activate()
+	End Sub
+
+	''' <summary>
+	''' Ticks the bold, italic and underline buttons and menu items after the font at the caret.
+	''' </summary>
+	Private Sub RefreshEditorStatus(ByVal box As RichTextBox)
+		On Error Resume Next
+		If box.SelectionFont Is Nothing Then Return
+		ToolButton18.Checked = box.SelectionFont.Bold
+		ToolButton19.Checked = box.SelectionFont.Italic
+		ToolButton20.Checked = box.SelectionFont.Underline
+		MenuItem72.Checked = ToolButton18.Checked
+		MenuItem73.Checked = ToolButton19.Checked
+		MenuItem74.Checked = ToolButton20.Checked
+	End Sub
+
+	''' <summary>
+	''' Puts the caret back into the box after a toolbar or menu click.
+	''' </summary>
+	Private Sub Control_Salto(ByVal box As RichTextBox)
+		On Error Resume Next
+		box.Focus()
+	End Sub
+
+	''' <summary>
+	''' Prints the whole text on the printer chosen in PrintOption (the default one at first).
+	''' </summary>
+	Private Sub ImprimirTexto(ByVal sender As Object, ByVal e As System.EventArgs)
+		Try
+			PrintDocument1.Print()
+		Catch ex As Exception
+			MsgBox(ResourceStrings.Texts(197), MsgBoxStyle.Critical, ResourceStrings.Texts(198))
+		End Try
+	End Sub
+
+	''' <summary>
+	''' Print properties: the print dialog chooses the printer and pages, then the text is printed.
+	''' </summary>
+	Private Sub OnZoomInMenuClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolButton05.Click
+		On Error Resume Next
+		If PrintOption.ShowDialog() = Windows.Forms.DialogResult.OK Then
+			ImprimirTexto(sender, e)
+		End If
+	End Sub
+
+	''' <summary>
+	''' Print preview of PrintDocument1, which OnFormLoad gave to the preview dialog.
+	''' </summary>
+	Private Sub OnZoomOutMenuClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolButton01.Click
+		Try
+			PrintPreviewDialog1.ShowDialog()
+		Catch ex As Exception
+			MsgBox(ResourceStrings.Texts(197), MsgBoxStyle.Critical, ResourceStrings.Texts(198))
+		End Try
+	End Sub
+
+	''' <summary>
+	''' Each print or preview run starts at the first character; each page prints from where the
+	''' last one stopped, until the whole text is out.
+	''' </summary>
+	Private _printFrom As Integer
+	Private Sub OnBeginPrint(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintEventArgs) Handles PrintDocument1.BeginPrint
+		_printFrom = 0
+	End Sub
+	Private Sub OnPrintPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDocument1.PrintPage
+		_printFrom = TextBox1.PrintPage(False, e, _printFrom, TextBox1.TextLength)
+		e.HasMorePages = _printFrom < TextBox1.TextLength
+	End Sub
+	Private Sub OnEndPrint(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintEventArgs) Handles PrintDocument1.EndPrint
+		TextBox1.FlushPrintCache()
 	End Sub
 
 End Class

@@ -5,7 +5,7 @@ Partial Friend NotInheritable Class MainForm
 
 #Region " RichTextBox Input Fixing "
 
-    Private Sub HandleLeftMouseUp(ByVal e, ByVal [as] As MouseEventArgs)
+    Private Sub HandleLeftMouseUp(ByVal e As Object, ByVal [as] As MouseEventArgs) Handles TextBox1.MouseUp
 
         ' Under On Error Resume Next, a runtime error skips only the failing statement. Later
         ' steps, such as the caret restore below, still run.
@@ -13,8 +13,8 @@ Partial Friend NotInheritable Class MainForm
 
         ' The start is captured before the wrap, so the check below can tell when the caret has
         ' been reset to 0.
-        Dim selStart = RichTextBox3.SelectionStart
-        Dim selected = RichTextBox3.SelectedText
+        Dim selStart = TextBox1.SelectionStart
+        Dim selected = TextBox1.SelectedText
 
         If [as].Button = Windows.Forms.MouseButtons.Left Then
             ' The wrap is skipped when the selection already contains the wrapper string, so a
@@ -23,11 +23,11 @@ Partial Friend NotInheritable Class MainForm
             If selected.Contains(StringLookup.GetString2(-118237532)) Or selected.Contains(StringLookup.GetString2(-118237532)) Then
                 'Do Nothing
             Else
-                TextWrapper2.WrapSelection(RichTextBox3, StringLookup.GetString2(-118237532), StringLookup.GetString2(-118237532))
+                TextWrapper2.alr(TextBox1, StringLookup.GetString2(-118237532), StringLookup.GetString2(-118237532))
             End If
         End If
 
-        With RichTextBox3
+        With TextBox1
             ' This runs only when the caret has moved to 0 from a nonzero position. It puts the
             ' caret back one past its original start. For example, start 10 in a 50-character text
             ' becomes 11. When the original start was already at TextLength, it stays there, so
@@ -40,8 +40,8 @@ Partial Friend NotInheritable Class MainForm
                 End If
                 ' The selection is normalized and the status refreshed only after the caret has
                 ' been restored, so both see the final position.
-                RichTextHelper.NormalizeSelection(RichTextBox3)
-                RefreshEditorStatus(RichTextBox3)
+                RichTextHelper.NormalizeSelection(TextBox1)
+                RefreshEditorStatus(TextBox1)
             End If
         End With
 
@@ -52,15 +52,15 @@ Partial Friend NotInheritable Class MainForm
     ''' the menu from the trimmed selection, then shows it. The editor status is refreshed for every
     ''' button.
     ''' </summary>
-    Private Sub HandleRightMouseUp(ByVal e, ByVal [as] As MouseEventArgs)
+    Private Sub HandleRightMouseUp(ByVal e As Object, ByVal [as] As MouseEventArgs) Handles TextBox1.MouseUp
 
         On Error Resume Next
 
-        Dim selected = RichTextBox3.SelectedText
+        Dim selected = TextBox1.SelectedText
         Dim trimmed As String
 
         If [as].Button = Windows.Forms.MouseButtons.Right Then
-            With RichTextBox3
+            With TextBox1
 
                 ' The selection must start before the end of the text, so
                 ' Substring(SelectionStart, 1) has a character to read.
@@ -124,7 +124,7 @@ Partial Friend NotInheritable Class MainForm
 
         End If
 
-        RefreshEditorStatus(RichTextBox3)
+        RefreshEditorStatus(TextBox1)
 
     End Sub
 
@@ -132,20 +132,20 @@ Partial Friend NotInheritable Class MainForm
     ''' Only a left click with nothing selected normalizes the selection. The menu state follows
     ''' every left click, and the status follows every button.
     ''' </summary>
-    Private Sub HandleSelectionMouseUp(ByVal e, ByVal [as] As MouseEventArgs)
+    Private Sub HandleSelectionMouseUp(ByVal e As Object, ByVal [as] As MouseEventArgs) Handles TextBox1.MouseUp
 
         On Error Resume Next
 
         If [as].Button = Windows.Forms.MouseButtons.Left Then
             ' NormalizeSelection runs only for an empty selection, so a range the user dragged is
             ' never changed here.
-            If RichTextBox3.SelectionLength = 0 Then
-                RichTextHelper.NormalizeSelection(RichTextBox3)
+            If TextBox1.SelectionLength = 0 Then
+                RichTextHelper.NormalizeSelection(TextBox1)
             End If
             UpdateMenuItems()
         End If
 
-        RefreshEditorStatus(RichTextBox3)
+        RefreshEditorStatus(TextBox1)
 
     End Sub
 
@@ -153,7 +153,7 @@ Partial Friend NotInheritable Class MainForm
 
 #Region " Context Menu Builder "
 
-    Private Sub OnLookupMenuItemClick(ByVal e, ByVal [as] As EventArgs)
+    Private Sub OnLookupMenuItemClick(ByVal e As Object, ByVal [as] As EventArgs)
 
         On Error Resume Next
 
@@ -161,7 +161,7 @@ Partial Friend NotInheritable Class MainForm
         ' to ToolStripMenuItem, and its Name is parsed as the saved-entry number, so each item
         ' wired here must have an integer Name. A non-numeric Name or another sender type throws,
         ' and the launch is skipped.
-        ProcessLauncher.LaunchSavedEntry(CInt(CType(e, ToolStripMenuItem).Name), RichTextBox3.SelectedText)
+        ProcessLauncher.LaunchSavedEntry(CInt(CType(e, ToolStripMenuItem).Name), TextBox1.SelectedText)
 
     End Sub
 
@@ -178,13 +178,13 @@ Partial Friend NotInheritable Class MainForm
 
         Dim menuText As StringBuilder
 
-        Dim selected = RichTextBox3.SelectedText
+        Dim selected = TextBox1.SelectedText
 
         If selected.Length > 0 Then
 
             ' The word is read from the caret position at the time of the call. This method
             ' therefore has to run after any selection change it should reflect.
-            Dim wordInfo = New CurrentWordInfo(RichTextBox3)
+            Dim wordInfo = New CurrentWordInfo(TextBox1)
 
             Dim start = wordInfo.GetWordStart()
             Dim length = wordInfo.GetWordStart() + wordInfo.GetWordLength()
@@ -195,8 +195,8 @@ Partial Friend NotInheritable Class MainForm
             ' inside the word under the caret, the selection itself is matched. For example, the
             ' word "host01.lan" with "host01" selected matches only "host01". Otherwise the whole
             ' word is matched.
-            If LCase(ActiveLine).Contains(LCase(RichTextBox3.SelectedText)) Then
-                ActiveLine = RichTextBox3.SelectedText
+            If LCase(ActiveLine).Contains(LCase(TextBox1.SelectedText)) Then
+                ActiveLine = TextBox1.SelectedText
             End If
 
             Dim Config = ContextMenuStrip1.Items
@@ -208,7 +208,7 @@ Partial Friend NotInheritable Class MainForm
                 menuText = New StringBuilder
 
                 menuText.Append(ResourceStrings.Texts(138).Replace(StringLookup.GetString2(-118242308), ActiveLine))
-                With IPScanToolStripMenuItem1
+                With MenuItem52
                     .Text = menuText.ToString
                     .Enabled = True
                 End With
@@ -220,7 +220,7 @@ Partial Friend NotInheritable Class MainForm
                 menuText = New StringBuilder
 
                 menuText.Append(ResourceStrings.Texts(139).Replace(StringLookup.GetString2(-118242308), ActiveLine))
-                With VisitSiteTSMenuItem
+                With MenuItem53
                     .Text = menuText.ToString
                     .Enabled = True
                 End With
@@ -271,11 +271,11 @@ Partial Friend NotInheritable Class MainForm
                 menuText = New StringBuilder
 
                 menuText.Append(ResourceStrings.Texts(143).Replace(StringLookup.GetString2(-118242308), ActiveLine))
-                With GetMenuQueriesWmi()
+                With MenuQueriesWmi
                     .Text = menuText.ToString()
                     .Enabled = True
                 End With
-                With GetQueriesWmiMenuItem()
+                With QueriesWmiMenuItem
                     .Text = menuText.ToString()
                     .Enabled = True
                 End With
@@ -396,7 +396,7 @@ Partial Friend NotInheritable Class MainForm
                 menuText = New StringBuilder
 
                 menuText.Append(ResourceStrings.Texts(138).Replace(StringLookup.GetString2(-118242308), ActiveLine))
-                With IPScanToolStripMenuItem1
+                With MenuItem52
                     .Text = menuText.ToString
                     .Enabled = True
                 End With
@@ -408,7 +408,7 @@ Partial Friend NotInheritable Class MainForm
                 menuText = New StringBuilder
 
                 menuText.Append(ResourceStrings.Texts(139).Replace(StringLookup.GetString2(-118242308), ActiveLine))
-                With VisitSiteTSMenuItem
+                With MenuItem53
                     .Text = menuText.ToString
                     .Enabled = True
                 End With
@@ -456,11 +456,11 @@ Partial Friend NotInheritable Class MainForm
                 menuText = New StringBuilder
 
                 menuText.Append(ResourceStrings.Texts(143).Replace(StringLookup.GetString2(-118242308), ActiveLine))
-                With GetMenuQueriesWmi()
+                With MenuQueriesWmi
                     .Text = menuText.ToString()
                     .Enabled = True
                 End With
-                With GetQueriesWmiMenuItem()
+                With QueriesWmiMenuItem
                     .Text = menuText.ToString()
                     .Enabled = True
                 End With
@@ -581,7 +581,7 @@ Partial Friend NotInheritable Class MainForm
                 menuText = New StringBuilder
 
                 menuText.Append(ResourceStrings.Texts(158).Replace(StringLookup.GetString2(-118242308), ActiveLine))
-                With IPScanToolStripMenuItem1
+                With MenuItem52
                     .Text = menuText.ToString
                     .Enabled = False
                 End With
@@ -593,7 +593,7 @@ Partial Friend NotInheritable Class MainForm
                 menuText = New StringBuilder
 
                 menuText.Append(ResourceStrings.Texts(159).Replace(StringLookup.GetString2(-118242308), ActiveLine))
-                With VisitSiteTSMenuItem
+                With MenuItem53
                     .Text = menuText.ToString
                     .Enabled = False
                 End With
@@ -641,11 +641,11 @@ Partial Friend NotInheritable Class MainForm
                 menuText = New StringBuilder
 
                 menuText.Append(ResourceStrings.Texts(163).Replace(StringLookup.GetString2(-118242308), ActiveLine))
-                With GetMenuQueriesWmi()
+                With MenuQueriesWmi
                     .Text = menuText.ToString()
                     .Enabled = False
                 End With
-                With GetQueriesWmiMenuItem()
+                With QueriesWmiMenuItem
                     .Text = menuText.ToString()
                     .Enabled = False
                 End With
@@ -766,7 +766,7 @@ Partial Friend NotInheritable Class MainForm
             ' placeholder to fill, so ActiveLine isn't needed here.
             Dim Config = ContextMenuStrip1.Items
 
-            With IPScanToolStripMenuItem1
+            With MenuItem52
                 .Text = ResourceStrings.Texts(170)
                 .Enabled = False
             End With
@@ -775,7 +775,7 @@ Partial Friend NotInheritable Class MainForm
                 .Enabled = False
             End With
 
-            With VisitSiteTSMenuItem
+            With MenuItem53
                 .Text = ResourceStrings.Texts(171)
                 .Enabled = False
             End With
@@ -811,11 +811,11 @@ Partial Friend NotInheritable Class MainForm
                 .Enabled = False
             End With
 
-            With GetMenuQueriesWmi()
+            With MenuQueriesWmi
                 .Text = ResourceStrings.Texts(175)
                 .Enabled = False
             End With
-            With GetQueriesWmiMenuItem()
+            With QueriesWmiMenuItem
                 .Text = ResourceStrings.Texts(175)
                 .Enabled = False
             End With
@@ -940,79 +940,154 @@ Partial Friend NotInheritable Class MainForm
 
     End Sub
 
+    ''' <summary>
+    ''' Rebuilds the saved custom entries in both Custom submenus from SharedState2._itemsByName,
+    ''' each caption with the placeholder replaced by the selected word, and enables each entry by its
+    ''' kind and what is selected. The statics keep the last build, so it is redone only when the
+    ''' selection, the shared key or the number of entries has changed.
+    ''' </summary>
+    Private Sub RefreshMenuState()
+        Dim index, enabledCount As Integer
+        Static _isBuilt As Boolean
+        Static _lastMenuKey As String
+        Static _lastSelectedText As String
+        On Error Resume Next
+        If TextBox1.SelectionLength = 0 Or Not (TextBox1.SelectedText = _lastSelectedText) Then
+            _lastMenuKey = String.Empty
+            _lastSelectedText = TextBox1.SelectedText
+        End If
+        If _isBuilt Then
+            If Not (_lastMenuKey = SharedState2._currentKey) Or Not (SharedState2._itemsByName.Count = CustomizedMenuItem.DropDownItems.Count) Then
+                _isBuilt = False
+                CustomizedMenuItem.DropDownItems.Clear()
+                MenuCustom.DropDownItems.Clear()
+                _lastMenuKey = SharedState2._currentKey
+            End If
+        Else
+            _lastMenuKey = SharedState2._currentKey
+        End If
+        If Not _isBuilt Then
+            _isBuilt = True
+            Dim enable As Boolean
+            Dim word As String = String.Empty
+            Dim kind As Integer
+            Dim caption As String
+            If TextBox1.SelectedText.Length > 0 Then
+                word = New CurrentWordInfo(TextBox1).GetWord()
+                If LCase(word).Contains(LCase(TextBox1.SelectedText)) Then
+                    word = TextBox1.SelectedText
+                End If
+                ' kind 1 is an IP address or the special word, 2 a host name, 3 any other text,
+                ' 0 no selection.
+                If TextPatterns.IpAddressPattern.IsMatch(word) Or LCase(word) = StringLookup.GetString2(-118236842) Then
+                    kind = 1
+                ElseIf TextPatterns.HostNamePattern.IsMatch(word) Then
+                    kind = 2
+                Else
+                    kind = 3
+                End If
+            End If
+            For Each item As SavedItem In SharedState2._itemsByName.Values
+                caption = TextReplacer.ReplaceIgnoreCase(item.Arguments, StringLookup.GetString2(-118242994), word).Replace(StringLookup.GetString2(-118236818), String.Empty).Replace(StringLookup.GetString2(-118237532), String.Empty)
+                CustomizedMenuItem.DropDownItems.Add(New ToolStripMenuItem(caption, ImageResources.GetBitmap47(), AddressOf OnLookupMenuItemClick, index.ToString()))
+                MenuCustom.DropDownItems.Add(New ToolStripMenuItem(caption, ImageResources.GetBitmap47(), AddressOf OnLookupMenuItemClick, index.ToString()))
+                enable = False
+                If item.Kind = SavedItem.ItemKind.Always Then
+                    enable = True
+                ElseIf item.Kind = SavedItem.ItemKind.Disabled Then
+                    enable = False
+                ElseIf word <> String.Empty Then
+                    If item.Kind = SavedItem.ItemKind.AnyText Then
+                        enable = True
+                    ElseIf kind = 1 Then
+                        enable = (item.Kind = SavedItem.ItemKind.IpOrHost Or item.Kind = SavedItem.ItemKind.IpAddress)
+                    ElseIf kind = 2 Then
+                        enable = (item.Kind = SavedItem.ItemKind.IpOrHost Or item.Kind = SavedItem.ItemKind.HostName)
+                    End If
+                End If
+                CustomizedMenuItem.DropDownItems(index).Enabled = enable
+                MenuCustom.DropDownItems(index).Enabled = enable
+                If enable Then enabledCount += 1
+                index += 1
+            Next
+            CustomizedMenuItem.Enabled = enabledCount > 0
+            MenuCustom.Enabled = enabledCount > 0
+        End If
+    End Sub
+
 #End Region
 
 #Region "User Action"
 
-    Private Sub OnCutClick2(ByVal e, ByVal [as] As EventArgs)
+    Private Sub OnCutClick2(ByVal e As Object, ByVal [as] As EventArgs) Handles MenuItem55.Click
 
         On Error Resume Next
 
-        RichTextBox3.Cut()
+        TextBox1.Cut()
 
     End Sub
 
-    Private Sub OnCopyClick2(ByVal e, ByVal [as] As EventArgs)
+    Private Sub OnCopyClick2(ByVal e As Object, ByVal [as] As EventArgs) Handles MenuItem54.Click
 
         On Error Resume Next
 
-        With RichTextBox3
+        With TextBox1
             If .SelectionLength > 0 Then
-                RichTextBox3.Copy()
+                TextBox1.Copy()
             End If
         End With
 
     End Sub
 
-    Private Sub OnPasteClick2(ByVal e, ByVal [as] As EventArgs)
+    Private Sub OnPasteClick2(ByVal e As Object, ByVal [as] As EventArgs) Handles MenuItem56.Click
 
         On Error Resume Next
 
-        RichTextBox3.Paste()
+        TextBox1.Paste()
 
     End Sub
 
-    Private Sub OnDeleteClick2(ByVal e, ByVal [as] As EventArgs)
+    Private Sub OnDeleteClick2(ByVal e As Object, ByVal [as] As EventArgs) Handles MenuItem57.Click
 
         On Error Resume Next
 
         ' Assigning an empty string removes the selected text without touching the clipboard. With
         ' an empty selection, nothing changes.
-        RichTextBox3.SelectedText = String.Empty
+        TextBox1.SelectedText = String.Empty
 
     End Sub
 
-    Private Sub OnSelectAllClick2(ByVal e, ByVal [as] As EventArgs)
+    Private Sub OnSelectAllClick2(ByVal e As Object, ByVal [as] As EventArgs) Handles MenuItem58.Click
 
         On Error Resume Next
 
-        RichTextBox3.SelectAll()
+        TextBox1.SelectAll()
 
     End Sub
 
-    Private Sub OnFormatBoldClick(ByVal e, ByVal [as] As EventArgs)
+    Private Sub OnFormatBoldClick(ByVal e As Object, ByVal [as] As EventArgs) Handles MenuItem59.Click
 
         On Error Resume Next
 
         ' The style is picked by a lookup key, and the same call toggles or applies it depending
         ' on that key. Bold, italic and underline differ only in the key.
-        RichTextHelper.ApplyFontStyle(RichTextBox3, StringLookup.GetString2(-118237524))
+        RichTextHelper.ApplyFontStyle(TextBox1, StringLookup.GetString2(-118237524))
 
     End Sub
 
-    Private Sub OnFormatItalicClick(ByVal e, ByVal [as] As EventArgs)
+    Private Sub OnFormatItalicClick(ByVal e As Object, ByVal [as] As EventArgs) Handles MenuItem60.Click
 
         On Error Resume Next
 
-        RichTextHelper.ApplyFontStyle(RichTextBox3, StringLookup.GetString2(-118237539))
+        RichTextHelper.ApplyFontStyle(TextBox1, StringLookup.GetString2(-118237539))
 
     End Sub
 
-    Private Sub OnFormatUnderlineClick(ByVal e, ByVal [as] As EventArgs)
+    Private Sub OnFormatUnderlineClick(ByVal e As Object, ByVal [as] As EventArgs) Handles MenuItem15.Click
 
         On Error Resume Next
 
-        RichTextHelper.ApplyFontStyle(RichTextBox3, StringLookup.GetString2(-118237558))
+        RichTextHelper.ApplyFontStyle(TextBox1, StringLookup.GetString2(-118237558))
 
     End Sub
 
@@ -1020,7 +1095,7 @@ Partial Friend NotInheritable Class MainForm
     ''' Each handler from here on passes its sender and arguments unchanged to another handler. What
     ''' it does is whatever the target does, whatever its own name says.
     ''' </summary>
-    Private Sub OnInsertHeadingClick(ByVal e, ByVal [as] As EventArgs)
+    Private Sub OnInsertHeadingClick(ByVal e As Object, ByVal [as] As EventArgs) Handles MenuItem61.Click
 
         On Error Resume Next
 
@@ -1028,7 +1103,7 @@ Partial Friend NotInheritable Class MainForm
 
     End Sub
 
-    Private Sub OnInsertVerseClick(ByVal e, ByVal [as] As EventArgs)
+    Private Sub OnInsertVerseClick(ByVal e As Object, ByVal [as] As EventArgs) Handles MenuItem14.Click
 
         On Error Resume Next
 
@@ -1036,7 +1111,7 @@ Partial Friend NotInheritable Class MainForm
 
     End Sub
 
-    Private Sub OnInsertNoteClick(ByVal e, ByVal [as] As EventArgs)
+    Private Sub OnInsertNoteClick(ByVal e As Object, ByVal [as] As EventArgs) Handles PrintMenuItem.Click
 
         On Error Resume Next
 
@@ -1044,7 +1119,7 @@ Partial Friend NotInheritable Class MainForm
 
     End Sub
 
-    Private Sub OnInsertCrossReferenceClick(ByVal e, ByVal [as] As EventArgs)
+    Private Sub OnInsertCrossReferenceClick(ByVal e As Object, ByVal [as] As EventArgs) Handles MenuItem29.Click
 
         On Error Resume Next
 
@@ -1056,52 +1131,52 @@ Partial Friend NotInheritable Class MainForm
 
 #Region "Utility"
 
-    Private Sub OnSearchWordClick(ByVal e, ByVal [as] As EventArgs)
+    Private Sub OnSearchWordClick(ByVal e As Object, ByVal [as] As EventArgs) Handles MenuItem52.Click, MenuItem24.Click
 
         On Error Resume Next
 
         ' Each search passes a lookup key and the raw selected text to OpenWindow. An empty
         ' selection is passed through as it is.
-        ProcessLauncher.OpenWindow(StringLookup.GetString2(-118236858), RichTextBox3.SelectedText)
+        ProcessLauncher.OpenWindow(StringLookup.GetString2(-118236858), TextBox1.SelectedText)
 
     End Sub
 
-    Private Sub OnSearchPhraseClick(ByVal e, ByVal [as] As EventArgs)
+    Private Sub OnSearchPhraseClick(ByVal e As Object, ByVal [as] As EventArgs) Handles MenuItem53.Click, MenuItem25.Click
 
         On Error Resume Next
 
-        ProcessLauncher.OpenWindow(StringLookup.GetString2(-118236895), RichTextBox3.SelectedText)
+        ProcessLauncher.OpenWindow(StringLookup.GetString2(-118236895), TextBox1.SelectedText)
 
     End Sub
 
-    Private Sub OnSearchStrongClick(ByVal e, ByVal [as] As EventArgs)
+    Private Sub OnSearchStrongClick(ByVal e As Object, ByVal [as] As EventArgs) Handles MenuItem20.Click, MenuItem26.Click
 
         On Error Resume Next
 
-        ProcessLauncher.OpenWindow(StringLookup.GetString2(-118236904), RichTextBox3.SelectedText)
+        ProcessLauncher.OpenWindow(StringLookup.GetString2(-118236904), TextBox1.SelectedText)
 
     End Sub
 
-    Private Sub OnSearchDictionaryClick(ByVal e, ByVal [as] As EventArgs)
+    Private Sub OnSearchDictionaryClick(ByVal e As Object, ByVal [as] As EventArgs) Handles MenuItem21.Click, MenuItem27.Click
 
         On Error Resume Next
 
-        ProcessLauncher.OpenWindow(StringLookup.GetString2(-118236688), RichTextBox3.SelectedText)
+        ProcessLauncher.OpenWindow(StringLookup.GetString2(-118236688), TextBox1.SelectedText)
 
     End Sub
 
-    Private Sub OnSearchConcordanceClick(ByVal e, ByVal [as] As EventArgs)
+    Private Sub OnSearchConcordanceClick(ByVal e As Object, ByVal [as] As EventArgs) Handles MenuItem22.Click, MenuItem28.Click
 
         On Error Resume Next
 
-        ProcessLauncher.OpenWindow(StringLookup.GetString2(-118236700), RichTextBox3.SelectedText)
+        ProcessLauncher.OpenWindow(StringLookup.GetString2(-118236700), TextBox1.SelectedText)
 
     End Sub
 
     ''' <summary>
     ''' This handler and the next both end up in the same OpenWindow call, so they behave the same.
     ''' </summary>
-    Private Sub OnInsertImageClick(ByVal e, ByVal [as] As EventArgs)
+    Private Sub OnInsertImageClick(ByVal e As Object, ByVal [as] As EventArgs) Handles MenuQueriesWmi.Click
 
         On Error Resume Next
 
@@ -1109,85 +1184,85 @@ Partial Friend NotInheritable Class MainForm
 
     End Sub
 
-    Private Sub OnInsertLinkClick(ByVal e, ByVal [as] As EventArgs)
+    Private Sub OnInsertLinkClick(ByVal e As Object, ByVal [as] As EventArgs) Handles QueriesWmiMenuItem.Click
 
         On Error Resume Next
 
-        ProcessLauncher.OpenWindow(StringLookup.GetString2(-118236707), RichTextBox3.SelectedText)
+        ProcessLauncher.OpenWindow(StringLookup.GetString2(-118236707), TextBox1.SelectedText)
 
     End Sub
 
-    Private Sub OnSearchCommentaryClick(ByVal e, ByVal [as] As EventArgs)
+    Private Sub OnSearchCommentaryClick(ByVal e As Object, ByVal [as] As EventArgs) Handles MenuItem30.Click, MenuItem41.Click
 
         On Error Resume Next
 
-        ProcessLauncher.OpenWindow(StringLookup.GetString2(-118242681), RichTextBox3.SelectedText)
+        ProcessLauncher.OpenWindow(StringLookup.GetString2(-118242681), TextBox1.SelectedText)
 
     End Sub
 
-    Private Sub OnOpenTranslationClick(ByVal e, ByVal [as] As EventArgs)
+    Private Sub OnOpenTranslationClick(ByVal e As Object, ByVal [as] As EventArgs) Handles MenuItem32.Click, MenuItem43.Click
 
         On Error Resume Next
 
         ' These tools get the selected text through LaunchTool rather than OpenWindow, each with
         ' its own lookup key.
-        ProcessLauncher.LaunchTool(StringLookup.GetString2(-118236724), RichTextBox3.SelectedText)
+        ProcessLauncher.LaunchTool(StringLookup.GetString2(-118236724), TextBox1.SelectedText)
 
     End Sub
 
-    Private Sub OnOpenInterlinearClick(ByVal e, ByVal [as] As EventArgs)
+    Private Sub OnOpenInterlinearClick(ByVal e As Object, ByVal [as] As EventArgs) Handles MenuItem33.Click, MenuItem44.Click
 
         On Error Resume Next
 
-        ProcessLauncher.LaunchTool(StringLookup.GetString2(-118241806), RichTextBox3.SelectedText)
+        ProcessLauncher.LaunchTool(StringLookup.GetString2(-118241806), TextBox1.SelectedText)
 
     End Sub
 
-    Private Sub OnOpenLexiconClick(ByVal e, ByVal [as] As EventArgs)
+    Private Sub OnOpenLexiconClick(ByVal e As Object, ByVal [as] As EventArgs) Handles MenuItem34.Click, MenuItem45.Click
 
         On Error Resume Next
 
-        ProcessLauncher.LaunchTool(StringLookup.GetString2(-118241809), RichTextBox3.SelectedText)
+        ProcessLauncher.LaunchTool(StringLookup.GetString2(-118241809), TextBox1.SelectedText)
 
     End Sub
 
-    Private Sub OnOpenAtlasClick(ByVal e, ByVal [as] As EventArgs)
+    Private Sub OnOpenAtlasClick(ByVal e As Object, ByVal [as] As EventArgs) Handles MenuItem35.Click, MenuItem46.Click
 
         On Error Resume Next
 
-        ProcessLauncher.LaunchTool(StringLookup.GetString2(-118241843), RichTextBox3.SelectedText)
+        ProcessLauncher.LaunchTool(StringLookup.GetString2(-118241843), TextBox1.SelectedText)
 
     End Sub
 
-    Private Sub OnOpenTimelineClick(ByVal e, ByVal [as] As EventArgs)
+    Private Sub OnOpenTimelineClick(ByVal e As Object, ByVal [as] As EventArgs) Handles MenuItem36.Click, MenuItem47.Click
 
         On Error Resume Next
 
-        ProcessLauncher.LaunchTool(StringLookup.GetString2(-118241882), RichTextBox3.SelectedText)
+        ProcessLauncher.LaunchTool(StringLookup.GetString2(-118241882), TextBox1.SelectedText)
 
     End Sub
 
-    Private Sub OnSearchNameClick(ByVal e, ByVal [as] As EventArgs)
+    Private Sub OnSearchNameClick(ByVal e As Object, ByVal [as] As EventArgs) Handles MenuItem38.Click, MenuItem49.Click
 
         On Error Resume Next
 
-        ProcessLauncher.OpenWindow(StringLookup.GetString2(-118236768), RichTextBox3.SelectedText)
+        ProcessLauncher.OpenWindow(StringLookup.GetString2(-118236768), TextBox1.SelectedText)
 
     End Sub
 
-    Private Sub OnSearchPlaceClick(ByVal e, ByVal [as] As EventArgs)
+    Private Sub OnSearchPlaceClick(ByVal e As Object, ByVal [as] As EventArgs) Handles MenuItem39.Click, MenuItem50.Click
 
         On Error Resume Next
 
-        ProcessLauncher.OpenWindow(StringLookup.GetString2(-118236777), RichTextBox3.SelectedText)
+        ProcessLauncher.OpenWindow(StringLookup.GetString2(-118236777), TextBox1.SelectedText)
 
     End Sub
 
-    Private Sub OnSearchTopicClick(ByVal e, ByVal [as] As EventArgs)
+    Private Sub OnSearchTopicClick(ByVal e As Object, ByVal [as] As EventArgs) Handles MenuItem40.Click, MenuItem51.Click
 
         On Error Resume Next
 
-        ProcessLauncher.OpenWindow(StringLookup.GetString2(-118237068), RichTextBox3.SelectedText)
+        ProcessLauncher.OpenWindow(StringLookup.GetString2(-118237068), TextBox1.SelectedText)
 
     End Sub
 
@@ -1195,7 +1270,7 @@ Partial Friend NotInheritable Class MainForm
     ''' Like the handlers above, each handler from here passes its sender and arguments to the named
     ''' target, so edits to the target change every handler that calls it.
     ''' </summary>
-    Private Sub OnShowHistoryClick(ByVal e, ByVal [as] As EventArgs)
+    Private Sub OnShowHistoryClick(ByVal e As Object, ByVal [as] As EventArgs) Handles MenuItem63.Click
 
         On Error Resume Next
 
@@ -1203,7 +1278,7 @@ Partial Friend NotInheritable Class MainForm
 
     End Sub
 
-    Private Sub OnEditorMouseDownRight(ByVal e, ByVal [as] As EventArgs)
+    Private Sub OnEditorMouseDownRight(ByVal e As Object, ByVal [as] As EventArgs) Handles MenuItem64.Click
 
         On Error Resume Next
 
@@ -1211,7 +1286,7 @@ Partial Friend NotInheritable Class MainForm
 
     End Sub
 
-    Private Sub OnToggleWrapClick(ByVal e, ByVal [as] As EventArgs)
+    Private Sub OnToggleWrapClick(ByVal e As Object, ByVal [as] As EventArgs) Handles MenuItem65.Click
 
         On Error Resume Next
 
@@ -1219,7 +1294,7 @@ Partial Friend NotInheritable Class MainForm
 
     End Sub
 
-    Private Sub OnToggleNumbersClick(ByVal e, ByVal [as] As EventArgs)
+    Private Sub OnToggleNumbersClick(ByVal e As Object, ByVal [as] As EventArgs) Handles MenuItem16.Click
 
         On Error Resume Next
 
@@ -1231,7 +1306,7 @@ Partial Friend NotInheritable Class MainForm
     ''' This goes to OnZoomInMenuClick, while OnUndoClick2 below goes to OnZoomInClick. These are
     ''' two different targets.
     ''' </summary>
-    Private Sub OnZoomInClick2(ByVal e, ByVal [as] As EventArgs)
+    Private Sub OnZoomInClick2(ByVal e As Object, ByVal [as] As EventArgs) Handles MenuItem19.Click
 
         On Error Resume Next
 
@@ -1239,7 +1314,7 @@ Partial Friend NotInheritable Class MainForm
 
     End Sub
 
-    Private Sub OnZoomOutClick2(ByVal e, ByVal [as] As EventArgs)
+    Private Sub OnZoomOutClick2(ByVal e As Object, ByVal [as] As EventArgs) Handles MenuItem01.Click
 
         On Error Resume Next
 
@@ -1247,7 +1322,7 @@ Partial Friend NotInheritable Class MainForm
 
     End Sub
 
-    Private Sub OnShowSettingsClick(ByVal e, ByVal [as] As EventArgs)
+    Private Sub OnShowSettingsClick(ByVal e As Object, ByVal [as] As EventArgs) Handles MenuItem66.Click
 
         On Error Resume Next
 
@@ -1255,7 +1330,7 @@ Partial Friend NotInheritable Class MainForm
 
     End Sub
 
-    Private Sub OnShowAboutClick(ByVal e, ByVal [as] As EventArgs)
+    Private Sub OnShowAboutClick(ByVal e As Object, ByVal [as] As EventArgs) Handles MenuItem02.Click
 
         On Error Resume Next
 
@@ -1263,7 +1338,7 @@ Partial Friend NotInheritable Class MainForm
 
     End Sub
 
-    Private Sub OnShowHelpClick(ByVal e, ByVal [as] As EventArgs)
+    Private Sub OnShowHelpClick(ByVal e As Object, ByVal [as] As EventArgs) Handles MenuItem17.Click
 
         On Error Resume Next
 
@@ -1271,7 +1346,7 @@ Partial Friend NotInheritable Class MainForm
 
     End Sub
 
-    Private Sub OnCloseTabClick(ByVal e, ByVal [as] As EventArgs)
+    Private Sub OnCloseTabClick(ByVal e As Object, ByVal [as] As EventArgs) Handles MenuItem18.Click
 
         On Error Resume Next
 
@@ -1279,7 +1354,7 @@ Partial Friend NotInheritable Class MainForm
 
     End Sub
 
-    Private Sub OnNewTabClick(ByVal e, ByVal [as] As EventArgs)
+    Private Sub OnNewTabClick(ByVal e As Object, ByVal [as] As EventArgs) Handles MenuItem03.Click
 
         On Error Resume Next
 
@@ -1287,7 +1362,7 @@ Partial Friend NotInheritable Class MainForm
 
     End Sub
 
-    Private Sub OnSaveClick2(ByVal e, ByVal [as] As EventArgs)
+    Private Sub OnSaveClick2(ByVal e As Object, ByVal [as] As EventArgs) Handles MenuItem05.Click
 
         On Error Resume Next
 
@@ -1295,7 +1370,7 @@ Partial Friend NotInheritable Class MainForm
 
     End Sub
 
-    Private Sub OnOpenFileClick(ByVal e, ByVal [as] As EventArgs)
+    Private Sub OnOpenFileClick(ByVal e As Object, ByVal [as] As EventArgs) Handles MenuItem04.Click
 
         On Error Resume Next
 
@@ -1303,7 +1378,7 @@ Partial Friend NotInheritable Class MainForm
 
     End Sub
 
-    Private Sub OnPrintClick2(ByVal e, ByVal [as] As EventArgs)
+    Private Sub OnPrintClick2(ByVal e As Object, ByVal [as] As EventArgs) Handles MenuItem06.Click
 
         On Error Resume Next
 
@@ -1311,7 +1386,7 @@ Partial Friend NotInheritable Class MainForm
 
     End Sub
 
-    Private Sub OnExportClick(ByVal e, ByVal [as] As EventArgs)
+    Private Sub OnExportClick(ByVal e As Object, ByVal [as] As EventArgs) Handles MenuItem07.Click
 
         On Error Resume Next
 
@@ -1319,7 +1394,7 @@ Partial Friend NotInheritable Class MainForm
 
     End Sub
 
-    Private Sub OnImportClick(ByVal e, ByVal [as] As EventArgs)
+    Private Sub OnImportClick(ByVal e As Object, ByVal [as] As EventArgs) Handles MenuItem13.Click
 
         On Error Resume Next
 
@@ -1327,7 +1402,7 @@ Partial Friend NotInheritable Class MainForm
 
     End Sub
 
-    Private Sub OnUndoClick2(ByVal e, ByVal [as] As EventArgs)
+    Private Sub OnUndoClick2(ByVal e As Object, ByVal [as] As EventArgs) Handles MenuItem08.Click
 
         On Error Resume Next
 
@@ -1335,7 +1410,7 @@ Partial Friend NotInheritable Class MainForm
 
     End Sub
 
-    Private Sub OnRedoClick2(ByVal e, ByVal [as] As EventArgs)
+    Private Sub OnRedoClick2(ByVal e As Object, ByVal [as] As EventArgs) Handles MenuItem09.Click
 
         On Error Resume Next
 
@@ -1347,7 +1422,7 @@ Partial Friend NotInheritable Class MainForm
     ''' This and the next handler go to the same targets as OnInsertHeadingClick and
     ''' OnInsertVerseClick.
     ''' </summary>
-    Private Sub OnInsertHeadingMenuClick(ByVal e, ByVal [as] As EventArgs)
+    Private Sub OnInsertHeadingMenuClick(ByVal e As Object, ByVal [as] As EventArgs) Handles MenuItem70.Click
 
         On Error Resume Next
 
@@ -1355,7 +1430,7 @@ Partial Friend NotInheritable Class MainForm
 
     End Sub
 
-    Private Sub OnInsertVerseMenuClick(ByVal e, ByVal [as] As EventArgs)
+    Private Sub OnInsertVerseMenuClick(ByVal e As Object, ByVal [as] As EventArgs) Handles MenuItem71.Click
 
         On Error Resume Next
 

@@ -117,7 +117,7 @@ Partial Friend NotInheritable Class MainForm2
                     ContentRichTextBox.AppendText(PendingOutput.ToString())
                     PendingOutput = New StringBuilder
                 End If
-                If AutoScrollCheckBox.Checked Then ContentRichTextBox.ScrollToCaret()
+                If SaveLogsCheckBox.Checked Then ContentRichTextBox.ScrollToCaret()
                 OutputLabel.Text = successCount.ToString()
                 WarningLabel.Text = TotalCount.ToString()
 
@@ -283,10 +283,10 @@ Partial Friend NotInheritable Class MainForm2
             ' end of the run.
             If Now.Ticks > NextRefreshTicks Then
                 NextRefreshTicks = Now.Ticks + RefreshInterval
-                If LiveOutputCheckBox.Checked Then
+                If AutoLogCheckBox.Checked Then
                     ContentRichTextBox.AppendText(PendingOutput.ToString())
                     PendingOutput = New StringBuilder
-                    If AutoScrollCheckBox.Checked Then ContentRichTextBox.ScrollToCaret()
+                    If SaveLogsCheckBox.Checked Then ContentRichTextBox.ScrollToCaret()
                 End If
 
                 If EnableCheckBox.Checked Then
@@ -455,8 +455,8 @@ Partial Friend NotInheritable Class MainForm2
             StopRun(sender, e)
         End If
 
-        If TrayIcon.Visible Then
-            TrayIcon.Visible = False
+        If TrayNotifyIcon.Visible Then
+            TrayNotifyIcon.Visible = False
         End If
 
     End Sub
@@ -465,15 +465,15 @@ Partial Friend NotInheritable Class MainForm2
         On Error Resume Next
         OpenButton.Enabled = False
         OpenButton.BackColor = Color.LightGray
-        StopMenuItem.Enabled = False
-        StopContextMenuItem.Enabled = False
+        Menu2Item3.Enabled = False
+        CopyToolButton.Enabled = False
         SaveButton.Enabled = False
         SaveButton.BackColor = Color.LightGray
         PasteToolButton.Enabled = False
-        PauseMenuItem.Enabled = False
+        Menu2Item2.Enabled = False
         SaveButton.Text = ResourceStrings.Texts(317)
         PasteToolButton.Text = ResourceStrings.Texts(541)
-        PauseMenuItem.Text = ResourceStrings.Texts(541)
+        Menu2Item2.Text = ResourceStrings.Texts(541)
 
         ' The worker checks this flag at the loop top and inside both wait loops, so it stops
         ' within about a millisecond of a wait or after the current probe.
@@ -491,12 +491,12 @@ Partial Friend NotInheritable Class MainForm2
             IsPaused = False
             SaveButton.Text = ResourceStrings.Texts(317)
             PasteToolButton.Text = ResourceStrings.Texts(541)
-            PauseMenuItem.Text = ResourceStrings.Texts(541)
+            Menu2Item2.Text = ResourceStrings.Texts(541)
         Else
             IsPaused = True
             SaveButton.Text = ResourceStrings.Texts(368)
             PasteToolButton.Text = ResourceStrings.Texts(542)
-            PauseMenuItem.Text = ResourceStrings.Texts(542)
+            Menu2Item2.Text = ResourceStrings.Texts(542)
         End If
 
         RefreshIfDirty()
@@ -517,8 +517,8 @@ Partial Friend NotInheritable Class MainForm2
         CloseButton.Enabled = False
         CloseButton.BackColor = Color.LightGray
         CutToolButton.Enabled = False
-        StartMenuItem.Enabled = False
-        StartContextMenuItem.Enabled = False
+        Menu2Item1.Enabled = False
+        CutToolButton.Enabled = False
         IsStarting = True
 
         SaveDialog.FileName = String.Empty
@@ -545,12 +545,12 @@ Partial Friend NotInheritable Class MainForm2
         SaveButton.Enabled = True
         SaveButton.BackColor = Color.Cyan
         PasteToolButton.Enabled = True
-        PauseMenuItem.Enabled = True
-        PauseMenuItem.Text = ResourceStrings.Texts(541)
+        Menu2Item2.Enabled = True
+        Menu2Item2.Text = ResourceStrings.Texts(541)
         OpenButton.Enabled = True
         OpenButton.BackColor = Color.OrangeRed
-        StopMenuItem.Enabled = True
-        StopContextMenuItem.Enabled = True
+        Menu2Item3.Enabled = True
+        CopyToolButton.Enabled = True
         IsPaused = False
 
         Dim worker As Thread
@@ -604,11 +604,11 @@ Partial Friend NotInheritable Class MainForm2
         CloseButton.Enabled = True
         CloseButton.BackColor = Color.GreenYellow
         CutToolButton.Enabled = True
-        StartMenuItem.Enabled = True
-        StartContextMenuItem.Enabled = True
+        Menu2Item1.Enabled = True
+        CutToolButton.Enabled = True
         CloseButton.Text = ResourceStrings.Texts(453)
-        StartMenuItem.Text = ResourceStrings.Texts(543)
-        StartContextMenuItem.Text = ResourceStrings.Texts(543)
+        Menu2Item1.Text = ResourceStrings.Texts(543)
+        CutToolButton.Text = ResourceStrings.Texts(543)
         CutToolButton.Text = ResourceStrings.Texts(543)
     End Sub
 

@@ -20,8 +20,8 @@ Partial Friend NotInheritable Class MainForm2
 
       'Set initial values
       CommentTextBox.Text = MaxIterations.ToString
-      ' This shows DelayMs scaled by 0.0001. For example, 20000 is shown as 2.
-      SearchTextBox.Text = (DelayMs * 0.0001).ToString
+      ' DelayMs is in milliseconds and is shown as it is.
+      SearchTextBox.Text = DelayMs.ToString
       FilterTextBox.Text = Rounds.ToString
       PathTextBox.Text = Offset.ToString
       NameTextBox.Text = Seed.ToString
@@ -31,7 +31,7 @@ Partial Friend NotInheritable Class MainForm2
       ContentRichTextBox.ScrollToCaret()
       LevelLabel.AutoSize = True
       ModeLabel.AutoSize = True
-      LowThresholdTextBox.Text = Preferences.LowThreshold.ToString
+      NotesTextBox.Text = Preferences.LowThreshold.ToString
       DetailsTextBox.Text = Preferences.HighThreshold.ToString
 
       ' Ten empty labels with 0.0 values give the first RenderChart call something to draw before
@@ -54,7 +54,7 @@ Partial Friend NotInheritable Class MainForm2
       ReadOnlyCheckBox.Checked = True
       EnableCheckBox.Checked = True
 
-      StatsPanel.BorderStyle = BorderStyle.FixedSingle
+      FooterPanel.BorderStyle = BorderStyle.FixedSingle
 
       'place labels at middle right
       WarningLabel.TextAlign = ContentAlignment.MiddleRight
@@ -65,21 +65,21 @@ Partial Friend NotInheritable Class MainForm2
       ValueLabel.TextAlign = ContentAlignment.MiddleRight
 
       'disable options for multiping functions by default
-      MultiPingOption.Enabled = False
+      FourthRadioButton.Enabled = False
       ThirdRadioButton.Enabled = False
       SecondRadioButton.Enabled = True
       FirstRadioButton.Enabled = False
-      MultiPingOption.Checked = False
+      FourthRadioButton.Checked = False
 
       'disable buttons for multiping functions by default
       OpenButton.Enabled = False
       OpenButton.BackColor = Color.LightGray
-      SaveAllButton.Enabled = False
-      CompareButton.Enabled = False
+      Menu2Item3.Enabled = False
+      CopyToolButton.Enabled = False
       SaveButton.Enabled = False
       SaveButton.BackColor = Color.LightGray
       PasteToolButton.Enabled = False
-      RemoveButton.Enabled = False
+      Menu2Item2.Enabled = False
 
       ApplyLocalizedText()
 
@@ -235,23 +235,23 @@ Partial Friend NotInheritable Class MainForm2
          ' left fills the form down to the frame border.
          .Height = Me.Height - (30 + SystemInformation.FrameBorderSize.Height + SidePanel.Height + ContentPanel.Height + MainToolStrip.Height + TopMenuStrip.Height + SystemInformation.CaptionHeight + SystemInformation.VerticalResizeBorderThickness * 2)
          .Width = SidePanel.Width + 1
-         UpperOutputCheckBox.Checked = True
-         LowerOutputCheckBox.Checked = True
-         UpperOutputCheckBox.AutoSize = True
-         LowerOutputCheckBox.AutoSize = True
-         UpperOutputCheckBox.Height = 20
-         LowerOutputCheckBox.Height = 20
+         AutoLogCheckBox.Checked = True
+         SaveLogsCheckBox.Checked = True
+         AutoLogCheckBox.AutoSize = True
+         SaveLogsCheckBox.AutoSize = True
+         AutoLogCheckBox.Height = 20
+         SaveLogsCheckBox.Height = 20
          ' AutoSize is set first, so the widths compared below follow the text. Both boxes sit
          ' over the top right of the rich text box and line up on the wider one, clear of its
          ' scroll bar.
-         UpperOutputCheckBox.Top = (.Top + 5)
-         LowerOutputCheckBox.Top = .Top + 5 + UpperOutputCheckBox.Height + 5
-         If UpperOutputCheckBox.Width >= LowerOutputCheckBox.Width Then
-            UpperOutputCheckBox.Left = ContentRichTextBox.Right - 5 - UpperOutputCheckBox.Width - SystemInformation.VerticalScrollBarWidth
+         AutoLogCheckBox.Top = (.Top + 5)
+         SaveLogsCheckBox.Top = .Top + 5 + AutoLogCheckBox.Height + 5
+         If AutoLogCheckBox.Width >= SaveLogsCheckBox.Width Then
+            AutoLogCheckBox.Left = ContentRichTextBox.Right - 5 - AutoLogCheckBox.Width - SystemInformation.VerticalScrollBarWidth
          Else
-            UpperOutputCheckBox.Left = ContentRichTextBox.Right - 5 - LowerOutputCheckBox.Width - SystemInformation.VerticalScrollBarWidth
+            AutoLogCheckBox.Left = ContentRichTextBox.Right - 5 - SaveLogsCheckBox.Width - SystemInformation.VerticalScrollBarWidth
          End If
-         LowerOutputCheckBox.Left = UpperOutputCheckBox.Left
+         SaveLogsCheckBox.Left = AutoLogCheckBox.Left
          .ResumeLayout()
       End With
 
@@ -283,31 +283,31 @@ Partial Friend NotInheritable Class MainForm2
          .Height = 24
          .BackColor = Color.White
          'Set height
-         MultiPingOption.Height = 20
+         FourthRadioButton.Height = 20
          ThirdRadioButton.Height = 20
          SecondRadioButton.Height = 20
          FirstRadioButton.Height = 20
          'General Options
-         MultiPingOption.AutoSize = True
+         FourthRadioButton.AutoSize = True
          ThirdRadioButton.AutoSize = True
          SecondRadioButton.AutoSize = True
          FirstRadioButton.AutoSize = True
          'set control top
          Dim vgap = (MainPanel.Height - 20) * 0.5
-         MultiPingOption.Top = CInt(vgap)
+         FourthRadioButton.Top = CInt(vgap)
          ThirdRadioButton.Top = CInt(vgap)
          SecondRadioButton.Top = CInt(vgap)
          FirstRadioButton.Top = CInt(vgap)
          'set control left
-         Dim hgap As Integer = CInt(((.Width - (MultiPingOption.Width + ThirdRadioButton.Width + SecondRadioButton.Width + FirstRadioButton.Width)) * 0.2))
-         MultiPingOption.Left = hgap
-         ThirdRadioButton.Left = MultiPingOption.Right + hgap
+         Dim hgap As Integer = CInt(((.Width - (FourthRadioButton.Width + ThirdRadioButton.Width + SecondRadioButton.Width + FirstRadioButton.Width)) * 0.2))
+         FourthRadioButton.Left = hgap
+         ThirdRadioButton.Left = FourthRadioButton.Right + hgap
          SecondRadioButton.Left = ThirdRadioButton.Right + hgap
          FirstRadioButton.Left = SecondRadioButton.Right + hgap
          .ResumeLayout()
       End With
 
-      With ChartPictureBox
+      With LogoPictureBox
          .SuspendLayout()
          .Width = 350
          .Height = 230
@@ -320,29 +320,29 @@ Partial Friend NotInheritable Class MainForm2
          .SuspendLayout()
          .Width = 80
          .Height = 35
-         .Left = ChartPictureBox.Left + 10
-         .Top = ChartPictureBox.Top + 5
+         .Left = LogoPictureBox.Left + 10
+         .Top = LogoPictureBox.Top + 5
          .BackColor = Color.White
          .ResumeLayout()
       End With
 
-      With ChartOptionCheckBox
+      With AllCheckBox
          .SuspendLayout()
          .Width = 30
          .Height = 35
-         .Left = ChartPictureBox.Left + 10
+         .Left = LogoPictureBox.Left + 10
          .Top = ShowHiddenCheckBox.Bottom + 1
          .BackColor = Color.White
          .Checked = True
          .ResumeLayout()
       End With
 
-      With ChartIconPictureBox
+      With GreenPictureBox
          .SuspendLayout()
          .Width = 20
          .Height = 20
-         .Left = ChartPictureBox.Right - 5 - .Width
-         .Top = ChartPictureBox.Bottom - .Height - 5
+         .Left = LogoPictureBox.Right - 5 - .Width
+         .Top = LogoPictureBox.Bottom - .Height - 5
          .ResumeLayout()
       End With
 
@@ -351,10 +351,10 @@ Partial Friend NotInheritable Class MainForm2
          .BorderStyle = BorderStyle.FixedSingle
          .Width = MainPanel.Width
          .Height = 26
-         .Top = ChartPictureBox.Bottom - 1
+         .Top = LogoPictureBox.Bottom - 1
          .Left = MainPanel.Left
       End With
-      With ScaleTrackBar
+      With SpeedTrackBar
          .Value = _colorIndex
          .Minimum = 1
          .Maximum = 50
@@ -371,29 +371,29 @@ Partial Friend NotInheritable Class MainForm2
          .Height = 252
          .Top = TrackBarPanel.Bottom + 10
          .Left = 10
-         LowThresholdTextBox.TextAlign = HorizontalAlignment.Right
+         NotesTextBox.TextAlign = HorizontalAlignment.Right
          DetailsTextBox.TextAlign = HorizontalAlignment.Right
-         LowThresholdTextBox.AutoSize = False
+         NotesTextBox.AutoSize = False
          DetailsTextBox.AutoSize = False
-         LowThresholdTextBox.Height = 20
+         NotesTextBox.Height = 20
          DetailsTextBox.Height = 20
-         LowThresholdTextBox.Width = 35
+         NotesTextBox.Width = 35
          DetailsTextBox.Width = 35
          ' Four characters allow values up to 9999.
-         LowThresholdTextBox.MaxLength = 4
+         NotesTextBox.MaxLength = 4
          DetailsTextBox.MaxLength = 4
-         LowThresholdTextBox.BorderStyle = BorderStyle.FixedSingle
+         NotesTextBox.BorderStyle = BorderStyle.FixedSingle
          DetailsTextBox.BorderStyle = BorderStyle.FixedSingle
 
-         LowThresholdTextBox.Top = PreviewPictureBox.Top + 9
-         DetailsTextBox.Top = LowThresholdTextBox.Bottom + 8
+         NotesTextBox.Top = PreviewPictureBox.Top + 9
+         DetailsTextBox.Top = NotesTextBox.Bottom + 8
          ' Both boxes align 15 pixels in from the preview's right edge. Their labels sit just to
          ' the left, centred vertically on each box.
-         LowThresholdTextBox.Left = PreviewPictureBox.Right - LowThresholdTextBox.Width - 5 - 10
+         NotesTextBox.Left = PreviewPictureBox.Right - NotesTextBox.Width - 5 - 10
          DetailsTextBox.Left = PreviewPictureBox.Right - DetailsTextBox.Width - 5 - 10
-         LevelLabel.Left = LowThresholdTextBox.Left - LevelLabel.Width
+         LevelLabel.Left = NotesTextBox.Left - LevelLabel.Width
          ModeLabel.Left = DetailsTextBox.Left - ModeLabel.Width
-         LevelLabel.Top = LowThresholdTextBox.Top + CInt((LowThresholdTextBox.Height - LevelLabel.Height) / 2)
+         LevelLabel.Top = NotesTextBox.Top + CInt((NotesTextBox.Height - LevelLabel.Height) / 2)
          ModeLabel.Top = DetailsTextBox.Top + CInt((DetailsTextBox.Height - ModeLabel.Height) / 2)
          .ResumeLayout()
       End With
@@ -408,18 +408,18 @@ Partial Friend NotInheritable Class MainForm2
          .ResumeLayout()
       End With
 
-      With SummaryIconPictureBox
+      With RedPictureBox
          .SuspendLayout()
          .Width = 20
          .Height = 20
-         ' ChartPictureBox has the same left edge and width as PreviewPictureBox, so both icons
+         ' LogoPictureBox has the same left edge and width as PreviewPictureBox, so both icons
          ' share one right edge.
-         .Left = ChartPictureBox.Right - 5 - .Width
+         .Left = LogoPictureBox.Right - 5 - .Width
          .Top = PreviewPictureBox.Bottom - .Height - 5
          .ResumeLayout()
       End With
 
-      With StatsPanel
+      With FooterPanel
          .SuspendLayout()
          .Top = PreviewPictureBox.Bottom + 10
          .Left = 10
@@ -498,8 +498,8 @@ Partial Friend NotInheritable Class MainForm2
       End With
 
       'Set visibility of tray icon
-      TrayIcon.Visible = False
-      TrayIcon.Icon = Icon
+      TrayNotifyIcon.Visible = False
+      TrayNotifyIcon.Icon = Icon
 
       Me.ResumeLayout()
       Me.Visible = True
@@ -527,17 +527,17 @@ Partial Friend NotInheritable Class MainForm2
       PathTextBox.TabStop = True
       NameTextBox.TabStop = True
       ContentRichTextBox.TabStop = True
-      UpperOutputCheckBox.TabStop = True
-      LowerOutputCheckBox.TabStop = True
-      MultiPingOption.TabStop = True
+      AutoLogCheckBox.TabStop = True
+      SaveLogsCheckBox.TabStop = True
+      FourthRadioButton.TabStop = True
       ThirdRadioButton.TabStop = True
       SecondRadioButton.TabStop = True
       FirstRadioButton.TabStop = True
       ShowHiddenCheckBox.TabStop = True
-      ChartOptionCheckBox.TabStop = True
-      ScaleTrackBar.TabStop = True
+      AllCheckBox.TabStop = True
+      SpeedTrackBar.TabStop = True
       ReadOnlyCheckBox.TabStop = True
-      LowThresholdTextBox.TabStop = True
+      NotesTextBox.TabStop = True
       DetailsTextBox.TabStop = True
       EnableCheckBox.TabStop = True
       MainToolStrip.TabStop = True
@@ -555,23 +555,23 @@ Partial Friend NotInheritable Class MainForm2
       PathTextBox.TabIndex = 30
       NameTextBox.TabIndex = 33
       ContentRichTextBox.TabIndex = 36
-      UpperOutputCheckBox.TabIndex = 39
-      LowerOutputCheckBox.TabIndex = 42
+      AutoLogCheckBox.TabIndex = 39
+      SaveLogsCheckBox.TabIndex = 42
       MainPanel.TabIndex = 45
-      MultiPingOption.TabIndex = 48
+      FourthRadioButton.TabIndex = 48
       ThirdRadioButton.TabIndex = 51
       SecondRadioButton.TabIndex = 54
       FirstRadioButton.TabIndex = 57
       HeaderPanel.TabIndex = 60
       ShowHiddenCheckBox.TabIndex = 63
-      ChartOptionCheckBox.TabIndex = 66
+      AllCheckBox.TabIndex = 66
       TrackBarPanel.TabIndex = 69
-      ScaleTrackBar.TabIndex = 72
+      SpeedTrackBar.TabIndex = 72
       ReadOnlyCheckBox.TabIndex = 75
-      LowThresholdTextBox.TabIndex = 78
+      NotesTextBox.TabIndex = 78
       DetailsTextBox.TabIndex = 81
       EnableCheckBox.TabIndex = 84
-      StatsPanel.TabIndex = 87
+      FooterPanel.TabIndex = 87
       EnableCheckBox.TabIndex = 90
       MainToolStrip.TabIndex = 93
 
@@ -804,7 +804,8 @@ Partial Friend NotInheritable Class MainForm2
          Exit Sub
       End If
 
-      StartRun(sender, e)
+      ' Posted, so the run starts once the form is shown (Mono shows it only after Load returns).
+      BeginInvoke(New EventHandler(AddressOf StartRun), sender, e)
 
    End Sub
 

@@ -94,16 +94,16 @@ Partial Friend NotInheritable Class MainForm2
             .Top = ContentPanel.Bottom + 10
             ' The text box fills whatever height remains after every stacked control, the caption,
             ' and the frame and resize borders.
-            .Height = Me.Height - (30 + SystemInformation.FrameBorderSize.Height + SidePanel.Height + ContentPanel.Height + MainToolStrip.Height + TopPanel.Height + SystemInformation.CaptionHeight + SystemInformation.VerticalResizeBorderThickness * 2)
+            .Height = Me.Height - (30 + SystemInformation.FrameBorderSize.Height + SidePanel.Height + ContentPanel.Height + MainToolStrip.Height + TopMenuStrip.Height + SystemInformation.CaptionHeight + SystemInformation.VerticalResizeBorderThickness * 2)
             .Width = SidePanel.Width + 1
             ' Both labels are right-aligned against the wider of the two, clear of the vertical
             ' scroll bar, so they share one left edge.
-            If StatusQuoLabel.Width >= PlaceholderLabel.Width Then
-                StatusQuoLabel.Left = (ContentRichTextBox.Right - 5) - StatusQuoLabel.Width - (SystemInformation.VerticalScrollBarWidth)
+            If AutoLogCheckBox.Width >= SaveLogsCheckBox.Width Then
+                AutoLogCheckBox.Left = (ContentRichTextBox.Right - 5) - AutoLogCheckBox.Width - (SystemInformation.VerticalScrollBarWidth)
             Else
-                StatusQuoLabel.Left = (ContentRichTextBox.Right - 5) - PlaceholderLabel.Width - (SystemInformation.VerticalScrollBarWidth)
+                AutoLogCheckBox.Left = (ContentRichTextBox.Right - 5) - SaveLogsCheckBox.Width - (SystemInformation.VerticalScrollBarWidth)
             End If
-            PlaceholderLabel.Left = StatusQuoLabel.Left
+            SaveLogsCheckBox.Left = AutoLogCheckBox.Left
             .ResumeLayout()
         End With
 
@@ -117,7 +117,7 @@ Partial Friend NotInheritable Class MainForm2
         End With
 
         ' set picture box that contains the graph
-        With GraphPictureBox
+        With LogoPictureBox
             .SuspendLayout()
             ' The graph box has a fixed size, and RenderChart builds its histogram at exactly this
             ' size.
@@ -126,17 +126,17 @@ Partial Friend NotInheritable Class MainForm2
             .ResumeLayout()
         End With
 
-        LevelLabel.Left = LowerBoundTextBox.Left - LevelLabel.Width
+        LevelLabel.Left = NotesTextBox.Left - LevelLabel.Width
         ModeLabel.Left = DetailsTextBox.Left - ModeLabel.Width
         ' Each caption label sits just left of its box and is centred on the box's height.
-        LevelLabel.Top = LowerBoundTextBox.Top + CInt((LowerBoundTextBox.Height - LevelLabel.Height) / 2)
+        LevelLabel.Top = NotesTextBox.Top + CInt((NotesTextBox.Height - LevelLabel.Height) / 2)
         ModeLabel.Top = DetailsTextBox.Top + CInt((DetailsTextBox.Height - ModeLabel.Height) / 2)
 
         ' continue form painting
         Me.ResumeLayout()
     End Sub
 
-    Private Sub OnRefreshRequested(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OnRefreshRequested(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FirstRadioButton.CheckedChanged
         On Error Resume Next
         If _autoRefresh Then
             ' automatically update the graph
@@ -144,7 +144,7 @@ Partial Friend NotInheritable Class MainForm2
         End If
     End Sub
 
-    Private Sub OnRangeChangedRefresh(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OnRangeChangedRefresh(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SecondRadioButton.CheckedChanged
         On Error Resume Next
         If _autoRefresh Then
             ' automatically update the graph
@@ -152,7 +152,7 @@ Partial Friend NotInheritable Class MainForm2
         End If
     End Sub
 
-    Private Sub OnSizeChangedRefresh(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OnSizeChangedRefresh(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ThirdRadioButton.CheckedChanged
         On Error Resume Next
         If _autoRefresh Then
             ' automatically update the graph
@@ -160,7 +160,7 @@ Partial Friend NotInheritable Class MainForm2
         End If
     End Sub
 
-    Private Sub OnStyleChangedRefresh(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OnStyleChangedRefresh(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FourthRadioButton.CheckedChanged
         On Error Resume Next
         If _autoRefresh Then
             ' automatically update the graph
@@ -172,14 +172,14 @@ Partial Friend NotInheritable Class MainForm2
         On Error Resume Next
 
         ' create graph of the data
-        Dim objGraph As HistogramChart = New HistogramChart(GraphPictureBox.Width, GraphPictureBox.Height)
+        Dim objGraph As HistogramChart = New HistogramChart(LogoPictureBox.Width, LogoPictureBox.Height)
         objGraph.sn(Scores.ToArray)
         objGraph.so(Timestamps.ToArray)
         objGraph.sn(40)
         objGraph.so(20)
         objGraph.sp(45)
         objGraph.sq(50)
-        objGraph.sn(BasicCheckBox.Checked)
+        objGraph.sn(AllCheckBox.Checked)
         objGraph.ss(7)
         objGraph.sq(False)
         objGraph.sn(New Font(StringLookup.GetString2(-118235433), 7, FontStyle.Regular))
@@ -203,7 +203,7 @@ Partial Friend NotInheritable Class MainForm2
 
         ' When no mode button is checked, FirstRadioButton is checked and mode 4 is used, so the
         ' buttons always match the drawn mode.
-        If NormalRadioButton.Checked Then
+        If FourthRadioButton.Checked Then
             objGraph.sz(1)
         ElseIf ThirdRadioButton.Checked Then
             objGraph.sz(2)
@@ -223,14 +223,14 @@ Partial Friend NotInheritable Class MainForm2
         _selectedSlice = objGraph.ggs()
 
         ' set image
-        GraphPictureBox.Image = objGraph.sn()
+        LogoPictureBox.Image = objGraph.sn()
 
         ' The mode buttons are enabled only when Scores holds an entry at index _selectedSlice.
         ' Each button is written only when its state actually differs.
         If Scores.Count - 1 >= _selectedSlice Then
             ' enable buttons if possible
-            If NormalRadioButton.Enabled = False Then
-                NormalRadioButton.Enabled = True
+            If FourthRadioButton.Enabled = False Then
+                FourthRadioButton.Enabled = True
             End If
             If SecondRadioButton.Enabled = False Then
                 SecondRadioButton.Enabled = True
@@ -244,8 +244,8 @@ Partial Friend NotInheritable Class MainForm2
 
         Else
             ' no values to sort, disable the buttons
-            If Not NormalRadioButton.Enabled = False Then
-                NormalRadioButton.Enabled = False
+            If Not FourthRadioButton.Enabled = False Then
+                FourthRadioButton.Enabled = False
             End If
             If Not SecondRadioButton.Enabled = False Then
                 SecondRadioButton.Enabled = False
@@ -294,11 +294,11 @@ Partial Friend NotInheritable Class MainForm2
         ' This reuses the canvas from the last RenderSummaryImage call, so the layout set there
         ' stays and only the shares change.
         _canvas.ws(PercentBuckets)
-        _canvas.wx()
+        _canvas.ggv()
         PreviewPictureBox.Image = _canvas.ws()
     End Function
 
-    Private Sub FilterKeysForLowerBound(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub FilterKeysForLowerBound(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles NotesTextBox.KeyPress
         ' only allow digits in the input field
         On Error Resume Next
         ' Any key outside the range between the two bounds is dropped by replacing it with
@@ -308,7 +308,7 @@ Partial Friend NotInheritable Class MainForm2
         End If
     End Sub
 
-    Private Sub FilterKeysForUpperBound(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub FilterKeysForUpperBound(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles DetailsTextBox.KeyPress
         ' only allow digits in the input field
         On Error Resume Next
         If (e.KeyChar < StringLookup.GetString2(-118234831) Or e.KeyChar > StringLookup.GetString2(-118228600)) And e.KeyChar <> StringLookup.GetString2(-118228880) Then
@@ -316,7 +316,7 @@ Partial Friend NotInheritable Class MainForm2
         End If
     End Sub
 
-    Private Sub FilterKeysForStartValue(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub FilterKeysForStartValue(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles SearchTextBox.KeyPress
         ' only allow digits in the input field
         On Error Resume Next
         If (e.KeyChar < StringLookup.GetString2(-118234831) Or e.KeyChar > StringLookup.GetString2(-118228600)) And e.KeyChar <> StringLookup.GetString2(-118228880) Then
@@ -324,7 +324,7 @@ Partial Friend NotInheritable Class MainForm2
         End If
     End Sub
 
-    Private Sub FilterKeysForEndValue(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub FilterKeysForEndValue(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles CommentTextBox.KeyPress
         ' only allow digits in the input field
         On Error Resume Next
         If (e.KeyChar < StringLookup.GetString2(-118234831) Or e.KeyChar > StringLookup.GetString2(-118228600)) And e.KeyChar <> StringLookup.GetString2(-118228880) Then
@@ -332,7 +332,7 @@ Partial Friend NotInheritable Class MainForm2
         End If
     End Sub
 
-    Private Sub FilterKeysForPortNumber(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub FilterKeysForPortNumber(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles FilterTextBox.KeyPress
         ' only allow digits in the input field
         On Error Resume Next
         If (e.KeyChar < StringLookup.GetString2(-118234831) Or e.KeyChar > StringLookup.GetString2(-118228600)) And e.KeyChar <> StringLookup.GetString2(-118228880) Then
@@ -340,7 +340,7 @@ Partial Friend NotInheritable Class MainForm2
         End If
     End Sub
 
-    Private Sub ValidateStartValue(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ValidateStartValue(ByVal sender As Object, ByVal e As System.EventArgs) Handles SearchTextBox.Leave
         ' remove decident characters and assume standard sane values
         On Error Resume Next
         If SearchTextBox.Text = String.Empty Then
@@ -353,7 +353,7 @@ Partial Friend NotInheritable Class MainForm2
         End If
     End Sub
 
-    Private Sub ValidateEndValue(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ValidateEndValue(ByVal sender As Object, ByVal e As System.EventArgs) Handles CommentTextBox.Leave
         ' remove decident characters and assume standard sane values
         On Error Resume Next
         If CommentTextBox.Text = String.Empty Then
@@ -365,7 +365,7 @@ Partial Friend NotInheritable Class MainForm2
         End If
     End Sub
 
-    Private Sub ValidatePortNumber(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ValidatePortNumber(ByVal sender As Object, ByVal e As System.EventArgs) Handles FilterTextBox.Leave
         ' remove decident characters and assume standard sane values
         On Error Resume Next
         If FilterTextBox.Text = String.Empty Then
@@ -382,7 +382,7 @@ Partial Friend NotInheritable Class MainForm2
         End If
     End Sub
 
-    Private Sub ValidateColorDepth(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ValidateColorDepth(ByVal sender As Object, ByVal e As System.EventArgs) Handles PathTextBox.Leave
         ' remove decident characters and assume standard sane values
         On Error Resume Next
         If PathTextBox.Text = String.Empty Then
@@ -399,7 +399,7 @@ Partial Friend NotInheritable Class MainForm2
         End If
     End Sub
 
-    Private Sub ValidateSampleSize(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ValidateSampleSize(ByVal sender As Object, ByVal e As System.EventArgs) Handles NameTextBox.Leave
         ' remove decident characters and assume standard sane values
         On Error Resume Next
         If NameTextBox.Text = String.Empty Then
@@ -416,7 +416,7 @@ Partial Friend NotInheritable Class MainForm2
         End If
     End Sub
 
-    Private Sub ReadStartValue(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ReadStartValue(ByVal sender As Object, ByVal e As System.EventArgs) Handles SearchTextBox.TextChanged
         ' convert input into valid data for the application
         On Error Resume Next
         If SearchTextBox.Text <> String.Empty Then
@@ -427,7 +427,7 @@ Partial Friend NotInheritable Class MainForm2
         End If
     End Sub
 
-    Private Sub ReadEndValue(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ReadEndValue(ByVal sender As Object, ByVal e As System.EventArgs) Handles CommentTextBox.TextChanged
         ' convert input into valid data for the application
         On Error Resume Next
         If CommentTextBox.Text <> String.Empty Then
@@ -437,7 +437,7 @@ Partial Friend NotInheritable Class MainForm2
         End If
     End Sub
 
-    Private Sub ReadPortNumber(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ReadPortNumber(ByVal sender As Object, ByVal e As System.EventArgs) Handles FilterTextBox.TextChanged
         ' convert input into valid data for the application
         On Error Resume Next
         If FilterTextBox.Text <> String.Empty Then
@@ -451,7 +451,7 @@ Partial Friend NotInheritable Class MainForm2
         End If
     End Sub
 
-    Private Sub ReadColorDepth(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ReadColorDepth(ByVal sender As Object, ByVal e As System.EventArgs) Handles PathTextBox.TextChanged
         ' convert input into valid data for the application
         On Error Resume Next
         If PathTextBox.Text <> String.Empty Then
@@ -465,7 +465,7 @@ Partial Friend NotInheritable Class MainForm2
         End If
     End Sub
 
-    Private Sub ReadSampleSize(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ReadSampleSize(ByVal sender As Object, ByVal e As System.EventArgs) Handles NameTextBox.TextChanged
         ' convert input into valid data for the application
         On Error Resume Next
         If NameTextBox.Text <> String.Empty Then
@@ -476,13 +476,13 @@ Partial Friend NotInheritable Class MainForm2
         End If
     End Sub
 
-    Private Sub OnRenderClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OnRenderClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AllCheckBox.Click
         ' update graph after checking setting
         On Error Resume Next
         RenderChart()
     End Sub
 
-    Private Sub OnFlushClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnFlushClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ReadOnlyCheckBox.Click
         On Error Resume Next
         ' Pending threshold changes are first run through the lower-bound check, which may
         ' recalculate the segments before the canvas is redrawn.
@@ -492,7 +492,7 @@ Partial Friend NotInheritable Class MainForm2
         RedrawCanvas()
     End Sub
 
-    Private Sub OnDeferredRefresh(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnDeferredRefresh(ByVal sender As Object, ByVal e As System.EventArgs) Handles ShowHiddenCheckBox.CheckedChanged
         On Error Resume Next
         ' The chart is redrawn only when no run is in progress or the run is paused.
         If Not IsRunning Or IsPaused Then
@@ -500,15 +500,15 @@ Partial Friend NotInheritable Class MainForm2
         End If
     End Sub
 
-    Private Sub OnCloseClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnCloseClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles RefreshButton.Click, HelpToolButton.Click, Menu1Item9.Click
         On Error Resume Next
         Close()
     End Sub
 
-    Private Sub OnSelectAllLowerEnter(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OnSelectAllLowerEnter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NotesTextBox.Enter
         ' select the whole text when the field is entered
         On Error Resume Next
-        With LowerBoundTextBox
+        With NotesTextBox
             ' Text is selected only when nothing is already selected and the field is not empty,
             ' so a selection the user made on entry is kept.
             If .SelectedText = String.Empty And Not (.Text = String.Empty) Then
@@ -518,7 +518,7 @@ Partial Friend NotInheritable Class MainForm2
         End With
     End Sub
 
-    Private Sub OnSelectAllUpperEnter(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OnSelectAllUpperEnter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DetailsTextBox.Enter
         ' select the whole text when the field is entered
         On Error Resume Next
         With DetailsTextBox
@@ -529,7 +529,7 @@ Partial Friend NotInheritable Class MainForm2
         End With
     End Sub
 
-    Private Sub FilterKeysForColorDepth(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub FilterKeysForColorDepth(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles PathTextBox.KeyPress
         ' only allow digits in the input field
         On Error Resume Next
         If (e.KeyChar < StringLookup.GetString2(-118234831) Or e.KeyChar > StringLookup.GetString2(-118228600)) And e.KeyChar <> StringLookup.GetString2(-118228880) Then
@@ -537,7 +537,7 @@ Partial Friend NotInheritable Class MainForm2
         End If
     End Sub
 
-    Private Sub FilterKeysForSampleSize(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub FilterKeysForSampleSize(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles NameTextBox.KeyPress
         ' only allow digits in the input field
         On Error Resume Next
         If (e.KeyChar < StringLookup.GetString2(-118234831) Or e.KeyChar > StringLookup.GetString2(-118228600)) And e.KeyChar <> StringLookup.GetString2(-118228880) Then
@@ -545,20 +545,20 @@ Partial Friend NotInheritable Class MainForm2
         End If
     End Sub
 
-    Private Sub OnLowerBoundLeave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnLowerBoundLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles NotesTextBox.Leave
         ' remove decimal characters and assume standard values
         On Error Resume Next
-        If LowerBoundTextBox.Text = String.Empty Then
-            LowerBoundTextBox.Text = Preferences.LowThreshold.ToString
+        If NotesTextBox.Text = String.Empty Then
+            NotesTextBox.Text = Preferences.LowThreshold.ToString
         Else
             ' remove decimal characters and assume standard sane values
-            If CInt(LowerBoundTextBox.Text) < 1 Then
-                LowerBoundTextBox.Text = StringLookup.GetString2(-118234807)
+            If CInt(NotesTextBox.Text) < 1 Then
+                NotesTextBox.Text = StringLookup.GetString2(-118234807)
             End If
 
             ' starting value can not be higher than last value
-            If CInt(LowerBoundTextBox.Text) >= CInt(DetailsTextBox.Text) Then
-                LowerBoundTextBox.Text = (CInt(DetailsTextBox.Text) - 1).ToString
+            If CInt(NotesTextBox.Text) >= CInt(DetailsTextBox.Text) Then
+                NotesTextBox.Text = (CInt(DetailsTextBox.Text) - 1).ToString
             End If
         End If
 
@@ -568,7 +568,7 @@ Partial Friend NotInheritable Class MainForm2
         End If
     End Sub
 
-    Private Sub OnUpperBoundLeave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnUpperBoundLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles DetailsTextBox.Leave
         ' remove decimal characters and assume standard values
         On Error Resume Next
         If DetailsTextBox.Text = String.Empty Then
@@ -580,8 +580,8 @@ Partial Friend NotInheritable Class MainForm2
             End If
 
             ' end value can not be lower than the start value
-            If CInt(DetailsTextBox.Text) <= CInt(LowerBoundTextBox.Text) Then
-                DetailsTextBox.Text = (CInt(LowerBoundTextBox.Text) + 1).ToString
+            If CInt(DetailsTextBox.Text) <= CInt(NotesTextBox.Text) Then
+                DetailsTextBox.Text = (CInt(NotesTextBox.Text) + 1).ToString
             End If
         End If
 
@@ -591,7 +591,7 @@ Partial Friend NotInheritable Class MainForm2
         End If
     End Sub
 
-    Private Sub OnUpperBoundTextChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnUpperBoundTextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles DetailsTextBox.TextChanged
         ' convert input into valid data for the application
         On Error Resume Next
         If DetailsTextBox.Text <> String.Empty Then
@@ -606,13 +606,13 @@ Partial Friend NotInheritable Class MainForm2
         End If
     End Sub
 
-    Private Sub OnLowerBoundTextChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnLowerBoundTextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles NotesTextBox.TextChanged
         ' convert input into valid data for the application
         On Error Resume Next
-        If LowerBoundTextBox.Text <> String.Empty Then
-            If CInt(LowerBoundTextBox.Text) <> LowerBound Then
-                If CInt(LowerBoundTextBox.Text) >= 0 Then
-                    LowerBound = CInt(LowerBoundTextBox.Text)
+        If NotesTextBox.Text <> String.Empty Then
+            If CInt(NotesTextBox.Text) <> LowerBound Then
+                If CInt(NotesTextBox.Text) >= 0 Then
+                    LowerBound = CInt(NotesTextBox.Text)
                     _chartsEnabled = True
                 End If
             End If
@@ -654,7 +654,9 @@ Partial Friend NotInheritable Class MainForm2
             End If
         Next
 
-        LowerPercent = LowerCount * share
+        ' Lost probes stand in Scores with a time of 0, below any lower bound, so they are taken
+        ' back out of the lower count.
+        LowerPercent = (LowerCount - FailedCount) * share
         MidPercent = MidCount * share
         UpperPercent = UpperCount * share
         ' FailedCount is not reset or counted here and keeps whatever value it was given
@@ -663,13 +665,14 @@ Partial Friend NotInheritable Class MainForm2
         PercentBuckets(0) = LowerPercent
         PercentBuckets(1) = MidPercent
         PercentBuckets(2) = UpperPercent
+        PercentBuckets(3) = FailedPercent
         ' RenderSummaryImage must run first because it creates the _canvas that RedrawCanvas draws
         ' on.
         RenderSummaryImage()
         RedrawCanvas()
     End Function
 
-    Private Sub OnRichTextMouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub OnRichTextMouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles ContentRichTextBox.MouseUp
         ' obtain needed values
         On Error Resume Next
         Dim cursorPosition As Integer = ContentRichTextBox.SelectionStart

@@ -6,7 +6,7 @@ Partial Friend NotInheritable Class MainForm2
     ''' is skipped and the next one runs, so an error while moving the selection does not end the
     ''' handler.
     ''' </summary>
-    Private Sub ShowWordMenu(ByVal e As Object, ByVal as1 As System.Windows.Forms.MouseEventArgs)
+    Private Sub ShowWordMenu(ByVal e As Object, ByVal as1 As System.Windows.Forms.MouseEventArgs) Handles ContentRichTextBox.MouseUp
         'On right-click, move the selection onto the text beneath the cursor,
         'refresh the options and show the options menu at the cursor.
 
@@ -83,13 +83,13 @@ Partial Friend NotInheritable Class MainForm2
             UpdateMenuItems()
             ' Converting the cursor position to client coordinates and back gives the cursor's
             ' screen position, which is where Show places the menu.
-            i4mnu_options.Show _
+            ContextMenu.Show _
             (Me.PointToScreen(Me.PointToClient(System.Windows.Forms.Cursor.Position)))
             Exit Sub
         End If
 
     End Sub
-    Private Sub SelectWordOnClick(ByVal e As Object, ByVal as1 As System.Windows.Forms.MouseEventArgs)
+    Private Sub SelectWordOnClick(ByVal e As Object, ByVal as1 As System.Windows.Forms.MouseEventArgs) Handles ContentRichTextBox.MouseUp
         'On a left mouse button, normalize an empty selection and refresh the options.
 
         On Error Resume Next '<--just in case...
@@ -116,7 +116,7 @@ Partial Friend NotInheritable Class MainForm2
     End Sub
     ''' <summary>
     ''' Each action has three items that always get the same text and Enabled state, e.g.
-    ''' i4mnu_ping_one, i4mnu_futureupdate_3 and i4tsmi_perform_ping. Keep all three in step when
+    ''' ContextItem3, ToolButton5 and Menu2Item8. Keep all three in step when
     ''' changing an action, because the parent items at the end only check the i4mnu_ items. If a
     ''' lookup or assignment throws, only that statement is skipped, and the item keeps its previous
     ''' text or state while the rest are still updated.
@@ -130,13 +130,13 @@ Partial Friend NotInheritable Class MainForm2
         Dim sbs As Text.StringBuilder
         Dim str_selectedText As String = ContentRichTextBox.SelectedText
 
-        ' Texts 136 and 137 give i4btn_perform its text with and without a selection.
+        ' Texts 136 and 137 give ThemeToolButton its text with and without a selection.
         If str_selectedText.Length > 0 Then
             'If the current selection is not zero-length...
-            i4btn_perform.Text = ResourceStrings.Texts(136)
+            ThemeToolButton.Text = ResourceStrings.Texts(136)
         Else
             'If the current selection is zero-length...
-            i4btn_perform.Text = ResourceStrings.Texts(137)
+            ThemeToolButton.Text = ResourceStrings.Texts(137)
         End If
 
         If str_selectedText.Length > 0 Then
@@ -162,7 +162,7 @@ Partial Friend NotInheritable Class MainForm2
                 str_focus = ContentRichTextBox.SelectedText
             End If
 
-            With i4mnu_options.Items
+            With ContextMenu.Items
                 ' The address test comes first, so text matching both patterns gets the address
                 ' texts, and the three credential items stay disabled. The second test compares
                 ' the lowercased focus text, so it can only match if the looked-up string has no
@@ -177,139 +177,139 @@ Partial Friend NotInheritable Class MainForm2
                     sbs.Append(ResourceStrings.Texts(138).Replace(StringLookup.GetString2(-118242308), str_focus))
                     ExitMenuItem.Text = sbs.ToString
                     ExitMenuItem.Enabled = True
-                    i4mnu_futureback_3.Text = sbs.ToString
-                    i4mnu_futureback_3.Enabled = True
-                    i4tsmi_perform_copy.Text = sbs.ToString
-                    i4tsmi_perform_copy.Enabled = True
+                    ToolButton1.Text = sbs.ToString
+                    ToolButton1.Enabled = True
+                    Menu2Item4.Text = sbs.ToString
+                    Menu2Item4.Enabled = True
 
                     sbs = New Text.StringBuilder
                     sbs.Append(ResourceStrings.Texts(139).Replace(StringLookup.GetString2(-118242308), str_focus))
                     SettingsMenuItem.Text = sbs.ToString
                     SettingsMenuItem.Enabled = True
-                    i4mnu_futureupdate_1.Text = sbs.ToString
-                    i4mnu_futureupdate_1.Enabled = True
-                    i4tsmi_perform_concatenate.Text = sbs.ToString
-                    i4tsmi_perform_concatenate.Enabled = True
+                    ToolButton2.Text = sbs.ToString
+                    ToolButton2.Enabled = True
+                    Menu2Item5.Text = sbs.ToString
+                    Menu2Item5.Enabled = True
 
                     sbs = New Text.StringBuilder
                     sbs.Append(ResourceStrings.Texts(140).Replace(StringLookup.GetString2(-118242308), str_focus))
-                    i4mnu_replace.Text = sbs.ToString
-                    i4mnu_replace.Enabled = True
-                    i4mnu_futureupdate_2.Text = sbs.ToString
-                    i4mnu_futureupdate_2.Enabled = True
-                    i4tsmi_perform_replace.Text = sbs.ToString
-                    i4tsmi_perform_replace.Enabled = True
+                    ContextItem1.Text = sbs.ToString
+                    ContextItem1.Enabled = True
+                    ToolButton3.Text = sbs.ToString
+                    ToolButton3.Enabled = True
+                    Menu2Item6.Text = sbs.ToString
+                    Menu2Item6.Enabled = True
 
                     sbs = New Text.StringBuilder
                     sbs.Append(ResourceStrings.Texts(141).Replace(StringLookup.GetString2(-118242308), str_focus))
-                    i4mnu_setcid.Text = sbs.ToString
-                    i4mnu_setcid.Enabled = True
-                    i4mnu_futureback_2.Text = sbs.ToString
-                    i4mnu_futureback_2.Enabled = True
-                    i4tsmi_perform_setas.Text = sbs.ToString
-                    i4tsmi_perform_setas.Enabled = True
+                    ContextItem2.Text = sbs.ToString
+                    ContextItem2.Enabled = True
+                    ToolButton4.Text = sbs.ToString
+                    ToolButton4.Enabled = True
+                    Menu2Item7.Text = sbs.ToString
+                    Menu2Item7.Enabled = True
 
                     sbs = New Text.StringBuilder
                     sbs.Append(ResourceStrings.Texts(142).Replace(StringLookup.GetString2(-118242308), str_focus))
-                    i4mnu_ping_one.Text = sbs.ToString
-                    i4mnu_ping_one.Enabled = True
-                    i4mnu_futureupdate_3.Text = sbs.ToString
-                    i4mnu_futureupdate_3.Enabled = True
-                    i4tsmi_perform_ping.Text = sbs.ToString
-                    i4tsmi_perform_ping.Enabled = True
+                    ContextItem3.Text = sbs.ToString
+                    ContextItem3.Enabled = True
+                    ToolButton5.Text = sbs.ToString
+                    ToolButton5.Enabled = True
+                    Menu2Item8.Text = sbs.ToString
+                    Menu2Item8.Enabled = True
 
                     sbs = New Text.StringBuilder
                     sbs.Append(ResourceStrings.Texts(143).Replace(StringLookup.GetString2(-118242308), str_focus))
-                    i4mnu_nxbrws.Text = sbs.ToString
-                    i4mnu_nxbrws.Enabled = True
-                    i4mnu_futureback_1.Text = sbs.ToString
-                    i4mnu_futureback_1.Enabled = True
-                    i4tsmi_perform_browsenext.Text = sbs.ToString
-                    i4tsmi_perform_browsenext.Enabled = True
+                    ContextItem4.Text = sbs.ToString
+                    ContextItem4.Enabled = True
+                    ToolButton6.Text = sbs.ToString
+                    ToolButton6.Enabled = True
+                    Menu2Item9.Text = sbs.ToString
+                    Menu2Item9.Enabled = True
 
                     sbs = New Text.StringBuilder
                     sbs.Append(ResourceStrings.Texts(144).Replace(StringLookup.GetString2(-118242308), str_focus))
-                    i4mnu_nquery.Text = sbs.ToString
-                    i4mnu_nquery.Enabled = True
-                    i4mnu_futureupdate_4.Text = sbs.ToString
-                    i4mnu_futureupdate_4.Enabled = True
-                    i4tsmi_perform_nslookup.Text = sbs.ToString
-                    i4tsmi_perform_nslookup.Enabled = True
+                    ContextItem5.Text = sbs.ToString
+                    ContextItem5.Enabled = True
+                    ToolButton7.Text = sbs.ToString
+                    ToolButton7.Enabled = True
+                    Menu2Item10.Text = sbs.ToString
+                    Menu2Item10.Enabled = True
 
                     sbs = New Text.StringBuilder
                     sbs.Append(ResourceStrings.Texts(145).Replace(StringLookup.GetString2(-118242308), str_focus))
-                    i4mnu_findy.Text = sbs.ToString
-                    i4mnu_findy.Enabled = True
-                    i4mnu_futureupdate_5.Text = sbs.ToString
-                    i4mnu_futureupdate_5.Enabled = True
-                    i4tsmi_perform_ipdetect.Text = sbs.ToString
-                    i4tsmi_perform_ipdetect.Enabled = True
+                    ContextGroup1Item1.Text = sbs.ToString
+                    ContextGroup1Item1.Enabled = True
+                    ToolButton8.Text = sbs.ToString
+                    ToolButton8.Enabled = True
+                    Menu2Group1Item1.Text = sbs.ToString
+                    Menu2Group1Item1.Enabled = True
 
                     sbs = New Text.StringBuilder
                     sbs.Append(ResourceStrings.Texts(146).Replace(StringLookup.GetString2(-118242308), str_focus))
-                    i4mnu_updtsubnet.Text = sbs.ToString
-                    i4mnu_updtsubnet.Enabled = True
-                    i4mnu_futureupdate_6.Text = sbs.ToString
-                    i4mnu_futureupdate_6.Enabled = True
-                    i4tsmi_perform_updatestart.Text = sbs.ToString
-                    i4tsmi_perform_updatestart.Enabled = True
+                    ContextGroup1Item2.Text = sbs.ToString
+                    ContextGroup1Item2.Enabled = True
+                    ToolButton9.Text = sbs.ToString
+                    ToolButton9.Enabled = True
+                    Menu2Group1Item2.Text = sbs.ToString
+                    Menu2Group1Item2.Enabled = True
 
                     sbs = New Text.StringBuilder
                     sbs.Append(ResourceStrings.Texts(147).Replace(StringLookup.GetString2(-118242308), str_focus))
-                    i4mnu_updtgatewy.Text = sbs.ToString
-                    i4mnu_updtgatewy.Enabled = True
-                    i4mnu_futureupdate_7.Text = sbs.ToString
-                    i4mnu_futureupdate_7.Enabled = True
-                    i4tsmi_perform_updatelast.Text = sbs.ToString
-                    i4tsmi_perform_updatelast.Enabled = True
+                    ContextGroup1Item3.Text = sbs.ToString
+                    ContextGroup1Item3.Enabled = True
+                    ToolButton10.Text = sbs.ToString
+                    ToolButton10.Enabled = True
+                    Menu2Group1Item3.Text = sbs.ToString
+                    Menu2Group1Item3.Enabled = True
 
                     sbs = New Text.StringBuilder
                     sbs.Append(ResourceStrings.Texts(148).Replace(StringLookup.GetString2(-118242308), str_focus))
-                    i4mnu_updtmyname.Text = sbs.ToString
-                    i4mnu_updtmyname.Enabled = True
-                    i4mnu_futureupdate_8.Text = sbs.ToString
-                    i4mnu_futureupdate_8.Enabled = True
-                    i4tsmi_perform_rename.Text = sbs.ToString
-                    i4tsmi_perform_rename.Enabled = True
+                    ContextGroup1Item4.Text = sbs.ToString
+                    ContextGroup1Item4.Enabled = True
+                    ToolButton11.Text = sbs.ToString
+                    ToolButton11.Enabled = True
+                    Menu2Group1Item4.Text = sbs.ToString
+                    Menu2Group1Item4.Enabled = True
 
                     sbs = New Text.StringBuilder
                     sbs.Append(ResourceStrings.Texts(149).Replace(StringLookup.GetString2(-118242308), str_focus))
-                    i4mnu_updtmydscr.Text = sbs.ToString
-                    i4mnu_updtmydscr.Enabled = True
-                    i4mnu_futureupdate_9.Text = sbs.ToString
-                    i4mnu_futureupdate_9.Enabled = True
-                    i4tsmi_perform_redescribe.Text = sbs.ToString
-                    i4tsmi_perform_redescribe.Enabled = True
+                    ContextGroup1Item5.Text = sbs.ToString
+                    ContextGroup1Item5.Enabled = True
+                    ToolButton12.Text = sbs.ToString
+                    ToolButton12.Enabled = True
+                    Menu2Group1Item5.Text = sbs.ToString
+                    Menu2Group1Item5.Enabled = True
 
                     sbs = New Text.StringBuilder
                     sbs.Append(ResourceStrings.Texts(150).Replace(StringLookup.GetString2(-118242308), str_focus))
-                    i4mnu_updtdevc.Text = sbs.ToString
+                    ContextGroup2Item1.Text = sbs.ToString
                     ' For an address the credential actions get texts 150 to 152 but stay
-                    ' disabled. Only a host name enables them, which also keeps i4mnu_updtcreds
+                    ' disabled. Only a host name enables them, which also keeps ContextGroup2
                     ' disabled for addresses.
-                    i4mnu_updtdevc.Enabled = False
-                    i4mnu_futureupdate_10.Text = sbs.ToString
-                    i4mnu_futureupdate_10.Enabled = False
-                    i4tsmi_perform_retools.Text = sbs.ToString
-                    i4tsmi_perform_retools.Enabled = False
+                    ContextGroup2Item1.Enabled = False
+                    ToolButton13.Text = sbs.ToString
+                    ToolButton13.Enabled = False
+                    Menu2Group2Item1.Text = sbs.ToString
+                    Menu2Group2Item1.Enabled = False
 
                     sbs = New Text.StringBuilder
                     sbs.Append(ResourceStrings.Texts(151).Replace(StringLookup.GetString2(-118242308), str_focus))
-                    i4mnu_updtusrnme.Text = sbs.ToString
-                    i4mnu_updtusrnme.Enabled = False
-                    i4mnu_futureupdate_11.Text = sbs.ToString
-                    i4mnu_futureupdate_11.Enabled = False
-                    i4tsmi_perform_reusrnme.Text = sbs.ToString
-                    i4tsmi_perform_reusrnme.Enabled = False
+                    ContextGroup2Item2.Text = sbs.ToString
+                    ContextGroup2Item2.Enabled = False
+                    ToolButton14.Text = sbs.ToString
+                    ToolButton14.Enabled = False
+                    Menu2Group2Item2.Text = sbs.ToString
+                    Menu2Group2Item2.Enabled = False
 
                     sbs = New Text.StringBuilder
                     sbs.Append(ResourceStrings.Texts(152).Replace(StringLookup.GetString2(-118242308), str_focus))
-                    i4mnu_updatepw.Text = sbs.ToString
-                    i4mnu_updatepw.Enabled = False
-                    i4mnu_futureupdate_12.Text = sbs.ToString
-                    i4mnu_futureupdate_12.Enabled = False
-                    i4tsmi_perform_repass.Text = sbs.ToString
-                    i4tsmi_perform_repass.Enabled = False
+                    ContextGroup2Item3.Text = sbs.ToString
+                    ContextGroup2Item3.Enabled = False
+                    ToolButton15.Text = sbs.ToString
+                    ToolButton15.Enabled = False
+                    Menu2Group2Item3.Text = sbs.ToString
+                    Menu2Group2Item3.Enabled = False
 
                 ElseIf TextPatterns.HostNamePattern.IsMatch(str_focus) Then
                     'The current selection is a host name.
@@ -318,141 +318,141 @@ Partial Friend NotInheritable Class MainForm2
                     sbs.Append(ResourceStrings.Texts(138).Replace(StringLookup.GetString2(-118242308), str_focus))
                     ExitMenuItem.Text = sbs.ToString
                     ExitMenuItem.Enabled = True
-                    i4mnu_futureback_3.Text = sbs.ToString
-                    i4mnu_futureback_3.Enabled = True
-                    i4tsmi_perform_copy.Text = sbs.ToString
-                    i4tsmi_perform_copy.Enabled = True
+                    ToolButton1.Text = sbs.ToString
+                    ToolButton1.Enabled = True
+                    Menu2Item4.Text = sbs.ToString
+                    Menu2Item4.Enabled = True
 
                     sbs = New Text.StringBuilder
                     sbs.Append(ResourceStrings.Texts(139).Replace(StringLookup.GetString2(-118242308), str_focus))
                     SettingsMenuItem.Text = sbs.ToString
                     SettingsMenuItem.Enabled = True
-                    i4mnu_futureupdate_1.Text = sbs.ToString
-                    i4mnu_futureupdate_1.Enabled = True
-                    i4tsmi_perform_concatenate.Text = sbs.ToString
-                    i4tsmi_perform_concatenate.Enabled = True
+                    ToolButton2.Text = sbs.ToString
+                    ToolButton2.Enabled = True
+                    Menu2Item5.Text = sbs.ToString
+                    Menu2Item5.Enabled = True
 
                     sbs = New Text.StringBuilder
-                    ' For a host name, i4mnu_replace and i4mnu_setcid use texts 153 and 154
+                    ' For a host name, ContextItem1 and ContextItem2 use texts 153 and 154
                     ' instead of the address texts 140 and 141. The other texts are shared with
                     ' the address branch.
                     sbs.Append(ResourceStrings.Texts(153).Replace(StringLookup.GetString2(-118242308), str_focus))
-                    i4mnu_replace.Text = sbs.ToString
-                    i4mnu_replace.Enabled = True
-                    i4mnu_futureupdate_2.Text = sbs.ToString
-                    i4mnu_futureupdate_2.Enabled = True
-                    i4tsmi_perform_replace.Text = sbs.ToString
-                    i4tsmi_perform_replace.Enabled = True
+                    ContextItem1.Text = sbs.ToString
+                    ContextItem1.Enabled = True
+                    ToolButton3.Text = sbs.ToString
+                    ToolButton3.Enabled = True
+                    Menu2Item6.Text = sbs.ToString
+                    Menu2Item6.Enabled = True
 
                     sbs = New Text.StringBuilder
                     sbs.Append(ResourceStrings.Texts(154).Replace(StringLookup.GetString2(-118242308), str_focus))
-                    i4mnu_setcid.Text = sbs.ToString
-                    i4mnu_setcid.Enabled = True
-                    i4mnu_futureback_2.Text = sbs.ToString
-                    i4mnu_futureback_2.Enabled = True
-                    i4tsmi_perform_setas.Text = sbs.ToString
-                    i4tsmi_perform_setas.Enabled = True
+                    ContextItem2.Text = sbs.ToString
+                    ContextItem2.Enabled = True
+                    ToolButton4.Text = sbs.ToString
+                    ToolButton4.Enabled = True
+                    Menu2Item7.Text = sbs.ToString
+                    Menu2Item7.Enabled = True
 
                     sbs = New Text.StringBuilder
                     sbs.Append(ResourceStrings.Texts(142).Replace(StringLookup.GetString2(-118242308), str_focus))
-                    i4mnu_ping_one.Text = sbs.ToString
-                    i4mnu_ping_one.Enabled = True
-                    i4mnu_futureupdate_3.Text = sbs.ToString
-                    i4mnu_futureupdate_3.Enabled = True
-                    i4tsmi_perform_ping.Text = sbs.ToString
-                    i4tsmi_perform_ping.Enabled = True
+                    ContextItem3.Text = sbs.ToString
+                    ContextItem3.Enabled = True
+                    ToolButton5.Text = sbs.ToString
+                    ToolButton5.Enabled = True
+                    Menu2Item8.Text = sbs.ToString
+                    Menu2Item8.Enabled = True
 
                     sbs = New Text.StringBuilder
                     sbs.Append(ResourceStrings.Texts(143).Replace(StringLookup.GetString2(-118242308), str_focus))
-                    i4mnu_nxbrws.Text = sbs.ToString
-                    i4mnu_nxbrws.Enabled = True
-                    i4mnu_futureback_1.Text = sbs.ToString
-                    i4mnu_futureback_1.Enabled = True
-                    i4tsmi_perform_browsenext.Text = sbs.ToString
-                    i4tsmi_perform_browsenext.Enabled = True
+                    ContextItem4.Text = sbs.ToString
+                    ContextItem4.Enabled = True
+                    ToolButton6.Text = sbs.ToString
+                    ToolButton6.Enabled = True
+                    Menu2Item9.Text = sbs.ToString
+                    Menu2Item9.Enabled = True
 
                     sbs = New Text.StringBuilder
                     sbs.Append(ResourceStrings.Texts(144).Replace(StringLookup.GetString2(-118242308), str_focus))
-                    i4mnu_nquery.Text = sbs.ToString
-                    i4mnu_nquery.Enabled = True
-                    i4mnu_futureupdate_4.Text = sbs.ToString
-                    i4mnu_futureupdate_4.Enabled = True
-                    i4tsmi_perform_nslookup.Text = sbs.ToString
-                    i4tsmi_perform_nslookup.Enabled = True
+                    ContextItem5.Text = sbs.ToString
+                    ContextItem5.Enabled = True
+                    ToolButton7.Text = sbs.ToString
+                    ToolButton7.Enabled = True
+                    Menu2Item10.Text = sbs.ToString
+                    Menu2Item10.Enabled = True
 
                     sbs = New Text.StringBuilder
                     sbs.Append(ResourceStrings.Texts(145).Replace(StringLookup.GetString2(-118242308), str_focus))
-                    i4mnu_findy.Text = sbs.ToString
-                    i4mnu_findy.Enabled = True
-                    i4mnu_futureupdate_5.Text = sbs.ToString
-                    i4mnu_futureupdate_5.Enabled = True
-                    i4tsmi_perform_ipdetect.Text = sbs.ToString
-                    i4tsmi_perform_ipdetect.Enabled = True
+                    ContextGroup1Item1.Text = sbs.ToString
+                    ContextGroup1Item1.Enabled = True
+                    ToolButton8.Text = sbs.ToString
+                    ToolButton8.Enabled = True
+                    Menu2Group1Item1.Text = sbs.ToString
+                    Menu2Group1Item1.Enabled = True
 
                     sbs = New Text.StringBuilder
                     sbs.Append(ResourceStrings.Texts(146).Replace(StringLookup.GetString2(-118242308), str_focus))
-                    i4mnu_updtsubnet.Text = sbs.ToString
-                    i4mnu_updtsubnet.Enabled = True
-                    i4mnu_futureupdate_6.Text = sbs.ToString
-                    i4mnu_futureupdate_6.Enabled = True
-                    i4tsmi_perform_updatestart.Text = sbs.ToString
-                    i4tsmi_perform_updatestart.Enabled = True
+                    ContextGroup1Item2.Text = sbs.ToString
+                    ContextGroup1Item2.Enabled = True
+                    ToolButton9.Text = sbs.ToString
+                    ToolButton9.Enabled = True
+                    Menu2Group1Item2.Text = sbs.ToString
+                    Menu2Group1Item2.Enabled = True
 
                     sbs = New Text.StringBuilder
                     sbs.Append(ResourceStrings.Texts(147).Replace(StringLookup.GetString2(-118242308), str_focus))
-                    i4mnu_updtgatewy.Text = sbs.ToString
-                    i4mnu_updtgatewy.Enabled = True
-                    i4mnu_futureupdate_7.Text = sbs.ToString
-                    i4mnu_futureupdate_7.Enabled = True
-                    i4tsmi_perform_updatelast.Text = sbs.ToString
-                    i4tsmi_perform_updatelast.Enabled = True
+                    ContextGroup1Item3.Text = sbs.ToString
+                    ContextGroup1Item3.Enabled = True
+                    ToolButton10.Text = sbs.ToString
+                    ToolButton10.Enabled = True
+                    Menu2Group1Item3.Text = sbs.ToString
+                    Menu2Group1Item3.Enabled = True
 
                     sbs = New Text.StringBuilder
                     sbs.Append(ResourceStrings.Texts(148).Replace(StringLookup.GetString2(-118242308), str_focus))
-                    i4mnu_updtmyname.Text = sbs.ToString
-                    i4mnu_updtmyname.Enabled = True
-                    i4mnu_futureupdate_8.Text = sbs.ToString
-                    i4mnu_futureupdate_8.Enabled = True
-                    i4tsmi_perform_rename.Text = sbs.ToString
-                    i4tsmi_perform_rename.Enabled = True
+                    ContextGroup1Item4.Text = sbs.ToString
+                    ContextGroup1Item4.Enabled = True
+                    ToolButton11.Text = sbs.ToString
+                    ToolButton11.Enabled = True
+                    Menu2Group1Item4.Text = sbs.ToString
+                    Menu2Group1Item4.Enabled = True
 
                     sbs = New Text.StringBuilder
                     sbs.Append(ResourceStrings.Texts(149).Replace(StringLookup.GetString2(-118242308), str_focus))
-                    i4mnu_updtmydscr.Text = sbs.ToString
-                    i4mnu_updtmydscr.Enabled = True
-                    i4mnu_futureupdate_9.Text = sbs.ToString
-                    i4mnu_futureupdate_9.Enabled = True
-                    i4tsmi_perform_redescribe.Text = sbs.ToString
-                    i4tsmi_perform_redescribe.Enabled = True
+                    ContextGroup1Item5.Text = sbs.ToString
+                    ContextGroup1Item5.Enabled = True
+                    ToolButton12.Text = sbs.ToString
+                    ToolButton12.Enabled = True
+                    Menu2Group1Item5.Text = sbs.ToString
+                    Menu2Group1Item5.Enabled = True
 
                     sbs = New Text.StringBuilder
                     ' Host names use texts 155 to 157 for the credential items and, unlike
                     ' addresses, enable them.
                     sbs.Append(ResourceStrings.Texts(155).Replace(StringLookup.GetString2(-118242308), str_focus))
-                    i4mnu_updtdevc.Text = sbs.ToString
-                    i4mnu_updtdevc.Enabled = True
-                    i4mnu_futureupdate_10.Text = sbs.ToString
-                    i4mnu_futureupdate_10.Enabled = True
-                    i4tsmi_perform_retools.Text = sbs.ToString
-                    i4tsmi_perform_retools.Enabled = True
+                    ContextGroup2Item1.Text = sbs.ToString
+                    ContextGroup2Item1.Enabled = True
+                    ToolButton13.Text = sbs.ToString
+                    ToolButton13.Enabled = True
+                    Menu2Group2Item1.Text = sbs.ToString
+                    Menu2Group2Item1.Enabled = True
 
                     sbs = New Text.StringBuilder
                     sbs.Append(ResourceStrings.Texts(156).Replace(StringLookup.GetString2(-118242308), str_focus))
-                    i4mnu_updtusrnme.Text = sbs.ToString
-                    i4mnu_updtusrnme.Enabled = True
-                    i4mnu_futureupdate_11.Text = sbs.ToString
-                    i4mnu_futureupdate_11.Enabled = True
-                    i4tsmi_perform_reusrnme.Text = sbs.ToString
-                    i4tsmi_perform_reusrnme.Enabled = True
+                    ContextGroup2Item2.Text = sbs.ToString
+                    ContextGroup2Item2.Enabled = True
+                    ToolButton14.Text = sbs.ToString
+                    ToolButton14.Enabled = True
+                    Menu2Group2Item2.Text = sbs.ToString
+                    Menu2Group2Item2.Enabled = True
 
                     sbs = New Text.StringBuilder
                     sbs.Append(ResourceStrings.Texts(157).Replace(StringLookup.GetString2(-118242308), str_focus))
-                    i4mnu_updatepw.Text = sbs.ToString
-                    i4mnu_updatepw.Enabled = True
-                    i4mnu_futureupdate_12.Text = sbs.ToString
-                    i4mnu_futureupdate_12.Enabled = True
-                    i4tsmi_perform_repass.Text = sbs.ToString
-                    i4tsmi_perform_repass.Enabled = True
+                    ContextGroup2Item3.Text = sbs.ToString
+                    ContextGroup2Item3.Enabled = True
+                    ToolButton15.Text = sbs.ToString
+                    ToolButton15.Enabled = True
+                    Menu2Group2Item3.Text = sbs.ToString
+                    Menu2Group2Item3.Enabled = True
 
                 Else
                     'The current selection is neither an address nor a host name.
@@ -463,278 +463,278 @@ Partial Friend NotInheritable Class MainForm2
                     sbs.Append(ResourceStrings.Texts(158).Replace(StringLookup.GetString2(-118242308), str_focus))
                     ExitMenuItem.Text = sbs.ToString
                     ExitMenuItem.Enabled = False
-                    i4mnu_futureback_3.Text = sbs.ToString
-                    i4mnu_futureback_3.Enabled = False
-                    i4tsmi_perform_copy.Text = sbs.ToString
-                    i4tsmi_perform_copy.Enabled = False
+                    ToolButton1.Text = sbs.ToString
+                    ToolButton1.Enabled = False
+                    Menu2Item4.Text = sbs.ToString
+                    Menu2Item4.Enabled = False
 
                     sbs = New Text.StringBuilder
                     sbs.Append(ResourceStrings.Texts(159).Replace(StringLookup.GetString2(-118242308), str_focus))
                     SettingsMenuItem.Text = sbs.ToString
                     SettingsMenuItem.Enabled = False
-                    i4mnu_futureupdate_1.Text = sbs.ToString
-                    i4mnu_futureupdate_1.Enabled = False
-                    i4tsmi_perform_concatenate.Text = sbs.ToString
-                    i4tsmi_perform_concatenate.Enabled = False
+                    ToolButton2.Text = sbs.ToString
+                    ToolButton2.Enabled = False
+                    Menu2Item5.Text = sbs.ToString
+                    Menu2Item5.Enabled = False
 
                     sbs = New Text.StringBuilder
                     sbs.Append(ResourceStrings.Texts(160).Replace(StringLookup.GetString2(-118242308), str_focus))
-                    i4mnu_replace.Text = sbs.ToString
-                    i4mnu_replace.Enabled = False
-                    i4mnu_futureupdate_2.Text = sbs.ToString
-                    i4mnu_futureupdate_2.Enabled = False
-                    i4tsmi_perform_replace.Text = sbs.ToString
-                    i4tsmi_perform_replace.Enabled = False
+                    ContextItem1.Text = sbs.ToString
+                    ContextItem1.Enabled = False
+                    ToolButton3.Text = sbs.ToString
+                    ToolButton3.Enabled = False
+                    Menu2Item6.Text = sbs.ToString
+                    Menu2Item6.Enabled = False
 
                     sbs = New Text.StringBuilder
                     sbs.Append(ResourceStrings.Texts(161).Replace(StringLookup.GetString2(-118242308), str_focus))
-                    i4mnu_setcid.Text = sbs.ToString
-                    i4mnu_setcid.Enabled = False
-                    i4mnu_futureback_2.Text = sbs.ToString
-                    i4mnu_futureback_2.Enabled = False
-                    i4tsmi_perform_setas.Text = sbs.ToString
-                    i4tsmi_perform_setas.Enabled = False
+                    ContextItem2.Text = sbs.ToString
+                    ContextItem2.Enabled = False
+                    ToolButton4.Text = sbs.ToString
+                    ToolButton4.Enabled = False
+                    Menu2Item7.Text = sbs.ToString
+                    Menu2Item7.Enabled = False
 
                     sbs = New Text.StringBuilder
                     sbs.Append(ResourceStrings.Texts(162).Replace(StringLookup.GetString2(-118242308), str_focus))
-                    i4mnu_ping_one.Text = sbs.ToString
-                    i4mnu_ping_one.Enabled = False
-                    i4mnu_futureupdate_3.Text = sbs.ToString
-                    i4mnu_futureupdate_3.Enabled = False
-                    i4tsmi_perform_ping.Text = sbs.ToString
-                    i4tsmi_perform_ping.Enabled = False
+                    ContextItem3.Text = sbs.ToString
+                    ContextItem3.Enabled = False
+                    ToolButton5.Text = sbs.ToString
+                    ToolButton5.Enabled = False
+                    Menu2Item8.Text = sbs.ToString
+                    Menu2Item8.Enabled = False
 
                     sbs = New Text.StringBuilder
                     sbs.Append(ResourceStrings.Texts(163).Replace(StringLookup.GetString2(-118242308), str_focus))
-                    i4mnu_nxbrws.Text = sbs.ToString
-                    i4mnu_nxbrws.Enabled = False
-                    i4mnu_futureback_1.Text = sbs.ToString
-                    i4mnu_futureback_1.Enabled = False
-                    i4tsmi_perform_browsenext.Text = sbs.ToString
-                    i4tsmi_perform_browsenext.Enabled = False
+                    ContextItem4.Text = sbs.ToString
+                    ContextItem4.Enabled = False
+                    ToolButton6.Text = sbs.ToString
+                    ToolButton6.Enabled = False
+                    Menu2Item9.Text = sbs.ToString
+                    Menu2Item9.Enabled = False
 
                     sbs = New Text.StringBuilder
                     sbs.Append(ResourceStrings.Texts(164).Replace(StringLookup.GetString2(-118242308), str_focus))
-                    i4mnu_nquery.Text = sbs.ToString
-                    i4mnu_nquery.Enabled = False
-                    i4mnu_futureupdate_4.Text = sbs.ToString
-                    i4mnu_futureupdate_4.Enabled = False
-                    i4tsmi_perform_nslookup.Text = sbs.ToString
-                    i4tsmi_perform_nslookup.Enabled = False
+                    ContextItem5.Text = sbs.ToString
+                    ContextItem5.Enabled = False
+                    ToolButton7.Text = sbs.ToString
+                    ToolButton7.Enabled = False
+                    Menu2Item10.Text = sbs.ToString
+                    Menu2Item10.Enabled = False
 
                     sbs = New Text.StringBuilder
                     sbs.Append(ResourceStrings.Texts(165).Replace(StringLookup.GetString2(-118242308), str_focus))
-                    i4mnu_findy.Text = sbs.ToString
-                    i4mnu_findy.Enabled = False
-                    i4mnu_futureupdate_5.Text = sbs.ToString
-                    i4mnu_futureupdate_5.Enabled = False
-                    i4tsmi_perform_ipdetect.Text = sbs.ToString
-                    i4tsmi_perform_ipdetect.Enabled = False
+                    ContextGroup1Item1.Text = sbs.ToString
+                    ContextGroup1Item1.Enabled = False
+                    ToolButton8.Text = sbs.ToString
+                    ToolButton8.Enabled = False
+                    Menu2Group1Item1.Text = sbs.ToString
+                    Menu2Group1Item1.Enabled = False
 
                     sbs = New Text.StringBuilder
                     sbs.Append(ResourceStrings.Texts(166).Replace(StringLookup.GetString2(-118242308), str_focus))
-                    i4mnu_updtsubnet.Text = sbs.ToString
-                    i4mnu_updtsubnet.Enabled = False
-                    i4mnu_futureupdate_6.Text = sbs.ToString
-                    i4mnu_futureupdate_6.Enabled = False
-                    i4tsmi_perform_updatestart.Text = sbs.ToString
-                    i4tsmi_perform_updatestart.Enabled = False
+                    ContextGroup1Item2.Text = sbs.ToString
+                    ContextGroup1Item2.Enabled = False
+                    ToolButton9.Text = sbs.ToString
+                    ToolButton9.Enabled = False
+                    Menu2Group1Item2.Text = sbs.ToString
+                    Menu2Group1Item2.Enabled = False
 
                     sbs = New Text.StringBuilder
                     sbs.Append(ResourceStrings.Texts(167).Replace(StringLookup.GetString2(-118242308), str_focus))
-                    i4mnu_updtgatewy.Text = sbs.ToString
-                    i4mnu_updtgatewy.Enabled = False
-                    i4mnu_futureupdate_7.Text = sbs.ToString
-                    i4mnu_futureupdate_7.Enabled = False
-                    i4tsmi_perform_updatelast.Text = sbs.ToString
-                    i4tsmi_perform_updatelast.Enabled = False
+                    ContextGroup1Item3.Text = sbs.ToString
+                    ContextGroup1Item3.Enabled = False
+                    ToolButton10.Text = sbs.ToString
+                    ToolButton10.Enabled = False
+                    Menu2Group1Item3.Text = sbs.ToString
+                    Menu2Group1Item3.Enabled = False
 
                     sbs = New Text.StringBuilder
                     sbs.Append(ResourceStrings.Texts(168).Replace(StringLookup.GetString2(-118242308), str_focus))
-                    i4mnu_updtmyname.Text = sbs.ToString
-                    i4mnu_updtmyname.Enabled = False
-                    i4mnu_futureupdate_8.Text = sbs.ToString
-                    i4mnu_futureupdate_8.Enabled = False
-                    i4tsmi_perform_rename.Text = sbs.ToString
-                    i4tsmi_perform_rename.Enabled = False
+                    ContextGroup1Item4.Text = sbs.ToString
+                    ContextGroup1Item4.Enabled = False
+                    ToolButton11.Text = sbs.ToString
+                    ToolButton11.Enabled = False
+                    Menu2Group1Item4.Text = sbs.ToString
+                    Menu2Group1Item4.Enabled = False
 
                     sbs = New Text.StringBuilder
                     sbs.Append(ResourceStrings.Texts(169).Replace(StringLookup.GetString2(-118242308), str_focus))
-                    i4mnu_updtmydscr.Text = sbs.ToString
-                    i4mnu_updtmydscr.Enabled = False
-                    i4mnu_futureupdate_9.Text = sbs.ToString
-                    i4mnu_futureupdate_9.Enabled = False
-                    i4tsmi_perform_redescribe.Text = sbs.ToString
-                    i4tsmi_perform_redescribe.Enabled = False
+                    ContextGroup1Item5.Text = sbs.ToString
+                    ContextGroup1Item5.Enabled = False
+                    ToolButton12.Text = sbs.ToString
+                    ToolButton12.Enabled = False
+                    Menu2Group1Item5.Text = sbs.ToString
+                    Menu2Group1Item5.Enabled = False
 
                     sbs = New Text.StringBuilder
                     sbs.Append(ResourceStrings.Texts(150).Replace(StringLookup.GetString2(-118242308), str_focus))
-                    i4mnu_updtdevc.Text = sbs.ToString
-                    i4mnu_updtdevc.Enabled = False
-                    i4mnu_futureupdate_10.Text = sbs.ToString
-                    i4mnu_futureupdate_10.Enabled = False
-                    i4tsmi_perform_retools.Text = sbs.ToString
-                    i4tsmi_perform_retools.Enabled = False
+                    ContextGroup2Item1.Text = sbs.ToString
+                    ContextGroup2Item1.Enabled = False
+                    ToolButton13.Text = sbs.ToString
+                    ToolButton13.Enabled = False
+                    Menu2Group2Item1.Text = sbs.ToString
+                    Menu2Group2Item1.Enabled = False
 
                     sbs = New Text.StringBuilder
                     sbs.Append(ResourceStrings.Texts(151).Replace(StringLookup.GetString2(-118242308), str_focus))
-                    i4mnu_updtusrnme.Text = sbs.ToString
-                    i4mnu_updtusrnme.Enabled = False
-                    i4mnu_futureupdate_11.Text = sbs.ToString
-                    i4mnu_futureupdate_11.Enabled = False
-                    i4tsmi_perform_reusrnme.Text = sbs.ToString
-                    i4tsmi_perform_reusrnme.Enabled = False
+                    ContextGroup2Item2.Text = sbs.ToString
+                    ContextGroup2Item2.Enabled = False
+                    ToolButton14.Text = sbs.ToString
+                    ToolButton14.Enabled = False
+                    Menu2Group2Item2.Text = sbs.ToString
+                    Menu2Group2Item2.Enabled = False
 
                     sbs = New Text.StringBuilder
                     sbs.Append(ResourceStrings.Texts(152).Replace(StringLookup.GetString2(-118242308), str_focus))
-                    i4mnu_updatepw.Text = sbs.ToString
-                    i4mnu_updatepw.Enabled = False
-                    i4mnu_futureupdate_12.Text = sbs.ToString
-                    i4mnu_futureupdate_12.Enabled = False
-                    i4tsmi_perform_repass.Text = sbs.ToString
-                    i4tsmi_perform_repass.Enabled = False
+                    ContextGroup2Item3.Text = sbs.ToString
+                    ContextGroup2Item3.Enabled = False
+                    ToolButton15.Text = sbs.ToString
+                    ToolButton15.Enabled = False
+                    Menu2Group2Item3.Text = sbs.ToString
+                    Menu2Group2Item3.Enabled = False
 
                 End If
             End With
         Else
             'The selection IS zero-length, and retains the default
             'text for all options accordingly.
-            With i4mnu_options.Items
+            With ContextMenu.Items
                 ' With no selection the texts come from 170 to 184, no focus text is inserted, and
                 ' every item is disabled.
                 ExitMenuItem.Text = ResourceStrings.Texts(170)
                 ExitMenuItem.Enabled = False
-                i4mnu_futureback_3.Text = ResourceStrings.Texts(170)
-                i4mnu_futureback_3.Enabled = False
-                i4tsmi_perform_copy.Text = ResourceStrings.Texts(170)
-                i4tsmi_perform_copy.Enabled = False
+                ToolButton1.Text = ResourceStrings.Texts(170)
+                ToolButton1.Enabled = False
+                Menu2Item4.Text = ResourceStrings.Texts(170)
+                Menu2Item4.Enabled = False
 
                 SettingsMenuItem.Text = ResourceStrings.Texts(171)
                 SettingsMenuItem.Enabled = False
-                i4mnu_futureupdate_1.Text = ResourceStrings.Texts(171)
-                i4mnu_futureupdate_1.Enabled = False
-                i4tsmi_perform_concatenate.Text = ResourceStrings.Texts(171)
-                i4tsmi_perform_concatenate.Enabled = False
+                ToolButton2.Text = ResourceStrings.Texts(171)
+                ToolButton2.Enabled = False
+                Menu2Item5.Text = ResourceStrings.Texts(171)
+                Menu2Item5.Enabled = False
 
-                i4mnu_replace.Text = ResourceStrings.Texts(172)
-                i4mnu_replace.Enabled = False
-                i4mnu_futureupdate_2.Text = ResourceStrings.Texts(172)
-                i4mnu_futureupdate_2.Enabled = False
-                i4tsmi_perform_replace.Text = ResourceStrings.Texts(172)
-                i4tsmi_perform_replace.Enabled = False
+                ContextItem1.Text = ResourceStrings.Texts(172)
+                ContextItem1.Enabled = False
+                ToolButton3.Text = ResourceStrings.Texts(172)
+                ToolButton3.Enabled = False
+                Menu2Item6.Text = ResourceStrings.Texts(172)
+                Menu2Item6.Enabled = False
 
-                i4mnu_setcid.Text = ResourceStrings.Texts(173)
-                i4mnu_setcid.Enabled = False
-                i4mnu_futureback_2.Text = ResourceStrings.Texts(173)
-                i4mnu_futureback_2.Enabled = False
-                i4tsmi_perform_setas.Text = ResourceStrings.Texts(173)
-                i4tsmi_perform_setas.Enabled = False
+                ContextItem2.Text = ResourceStrings.Texts(173)
+                ContextItem2.Enabled = False
+                ToolButton4.Text = ResourceStrings.Texts(173)
+                ToolButton4.Enabled = False
+                Menu2Item7.Text = ResourceStrings.Texts(173)
+                Menu2Item7.Enabled = False
 
-                i4mnu_ping_one.Text = ResourceStrings.Texts(174)
-                i4mnu_ping_one.Enabled = False
-                i4mnu_futureupdate_3.Text = ResourceStrings.Texts(174)
-                i4mnu_futureupdate_3.Enabled = False
-                i4tsmi_perform_ping.Text = ResourceStrings.Texts(174)
-                i4tsmi_perform_ping.Enabled = False
+                ContextItem3.Text = ResourceStrings.Texts(174)
+                ContextItem3.Enabled = False
+                ToolButton5.Text = ResourceStrings.Texts(174)
+                ToolButton5.Enabled = False
+                Menu2Item8.Text = ResourceStrings.Texts(174)
+                Menu2Item8.Enabled = False
 
-                i4mnu_nxbrws.Text = ResourceStrings.Texts(175)
-                i4mnu_nxbrws.Enabled = False
-                i4mnu_futureback_1.Text = ResourceStrings.Texts(175)
-                i4mnu_futureback_1.Enabled = False
-                i4tsmi_perform_browsenext.Text = ResourceStrings.Texts(175)
-                i4tsmi_perform_browsenext.Enabled = False
+                ContextItem4.Text = ResourceStrings.Texts(175)
+                ContextItem4.Enabled = False
+                ToolButton6.Text = ResourceStrings.Texts(175)
+                ToolButton6.Enabled = False
+                Menu2Item9.Text = ResourceStrings.Texts(175)
+                Menu2Item9.Enabled = False
 
-                i4mnu_nquery.Text = ResourceStrings.Texts(176)
-                i4mnu_nquery.Enabled = False
-                i4mnu_futureupdate_4.Text = ResourceStrings.Texts(176)
-                i4mnu_futureupdate_4.Enabled = False
-                i4tsmi_perform_nslookup.Text = ResourceStrings.Texts(176)
-                i4tsmi_perform_nslookup.Enabled = False
+                ContextItem5.Text = ResourceStrings.Texts(176)
+                ContextItem5.Enabled = False
+                ToolButton7.Text = ResourceStrings.Texts(176)
+                ToolButton7.Enabled = False
+                Menu2Item10.Text = ResourceStrings.Texts(176)
+                Menu2Item10.Enabled = False
 
-                i4mnu_findy.Text = ResourceStrings.Texts(177)
-                i4mnu_findy.Enabled = False
-                i4mnu_futureupdate_5.Text = ResourceStrings.Texts(177)
-                i4mnu_futureupdate_5.Enabled = False
-                i4tsmi_perform_ipdetect.Text = ResourceStrings.Texts(177)
-                i4tsmi_perform_ipdetect.Enabled = False
+                ContextGroup1Item1.Text = ResourceStrings.Texts(177)
+                ContextGroup1Item1.Enabled = False
+                ToolButton8.Text = ResourceStrings.Texts(177)
+                ToolButton8.Enabled = False
+                Menu2Group1Item1.Text = ResourceStrings.Texts(177)
+                Menu2Group1Item1.Enabled = False
 
-                i4mnu_updtsubnet.Text = ResourceStrings.Texts(178)
-                i4mnu_updtsubnet.Enabled = False
-                i4mnu_futureupdate_6.Text = ResourceStrings.Texts(178)
-                i4mnu_futureupdate_6.Enabled = False
-                i4tsmi_perform_updatestart.Text = ResourceStrings.Texts(178)
-                i4tsmi_perform_updatestart.Enabled = False
+                ContextGroup1Item2.Text = ResourceStrings.Texts(178)
+                ContextGroup1Item2.Enabled = False
+                ToolButton9.Text = ResourceStrings.Texts(178)
+                ToolButton9.Enabled = False
+                Menu2Group1Item2.Text = ResourceStrings.Texts(178)
+                Menu2Group1Item2.Enabled = False
 
-                i4mnu_updtgatewy.Text = ResourceStrings.Texts(179)
-                i4mnu_updtgatewy.Enabled = False
-                i4mnu_futureupdate_7.Text = ResourceStrings.Texts(179)
-                i4mnu_futureupdate_7.Enabled = False
-                i4tsmi_perform_updatelast.Text = ResourceStrings.Texts(179)
-                i4tsmi_perform_updatelast.Enabled = False
+                ContextGroup1Item3.Text = ResourceStrings.Texts(179)
+                ContextGroup1Item3.Enabled = False
+                ToolButton10.Text = ResourceStrings.Texts(179)
+                ToolButton10.Enabled = False
+                Menu2Group1Item3.Text = ResourceStrings.Texts(179)
+                Menu2Group1Item3.Enabled = False
 
-                i4mnu_updtmyname.Text = ResourceStrings.Texts(180)
-                i4mnu_updtmyname.Enabled = False
-                i4mnu_futureupdate_8.Text = ResourceStrings.Texts(180)
-                i4mnu_futureupdate_8.Enabled = False
-                i4tsmi_perform_rename.Text = ResourceStrings.Texts(180)
-                i4tsmi_perform_rename.Enabled = False
+                ContextGroup1Item4.Text = ResourceStrings.Texts(180)
+                ContextGroup1Item4.Enabled = False
+                ToolButton11.Text = ResourceStrings.Texts(180)
+                ToolButton11.Enabled = False
+                Menu2Group1Item4.Text = ResourceStrings.Texts(180)
+                Menu2Group1Item4.Enabled = False
 
-                i4mnu_updtmydscr.Text = ResourceStrings.Texts(181)
-                i4mnu_updtmydscr.Enabled = False
-                i4mnu_futureupdate_9.Text = ResourceStrings.Texts(181)
-                i4mnu_futureupdate_9.Enabled = False
-                i4tsmi_perform_redescribe.Text = ResourceStrings.Texts(181)
-                i4tsmi_perform_redescribe.Enabled = False
+                ContextGroup1Item5.Text = ResourceStrings.Texts(181)
+                ContextGroup1Item5.Enabled = False
+                ToolButton12.Text = ResourceStrings.Texts(181)
+                ToolButton12.Enabled = False
+                Menu2Group1Item5.Text = ResourceStrings.Texts(181)
+                Menu2Group1Item5.Enabled = False
 
-                i4mnu_updtdevc.Text = ResourceStrings.Texts(182)
-                i4mnu_updtdevc.Enabled = False
-                i4mnu_futureupdate_10.Text = ResourceStrings.Texts(182)
-                i4mnu_futureupdate_10.Enabled = False
-                i4tsmi_perform_retools.Text = ResourceStrings.Texts(182)
-                i4tsmi_perform_retools.Enabled = False
+                ContextGroup2Item1.Text = ResourceStrings.Texts(182)
+                ContextGroup2Item1.Enabled = False
+                ToolButton13.Text = ResourceStrings.Texts(182)
+                ToolButton13.Enabled = False
+                Menu2Group2Item1.Text = ResourceStrings.Texts(182)
+                Menu2Group2Item1.Enabled = False
 
-                i4mnu_updtusrnme.Text = ResourceStrings.Texts(183)
-                i4mnu_updtusrnme.Enabled = False
-                i4mnu_futureupdate_11.Text = ResourceStrings.Texts(183)
-                i4mnu_futureupdate_11.Enabled = False
-                i4tsmi_perform_reusrnme.Text = ResourceStrings.Texts(183)
-                i4tsmi_perform_reusrnme.Enabled = False
+                ContextGroup2Item2.Text = ResourceStrings.Texts(183)
+                ContextGroup2Item2.Enabled = False
+                ToolButton14.Text = ResourceStrings.Texts(183)
+                ToolButton14.Enabled = False
+                Menu2Group2Item2.Text = ResourceStrings.Texts(183)
+                Menu2Group2Item2.Enabled = False
 
-                i4mnu_updatepw.Text = ResourceStrings.Texts(184)
-                i4mnu_updatepw.Enabled = False
-                i4mnu_futureupdate_12.Text = ResourceStrings.Texts(184)
-                i4mnu_futureupdate_12.Enabled = False
-                i4tsmi_perform_repass.Text = ResourceStrings.Texts(184)
-                i4tsmi_perform_repass.Enabled = False
+                ContextGroup2Item3.Text = ResourceStrings.Texts(184)
+                ContextGroup2Item3.Enabled = False
+                ToolButton15.Text = ResourceStrings.Texts(184)
+                ToolButton15.Enabled = False
+                Menu2Group2Item3.Text = ResourceStrings.Texts(184)
+                Menu2Group2Item3.Enabled = False
             End With
 
         End If
 
         'Activate the submenus if any of their items are enabled.
-        If i4mnu_findy.Enabled _
-        Or i4mnu_updtsubnet.Enabled _
-        Or i4mnu_updtgatewy.Enabled _
-        Or i4mnu_updtmyname.Enabled _
-        Or i4mnu_updtmydscr.Enabled Then
+        If ContextGroup1Item1.Enabled _
+        Or ContextGroup1Item2.Enabled _
+        Or ContextGroup1Item3.Enabled _
+        Or ContextGroup1Item4.Enabled _
+        Or ContextGroup1Item5.Enabled Then
             ' A parent is enabled when at least one of its five children is enabled. This must
             ' come after the branches above, which set those states.
-            i4mnu_updtvnet.Enabled = True
-            i4tsmi_perform_revpn.Enabled = True
+            ContextGroup1.Enabled = True
+            Menu2Group1.Enabled = True
         Else
-            i4mnu_updtvnet.Enabled = False
-            i4tsmi_perform_revpn.Enabled = False
+            ContextGroup1.Enabled = False
+            Menu2Group1.Enabled = False
         End If
 
         ' Only the host-name branch enables any of these three, so the credential parents are
         ' enabled for host names only.
-        If i4mnu_updtdevc.Enabled _
-        Or i4mnu_updtusrnme.Enabled _
-        Or i4mnu_updatepw.Enabled Then
-            i4mnu_updtcreds.Enabled = True
-            i4tsmi_perform_recreds.Enabled = True
+        If ContextGroup2Item1.Enabled _
+        Or ContextGroup2Item2.Enabled _
+        Or ContextGroup2Item3.Enabled Then
+            ContextGroup2.Enabled = True
+            Menu2Group2.Enabled = True
         Else
-            i4mnu_updtcreds.Enabled = False
-            i4tsmi_perform_recreds.Enabled = False
+            ContextGroup2.Enabled = False
+            Menu2Group2.Enabled = False
         End If
 
         ' UpdateMenuItems2 runs last, after every item here has its final text and state.
@@ -746,12 +746,12 @@ Partial Friend NotInheritable Class MainForm2
     ''' handled there comes back here and is swallowed by On Error Resume Next, so it goes no
     ''' further.
     ''' </summary>
-    Private Sub HandleLeftMouseUp(ByVal e As Object, ByVal as1 As System.EventArgs)
+    Private Sub HandleLeftMouseUp(ByVal e As Object, ByVal as1 As System.EventArgs) Handles CloseButton.Click, CutToolButton.Click, Menu2Item1.Click
         On Error Resume Next
         StartRun(e, as1)
     End Sub
 
-    Private Sub HandleRightMouseUp(ByVal e As Object, ByVal as1 As System.EventArgs)
+    Private Sub HandleRightMouseUp(ByVal e As Object, ByVal as1 As System.EventArgs) Handles SaveButton.Click, PasteToolButton.Click, Menu2Item2.Click
         On Error Resume Next
         TogglePause(e, as1)
     End Sub
@@ -761,99 +761,99 @@ Partial Friend NotInheritable Class MainForm2
     ''' RunAction05 calls SearchSelectedTextFourth and RunAction16 calls
     ''' SearchSelectedTextFifteenth.
     ''' </summary>
-    Private Sub RunAction01(ByVal e As Object, ByVal as1 As System.EventArgs)
+    Private Sub RunAction01(ByVal e As Object, ByVal as1 As System.EventArgs) Handles OpenButton.Click, CopyToolButton.Click, Menu2Item3.Click
         On Error Resume Next
         StopRun(e, as1)
     End Sub
 
-    Private Sub RunAction02(ByVal e As Object, ByVal as1 As System.EventArgs)
+    Private Sub RunAction02(ByVal e As Object, ByVal as1 As System.EventArgs) Handles ExitMenuItem.Click, ToolButton1.Click, Menu2Item4.Click
         On Error Resume Next
         SearchSelectedTextFirst(e, as1)
     End Sub
 
-    Private Sub RunAction03(ByVal e As Object, ByVal as1 As System.EventArgs)
+    Private Sub RunAction03(ByVal e As Object, ByVal as1 As System.EventArgs) Handles SettingsMenuItem.Click, ToolButton2.Click, Menu2Item5.Click
         On Error Resume Next
         SearchSelectedTextSecond(e, as1)
     End Sub
 
-    Private Sub RunAction04(ByVal e As Object, ByVal as1 As System.EventArgs)
+    Private Sub RunAction04(ByVal e As Object, ByVal as1 As System.EventArgs) Handles ContextItem1.Click, ToolButton3.Click, Menu2Item6.Click
         On Error Resume Next
         SearchSelectedTextThird(e, as1)
     End Sub
 
-    Private Sub RunAction05(ByVal e As Object, ByVal as1 As System.EventArgs)
+    Private Sub RunAction05(ByVal e As Object, ByVal as1 As System.EventArgs) Handles ContextItem2.Click, ToolButton4.Click, Menu2Item7.Click
         On Error Resume Next
         SearchSelectedTextFourth(e, as1)
     End Sub
 
-    Private Sub RunAction06(ByVal e As Object, ByVal as1 As System.EventArgs)
+    Private Sub RunAction06(ByVal e As Object, ByVal as1 As System.EventArgs) Handles ContextItem3.Click, ToolButton5.Click, Menu2Item8.Click
         On Error Resume Next
         SearchSelectedTextFifth(e, as1)
     End Sub
 
-    Private Sub RunAction07(ByVal e As Object, ByVal as1 As System.EventArgs)
+    Private Sub RunAction07(ByVal e As Object, ByVal as1 As System.EventArgs) Handles ContextItem4.Click, ToolButton6.Click, Menu2Item9.Click
         On Error Resume Next
         SearchSelectedTextSixth(e, as1)
     End Sub
 
-    Private Sub RunAction08(ByVal e As Object, ByVal as1 As System.EventArgs)
+    Private Sub RunAction08(ByVal e As Object, ByVal as1 As System.EventArgs) Handles ContextItem5.Click, ToolButton7.Click, Menu2Item10.Click
         On Error Resume Next
         SearchSelectedTextSeventh(e, as1)
     End Sub
 
-    Private Sub RunAction09(ByVal e As Object, ByVal as1 As System.EventArgs)
+    Private Sub RunAction09(ByVal e As Object, ByVal as1 As System.EventArgs) Handles ContextGroup1Item1.Click, ToolButton8.Click, Menu2Group1Item1.Click
         On Error Resume Next
         SearchSelectedTextEighth(e, as1)
     End Sub
 
-    Private Sub RunAction10(ByVal e As Object, ByVal as1 As System.EventArgs)
+    Private Sub RunAction10(ByVal e As Object, ByVal as1 As System.EventArgs) Handles ContextGroup1Item2.Click, ToolButton9.Click, Menu2Group1Item2.Click
         On Error Resume Next
         SearchSelectedTextNinth(e, as1)
     End Sub
 
-    Private Sub RunAction11(ByVal e As Object, ByVal as1 As System.EventArgs)
+    Private Sub RunAction11(ByVal e As Object, ByVal as1 As System.EventArgs) Handles ContextGroup1Item3.Click, ToolButton10.Click, Menu2Group1Item3.Click
         On Error Resume Next
         SearchSelectedTextTenth(e, as1)
     End Sub
 
-    Private Sub RunAction12(ByVal e As Object, ByVal as1 As System.EventArgs)
+    Private Sub RunAction12(ByVal e As Object, ByVal as1 As System.EventArgs) Handles ContextGroup1Item4.Click, ToolButton11.Click, Menu2Group1Item4.Click
         On Error Resume Next
         SearchSelectedTextEleventh(e, as1)
     End Sub
 
-    Private Sub RunAction13(ByVal e As Object, ByVal as1 As System.EventArgs)
+    Private Sub RunAction13(ByVal e As Object, ByVal as1 As System.EventArgs) Handles ContextGroup1Item5.Click, ToolButton12.Click, Menu2Group1Item5.Click
         On Error Resume Next
         SearchSelectedTextTwelfth(e, as1)
     End Sub
 
-    Private Sub RunAction14(ByVal e As Object, ByVal as1 As System.EventArgs)
+    Private Sub RunAction14(ByVal e As Object, ByVal as1 As System.EventArgs) Handles ContextGroup2Item1.Click, ToolButton13.Click, Menu2Group2Item1.Click
         On Error Resume Next
         SearchSelectedTextThirteenth(e, as1)
     End Sub
 
-    Private Sub RunAction15(ByVal e As Object, ByVal as1 As System.EventArgs)
+    Private Sub RunAction15(ByVal e As Object, ByVal as1 As System.EventArgs) Handles ContextGroup2Item2.Click, ToolButton14.Click, Menu2Group2Item2.Click
         On Error Resume Next
         SearchSelectedTextFourteenth(e, as1)
     End Sub
 
-    Private Sub RunAction16(ByVal e As Object, ByVal as1 As System.EventArgs)
+    Private Sub RunAction16(ByVal e As Object, ByVal as1 As System.EventArgs) Handles ContextGroup2Item3.Click, ToolButton15.Click, Menu2Group2Item3.Click
         On Error Resume Next
         SearchSelectedTextFifteenth(e, as1)
     End Sub
 
-    Private Sub ZoomOut(ByVal e As Object, ByVal as1 As System.EventArgs)
+    Private Sub ZoomOut(ByVal e As Object, ByVal as1 As System.EventArgs) Handles SettingsToolButton.Click, Menu4Item2.Click
         On Error Resume Next
         ' The zoom moves in whole steps between 1 and 10: 3 becomes 2, and at 1 nothing changes.
         If ContentRichTextBox.ZoomFactor > 1 Then ContentRichTextBox.ZoomFactor = ContentRichTextBox.ZoomFactor - 1
     End Sub
 
-    Private Sub ZoomIn(ByVal e As Object, ByVal as1 As System.EventArgs)
+    Private Sub ZoomIn(ByVal e As Object, ByVal as1 As System.EventArgs) Handles OpenToolButton.Click, Menu4Item1.Click
         On Error Resume Next
         ' At 10 nothing changes, so 9 becomes 10 and goes no higher.
         If ContentRichTextBox.ZoomFactor < 10 Then ContentRichTextBox.ZoomFactor = ContentRichTextBox.ZoomFactor + 1
     End Sub
 
-    Private Sub SelectAllText(ByVal e As Object, ByVal as1 As System.EventArgs)
+    Private Sub SelectAllText(ByVal e As Object, ByVal as1 As System.EventArgs) Handles RedoToolButton.Click, Menu3Item2.Click
         On Error Resume Next
         With ContentRichTextBox
             ' Focus comes first so the selection is visible, because with the default
@@ -864,7 +864,7 @@ Partial Friend NotInheritable Class MainForm2
         End With
     End Sub
 
-    Private Sub CopySelection(ByVal e As Object, ByVal as1 As System.EventArgs)
+    Private Sub CopySelection(ByVal e As Object, ByVal as1 As System.EventArgs) Handles SaveToolButton.Click, Menu3Item1.Click
         On Error Resume Next
         ' An error raised by the copy is swallowed by On Error Resume Next, so a failed copy gives
         ' no message.

@@ -181,7 +181,11 @@ Partial Friend NotInheritable Class MainForm5
         '
         Me.ImageSaveDialog.AddExtension = False
         Me.ImageSaveDialog.DefaultExt = StringLookup.GetString2(-118229254)
-        Me.ImageSaveDialog.Filter = StringLookup.GetString2(-118229276)
+        Try
+            Me.ImageSaveDialog.Filter = StringLookup.GetString2(-118229276)
+        Catch ex As ArgumentException
+            ' The filter is a hidden text; its placeholder is no valid filter, so the dialog lists no file types.
+        End Try
         '
         'ToolBar
         '
@@ -498,7 +502,11 @@ Partial Friend NotInheritable Class MainForm5
         Me.TextSaveDialog.AddExtension = False
         Me.TextSaveDialog.DefaultExt = StringLookup.GetString2(-118240293)
         Me.TextSaveDialog.FileName = StringLookup.GetString2(-118240687)
-        Me.TextSaveDialog.Filter = StringLookup.GetString2(-118299506)
+        Try
+            Me.TextSaveDialog.Filter = StringLookup.GetString2(-118299506)
+        Catch ex As ArgumentException
+            ' The filter is a hidden text; its placeholder is no valid filter, so the dialog lists no file types.
+        End Try
         '
         'EditorContextMenu
         '

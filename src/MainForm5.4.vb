@@ -112,7 +112,7 @@ Partial Friend NotInheritable Class MainForm5
 
 #Region "Event Declarations"
 
-    Private Sub LookupClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub LookupClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SearchButton.Click
 
         On Error Resume Next
 
@@ -130,16 +130,16 @@ Partial Friend NotInheritable Class MainForm5
         SearchButton.BackColor = Color.LightGray
 
         WhoisToolButton.Enabled = False
-        WhoIsServer_ComboBox.Enabled = False
-        ExportList_Button.Enabled = False
+        WhoisMenuItem.Enabled = False
+        NewMenuItem.Enabled = False
 
-        If whois_status_label.Text <> String.Empty Then
+        If StatusLabel3.Text <> String.Empty Then
 
-            Me.Text = ResourceStrings.Texts(503).Replace(StringLookup.GetString2(-118242308), whois_status_label.Text)
+            Me.Text = ResourceStrings.Texts(503).Replace(StringLookup.GetString2(-118242308), StatusLabel3.Text)
 
-        ElseIf whois_domain_select.Text <> String.Empty And whois_suffix_select.Text <> String.Empty Then
+        ElseIf StatusLabel1.Text <> String.Empty And StatusLabel2.Text <> String.Empty Then
 
-            Me.Text = ResourceStrings.Texts(503).Replace(StringLookup.GetString2(-118242308), whois_domain_select.Text & StringLookup.GetString2(-118237023) & whois_suffix_select.Text)
+            Me.Text = ResourceStrings.Texts(503).Replace(StringLookup.GetString2(-118242308), StatusLabel1.Text & StringLookup.GetString2(-118237023) & StatusLabel2.Text)
 
         End If
 
@@ -152,13 +152,13 @@ Partial Friend NotInheritable Class MainForm5
 
         ' Here the domain and suffix pair wins over the status label, the reverse of the title
         ' order above. Only the status label decides whether the WhoisClient branch runs.
-        If whois_domain_select.Text <> String.Empty And whois_suffix_select.Text <> String.Empty Then
+        If StatusLabel1.Text <> String.Empty And StatusLabel2.Text <> String.Empty Then
 
-            vstrQuery = whois_domain_select.Text & StringLookup.GetString2(-118237023) & whois_suffix_select.Text
+            vstrQuery = StatusLabel1.Text & StringLookup.GetString2(-118237023) & StatusLabel2.Text
 
-        ElseIf whois_status_label.Text <> String.Empty Then
+        ElseIf StatusLabel3.Text <> String.Empty Then
 
-            vstrQuery = whois_status_label.Text
+            vstrQuery = StatusLabel3.Text
 
         Else
 
@@ -180,7 +180,7 @@ Partial Friend NotInheritable Class MainForm5
         ' Replaces all earlier output, so each lookup starts from a single header line.
         TextEditorBox.Lines = New String() {StringLookup.GetString2(-118299075) & AddressTextBox.Text & StringLookup.GetString2(-118299265) & ResourceStrings.Texts(504) & StringLookup.GetString2(-118243313)}
 
-        If whois_status_label.Text <> String.Empty Then
+        If StatusLabel3.Text <> String.Empty Then
 
             _currentPath = String.Empty
 
@@ -225,12 +225,12 @@ Partial Friend NotInheritable Class MainForm5
 
             If OccurrenceCounter.CountOccurrences(vstrQuery, StringLookup.GetString2(-118237023)) > 0 Then
 
-                If whois_suffix_select.Text = StringLookup.GetString2(-118299114) Then
+                If StatusLabel2.Text = StringLookup.GetString2(-118299114) Then
 
                     With TextEditorBox
 
                         .AppendText(StringLookup.GetString2(-118243313))
-                        .AppendText(ResourceStrings.Texts(505).Replace(StringLookup.GetString2(-118242308), whois_suffix_select.Text))
+                        .AppendText(ResourceStrings.Texts(505).Replace(StringLookup.GetString2(-118242308), StatusLabel2.Text))
 
                     End With
 
@@ -247,12 +247,12 @@ Partial Friend NotInheritable Class MainForm5
                     vthrBrowser1.ApartmentState = ApartmentState.STA
                     vthrBrowser1.Start()
 
-                ElseIf whois_suffix_select.Text = StringLookup.GetString2(-118298901) Then
+                ElseIf StatusLabel2.Text = StringLookup.GetString2(-118298901) Then
 
                     With TextEditorBox
 
                         .AppendText(StringLookup.GetString2(-118243313))
-                        .AppendText(ResourceStrings.Texts(505).Replace(StringLookup.GetString2(-118242308), whois_suffix_select.Text))
+                        .AppendText(ResourceStrings.Texts(505).Replace(StringLookup.GetString2(-118242308), StatusLabel2.Text))
 
                     End With
 
@@ -276,7 +276,7 @@ Partial Friend NotInheritable Class MainForm5
                     vobjLookupWorker.aob(vstrQuery)
                     ' The selected suffix must be a key of HashtableCache._entries. Its stored
                     ' value is passed to the worker.
-                    vobjLookupWorker.aoa(HashtableCache._entries(whois_suffix_select.Text).ToString())
+                    vobjLookupWorker.aoa(HashtableCache._entries(StatusLabel2.Text).ToString())
 
                     vthrLookup = New Thread(AddressOf vobjLookupWorker.ghi)
                     vthrLookup.Start()
@@ -335,13 +335,13 @@ Partial Friend NotInheritable Class MainForm5
 
         TextEditorBox.SelectionStart = 0
 
-        If whois_status_label.Text <> String.Empty Then
+        If StatusLabel3.Text <> String.Empty Then
 
-            Me.Text = ResourceStrings.Texts(503).Replace(StringLookup.GetString2(-118242308), whois_status_label.Text)
+            Me.Text = ResourceStrings.Texts(503).Replace(StringLookup.GetString2(-118242308), StatusLabel3.Text)
 
-        ElseIf whois_domain_select.Text <> String.Empty And whois_suffix_select.Text <> String.Empty Then
+        ElseIf StatusLabel1.Text <> String.Empty And StatusLabel2.Text <> String.Empty Then
 
-            Me.Text = ResourceStrings.Texts(503).Replace(StringLookup.GetString2(-118242308), whois_domain_select.Text & StringLookup.GetString2(-118237023) & whois_suffix_select.Text)
+            Me.Text = ResourceStrings.Texts(503).Replace(StringLookup.GetString2(-118242308), StatusLabel1.Text & StringLookup.GetString2(-118237023) & StatusLabel2.Text)
 
         End If
 
@@ -353,8 +353,8 @@ Partial Friend NotInheritable Class MainForm5
         SearchButton.Enabled = True
 
         WhoisToolButton.Enabled = True
-        WhoIsServer_ComboBox.Enabled = True
-        ExportList_Button.Enabled = True
+        WhoisMenuItem.Enabled = True
+        NewMenuItem.Enabled = True
 
         LayoutInputRow()
 
@@ -380,18 +380,18 @@ Partial Friend NotInheritable Class MainForm5
         ArrangeControls(sender, e)
 
         ApplyTexts()
-        ' Taken before the 880 assignment, so the layout below uses the previous width. Changing
+        ' Taken after the 880 assignment, so the layout below uses the new width. Changing
         ' Width raises Resize, which runs ArrangeControls with the new width.
-        Dim formwidth As Integer = Me.Width - SystemInformation.VerticalResizeBorderThickness * 2
-
         Me.Width = 880
+
+        Dim formwidth As Integer = Me.Width - SystemInformation.VerticalResizeBorderThickness * 2
 
         Me.SuspendLayout()
 
         Me.MinimumSize = New Size(640, 480)
 
         ToolBar.Width = Me.Width
-        ToolBar.Top = TopPanel_Panel.Bottom
+        ToolBar.Top = MainMenu.Bottom
 
         AddressLabel.AutoSize = True
         AddressLabel.Left = 10
@@ -422,33 +422,33 @@ Partial Friend NotInheritable Class MainForm5
             .Left = 10
             .Top = AddressTextBox.Bottom + 10
             .Width = formwidth - 20
-            .Height = Me.Height - 30 - SystemInformation.FrameBorderSize.Height * 2 - ToolBar.Height - TopPanel_Panel.Height - AddressTextBox.Height - SystemInformation.CaptionHeight
+            .Height = Me.Height - 30 - SystemInformation.FrameBorderSize.Height * 2 - ToolBar.Height - MainMenu.Height - AddressTextBox.Height - SystemInformation.CaptionHeight
 
             .ResumeLayout()
 
         End With
 
-        whois_status_label.AutoSize = True
-        whois_domain_select.AutoSize = True
-        whois_suffix_select.AutoSize = True
-        SaveWhois_Label.AutoSize = True
+        StatusLabel3.AutoSize = True
+        StatusLabel1.AutoSize = True
+        StatusLabel2.AutoSize = True
+        StatusLabel4.AutoSize = True
 
-        whois_status_label.BackColor = Color.Black
-        whois_status_label.ForeColor = Color.White
+        StatusLabel3.BackColor = Color.Black
+        StatusLabel3.ForeColor = Color.White
 
-        whois_domain_select.BackColor = Color.Black
-        whois_domain_select.ForeColor = Color.White
+        StatusLabel1.BackColor = Color.Black
+        StatusLabel1.ForeColor = Color.White
 
-        whois_suffix_select.BackColor = Color.Black
-        whois_suffix_select.ForeColor = Color.White
+        StatusLabel2.BackColor = Color.Black
+        StatusLabel2.ForeColor = Color.White
 
-        SaveWhois_Label.BackColor = Color.Black
-        SaveWhois_Label.ForeColor = Color.White
+        StatusLabel4.BackColor = Color.Black
+        StatusLabel4.ForeColor = Color.White
 
-        whois_status_label.Top = TextEditorBox.Top + 10
-        whois_domain_select.Top = whois_status_label.Top
-        SaveWhois_Label.Top = whois_status_label.Top
-        whois_suffix_select.Top = whois_domain_select.Top
+        StatusLabel3.Top = TextEditorBox.Top + 10
+        StatusLabel1.Top = StatusLabel3.Top
+        StatusLabel4.Top = StatusLabel3.Top
+        StatusLabel2.Top = StatusLabel1.Top
 
         ResolveDottedName(sender, e)
 
@@ -463,7 +463,7 @@ Partial Friend NotInheritable Class MainForm5
         Me.ShowInTaskbar = True
 
         MyBase.Show()
-        WindowHelper.xr(Me)
+        WindowHelper.ResizeForm(Me)
 
         'tells tab how to switch
         TextEditorBox.AcceptsTab = False
@@ -486,6 +486,9 @@ Partial Friend NotInheritable Class MainForm5
     Private Sub HideOnClose(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
 
         On Error Resume Next
+
+        ' Ends the poll loop of a lookup still running, so the closed window stops waiting.
+        _cancelRequested = True
 
         ' Hides the tray icon so it does not stay in the notification area after the window
         ' closes.
@@ -520,7 +523,7 @@ Partial Friend NotInheritable Class MainForm5
         TextEditorBox.Width = formwidth - 20
         ' Fills the remaining height. For example, Height 600, frame 4, toolbar 25, top panel 40,
         ' text box 25 and caption 23 give 600 - 30 - 8 - 25 - 40 - 25 - 23 = 449.
-        TextEditorBox.Height = Me.Height - 30 - SystemInformation.FrameBorderSize.Height * 2 - ToolBar.Height - TopPanel_Panel.Height - AddressTextBox.Height - SystemInformation.CaptionHeight
+        TextEditorBox.Height = Me.Height - 30 - SystemInformation.FrameBorderSize.Height * 2 - ToolBar.Height - MainMenu.Height - AddressTextBox.Height - SystemInformation.CaptionHeight
         TextEditorBox.ResumeLayout()
 
         LayoutInputRow()
@@ -535,14 +538,14 @@ Partial Friend NotInheritable Class MainForm5
 
         ' Right-aligns the four labels as one row, 25 px inside the text box's right edge, and the
         ' others chain from it. For example, Right 874 with widths totalling 160 gives Left 689.
-        whois_status_label.Left = TextEditorBox.Right - 25 - (whois_status_label.Width + whois_domain_select.Width + SaveWhois_Label.Width + whois_suffix_select.Width)
-        whois_domain_select.Left = whois_status_label.Right
-        SaveWhois_Label.Left = whois_domain_select.Right
-        whois_suffix_select.Left = SaveWhois_Label.Right
+        StatusLabel3.Left = TextEditorBox.Right - 25 - (StatusLabel3.Width + StatusLabel1.Width + StatusLabel4.Width + StatusLabel2.Width)
+        StatusLabel1.Left = StatusLabel3.Right
+        StatusLabel4.Left = StatusLabel1.Right
+        StatusLabel2.Left = StatusLabel4.Right
 
         ' This is the condition LookupClick uses to build a query, so the button is enabled only
         ' when a query can be formed.
-        If whois_status_label.Text <> String.Empty Or (whois_domain_select.Text <> String.Empty And whois_suffix_select.Text <> String.Empty) Then
+        If StatusLabel3.Text <> String.Empty Or (StatusLabel1.Text <> String.Empty And StatusLabel2.Text <> String.Empty) Then
 
             ' Re-enable only while no lookup is running. A resize during the DoEvents wait loops
             ' reaches here through ArrangeControls, and without this check the search button would
@@ -555,8 +558,8 @@ Partial Friend NotInheritable Class MainForm5
                 SearchButton.Enabled = True
 
                 WhoisToolButton.Enabled = True
-                WhoIsServer_ComboBox.Enabled = True
-                ExportList_Button.Enabled = True
+                WhoisMenuItem.Enabled = True
+                NewMenuItem.Enabled = True
 
             End If
 
@@ -568,14 +571,14 @@ Partial Friend NotInheritable Class MainForm5
             SearchButton.BackColor = Color.LightGray
 
             WhoisToolButton.Enabled = False
-            WhoIsServer_ComboBox.Enabled = False
-            ExportList_Button.Enabled = False
+            WhoisMenuItem.Enabled = False
+            NewMenuItem.Enabled = False
 
         End If
 
     End Sub
 
-    Private Sub MouseDownSelect(ByVal sender As System.Object, ByVal e As MouseEventArgs)
+    Private Sub MouseDownSelect(ByVal sender As System.Object, ByVal e As MouseEventArgs) Handles TextEditorBox.MouseDown
 
         On Error Resume Next
 
@@ -618,7 +621,7 @@ Partial Friend NotInheritable Class MainForm5
 
     End Sub
 
-    Private Sub ShowContextMenu(ByVal sender As System.Object, ByVal e As MouseEventArgs)
+    Private Sub ShowContextMenu(ByVal sender As System.Object, ByVal e As MouseEventArgs) Handles TextEditorBox.MouseUp
 
         On Error Resume Next
 
@@ -708,13 +711,13 @@ Partial Friend NotInheritable Class MainForm5
 
             ' Converting to client coordinates and back yields the cursor's screen position, so
             ' the menu opens at the pointer.
-            WordContextMenuStrip.Show(Me.PointToScreen(Me.PointToClient(Cursor.Position)))
+            EditorContextMenu.Show(Me.PointToScreen(Me.PointToClient(Cursor.Position)))
 
         End If
 
     End Sub
 
-    Private Sub MouseUpSelect(ByVal sender As System.Object, ByVal e As MouseEventArgs)
+    Private Sub MouseUpSelect(ByVal sender As System.Object, ByVal e As MouseEventArgs) Handles TextEditorBox.MouseUp
 
         On Error Resume Next
 

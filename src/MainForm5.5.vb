@@ -48,7 +48,7 @@ Partial Friend NotInheritable Class MainForm5
                 WordText = TextEditorBox.SelectedText
             End If
 
-            Dim tsc As ToolStripItemCollection = SelectionContextMenu.Items
+            Dim tsc As ToolStripItemCollection = EditorContextMenu.Items
             ' The address test runs before the host-name test, so text that both patterns accept
             ' gets the address labels and the web utilities stay off. Only WordText is lowercased,
             ' so the fixed name from GetString2(-118236842) matches only if that string has no
@@ -65,8 +65,8 @@ Partial Friend NotInheritable Class MainForm5
                 PingHostContextItem.Enabled = True
                 PingHostToolButton.Text = sB.ToString
                 PingHostToolButton.Enabled = True
-                Separator0.Text = sB.ToString
-                Separator0.Enabled = True
+                PingHostMenuItem.Text = sB.ToString
+                PingHostMenuItem.Enabled = True
                 sB = New StringBuilder
                 ' The trace route label uses the same resource text, 139, as the host-name branch.
                 ' Only resolve (140) and whois (141) have address-specific wording.
@@ -75,32 +75,32 @@ Partial Friend NotInheritable Class MainForm5
                 TraceRouteContextItem.Enabled = True
                 TraceRouteToolButton.Text = sB.ToString
                 TraceRouteToolButton.Enabled = True
-                BotSeparator4.Text = sB.ToString
-                BotSeparator4.Enabled = True
+                TraceRouteMenuItem.Text = sB.ToString
+                TraceRouteMenuItem.Enabled = True
                 sB = New StringBuilder
                 sB.Append(ResourceStrings.Texts(140).Replace(StringLookup.GetString2(-118242308), WordText))
                 ResolveDomainContextItem.Text = sB.ToString
                 ResolveDomainContextItem.Enabled = True
                 ResolveDomainToolButton.Text = sB.ToString
                 ResolveDomainToolButton.Enabled = True
-                Separator1.Text = sB.ToString
-                Separator1.Enabled = True
+                ResolveDomainMenuItem.Text = sB.ToString
+                ResolveDomainMenuItem.Enabled = True
                 sB = New StringBuilder
                 sB.Append(ResourceStrings.Texts(141).Replace(StringLookup.GetString2(-118242308), WordText))
                 WhoisDomainContextItem.Text = sB.ToString
                 WhoisDomainContextItem.Enabled = True
                 WhoisDomainToolButton.Text = sB.ToString
                 WhoisDomainToolButton.Enabled = True
-                Separator2.Text = sB.ToString
-                Separator2.Enabled = True
+                WhoisDomainMenuItem.Text = sB.ToString
+                WhoisDomainMenuItem.Enabled = True
                 sB = New StringBuilder
                 sB.Append(ResourceStrings.Texts(142).Replace(StringLookup.GetString2(-118242308), WordText))
                 PortScannerContextItem.Text = sB.ToString
                 PortScannerContextItem.Enabled = True
                 PortScannerToolButton.Text = sB.ToString
                 PortScannerToolButton.Enabled = True
-                Separator3.Text = sB.ToString
-                Separator3.Enabled = True
+                PortScannerMenuItem.Text = sB.ToString
+                PortScannerMenuItem.Enabled = True
                 sB = New StringBuilder
                 sB.Append(ResourceStrings.Texts(143).Replace(StringLookup.GetString2(-118242308), WordText))
                 WmiQueriesMenu.Text = sB.ToString
@@ -145,8 +145,8 @@ Partial Friend NotInheritable Class MainForm5
                 sB.Append(ResourceStrings.Texts(148).Replace(StringLookup.GetString2(-118242308), WordText))
                 RloginContextItem.Text = sB.ToString
                 RloginContextItem.Enabled = True
-                RloginBotToolButton.Text = sB.ToString
-                RloginBotToolButton.Enabled = True
+                RloginBotButton.Text = sB.ToString
+                RloginBotButton.Enabled = True
                 RloginMenuItem.Text = sB.ToString
                 RloginMenuItem.Enabled = True
                 sB = New StringBuilder
@@ -190,16 +190,16 @@ Partial Friend NotInheritable Class MainForm5
                 PingHostContextItem.Enabled = True
                 PingHostToolButton.Text = sB.ToString
                 PingHostToolButton.Enabled = True
-                Separator0.Text = sB.ToString
-                Separator0.Enabled = True
+                PingHostMenuItem.Text = sB.ToString
+                PingHostMenuItem.Enabled = True
                 sB = New StringBuilder
                 sB.Append(ResourceStrings.Texts(139).Replace(StringLookup.GetString2(-118242308), WordText))
                 TraceRouteContextItem.Text = sB.ToString
                 TraceRouteContextItem.Enabled = True
                 TraceRouteToolButton.Text = sB.ToString
                 TraceRouteToolButton.Enabled = True
-                BotSeparator4.Text = sB.ToString
-                BotSeparator4.Enabled = True
+                TraceRouteMenuItem.Text = sB.ToString
+                TraceRouteMenuItem.Enabled = True
                 sB = New StringBuilder
                 ' Resolve and whois use 153 and 154 here, not the address texts 140 and 141. All
                 ' other connection and scan labels share their resource text with the address
@@ -209,24 +209,24 @@ Partial Friend NotInheritable Class MainForm5
                 ResolveDomainContextItem.Enabled = True
                 ResolveDomainToolButton.Text = sB.ToString
                 ResolveDomainToolButton.Enabled = True
-                Separator1.Text = sB.ToString
-                Separator1.Enabled = True
+                ResolveDomainMenuItem.Text = sB.ToString
+                ResolveDomainMenuItem.Enabled = True
                 sB = New StringBuilder
                 sB.Append(ResourceStrings.Texts(154).Replace(StringLookup.GetString2(-118242308), WordText))
                 WhoisDomainContextItem.Text = sB.ToString
                 WhoisDomainContextItem.Enabled = True
                 WhoisDomainToolButton.Text = sB.ToString
                 WhoisDomainToolButton.Enabled = True
-                Separator2.Text = sB.ToString
-                Separator2.Enabled = True
+                WhoisDomainMenuItem.Text = sB.ToString
+                WhoisDomainMenuItem.Enabled = True
                 sB = New StringBuilder
                 sB.Append(ResourceStrings.Texts(142).Replace(StringLookup.GetString2(-118242308), WordText))
                 PortScannerContextItem.Text = sB.ToString
                 PortScannerContextItem.Enabled = True
                 PortScannerToolButton.Text = sB.ToString
                 PortScannerToolButton.Enabled = True
-                Separator3.Text = sB.ToString
-                Separator3.Enabled = True
+                PortScannerMenuItem.Text = sB.ToString
+                PortScannerMenuItem.Enabled = True
                 sB = New StringBuilder
                 sB.Append(ResourceStrings.Texts(143).Replace(StringLookup.GetString2(-118242308), WordText))
                 WmiQueriesMenu.Text = sB.ToString
@@ -271,8 +271,8 @@ Partial Friend NotInheritable Class MainForm5
                 sB.Append(ResourceStrings.Texts(148).Replace(StringLookup.GetString2(-118242308), WordText))
                 RloginContextItem.Text = sB.ToString
                 RloginContextItem.Enabled = True
-                RloginBotToolButton.Text = sB.ToString
-                RloginBotToolButton.Enabled = True
+                RloginBotButton.Text = sB.ToString
+                RloginBotButton.Enabled = True
                 RloginMenuItem.Text = sB.ToString
                 RloginMenuItem.Enabled = True
                 sB = New StringBuilder
@@ -319,40 +319,40 @@ Partial Friend NotInheritable Class MainForm5
                 PingHostContextItem.Enabled = False
                 PingHostToolButton.Text = sB.ToString
                 PingHostToolButton.Enabled = False
-                Separator0.Text = sB.ToString
-                Separator0.Enabled = False
+                PingHostMenuItem.Text = sB.ToString
+                PingHostMenuItem.Enabled = False
                 sB = New StringBuilder
                 sB.Append(ResourceStrings.Texts(159).Replace(StringLookup.GetString2(-118242308), WordText))
                 TraceRouteContextItem.Text = sB.ToString
                 TraceRouteContextItem.Enabled = False
                 TraceRouteToolButton.Text = sB.ToString
                 TraceRouteToolButton.Enabled = False
-                BotSeparator4.Text = sB.ToString
-                BotSeparator4.Enabled = False
+                TraceRouteMenuItem.Text = sB.ToString
+                TraceRouteMenuItem.Enabled = False
                 sB = New StringBuilder
                 sB.Append(ResourceStrings.Texts(160).Replace(StringLookup.GetString2(-118242308), WordText))
                 ResolveDomainContextItem.Text = sB.ToString
                 ResolveDomainContextItem.Enabled = False
                 ResolveDomainToolButton.Text = sB.ToString
                 ResolveDomainToolButton.Enabled = False
-                Separator1.Text = sB.ToString
-                Separator1.Enabled = False
+                ResolveDomainMenuItem.Text = sB.ToString
+                ResolveDomainMenuItem.Enabled = False
                 sB = New StringBuilder
                 sB.Append(ResourceStrings.Texts(161).Replace(StringLookup.GetString2(-118242308), WordText))
                 WhoisDomainContextItem.Text = sB.ToString
                 WhoisDomainContextItem.Enabled = False
                 WhoisDomainToolButton.Text = sB.ToString
                 WhoisDomainToolButton.Enabled = False
-                Separator2.Text = sB.ToString
-                Separator2.Enabled = False
+                WhoisDomainMenuItem.Text = sB.ToString
+                WhoisDomainMenuItem.Enabled = False
                 sB = New StringBuilder
                 sB.Append(ResourceStrings.Texts(162).Replace(StringLookup.GetString2(-118242308), WordText))
                 PortScannerContextItem.Text = sB.ToString
                 PortScannerContextItem.Enabled = False
                 PortScannerToolButton.Text = sB.ToString
                 PortScannerToolButton.Enabled = False
-                Separator3.Text = sB.ToString
-                Separator3.Enabled = False
+                PortScannerMenuItem.Text = sB.ToString
+                PortScannerMenuItem.Enabled = False
                 sB = New StringBuilder
                 sB.Append(ResourceStrings.Texts(163).Replace(StringLookup.GetString2(-118242308), WordText))
                 WmiQueriesMenu.Text = sB.ToString
@@ -397,8 +397,8 @@ Partial Friend NotInheritable Class MainForm5
                 sB.Append(ResourceStrings.Texts(168).Replace(StringLookup.GetString2(-118242308), WordText))
                 RloginContextItem.Text = sB.ToString
                 RloginContextItem.Enabled = False
-                RloginBotToolButton.Text = sB.ToString
-                RloginBotToolButton.Enabled = False
+                RloginBotButton.Text = sB.ToString
+                RloginBotButton.Enabled = False
                 RloginMenuItem.Text = sB.ToString
                 RloginMenuItem.Enabled = False
                 sB = New StringBuilder
@@ -438,37 +438,37 @@ Partial Friend NotInheritable Class MainForm5
         Else
             ' With nothing selected there is no word to insert. Each action gets a fixed label
             ' from 170 to 184 and is disabled.
-            Dim tsc As ToolStripItemCollection = SelectionContextMenu.Items
+            Dim tsc As ToolStripItemCollection = EditorContextMenu.Items
             PingHostContextItem.Text = ResourceStrings.Texts(170)
             PingHostContextItem.Enabled = False
             PingHostToolButton.Text = ResourceStrings.Texts(170)
             PingHostToolButton.Enabled = False
-            Separator0.Text = ResourceStrings.Texts(170)
-            Separator0.Enabled = False
+            PingHostMenuItem.Text = ResourceStrings.Texts(170)
+            PingHostMenuItem.Enabled = False
             TraceRouteContextItem.Text = ResourceStrings.Texts(171)
             TraceRouteContextItem.Enabled = False
             TraceRouteToolButton.Text = ResourceStrings.Texts(171)
             TraceRouteToolButton.Enabled = False
-            BotSeparator4.Text = ResourceStrings.Texts(171)
-            BotSeparator4.Enabled = False
+            TraceRouteMenuItem.Text = ResourceStrings.Texts(171)
+            TraceRouteMenuItem.Enabled = False
             ResolveDomainContextItem.Text = ResourceStrings.Texts(172)
             ResolveDomainContextItem.Enabled = False
             ResolveDomainToolButton.Text = ResourceStrings.Texts(172)
             ResolveDomainToolButton.Enabled = False
-            Separator1.Text = ResourceStrings.Texts(172)
-            Separator1.Enabled = False
+            ResolveDomainMenuItem.Text = ResourceStrings.Texts(172)
+            ResolveDomainMenuItem.Enabled = False
             WhoisDomainContextItem.Text = ResourceStrings.Texts(173)
             WhoisDomainContextItem.Enabled = False
             WhoisDomainToolButton.Text = ResourceStrings.Texts(173)
             WhoisDomainToolButton.Enabled = False
-            Separator2.Text = ResourceStrings.Texts(173)
-            Separator2.Enabled = False
+            WhoisDomainMenuItem.Text = ResourceStrings.Texts(173)
+            WhoisDomainMenuItem.Enabled = False
             PortScannerContextItem.Text = ResourceStrings.Texts(174)
             PortScannerContextItem.Enabled = False
             PortScannerToolButton.Text = ResourceStrings.Texts(174)
             PortScannerToolButton.Enabled = False
-            Separator3.Text = ResourceStrings.Texts(174)
-            Separator3.Enabled = False
+            PortScannerMenuItem.Text = ResourceStrings.Texts(174)
+            PortScannerMenuItem.Enabled = False
             WmiQueriesMenu.Text = ResourceStrings.Texts(175)
             WmiQueriesMenu.Enabled = False
             WmiQueryBotButton.Text = ResourceStrings.Texts(175)
@@ -501,8 +501,8 @@ Partial Friend NotInheritable Class MainForm5
             TelnetMenuItem.Enabled = False
             RloginContextItem.Text = ResourceStrings.Texts(180)
             RloginContextItem.Enabled = False
-            RloginBotToolButton.Text = ResourceStrings.Texts(180)
-            RloginBotToolButton.Enabled = False
+            RloginBotButton.Text = ResourceStrings.Texts(180)
+            RloginBotButton.Enabled = False
             RloginMenuItem.Text = ResourceStrings.Texts(180)
             RloginMenuItem.Enabled = False
             RawContextItem.Text = ResourceStrings.Texts(181)
@@ -560,42 +560,42 @@ Partial Friend NotInheritable Class MainForm5
     ''' arguments. An error the target does not handle itself stops here, and the event source never
     ''' sees it.
     ''' </summary>
-    Private Sub OnRefreshRequested(ByVal e As Object, ByVal s As System.EventArgs)
+    Private Sub OnRefreshRequested(ByVal e As Object, ByVal s As System.EventArgs) Handles WhoisToolButton.Click
         On Error Resume Next
         LookupClick(e, s)
     End Sub
 
-    Private Sub OnFindNextRequested(ByVal e As Object, ByVal s As System.EventArgs)
+    Private Sub OnFindNextRequested(ByVal e As Object, ByVal s As System.EventArgs) Handles PingHostToolButton.Click
         On Error Resume Next
         OnSelectionAction12Click(e, s)
     End Sub
 
-    Private Sub OnFindPreviousRequested(ByVal e As Object, ByVal s As System.EventArgs)
+    Private Sub OnFindPreviousRequested(ByVal e As Object, ByVal s As System.EventArgs) Handles TraceRouteToolButton.Click
         On Error Resume Next
         OnSelectionAction13Click(e, s)
     End Sub
 
-    Private Sub OnReplaceRequested(ByVal e As Object, ByVal s As System.EventArgs)
+    Private Sub OnReplaceRequested(ByVal e As Object, ByVal s As System.EventArgs) Handles ResolveDomainToolButton.Click
         On Error Resume Next
         OnSelectionAction14Click(e, s)
     End Sub
 
-    Private Sub OnReplaceAllRequested(ByVal e As Object, ByVal s As System.EventArgs)
+    Private Sub OnReplaceAllRequested(ByVal e As Object, ByVal s As System.EventArgs) Handles WhoisDomainToolButton.Click
         On Error Resume Next
         OnSelectionAction15Click(e, s)
     End Sub
 
-    Private Sub OnMatchCaseToggled(ByVal e As Object, ByVal s As System.EventArgs)
+    Private Sub OnMatchCaseToggled(ByVal e As Object, ByVal s As System.EventArgs) Handles PortScannerToolButton.Click
         On Error Resume Next
         OnSelectionAction16Click(e, s)
     End Sub
 
-    Private Sub OnWholeWordToggled(ByVal e As Object, ByVal s As System.EventArgs)
+    Private Sub OnWholeWordToggled(ByVal e As Object, ByVal s As System.EventArgs) Handles WmiQueryBotButton.Click
         On Error Resume Next
         OnSelectionAction17Click(e, s)
     End Sub
 
-    Private Sub OnHighlightAllToggled(ByVal e As Object, ByVal s As System.EventArgs)
+    Private Sub OnHighlightAllToggled(ByVal e As Object, ByVal s As System.EventArgs) Handles BrowseBotButton.Click
         On Error Resume Next
         OnSelectionAction18Click(e, s)
     End Sub
@@ -604,47 +604,47 @@ Partial Friend NotInheritable Class MainForm5
     ''' The "Toggled" and "Changed" handlers forward to the OnLookupAction handlers. The earlier
     ''' "Requested" handlers forward to the OnSelectionAction handlers.
     ''' </summary>
-    Private Sub OnWrapAroundToggled(ByVal e As Object, ByVal s As System.EventArgs)
+    Private Sub OnWrapAroundToggled(ByVal e As Object, ByVal s As System.EventArgs) Handles RemoteDesktopBotButton.Click
         On Error Resume Next
         OnLookupAction01Click(e, s)
     End Sub
 
-    Private Sub OnSearchUpChanged(ByVal e As Object, ByVal s As System.EventArgs)
+    Private Sub OnSearchUpChanged(ByVal e As Object, ByVal s As System.EventArgs) Handles SshBotButton.Click
         On Error Resume Next
         OnLookupAction02Click(e, s)
     End Sub
 
-    Private Sub OnSearchDownChanged(ByVal e As Object, ByVal s As System.EventArgs)
+    Private Sub OnSearchDownChanged(ByVal e As Object, ByVal s As System.EventArgs) Handles TelnetBotButton.Click
         On Error Resume Next
         OnLookupAction03Click(e, s)
     End Sub
 
-    Private Sub OnRegexToggled(ByVal e As Object, ByVal s As System.EventArgs)
+    Private Sub OnRegexToggled(ByVal e As Object, ByVal s As System.EventArgs) Handles RloginBotButton.Click
         On Error Resume Next
         OnLookupAction04Click(e, s)
     End Sub
 
-    Private Sub OnExportOptionChanged(ByVal e As Object, ByVal s As System.EventArgs)
+    Private Sub OnExportOptionChanged(ByVal e As Object, ByVal s As System.EventArgs) Handles RawBotButton.Click
         On Error Resume Next
         OnLookupAction05Click(e, s)
     End Sub
 
-    Private Sub OnPrintOptionChanged(ByVal e As Object, ByVal s As System.EventArgs)
+    Private Sub OnPrintOptionChanged(ByVal e As Object, ByVal s As System.EventArgs) Handles AlexaBotButton.Click
         On Error Resume Next
         OnSelectionAction19Click(e, s)
     End Sub
 
-    Private Sub OnLayoutOptionChanged(ByVal e As Object, ByVal s As System.EventArgs)
+    Private Sub OnLayoutOptionChanged(ByVal e As Object, ByVal s As System.EventArgs) Handles InternetArchiveBotButton.Click
         On Error Resume Next
         OnSelectionAction20Click(e, s)
     End Sub
 
-    Private Sub OnThemeOptionChanged(ByVal e As Object, ByVal s As System.EventArgs)
+    Private Sub OnThemeOptionChanged(ByVal e As Object, ByVal s As System.EventArgs) Handles SearchEngineBotButton.Click
         On Error Resume Next
         OnSelectionAction21Click(e, s)
     End Sub
 
-    Private Sub ZoomOut(ByVal e As Object, ByVal s As System.EventArgs)
+    Private Sub ZoomOut(ByVal e As Object, ByVal s As System.EventArgs) Handles ZoomOutToolButton.Click
         On Error Resume Next
         ' Steps of one keep a whole-number zoom between 1 and 10. The check is made on the value
         ' before the step, so a zoom of 1.5 set elsewhere would step down to 0.5.
@@ -653,7 +653,7 @@ Partial Friend NotInheritable Class MainForm5
         End If
     End Sub
 
-    Private Sub ZoomIn(ByVal e As Object, ByVal s As System.EventArgs)
+    Private Sub ZoomIn(ByVal e As Object, ByVal s As System.EventArgs) Handles ZoomInToolButton.Click
         On Error Resume Next
         ' Upper bound is 10 checked before the step: 9 becomes 10 and then stops, while 9.5 would
         ' become 10.5.
@@ -662,7 +662,7 @@ Partial Friend NotInheritable Class MainForm5
         End If
     End Sub
 
-    Private Sub SelectAllText(ByVal e As Object, ByVal s As System.EventArgs)
+    Private Sub SelectAllText(ByVal e As Object, ByVal s As System.EventArgs) Handles SelectAllToolButton.Click
         On Error Resume Next
         ' Focus comes first so the selection is visible. By default a RichTextBox hides its
         ' selection while it does not have focus.
@@ -672,36 +672,36 @@ Partial Friend NotInheritable Class MainForm5
         TextEditorBox.SelectionLength = TextEditorBox.TextLength
     End Sub
 
-    Private Sub CopyText(ByVal e As Object, ByVal s As System.EventArgs)
+    Private Sub CopyText(ByVal e As Object, ByVal s As System.EventArgs) Handles CopyToolButton.Click
         On Error Resume Next
         TextEditorBox.Copy()
     End Sub
 
-    Private Sub ShowFindPanel(ByVal e As Object, ByVal s As System.EventArgs)
+    Private Sub ShowFindPanel(ByVal e As Object, ByVal s As System.EventArgs) Handles FindToolButton.Click
         On Error Resume Next
         TextEditorBox.Focus()
         ' The find box is filled with the selection, or cleared when nothing is selected. A term
         ' from an earlier search is never left in it.
         If TextEditorBox.SelectedText <> String.Empty = True Then
-            MyInstances.GetForms.SearchForm.txtfind.Text = TextEditorBox.SelectedText
+            My.Forms.FichasWMI.TextBoxDescripcion.Text = TextEditorBox.SelectedText
         Else
-            MyInstances.GetForms.SearchForm.txtfind.Text = String.Empty
+            My.Forms.FichasWMI.TextBoxDescripcion.Text = String.Empty
         End If
-        ' Both the text box and this form are passed to bindsearch, box first. The search form is
+        ' Both the text box and this form are handed to the find dialog, box first. The search form is
         ' shared through MyInstances, so it may still hold a binding from another window until
         ' these calls run.
-        MyInstances.GetForms.SearchForm.bindsearch(TextEditorBox)
-        MyInstances.GetForms.SearchForm.bindsearch(Me)
+        My.Forms.FichasWMI.AsignaRichtextBox(TextEditorBox)
+        My.Forms.FichasWMI.AsignaForm(Me)
         TextEditorBox.Focus()
         ' TopMost keeps the search form above this window while the user moves between the two.
-        MyInstances.GetForms.SearchForm.TopMost = True
-        MyInstances.GetForms.SearchForm.Show()
+        My.Forms.FichasWMI.TopMost = True
+        My.Forms.FichasWMI.Show()
         ' Focus is set only after Show. Focus on a control that is not yet visible does not take
         ' effect.
-        MyInstances.GetForms.SearchForm.txtfind.Focus()
+        My.Forms.FichasWMI.TextBoxDescripcion.Focus()
     End Sub
 
-    Private Sub ResetView(ByVal e As Object, ByVal s As System.EventArgs)
+    Private Sub ResetView(ByVal e As Object, ByVal s As System.EventArgs) Handles SaveToolButton.Click
         On Error Resume Next
         SaveDocument()
     End Sub
@@ -710,7 +710,7 @@ Partial Friend NotInheritable Class MainForm5
     ''' Copies the current text into a new MainForm and shows that form on its own STA thread. The
     ''' method returns at once, without waiting for the new window.
     ''' </summary>
-    Private Sub StartBackgroundExport(ByVal e As Object, ByVal s As System.EventArgs)
+    Private Sub StartBackgroundExport(ByVal e As Object, ByVal s As System.EventArgs) Handles EditTextToolButton.Click
         On Error Resume Next
 
 
@@ -719,7 +719,7 @@ Partial Friend NotInheritable Class MainForm5
         ' call replaces it.
         _editor = New PrintableRichTextBox
         Dim ThreadWorker As Thread
-        Dim Holder As DialogHolder = Nothing
+        Dim Holder As PublishWorker = Nothing
         ' Only the font and the plain Text are copied. Per-character formatting in TextEditorBox
         ' does not reach CaptureRtf.
         _editor.Font = TextEditorBox.Font
@@ -740,11 +740,11 @@ Partial Friend NotInheritable Class MainForm5
         stc12._fileName = ResourceStrings.Texts(509).Replace(StringLookup.GetString2(-118242308), AddressTextBox.Text)
 
 
-        ' Holder is Nothing when passed to the DialogHolder constructor. The dialog to show is set
+        ' Holder is Nothing when passed to the PublishWorker constructor. The dialog to show is set
         ' through _dialog on the next line.
-        Holder = New DialogHolder(Holder)
+        Holder = New PublishWorker(Holder)
         Holder._dialog = stc12
-        ThreadWorker = New Thread(AddressOf Holder.ShowDialog)
+        ThreadWorker = New Thread(AddressOf Holder.OpenDialog)
         ' SetApartmentState must come before Start, because it cannot be changed once the thread
         ' runs. Windows Forms needs an STA thread for the window that ShowDialog opens there.
         ThreadWorker.SetApartmentState(ApartmentState.STA)
@@ -753,7 +753,7 @@ Partial Friend NotInheritable Class MainForm5
         ThreadWorker.Start()
     End Sub
 
-    Private Sub CloseForm(ByVal e As Object, ByVal s As System.EventArgs)
+    Private Sub CloseForm(ByVal e As Object, ByVal s As System.EventArgs) Handles ExitToolButton.Click
         On Error Resume Next
         Me.Close()
     End Sub
@@ -761,32 +761,32 @@ Partial Friend NotInheritable Class MainForm5
     ''' <summary>
     ''' This forwards through OnRefreshRequested to LookupClick, the same path OnTextRefresh takes.
     ''' </summary>
-    Private Sub OnSelectionRefresh(ByVal e As Object, ByVal s As System.EventArgs)
+    Private Sub OnSelectionRefresh(ByVal e As Object, ByVal s As System.EventArgs) Handles WhoisMenuItem.Click
         On Error Resume Next
         OnRefreshRequested(e, s)
     End Sub
 
-    Private Sub OnTextRefresh(ByVal e As Object, ByVal s As System.EventArgs)
+    Private Sub OnTextRefresh(ByVal e As Object, ByVal s As System.EventArgs) Handles NewMenuItem.Click
         On Error Resume Next
         OnRefreshRequested(e, s)
     End Sub
 
-    Private Sub OnStatusRefresh(ByVal e As Object, ByVal s As System.EventArgs)
+    Private Sub OnStatusRefresh(ByVal e As Object, ByVal s As System.EventArgs) Handles TraceRouteMenuItem.Click
         On Error Resume Next
         OnFindPreviousRequested(e, s)
     End Sub
 
-    Private Sub OnCountRefresh(ByVal e As Object, ByVal s As System.EventArgs)
+    Private Sub OnCountRefresh(ByVal e As Object, ByVal s As System.EventArgs) Handles ResolveDomainMenuItem.Click
         On Error Resume Next
         OnReplaceRequested(e, s)
     End Sub
 
-    Private Sub OnHistoryRefresh(ByVal e As Object, ByVal s As System.EventArgs)
+    Private Sub OnHistoryRefresh(ByVal e As Object, ByVal s As System.EventArgs) Handles WhoisDomainMenuItem.Click
         On Error Resume Next
         OnReplaceAllRequested(e, s)
     End Sub
 
-    Private Sub OnBookmarkRefresh(ByVal e As Object, ByVal s As System.EventArgs)
+    Private Sub OnBookmarkRefresh(ByVal e As Object, ByVal s As System.EventArgs) Handles PortScannerMenuItem.Click
         On Error Resume Next
         OnMatchCaseToggled(e, s)
     End Sub
@@ -795,42 +795,42 @@ Partial Friend NotInheritable Class MainForm5
     ''' The export runs through StartBackgroundExport, so each call opens another window on another
     ''' thread.
     ''' </summary>
-    Private Sub OnExportRequested(ByVal e As Object, ByVal s As System.EventArgs)
+    Private Sub OnExportRequested(ByVal e As Object, ByVal s As System.EventArgs) Handles TextEditorMenuItem.Click
         On Error Resume Next
         StartBackgroundExport(e, s)
     End Sub
 
-    Private Sub OnSummaryRefresh(ByVal e As Object, ByVal s As System.EventArgs)
+    Private Sub OnSummaryRefresh(ByVal e As Object, ByVal s As System.EventArgs) Handles WmiQueriesMenuItem.Click
         On Error Resume Next
         OnSelectionAction17Click(e, s)
     End Sub
 
-    Private Sub OnDetailRefresh(ByVal e As Object, ByVal s As System.EventArgs)
+    Private Sub OnDetailRefresh(ByVal e As Object, ByVal s As System.EventArgs) Handles BrowseMenuItem.Click
         On Error Resume Next
         OnSelectionAction18Click(e, s)
     End Sub
 
-    Private Sub OnPreviewRefresh(ByVal e As Object, ByVal s As System.EventArgs)
+    Private Sub OnPreviewRefresh(ByVal e As Object, ByVal s As System.EventArgs) Handles RemoteDesktopMenuItem.Click
         On Error Resume Next
         OnLookupAction01Click(e, s)
     End Sub
 
-    Private Sub OnOutlineRefresh(ByVal e As Object, ByVal s As System.EventArgs)
+    Private Sub OnOutlineRefresh(ByVal e As Object, ByVal s As System.EventArgs) Handles SshMenuItem.Click
         On Error Resume Next
         OnLookupAction02Click(e, s)
     End Sub
 
-    Private Sub OnIndexRefresh(ByVal e As Object, ByVal s As System.EventArgs)
+    Private Sub OnIndexRefresh(ByVal e As Object, ByVal s As System.EventArgs) Handles TelnetMenuItem.Click
         On Error Resume Next
         OnLookupAction03Click(e, s)
     End Sub
 
-    Private Sub OnFilterRefresh(ByVal e As Object, ByVal s As System.EventArgs)
+    Private Sub OnFilterRefresh(ByVal e As Object, ByVal s As System.EventArgs) Handles RloginMenuItem.Click
         On Error Resume Next
         OnLookupAction04Click(e, s)
     End Sub
 
-    Private Sub OnSortRefresh(ByVal e As Object, ByVal s As System.EventArgs)
+    Private Sub OnSortRefresh(ByVal e As Object, ByVal s As System.EventArgs) Handles RawMenuItem.Click
         On Error Resume Next
         OnLookupAction05Click(e, s)
     End Sub

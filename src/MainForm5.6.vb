@@ -27,77 +27,77 @@ Partial Friend NotInheritable Class MainForm5
     ''' On Error Resume Next drops anything the forwarded handler throws, so a failure there shows
     ''' no message. Every handler below uses the same pattern.
     ''' </summary>
-    Private Sub OnSelectionAction01Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnSelectionAction01Click(ByVal sender As Object, ByVal e As EventArgs) Handles AlexaMenuItem.Click
         On Error Resume Next
         OnSelectionAction19Click(sender, e)
     End Sub
 
-    Private Sub OnSelectionAction02Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnSelectionAction02Click(ByVal sender As Object, ByVal e As EventArgs) Handles InternetArchiveMenuItem.Click
         On Error Resume Next
         OnSelectionAction20Click(sender, e)
     End Sub
 
-    Private Sub OnSelectionAction03Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnSelectionAction03Click(ByVal sender As Object, ByVal e As EventArgs) Handles SearchEngineMenuItem.Click
         On Error Resume Next
         OnSelectionAction21Click(sender, e)
     End Sub
 
-    Private Sub OnSelectionAction04Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnSelectionAction04Click(ByVal sender As Object, ByVal e As EventArgs) Handles SaveMenuItem.Click
         On Error Resume Next
         ResetView(sender, e)
     End Sub
 
-    Private Sub OnPreviewAction01Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnPreviewAction01Click(ByVal sender As Object, ByVal e As EventArgs) Handles PrintPreviewMenuItem.Click
         On Error Resume Next
         ShowPrintPreview(sender, e)
     End Sub
 
-    Private Sub OnPreviewAction02Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnPreviewAction02Click(ByVal sender As Object, ByVal e As EventArgs) Handles PrintMenuItem.Click
         On Error Resume Next
         ShowPrintPreview(sender, e)
     End Sub
 
-    Private Sub OnSelectionAction05Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnSelectionAction05Click(ByVal sender As Object, ByVal e As EventArgs) Handles ExitMenuItem.Click
         On Error Resume Next
         CloseForm(sender, e)
     End Sub
 
-    Private Sub OnSelectionAction06Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnSelectionAction06Click(ByVal sender As Object, ByVal e As EventArgs) Handles CopyMenuItem.Click
         On Error Resume Next
         CopyText(sender, e)
     End Sub
 
-    Private Sub OnSelectionAction07Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnSelectionAction07Click(ByVal sender As Object, ByVal e As EventArgs) Handles SelectAllMenuItem.Click
         On Error Resume Next
         SelectAllText(sender, e)
     End Sub
 
-    Private Sub OnSelectionAction08Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnSelectionAction08Click(ByVal sender As Object, ByVal e As EventArgs) Handles FindMenuItem.Click
         On Error Resume Next
         ShowFindPanel(sender, e)
     End Sub
 
-    Private Sub OnSelectionAction09Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnSelectionAction09Click(ByVal sender As Object, ByVal e As EventArgs) Handles ZoomInMenuItem.Click
         On Error Resume Next
         ZoomIn(sender, e)
     End Sub
 
-    Private Sub OnSelectionAction10Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnSelectionAction10Click(ByVal sender As Object, ByVal e As EventArgs) Handles ZoomOutMenuItem.Click
         On Error Resume Next
         ZoomOut(sender, e)
     End Sub
 
-    Private Sub OnSelectionAction11Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnSelectionAction11Click(ByVal sender As Object, ByVal e As EventArgs) Handles HelpSubMenuItem.Click
         On Error Resume Next
         OnHelpRequested(sender, e)
     End Sub
 
-    Private Sub OnInfoRequested(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnInfoRequested(ByVal sender As Object, ByVal e As EventArgs) Handles AboutMenuItem.Click
         On Error Resume Next
         ProcessLauncher.OpenWindow(StringLookup.GetString2(-118237074), String.Empty)
     End Sub
 
-    Private Sub OnHelpRequested(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnHelpRequested(ByVal sender As Object, ByVal e As EventArgs) Handles HelpToolButton.Click
         On Error Resume Next
         ProcessLauncher.OpenWindow(StringLookup.GetString2(-118236806), String.Empty)
     End Sub
@@ -110,7 +110,7 @@ Partial Friend NotInheritable Class MainForm5
 
         Try
 
-            With SaveLogDialog
+            With TextSaveDialog
 
                 ' Every stamp part uses the same format string. The same parts feed both the file
                 ' name and the report title.
@@ -157,12 +157,12 @@ Partial Friend NotInheritable Class MainForm5
                 fileName.Append(minuteText)   ' minute
 
                 Dim logName As String = fileName.ToString().Replace(StringLookup.GetString2(-118228972), ResourceStrings.Texts(189))              ' file name
-                SaveLogDialog.FileName = logName
+                TextSaveDialog.FileName = logName
 
                 .InitialDirectory = .FileName
 
                 If .ShowDialog = Windows.Forms.DialogResult.OK Then
-                    ' FilterIndex is one-based and follows the order of SaveLogDialog's filter
+                    ' FilterIndex is one-based and follows the order of TextSaveDialog's filter
                     ' list. Index 3 saves the editor's contents as text with a text form of OLE
                     ' objects, index 2 writes the formatted report, and any other index writes
                     ' rich text.
@@ -288,7 +288,7 @@ Partial Friend NotInheritable Class MainForm5
                             .Clear()
                             .AppendText(TextEditorBox.Text)
                             ' save the temp control
-                            .SaveFile(SaveLogDialog.FileName, RichTextBoxStreamType.RichText)
+                            .SaveFile(TextSaveDialog.FileName, RichTextBoxStreamType.RichText)
                         End With
                         ' get rid of it
                         rtbtemp.Dispose()
@@ -321,7 +321,7 @@ Partial Friend NotInheritable Class MainForm5
 
 #Region " Preview Dialog "
 
-    Private Sub ShowPrintPreview(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub ShowPrintPreview(ByVal sender As Object, ByVal e As EventArgs) Handles PrintToolButton.Click
 
         Try
 
@@ -334,7 +334,7 @@ Partial Friend NotInheritable Class MainForm5
                 ' Assigning the document makes the preview run BeginPrint, PrintPage and EndPrint
                 ' to render its pages. That is why those handlers reset their state at the start
                 ' and end of every run.
-                .Document = LogPrintDocument
+                .Document = TextPrintDocument
                 .Text = ResourceStrings.Texts(196)
                 .PrintPreviewControl.Zoom = 1.0
                 .FormBorderStyle = FormBorderStyle.Fixed3D
@@ -359,7 +359,7 @@ Partial Friend NotInheritable Class MainForm5
     ''' TextEditorBox do not change the pages of a run already started. EndPrint disposes the copy,
     ''' so each BeginPrint must be paired with an EndPrint.
     ''' </summary>
-    Private Sub BeginPrint(ByVal sender As Object, ByVal e As PrintEventArgs)
+    Private Sub BeginPrint(ByVal sender As Object, ByVal e As PrintEventArgs) Handles TextPrintDocument.BeginPrint
 
         On Error Resume Next
 
@@ -394,7 +394,7 @@ Partial Friend NotInheritable Class MainForm5
 
 #Region " print page "
 
-    Private Sub PrintPage(ByVal sender As Object, ByVal e As PrintPageEventArgs)
+    Private Sub PrintPage(ByVal sender As Object, ByVal e As PrintPageEventArgs) Handles TextPrintDocument.PrintPage
 
         On Error Resume Next
 
@@ -433,7 +433,7 @@ Partial Friend NotInheritable Class MainForm5
         End If
 
         ' set paper property
-        With LogPrintDocument.DefaultPageSettings
+        With TextPrintDocument.DefaultPageSettings
             .Landscape = False
         End With
 
@@ -447,7 +447,7 @@ Partial Friend NotInheritable Class MainForm5
         Dim sFoo As String = sHeader.ToString()
 
         ' set the document name and the print date
-        LogPrintDocument.DocumentName = sFoo
+        TextPrintDocument.DocumentName = sFoo
 
         ' set the font
         sf = New Font(StringLookup.GetString2(-118237614), 8.25F, FontStyle.Regular, GraphicsUnit.Point, CType(0, Byte))
@@ -456,7 +456,7 @@ Partial Friend NotInheritable Class MainForm5
         siz = e.Graphics.MeasureString(sFoo, sf, New SizeF(length, height), trim, sFoo.Length, 1)
 
         ' print the text
-        e.Graphics.DrawString(sFoo, sf, Brushes.Black, CInt(LogPrintDocument.DefaultPageSettings.PaperSize.Width * 0.5) - CInt(siz.Width * 0.5), 10, New StringFormat(StringFormatFlags.LineLimit))
+        e.Graphics.DrawString(sFoo, sf, Brushes.Black, CInt(TextPrintDocument.DefaultPageSettings.PaperSize.Width * 0.5) - CInt(siz.Width * 0.5), 10, New StringFormat(StringFormatFlags.LineLimit))
 
         ' footer text
         Dim sbMid As New StringBuilder()
@@ -471,7 +471,7 @@ Partial Friend NotInheritable Class MainForm5
         siz = e.Graphics.MeasureString(sMid, sf, New SizeF(length, height), trim, sMid.Length, 1)
 
         ' print the text
-        e.Graphics.DrawString(sMid, sf, Brushes.Black, CInt(LogPrintDocument.DefaultPageSettings.PaperSize.Width * 0.5) - CInt(siz.Width * 0.5), CType(LogPrintDocument.DefaultPageSettings.PaperSize.Height - siz.Height - 55.0F, Single), New StringFormat(StringFormatFlags.LineLimit))
+        e.Graphics.DrawString(sMid, sf, Brushes.Black, CInt(TextPrintDocument.DefaultPageSettings.PaperSize.Width * 0.5) - CInt(siz.Width * 0.5), CType(TextPrintDocument.DefaultPageSettings.PaperSize.Height - siz.Height - 55.0F, Single), New StringFormat(StringFormatFlags.LineLimit))
 
         ' page number
         sHeader = New StringBuilder()
@@ -489,7 +489,7 @@ Partial Friend NotInheritable Class MainForm5
         siz = e.Graphics.MeasureString(sFoo, sf, New SizeF(length, height), trim, sFoo.Length, 1)
 
         ' print the text
-        e.Graphics.DrawString(sFoo, sf, Brushes.Black, CType(LogPrintDocument.DefaultPageSettings.PaperSize.Width - siz.Width - 65.0F, Single), CType(LogPrintDocument.DefaultPageSettings.PaperSize.Height - siz.Height - 55.0F, Single), New StringFormat(StringFormatFlags.LineLimit))
+        e.Graphics.DrawString(sFoo, sf, Brushes.Black, CType(TextPrintDocument.DefaultPageSettings.PaperSize.Width - siz.Width - 65.0F, Single), CType(TextPrintDocument.DefaultPageSettings.PaperSize.Height - siz.Height - 55.0F, Single), New StringFormat(StringFormatFlags.LineLimit))
 
         ' print the document
         _lastValue = _editor.PrintPage(False, e, _lastValue, _editor.TextLength)
@@ -546,7 +546,7 @@ Partial Friend NotInheritable Class MainForm5
     ''' <summary>
     ''' Frees the copy made in BeginPrint. The next run creates a new one.
     ''' </summary>
-    Private Sub EndPrint(ByVal sender As Object, ByVal e As PrintEventArgs)
+    Private Sub EndPrint(ByVal sender As Object, ByVal e As PrintEventArgs) Handles TextPrintDocument.EndPrint
 
         On Error Resume Next
 
@@ -575,7 +575,7 @@ Partial Friend NotInheritable Class MainForm5
     ''' Copy is called only when text is selected, so with no selection the clipboard keeps its
     ''' previous contents.
     ''' </summary>
-    Private Sub CopySelectionIfAny(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub CopySelectionIfAny(ByVal sender As Object, ByVal e As EventArgs) Handles CopyContextItem.Click
 
         On Error Resume Next
 
@@ -591,7 +591,7 @@ Partial Friend NotInheritable Class MainForm5
 
 #Region " select all "
 
-    Private Sub SelectAllText2(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub SelectAllText2(ByVal sender As Object, ByVal e As EventArgs) Handles SelectAllContextItem.Click
 
         On Error Resume Next
 
@@ -605,7 +605,7 @@ Partial Friend NotInheritable Class MainForm5
 
 #Region " Begin output location context menu options "
 
-    Private Sub OnPreviewAction03Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnPreviewAction03Click(ByVal sender As Object, ByVal e As EventArgs) Handles SaveContextItem.Click
         On Error Resume Next
         ResetView(sender, e)
     End Sub
@@ -614,32 +614,32 @@ Partial Friend NotInheritable Class MainForm5
     ''' Selection handlers pass TextEditorBox.SelectedText as it is, which is empty when nothing is
     ''' selected.
     ''' </summary>
-    Private Sub OnSelectionAction12Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnSelectionAction12Click(ByVal sender As Object, ByVal e As EventArgs) Handles PingHostContextItem.Click, PingHostMenuItem.Click
         On Error Resume Next
         ProcessLauncher.OpenWindow(StringLookup.GetString2(-118236858), TextEditorBox.SelectedText)
     End Sub
 
-    Private Sub OnSelectionAction13Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnSelectionAction13Click(ByVal sender As Object, ByVal e As EventArgs) Handles TraceRouteContextItem.Click
         On Error Resume Next
         ProcessLauncher.OpenWindow(StringLookup.GetString2(-118236895), TextEditorBox.SelectedText)
     End Sub
 
-    Private Sub OnSelectionAction14Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnSelectionAction14Click(ByVal sender As Object, ByVal e As EventArgs) Handles ResolveDomainContextItem.Click
         On Error Resume Next
         ProcessLauncher.OpenWindow(StringLookup.GetString2(-118236904), TextEditorBox.SelectedText)
     End Sub
 
-    Private Sub OnSelectionAction15Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnSelectionAction15Click(ByVal sender As Object, ByVal e As EventArgs) Handles WhoisDomainContextItem.Click
         On Error Resume Next
         ProcessLauncher.OpenWindow(StringLookup.GetString2(-118236688), TextEditorBox.SelectedText)
     End Sub
 
-    Private Sub OnSelectionAction16Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnSelectionAction16Click(ByVal sender As Object, ByVal e As EventArgs) Handles PortScannerContextItem.Click
         On Error Resume Next
         ProcessLauncher.OpenWindow(StringLookup.GetString2(-118236700), TextEditorBox.SelectedText)
     End Sub
 
-    Private Sub OnSelectionAction17Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnSelectionAction17Click(ByVal sender As Object, ByVal e As EventArgs) Handles WmiQueriesMenu.Click
         On Error Resume Next
         ProcessLauncher.OpenWindow(StringLookup.GetString2(-118236707), TextEditorBox.SelectedText)
     End Sub
@@ -648,7 +648,7 @@ Partial Friend NotInheritable Class MainForm5
     ''' With selected text this opens a window for it. With no selection it starts the background
     ''' export instead.
     ''' </summary>
-    Private Sub CopyOrDefaultAction(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub CopyOrDefaultAction(ByVal sender As Object, ByVal e As EventArgs) Handles TextEditorMenu.Click
 
         On Error Resume Next
 
@@ -662,52 +662,52 @@ Partial Friend NotInheritable Class MainForm5
 
     End Sub
 
-    Private Sub OnPreviewAction04Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnPreviewAction04Click(ByVal sender As Object, ByVal e As EventArgs) Handles PrintMenu.Click
         On Error Resume Next
         ShowPrintPreview(sender, e)
     End Sub
 
-    Private Sub OnSelectionAction18Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnSelectionAction18Click(ByVal sender As Object, ByVal e As EventArgs) Handles BrowseContextItem.Click
         On Error Resume Next
         ProcessLauncher.OpenWindow(StringLookup.GetString2(-118242681), TextEditorBox.SelectedText)
     End Sub
 
-    Private Sub OnLookupAction01Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnLookupAction01Click(ByVal sender As Object, ByVal e As EventArgs) Handles RemoteDesktopContextItem.Click
         On Error Resume Next
         ProcessLauncher.LaunchTool(StringLookup.GetString2(-118236724), TextEditorBox.SelectedText)
     End Sub
 
-    Private Sub OnLookupAction02Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnLookupAction02Click(ByVal sender As Object, ByVal e As EventArgs) Handles SshContextItem.Click
         On Error Resume Next
         ProcessLauncher.LaunchTool(StringLookup.GetString2(-118241806), TextEditorBox.SelectedText)
     End Sub
 
-    Private Sub OnLookupAction03Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnLookupAction03Click(ByVal sender As Object, ByVal e As EventArgs) Handles TelnetContextItem.Click
         On Error Resume Next
         ProcessLauncher.LaunchTool(StringLookup.GetString2(-118241809), TextEditorBox.SelectedText)
     End Sub
 
-    Private Sub OnLookupAction04Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnLookupAction04Click(ByVal sender As Object, ByVal e As EventArgs) Handles RloginContextItem.Click
         On Error Resume Next
         ProcessLauncher.LaunchTool(StringLookup.GetString2(-118241843), TextEditorBox.SelectedText)
     End Sub
 
-    Private Sub OnLookupAction05Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnLookupAction05Click(ByVal sender As Object, ByVal e As EventArgs) Handles RawContextItem.Click
         On Error Resume Next
         ProcessLauncher.LaunchTool(StringLookup.GetString2(-118241882), TextEditorBox.SelectedText)
     End Sub
 
-    Private Sub OnSelectionAction19Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnSelectionAction19Click(ByVal sender As Object, ByVal e As EventArgs) Handles AlexaContextItem.Click
         On Error Resume Next
         ProcessLauncher.OpenWindow(StringLookup.GetString2(-118236768), TextEditorBox.SelectedText)
     End Sub
 
-    Private Sub OnSelectionAction20Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnSelectionAction20Click(ByVal sender As Object, ByVal e As EventArgs) Handles InternetArchiveContextItem.Click
         On Error Resume Next
         ProcessLauncher.OpenWindow(StringLookup.GetString2(-118236777), TextEditorBox.SelectedText)
     End Sub
 
-    Private Sub OnSelectionAction21Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnSelectionAction21Click(ByVal sender As Object, ByVal e As EventArgs) Handles SearchEngineContextItem.Click
         On Error Resume Next
         ProcessLauncher.OpenWindow(StringLookup.GetString2(-118237068), TextEditorBox.SelectedText)
     End Sub
@@ -722,7 +722,7 @@ Partial Friend NotInheritable Class MainForm5
     ''' Selects the whole address only when nothing is selected, so an existing partial selection is
     ''' kept.
     ''' </summary>
-    Private Sub SelectAllIfEmpty(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub SelectAllIfEmpty(ByVal sender As Object, ByVal e As EventArgs) Handles AddressTextBox.Click
 
         On Error Resume Next
 
@@ -741,7 +741,7 @@ Partial Friend NotInheritable Class MainForm5
 
 #Region " lookup "
 
-    Private Sub ResolveDottedName(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub ResolveDottedName(ByVal sender As Object, ByVal e As EventArgs) Handles AddressTextBox.TextChanged
 
         On Error Resume Next
 
@@ -752,15 +752,15 @@ Partial Friend NotInheritable Class MainForm5
         Dim nTLD As String = NormalizeName(AddressTextBox.Text)
 
         ' clear all of the previous information
-        DomainTextBox.Text = String.Empty
-        SubDomainTextBox.Text = String.Empty
-        TldTextBox.Text = String.Empty
-        SubTldTextBox.Text = String.Empty
+        StatusLabel2.Text = String.Empty
+        StatusLabel1.Text = String.Empty
+        StatusLabel4.Text = String.Empty
+        StatusLabel3.Text = String.Empty
 
         ' check the entered target
         If IsValidTarget(AddressTextBox.Text) Then
             ' if valid then place it in the results
-            SubTldTextBox.Text = AddressTextBox.Text
+            StatusLabel3.Text = AddressTextBox.Text
             ' A valid target skips all suffix matching. The whole input goes into the sub-TLD box
             ' and the other three stay empty. The row is laid out here because this path returns
             ' before the layout call at the end.
@@ -778,16 +778,16 @@ Partial Friend NotInheritable Class MainForm5
             ' display domain,sub-domain , tlds and subtlds from parts array
 
             ' domain
-            DomainTextBox.Text = String.Empty
+            StatusLabel2.Text = String.Empty
 
             ' sub
-            SubDomainTextBox.Text = String.Empty
+            StatusLabel1.Text = String.Empty
 
             'tld
-            TldTextBox.Text = String.Empty
+            StatusLabel4.Text = String.Empty
 
             'subtld
-            SubTldTextBox.Text = String.Empty
+            StatusLabel3.Text = String.Empty
 
         ElseIf parts.Count = 2 Then
 
@@ -799,30 +799,30 @@ Partial Friend NotInheritable Class MainForm5
             ' domain box holds the matched suffix, not the full name.
             If HashtableCache._entries.ContainsKey(key) Then
                 'domain
-                DomainTextBox.Text = key
+                StatusLabel2.Text = key
 
                 ' sub
-                SubDomainTextBox.Text = parts(0)
+                StatusLabel1.Text = parts(0)
 
                 'tld
-                TldTextBox.Text = StringLookup.GetString2(-118237023)
+                StatusLabel4.Text = StringLookup.GetString2(-118237023)
 
                 'subtld
-                SubTldTextBox.Text = String.Empty
+                StatusLabel3.Text = String.Empty
             Else
                 ' not a valid domain
 
                 'domain
-                DomainTextBox.Text = String.Empty
+                StatusLabel2.Text = String.Empty
 
                 ' sub
-                SubDomainTextBox.Text = String.Empty
+                StatusLabel1.Text = String.Empty
 
                 'tld
-                TldTextBox.Text = String.Empty
+                StatusLabel4.Text = String.Empty
 
                 'subtld
-                SubTldTextBox.Text = String.Empty
+                StatusLabel3.Text = String.Empty
 
             End If
 
@@ -841,32 +841,32 @@ Partial Friend NotInheritable Class MainForm5
             ' above.
             If HashtableCache._entries.ContainsKey(key) Then
                 ' domain
-                DomainTextBox.Text = key
+                StatusLabel2.Text = key
 
                 ' sub
-                SubDomainTextBox.Text = parts(0)
+                StatusLabel1.Text = parts(0)
 
                 'tld
-                TldTextBox.Text = StringLookup.GetString2(-118237023)
+                StatusLabel4.Text = StringLookup.GetString2(-118237023)
 
                 'subtld
-                SubTldTextBox.Text = String.Empty
+                StatusLabel3.Text = String.Empty
             Else
 
                 key = parts(2)
 
                 If HashtableCache._entries.ContainsKey(key) Then
                     ' domain
-                    DomainTextBox.Text = key
+                    StatusLabel2.Text = key
 
                     ' sub
-                    SubDomainTextBox.Text = parts(1)
+                    StatusLabel1.Text = parts(1)
 
                     'tld
-                    TldTextBox.Text = StringLookup.GetString2(-118237023)
+                    StatusLabel4.Text = StringLookup.GetString2(-118237023)
 
                     'subtld
-                    SubTldTextBox.Text = String.Empty
+                    StatusLabel3.Text = String.Empty
                 End If
 
             End If
@@ -890,32 +890,32 @@ Partial Friend NotInheritable Class MainForm5
                 ' end the loop when we find a valid domain or a valid sub domain
                 If HashtableCache._entries.ContainsKey(key) Then
                     ' domain
-                    DomainTextBox.Text = key
+                    StatusLabel2.Text = key
 
                     ' sub
-                    SubDomainTextBox.Text = parts(index - 2)
+                    StatusLabel1.Text = parts(index - 2)
 
                     'tld
-                    TldTextBox.Text = StringLookup.GetString2(-118237023)
+                    StatusLabel4.Text = StringLookup.GetString2(-118237023)
 
                     'subtld
-                    SubTldTextBox.Text = String.Empty
+                    StatusLabel3.Text = String.Empty
 
                     Exit For
                 Else
                     key = parts(index)
                     If HashtableCache._entries.ContainsKey(key) Then
                         ' domain
-                        DomainTextBox.Text = key
+                        StatusLabel2.Text = key
 
                         ' sub
-                        SubDomainTextBox.Text = parts(index - 1)
+                        StatusLabel1.Text = parts(index - 1)
 
                         'tld
-                        TldTextBox.Text = StringLookup.GetString2(-118237023)
+                        StatusLabel4.Text = StringLookup.GetString2(-118237023)
 
                         'subtld
-                        SubTldTextBox.Text = String.Empty
+                        StatusLabel3.Text = String.Empty
 
                         Exit For
 
@@ -928,7 +928,7 @@ Partial Friend NotInheritable Class MainForm5
         End If
 
         ' check for valid domain
-        If DomainTextBox.Text = String.Empty Then
+        If StatusLabel2.Text = String.Empty Then
 
             ' This fallback runs only when the dotted-name pass filled nothing. Each non-empty
             ' match is lowercased and split. Only matches with more than two parts change the
@@ -948,30 +948,30 @@ Partial Friend NotInheritable Class MainForm5
                         ' we got one!
                         If HashtableCache._entries.ContainsKey(key) Then
                             ' domain
-                            DomainTextBox.Text = key
+                            StatusLabel2.Text = key
 
                             ' sub
-                            SubDomainTextBox.Text = parts(parts.Count - 2)
+                            StatusLabel1.Text = parts(parts.Count - 2)
 
                             'tld
-                            TldTextBox.Text = StringLookup.GetString2(-118237023)
+                            StatusLabel4.Text = StringLookup.GetString2(-118237023)
 
                             'subtld
-                            SubTldTextBox.Text = String.Empty
+                            StatusLabel3.Text = String.Empty
 
                         Else
 
                             'domain
-                            DomainTextBox.Text = String.Empty
+                            StatusLabel2.Text = String.Empty
 
                             ' sub
-                            SubDomainTextBox.Text = String.Empty
+                            StatusLabel1.Text = String.Empty
 
                             'tld
-                            TldTextBox.Text = String.Empty
+                            StatusLabel4.Text = String.Empty
 
                             'subtld
-                            SubTldTextBox.Text = String.Empty
+                            StatusLabel3.Text = String.Empty
 
                         End If
 
@@ -983,14 +983,14 @@ Partial Friend NotInheritable Class MainForm5
         End If
 
         ' if the above regex didnt find anything try for an ip address
-        If DomainTextBox.Text = String.Empty Then
+        If StatusLabel2.Text = String.Empty Then
             ' Reached only when neither pass found a domain. The last non-empty IP match is the
             ' one left in the sub-TLD box. The domain, subdomain and TLD boxes stay empty.
             Dim match As Match
             For Each match In TextPatterns.IpAddressPattern.Matches(AddressTextBox.Text)
                 If Not match.Value = String.Empty Then
                     'subtld
-                    SubTldTextBox.Text = match.Value
+                    StatusLabel3.Text = match.Value
                 End If
             Next
         End If

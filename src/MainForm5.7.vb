@@ -55,13 +55,13 @@ Partial Friend NotInheritable Class MainForm5
     ''' <summary>
     ''' Clearing the flag lets the ShowAndWait loop return after the form is shown again.
     ''' </summary>
-    Private Sub MenuItemClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub MenuItemClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles NotifyIcon.MouseDoubleClick
         On Error Resume Next
         NotifyIcon.Visible = False
         _isClosing = False
         Me.Show()
     End Sub
-    Private Sub ShowAndWaitHandler(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ShowAndWaitHandler(ByVal sender As Object, ByVal e As System.EventArgs) Handles SystemTrayMenuItem.Click
         On Error Resume Next
         ShowAndWait(sender, e)
     End Sub
@@ -69,7 +69,7 @@ Partial Friend NotInheritable Class MainForm5
     ''' Does not return until the tray icon is clicked. The caller stays blocked inside this loop
     ''' the whole time the form is hidden.
     ''' </summary>
-    Private Sub ShowAndWait(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ShowAndWait(ByVal sender As Object, ByVal e As System.EventArgs) Handles SystemTrayBotButton.Click
         On Error Resume Next
         _isClosing = True
         NotifyIcon.Text = MyBase.Text
@@ -121,7 +121,6 @@ Partial Friend NotInheritable Class MainForm5
                 ' If the word around the caret contains the selection (ignoring case), the
                 ' selection itself is used instead.
                 If word.ToLower.Contains(TextEditorBox.SelectedText.ToLower) Then word = TextEditorBox.SelectedText
-                With HostHistoryList.Items
                     ' wordType: 0 means no selection, 1 an IP address or "localhost", 2 a host
                     ' name, and 3 any other text.
                     If TextPatterns.IpAddressPattern.IsMatch(word) Or word.ToLower = "localhost" Then
@@ -131,7 +130,6 @@ Partial Friend NotInheritable Class MainForm5
                     Else
                         wordType = 3
                     End If
-                End With
             Else
                 wordType = 0
             End If
@@ -156,9 +154,9 @@ Partial Friend NotInheritable Class MainForm5
                         Else
                             Select Case wordType
                                 Case 1
-                                    If .Kind = SavedItem.ItemKind.Address Or .Kind = SavedItem.ItemKind.IpAddress Then enabled = True
+                                    If .Kind = SavedItem.ItemKind.IpOrHost Or .Kind = SavedItem.ItemKind.IpAddress Then enabled = True
                                 Case 2
-                                    If .Kind = SavedItem.ItemKind.Address Or .Kind = SavedItem.ItemKind.HostName Then enabled = True
+                                    If .Kind = SavedItem.ItemKind.IpOrHost Or .Kind = SavedItem.ItemKind.HostName Then enabled = True
                             End Select
                         End If
                     End If
@@ -181,18 +179,17 @@ Partial Friend NotInheritable Class MainForm5
             End If
         End If
     End Sub
-    Private Sub MenuOpeningHandler(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub MenuOpeningHandler(ByVal sender As Object, ByVal e As System.EventArgs) Handles EditorContextMenu.Opening, ToolsMenu.DropDownOpening
         On Error Resume Next
         RefreshMenuItems()
     End Sub
-    Private Sub PaintHandler(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs)
+    Private Sub PaintHandler(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Me.Paint
         On Error Resume Next
         RefreshMenuItems()
     End Sub
     Private Sub ApplyTexts()
         AboutMenuItem.Text = ResourceStrings.Texts(247)
         HelpSubMenuItem.Text = ResourceStrings.Texts(241)
-        ResetZoomMenuItem.Text = ResourceStrings.Texts(240)
         AlexaMenuItem.Text = ResourceStrings.Texts(216)
         ZoomInMenuItem.Text = ResourceStrings.Texts(238)
         HelpToolButton.Text = ResourceStrings.Texts(241)
@@ -213,7 +210,6 @@ Partial Friend NotInheritable Class MainForm5
         RemoteDesktopBotButton.Text = ResourceStrings.Texts(234)
         ResolveDomainToolButton.Text = ResourceStrings.Texts(231)
         RloginBotButton.Text = ResourceStrings.Texts(213)
-        StopToolButton.Text = ResourceStrings.Texts(226)
         SelectAllToolButton.Text = ResourceStrings.Texts(219)
         SshBotButton.Text = ResourceStrings.Texts(211)
         SystemTrayBotButton.Text = ResourceStrings.Texts(244)
@@ -221,15 +217,10 @@ Partial Friend NotInheritable Class MainForm5
         TraceRouteToolButton.Text = ResourceStrings.Texts(230)
         WhoisDomainToolButton.Text = ResourceStrings.Texts(232)
         WmiQueryBotButton.Text = ResourceStrings.Texts(280)
-        ExtraBotButton1.Text = ResourceStrings.Texts(511)
-        ExtraBotButton2.Text = ResourceStrings.Texts(512)
         ConnectMenuItem.Text = ResourceStrings.Texts(210)
         CopyMenuItem.Text = ResourceStrings.Texts(220)
         CustomItemsMenuItem.Text = ResourceStrings.Texts(246)
-        EditTextMenuItem.Text = ResourceStrings.Texts(235)
         TextEditorMenuItem.Text = ResourceStrings.Texts(137)
-        CloseMenuItem.Text = ResourceStrings.Texts(227)
-        SaveAsMenuItem.Text = ResourceStrings.Texts(222)
         SaveMenuItem.Text = ResourceStrings.Texts(221)
         PrintMenuItem.Text = ResourceStrings.Texts(225)
         InternetArchiveMenuItem.Text = ResourceStrings.Texts(217)
@@ -238,48 +229,45 @@ Partial Friend NotInheritable Class MainForm5
         ' The filters come in description|pattern pairs. Filter indexes 1 to 4 are txt, htm*, csv
         ' and all files, in that order.
         ImageSaveDialog.Filter = ResourceStrings.Texts(328) & "|*.txt|" & ResourceStrings.Texts(329) & "|*.htm*|" & ResourceStrings.Texts(330) & "|*.csv|" & ResourceStrings.Texts(266) & "|*.*"
-        PopupAlexaItem.Text = ResourceStrings.Texts(216)
-        PopupConnectItem.Text = ResourceStrings.Texts(210)
-        PopupCopyItem.Text = ResourceStrings.Texts(220)
+        AlexaContextItem.Text = ResourceStrings.Texts(216)
+        ConnectContextItem.Text = ResourceStrings.Texts(210)
+        CopyContextItem.Text = ResourceStrings.Texts(220)
         CustomMenu.Text = ResourceStrings.Texts(246)
         TextEditorMenu.Text = ResourceStrings.Texts(137)
-        PopupSaveItem.Text = ResourceStrings.Texts(221)
+        SaveContextItem.Text = ResourceStrings.Texts(221)
         PrintMenu.Text = ResourceStrings.Texts(225)
-        PopupInternetArchiveItem.Text = ResourceStrings.Texts(217)
-        PopupSearchEngineItem.Text = ResourceStrings.Texts(218)
-        PopupBrowseItem.Text = ResourceStrings.Texts(209)
-        PopupPingHostItem.Text = ResourceStrings.Texts(229)
-        PopupPortScannerItem.Text = ResourceStrings.Texts(233)
+        InternetArchiveContextItem.Text = ResourceStrings.Texts(217)
+        SearchEngineContextItem.Text = ResourceStrings.Texts(218)
+        BrowseContextItem.Text = ResourceStrings.Texts(209)
+        PingHostContextItem.Text = ResourceStrings.Texts(229)
+        PortScannerContextItem.Text = ResourceStrings.Texts(233)
         WmiQueriesMenu.Text = ResourceStrings.Texts(280)
-        PopupRawItem.Text = ResourceStrings.Texts(214)
-        PopupResolveDomainItem.Text = ResourceStrings.Texts(231)
-        PopupRloginItem.Text = ResourceStrings.Texts(213)
-        PopupSelectAllItem.Text = ResourceStrings.Texts(219)
-        PopupSshItem.Text = ResourceStrings.Texts(211)
-        PopupTelnetItem.Text = ResourceStrings.Texts(212)
-        PopupTraceRouteItem.Text = ResourceStrings.Texts(230)
-        PopupWebUtilitiesItem.Text = ResourceStrings.Texts(215)
-        PopupWhoisDomainItem.Text = ResourceStrings.Texts(232)
+        RawContextItem.Text = ResourceStrings.Texts(214)
+        ResolveDomainContextItem.Text = ResourceStrings.Texts(231)
+        RloginContextItem.Text = ResourceStrings.Texts(213)
+        SelectAllContextItem.Text = ResourceStrings.Texts(219)
+        SshContextItem.Text = ResourceStrings.Texts(211)
+        TelnetContextItem.Text = ResourceStrings.Texts(212)
+        TraceRouteContextItem.Text = ResourceStrings.Texts(230)
+        WebUtilitiesContextItem.Text = ResourceStrings.Texts(215)
+        WhoisDomainContextItem.Text = ResourceStrings.Texts(232)
         SearchEngineMenuItem.Text = ResourceStrings.Texts(218)
         BrowseMenuItem.Text = ResourceStrings.Texts(209)
         WhoisMenuItem.Text = ResourceStrings.Texts(514)
         PingHostMenuItem.Text = ResourceStrings.Texts(229)
         PortScannerMenuItem.Text = ResourceStrings.Texts(233)
-        OptionsMenuItem.Text = ResourceStrings.Texts(224)
         WmiQueriesMenuItem.Text = ResourceStrings.Texts(280)
         RawMenuItem.Text = ResourceStrings.Texts(214)
         ZoomOutMenuItem.Text = ResourceStrings.Texts(239)
         RemoteDesktopMenuItem.Text = ResourceStrings.Texts(234)
         ResolveDomainMenuItem.Text = ResourceStrings.Texts(231)
         RloginMenuItem.Text = ResourceStrings.Texts(213)
-        StopMenuItem.Text = ResourceStrings.Texts(226)
         SelectAllMenuItem.Text = ResourceStrings.Texts(219)
         SshMenuItem.Text = ResourceStrings.Texts(211)
         SystemTrayMenuItem.Text = ResourceStrings.Texts(244)
         TelnetMenuItem.Text = ResourceStrings.Texts(212)
         TraceRouteMenuItem.Text = ResourceStrings.Texts(230)
         WebUtilitiesMenuItem.Text = ResourceStrings.Texts(215)
-        ClearMenuItem.Text = ResourceStrings.Texts(237)
         WhoisDomainMenuItem.Text = ResourceStrings.Texts(232)
         WhoisToolButton.Text = ResourceStrings.Texts(514)
         ' Setting Text raises TextChanged again, but LocalizeHandler acts only when the title

@@ -48,69 +48,69 @@ Partial Friend NotInheritable Class MainForm5
     Friend WithEvents ToolBarSeparator10 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents HelpToolButton As System.Windows.Forms.ToolStripButton
     Friend WithEvents ExitToolButton As System.Windows.Forms.ToolStripButton
-    Friend WithEvents PreviewDialog As System.Windows.Forms.PrintPreviewDialog
-    Friend WithEvents SaveDialog As System.Windows.Forms.SaveFileDialog
+    Friend WithEvents PrintPreviewDialog1 As System.Windows.Forms.PrintPreviewDialog
+    Friend WithEvents TextSaveDialog As System.Windows.Forms.SaveFileDialog
     Friend WithEvents EditorContextMenu As System.Windows.Forms.ContextMenuStrip
-    Friend WithEvents PingMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PingHostContextItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents TraceRouteMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents ResolveDnsMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ResolveDomainContextItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents WhoisDomainMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents PortScanMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents MenuSeparator2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents PortScannerContextItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ContextSeparator2 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents SelectAllMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents CopyMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents MenuSeparator3 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ContextSeparator3 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents SaveMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents DocumentToPrint As System.Drawing.Printing.PrintDocument
+    Friend WithEvents TextPrintDocument As System.Drawing.Printing.PrintDocument
     Friend WithEvents MainMenu As System.Windows.Forms.MenuStrip
-    Friend WithEvents FileMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents FileMenu As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents NewMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents SaveFileMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents FileSeparator9 As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents PreviewMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SaveContextItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents FileSeparator2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents PrintPreviewMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents PrintMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents FileSeparator8 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents FileSeparator3 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents ExitMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents ToolsMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents StartWhoisMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents ToolsSeparator13 As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents ToolsPingHostItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents ToolsTraceRouteItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents ToolsResolveDnsItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents ToolsWhoisDomainItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents ToolsPortScannerItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents EditMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents EditCopyItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents EditSeparator10 As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents EditSelectAllItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents EditSeparator11 As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents EditFindItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents ViewMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents ViewZoomInItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents ViewZoomOutItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents HelpMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents DomainNameLabel As System.Windows.Forms.Label
-    Friend WithEvents DomainExtensionLabel As System.Windows.Forms.Label
-    Friend WithEvents IpAddressLabel As System.Windows.Forms.Label
-    Friend WithEvents DotLabel As System.Windows.Forms.Label
-    Friend WithEvents MenuSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolsMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents WhoisMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolsSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents PingHostMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TraceRouteContextItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ResolveDomainMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents WhoisDomainContextItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PortScannerMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents EditMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CopyContextItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents EditSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents SelectAllContextItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents EditSeparator2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents FindMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ViewMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ZoomInMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ZoomOutMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents HelpMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents StatusLabel1 As System.Windows.Forms.Label
+    Friend WithEvents StatusLabel2 As System.Windows.Forms.Label
+    Friend WithEvents StatusLabel3 As System.Windows.Forms.Label
+    Friend WithEvents StatusLabel4 As System.Windows.Forms.Label
+    Friend WithEvents ContextSeparator1 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents WebUtilitiesMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents AlexaMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents InternetArchiveMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents SearchEngineMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ConnectMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents SshMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents TelnetContextMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TelnetContextItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents RloginMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents RawMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents BrowserMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents RemoteDesktopMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents ToolBarSeparator2 As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents BrowseToolButton As System.Windows.Forms.ToolStripButton
-    Friend WithEvents ToolBarSeparator3 As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents RemoteDesktopToolButton As System.Windows.Forms.ToolStripButton
-    Friend WithEvents SshToolButton As System.Windows.Forms.ToolStripButton
-    Friend WithEvents TelnetToolButton As System.Windows.Forms.ToolStripButton
+    Friend WithEvents BotSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents BrowseBotButton As System.Windows.Forms.ToolStripButton
+    Friend WithEvents BotSeparator2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents RemoteDesktopBotButton As System.Windows.Forms.ToolStripButton
+    Friend WithEvents SshBotButton As System.Windows.Forms.ToolStripButton
+    Friend WithEvents TelnetBotButton As System.Windows.Forms.ToolStripButton
     Friend WithEvents RloginBotButton As System.Windows.Forms.ToolStripButton
     Friend WithEvents RawBotButton As System.Windows.Forms.ToolStripButton
     Friend WithEvents BotSeparator4 As System.Windows.Forms.ToolStripSeparator
@@ -118,17 +118,17 @@ Partial Friend NotInheritable Class MainForm5
     Friend WithEvents InternetArchiveBotButton As System.Windows.Forms.ToolStripButton
     Friend WithEvents SearchEngineBotButton As System.Windows.Forms.ToolStripButton
     Friend WithEvents Separator1 As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents BrowseItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents ConnectItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents RemoteDesktopMenuItem2 As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents SshMenuItem2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents BrowseContextItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ConnectContextItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RemoteDesktopContextItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SshContextItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents TelnetMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents RloginMenuItem2 As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents RawMenuItem2 As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents WebUtilitiesItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents AlexaMenuItem2 As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents InternetArchiveMenuItem2 As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents SearchEngineMenuItem2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RloginContextItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RawContextItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents WebUtilitiesContextItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AlexaContextItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents InternetArchiveContextItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SearchEngineContextItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents TextEditorMenu As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ContextPrintItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents Separator2 As System.Windows.Forms.ToolStripSeparator

@@ -128,10 +128,10 @@ Partial NotInheritable Class MainForm7
         Me.HelpSubMenu = New System.Windows.Forms.ToolStripMenuItem()
         Me.TopSeparator = New System.Windows.Forms.ToolStripSeparator()
         Me.AboutMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.filecount = New System.Windows.Forms.Label()
-        Me.teslimat = New System.Windows.Forms.Label()
-        Me.online = New System.Windows.Forms.Label()
-        Me.offline = New System.Windows.Forms.Label()
+        Me.DomainNameLabel = New System.Windows.Forms.Label()
+        Me.DomainExtensionLabel = New System.Windows.Forms.Label()
+        Me.IpAddressLabel = New System.Windows.Forms.Label()
+        Me.DotLabel = New System.Windows.Forms.Label()
         Me.TrayIcon = New System.Windows.Forms.NotifyIcon(Me._components)
         Me.ToolBar.SuspendLayout()
         Me.rcmenu_main.SuspendLayout()
@@ -181,7 +181,11 @@ Partial NotInheritable Class MainForm7
         '
         Me.ImageSaveDialog.AddExtension = False
         Me.ImageSaveDialog.DefaultExt = StringLookup.GetString2(-118229254)
-        Me.ImageSaveDialog.Filter = StringLookup.GetString2(-118229276)
+        Try
+            Me.ImageSaveDialog.Filter = StringLookup.GetString2(-118229276)
+        Catch ex As ArgumentException
+            ' The filter is a hidden text; its placeholder is no valid filter, so the dialog lists no file types.
+        End Try
         '
         'ToolBar
         '
@@ -498,7 +502,11 @@ Partial NotInheritable Class MainForm7
         Me.sfd_ExportRange.AddExtension = False
         Me.sfd_ExportRange.DefaultExt = StringLookup.GetString2(-118240293)
         Me.sfd_ExportRange.FileName = StringLookup.GetString2(-118240687)
-        Me.sfd_ExportRange.Filter = StringLookup.GetString2(-118299506)
+        Try
+            Me.sfd_ExportRange.Filter = StringLookup.GetString2(-118299506)
+        Catch ex As ArgumentException
+            ' The filter is a hidden text; its placeholder is no valid filter, so the dialog lists no file types.
+        End Try
         '
         'rcmenu_main
         '
@@ -1117,41 +1125,41 @@ Partial NotInheritable Class MainForm7
         Me.AboutMenuItem.Size = New System.Drawing.Size(152, 22)
         Me.AboutMenuItem.Text = StringLookup.GetString2(-118237596)
         '
-        'filecount
+        'DomainNameLabel
         '
-        Me.filecount.Font = New System.Drawing.Font(StringLookup.GetString2(-118229929), 10.2!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.filecount.Location = New System.Drawing.Point(417, 90)
-        Me.filecount.Name = StringLookup.GetString2(-118298682)
-        Me.filecount.Size = New System.Drawing.Size(35, 27)
-        Me.filecount.TabIndex = 49
-        Me.filecount.Text = StringLookup.GetString2(-118298691)
+        Me.DomainNameLabel.Font = New System.Drawing.Font(StringLookup.GetString2(-118229929), 10.2!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.DomainNameLabel.Location = New System.Drawing.Point(417, 90)
+        Me.DomainNameLabel.Name = StringLookup.GetString2(-118298682)
+        Me.DomainNameLabel.Size = New System.Drawing.Size(35, 27)
+        Me.DomainNameLabel.TabIndex = 49
+        Me.DomainNameLabel.Text = StringLookup.GetString2(-118298691)
         '
-        'teslimat
+        'DomainExtensionLabel
         '
-        Me.teslimat.Font = New System.Drawing.Font(StringLookup.GetString2(-118229929), 10.2!, System.Drawing.FontStyle.Bold)
-        Me.teslimat.Location = New System.Drawing.Point(481, 90)
-        Me.teslimat.Name = StringLookup.GetString2(-118298713)
-        Me.teslimat.Size = New System.Drawing.Size(36, 27)
-        Me.teslimat.TabIndex = 50
-        Me.teslimat.Text = StringLookup.GetString2(-118298691)
+        Me.DomainExtensionLabel.Font = New System.Drawing.Font(StringLookup.GetString2(-118229929), 10.2!, System.Drawing.FontStyle.Bold)
+        Me.DomainExtensionLabel.Location = New System.Drawing.Point(481, 90)
+        Me.DomainExtensionLabel.Name = StringLookup.GetString2(-118298713)
+        Me.DomainExtensionLabel.Size = New System.Drawing.Size(36, 27)
+        Me.DomainExtensionLabel.TabIndex = 50
+        Me.DomainExtensionLabel.Text = StringLookup.GetString2(-118298691)
         '
-        'online
+        'IpAddressLabel
         '
-        Me.online.Font = New System.Drawing.Font(StringLookup.GetString2(-118229929), 10.2!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.online.Location = New System.Drawing.Point(365, 88)
-        Me.online.Name = StringLookup.GetString2(-118298722)
-        Me.online.Size = New System.Drawing.Size(35, 27)
-        Me.online.TabIndex = 51
-        Me.online.Text = StringLookup.GetString2(-118298691)
+        Me.IpAddressLabel.Font = New System.Drawing.Font(StringLookup.GetString2(-118229929), 10.2!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.IpAddressLabel.Location = New System.Drawing.Point(365, 88)
+        Me.IpAddressLabel.Name = StringLookup.GetString2(-118298722)
+        Me.IpAddressLabel.Size = New System.Drawing.Size(35, 27)
+        Me.IpAddressLabel.TabIndex = 51
+        Me.IpAddressLabel.Text = StringLookup.GetString2(-118298691)
         '
-        'offline
+        'DotLabel
         '
-        Me.offline.Font = New System.Drawing.Font(StringLookup.GetString2(-118229929), 10.2!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.offline.Location = New System.Drawing.Point(458, 90)
-        Me.offline.Name = StringLookup.GetString2(-118299022)
-        Me.offline.Size = New System.Drawing.Size(17, 27)
-        Me.offline.TabIndex = 52
-        Me.offline.Text = StringLookup.GetString2(-118298691)
+        Me.DotLabel.Font = New System.Drawing.Font(StringLookup.GetString2(-118229929), 10.2!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.DotLabel.Location = New System.Drawing.Point(458, 90)
+        Me.DotLabel.Name = StringLookup.GetString2(-118299022)
+        Me.DotLabel.Size = New System.Drawing.Size(17, 27)
+        Me.DotLabel.TabIndex = 52
+        Me.DotLabel.Text = StringLookup.GetString2(-118298691)
         '
         'MainForm7
         '
@@ -1159,11 +1167,11 @@ Partial NotInheritable Class MainForm7
         Me.AutoScaleBaseSize = New System.Drawing.Size(5, 13)
         Me.BackColor = System.Drawing.Color.White
         Me.ClientSize = New System.Drawing.Size(859, 450)
-        Me.Controls.Add(Me.offline)
-        Me.Controls.Add(Me.teslimat)
+        Me.Controls.Add(Me.DotLabel)
+        Me.Controls.Add(Me.DomainExtensionLabel)
         Me.Controls.Add(Me.MenuStrip1)
-        Me.Controls.Add(Me.online)
-        Me.Controls.Add(Me.filecount)
+        Me.Controls.Add(Me.IpAddressLabel)
+        Me.Controls.Add(Me.DomainNameLabel)
         Me.Controls.Add(Me.ToolBar)
         Me.Controls.Add(Me.TextEditor)
         Me.Controls.Add(Me.AddressBox)

@@ -19,7 +19,7 @@ Partial Friend NotInheritable Class MainForm7
         _currentHost = NetworkHelper.ResolveIpAddress(_currentDomain)
     End Sub
 
-    Private Sub OnSearchClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnSearchClick(ByVal sender As Object, ByVal e As EventArgs) Handles SearchButton.Click
         On Error Resume Next
 
         ' DoEvents below lets further clicks arrive mid-search, so this flag rejects them until
@@ -32,25 +32,25 @@ Partial Friend NotInheritable Class MainForm7
         SearchButton.Enabled = False
         SearchButton.BackColor = Color.LightGray
         ResolveButton.Enabled = False
-        ToolBarButton2.Enabled = False
-        ToolBarButton3.Enabled = False
+        SearchItem.Enabled = False
+        NewItem.Enabled = False
         Dim stringForTitle As String
-        If Not LabelNamedText.Text = String.Empty Then
-            Me.Text = ResourceStrings.Texts(515).Replace(StringLookup.GetString2(-118242308), LabelNamedText.Text)
-        ElseIf Not LabelIPText.Text = String.Empty And Not LabelMCharText.Text = String.Empty Then
-            Me.Text = ResourceStrings.Texts(439).Replace(StringLookup.GetString2(-118242308), LabelIPText.Text & StringLookup.GetString2(-118237023) & LabelMCharText.Text)
+        If Not IpAddressLabel.Text = String.Empty Then
+            Me.Text = ResourceStrings.Texts(515).Replace(StringLookup.GetString2(-118242308), IpAddressLabel.Text)
+        ElseIf Not DomainNameLabel.Text = String.Empty And Not DomainExtensionLabel.Text = String.Empty Then
+            Me.Text = ResourceStrings.Texts(439).Replace(StringLookup.GetString2(-118242308), DomainNameLabel.Text & StringLookup.GetString2(-118237023) & DomainExtensionLabel.Text)
         End If
         ' Lets the new title paint before LookupClicked runs.
         Application.DoEvents()
 
         LookupClicked(sender, e)
 
-        If LCase(LabelIPText.Text) = "4.2.2.2" And LabelMCharText.Text = String.Empty Then
-            stringForTitle = "4.2.2.2"
-        ElseIf Not LabelIPText.Text = String.Empty And Not LabelMCharText.Text = String.Empty Then
-            stringForTitle = LabelIPText.Text & StringLookup.GetString2(-118237023) & LabelMCharText.Text
-        ElseIf Not LabelNamedText.Text = String.Empty Then
-            stringForTitle = LabelNamedText.Text
+        If LCase(DomainNameLabel.Text) = "melnetra" And DomainExtensionLabel.Text = String.Empty Then
+            stringForTitle = "melnetra"
+        ElseIf Not DomainNameLabel.Text = String.Empty And Not DomainExtensionLabel.Text = String.Empty Then
+            stringForTitle = DomainNameLabel.Text & StringLookup.GetString2(-118237023) & DomainExtensionLabel.Text
+        ElseIf Not IpAddressLabel.Text = String.Empty Then
+            stringForTitle = IpAddressLabel.Text
         Else
             stringForTitle = String.Empty
         End If
@@ -67,7 +67,7 @@ Partial Friend NotInheritable Class MainForm7
             _currentHost = String.Empty
             _currentDomain = stringForTitle
             _currentFilePath = String.Concat(ResourceStrings.Texts(518), vbCrLf)
-        ElseIf Not LabelNamedText.Text = String.Empty Then
+        ElseIf Not IpAddressLabel.Text = String.Empty Then
             TextEditor.Lines = {String.Concat(vbNewLine, ResourceStrings.Texts(516), "[", stringForTitle, StringLookup.GetString2(-118299265), ResourceStrings.Texts(517))}
             _currentFilePath = String.Empty
             _currentHost = String.Empty
@@ -152,8 +152,8 @@ Partial Friend NotInheritable Class MainForm7
         SearchButton.BackColor = Color.GreenYellow
         SearchButton.Enabled = True
         ResolveButton.Enabled = True
-        ToolBarButton2.Enabled = True
-        ToolBarButton3.Enabled = True
+        SearchItem.Enabled = True
+        NewItem.Enabled = True
         ' This may disable the controls again if the labels no longer hold valid input.
         UpdateButtonStates()
 
@@ -222,7 +222,7 @@ Partial Friend NotInheritable Class MainForm7
         Me.MinimumSize = New Size(640, 480)
 
         ToolBar.Width = Me.Width
-        ToolBar.Top = MenuBar.Bottom
+        ToolBar.Top = MenuStrip1.Bottom
 
         LabelAddress.AutoSize = True
         LabelAddress.Left = 10
@@ -251,26 +251,26 @@ Partial Friend NotInheritable Class MainForm7
             .Left = 10
             .Top = AddressBox.Bottom + 10
             .Width = actualClientWidth - 20
-            .Height = Me.Height - (30 + SystemInformation.FrameBorderSize.Height * 2 + ToolBar.Height + MenuBar.Height + AddressBox.Height + SystemInformation.CaptionHeight)
+            .Height = Me.Height - (30 + SystemInformation.FrameBorderSize.Height * 2 + ToolBar.Height + MenuStrip1.Height + AddressBox.Height + SystemInformation.CaptionHeight)
             .ResumeLayout()
         End With
 
-        LabelNamedText.AutoSize = True
-        LabelIPText.AutoSize = True
-        LabelMCharText.AutoSize = True
-        LabelHostText.AutoSize = True
-        LabelNamedText.BackColor = Color.Black
-        LabelNamedText.ForeColor = Color.White
-        LabelIPText.BackColor = Color.Black
-        LabelIPText.ForeColor = Color.White
-        LabelMCharText.BackColor = Color.Black
-        LabelMCharText.ForeColor = Color.White
-        LabelHostText.BackColor = Color.Black
-        LabelHostText.ForeColor = Color.White
-        LabelNamedText.Top = TextEditor.Top + 10
-        LabelIPText.Top = LabelNamedText.Top
-        LabelHostText.Top = LabelNamedText.Top
-        LabelMCharText.Top = LabelIPText.Top
+        IpAddressLabel.AutoSize = True
+        DomainNameLabel.AutoSize = True
+        DomainExtensionLabel.AutoSize = True
+        DotLabel.AutoSize = True
+        IpAddressLabel.BackColor = Color.Black
+        IpAddressLabel.ForeColor = Color.White
+        DomainNameLabel.BackColor = Color.Black
+        DomainNameLabel.ForeColor = Color.White
+        DomainExtensionLabel.BackColor = Color.Black
+        DomainExtensionLabel.ForeColor = Color.White
+        DotLabel.BackColor = Color.Black
+        DotLabel.ForeColor = Color.White
+        IpAddressLabel.Top = TextEditor.Top + 10
+        DomainNameLabel.Top = IpAddressLabel.Top
+        DotLabel.Top = IpAddressLabel.Top
+        DomainExtensionLabel.Top = DomainNameLabel.Top
 
 
         LookupClicked(sender, e)
@@ -280,7 +280,7 @@ Partial Friend NotInheritable Class MainForm7
         ' This is set after ResumeLayout, so the Resize handler lays everything out at the final
         ' width.
         Me.Width = 875
-        WindowHelper.CenterForm(Me)
+        WindowHelper.ResizeForm(Me)
 
 
         ' With AcceptsTab off, Tab moves focus out of TextEditor instead of inserting a tab.
@@ -323,7 +323,7 @@ Partial Friend NotInheritable Class MainForm7
             .SuspendLayout()
             .Top = AddressBox.Bottom + 10
             .Width = actualClientWidth - 20
-            .Height = Me.Height - (30 + SystemInformation.FrameBorderSize.Height * 2 + ToolBar.Height + MenuBar.Height + AddressBox.Height + SystemInformation.CaptionHeight)
+            .Height = Me.Height - (30 + SystemInformation.FrameBorderSize.Height * 2 + ToolBar.Height + MenuStrip1.Height + AddressBox.Height + SystemInformation.CaptionHeight)
             .ResumeLayout()
         End With
 
@@ -339,12 +339,12 @@ Partial Friend NotInheritable Class MainForm7
         ' Right-aligns the four labels as one row ending 25 pixels inside TextEditor's right edge.
         ' Each following label starts where the previous one ends. For example, with widths
         ' 40+60+30+20 and a right edge of 800, the row starts at 625.
-        LabelNamedText.Left = TextEditor.Right - 25 - (LabelNamedText.Width + LabelIPText.Width + LabelHostText.Width + LabelMCharText.Width)
-        LabelIPText.Left = LabelNamedText.Right
-        LabelHostText.Left = LabelIPText.Right
-        LabelMCharText.Left = LabelHostText.Right
+        IpAddressLabel.Left = TextEditor.Right - 25 - (IpAddressLabel.Width + DomainNameLabel.Width + DotLabel.Width + DomainExtensionLabel.Width)
+        DomainNameLabel.Left = IpAddressLabel.Right
+        DotLabel.Left = DomainNameLabel.Right
+        DomainExtensionLabel.Left = DotLabel.Right
 
-        If Not LabelNamedText.Text = String.Empty Or Not LabelIPText.Text = String.Empty And Not LabelMCharText.Text = String.Empty Or LabelIPText.Text.ToLower() = "4.2.2.2" Then
+        If Not IpAddressLabel.Text = String.Empty Or Not DomainNameLabel.Text = String.Empty And Not DomainExtensionLabel.Text = String.Empty Or DomainNameLabel.Text.ToLower() = "melnetra" Then
             ' The buttons are never re-enabled while a search is running, even when a resize calls
             ' this.
             If _isBusy = False Then
@@ -353,16 +353,16 @@ Partial Friend NotInheritable Class MainForm7
                 SearchButton.BackColor = Color.GreenYellow
                 SearchButton.Enabled = True
                 ResolveButton.Enabled = True
-                ToolBarButton2.Enabled = True
-                ToolBarButton3.Enabled = True
+                SearchItem.Enabled = True
+                NewItem.Enabled = True
             End If
         Else
             SearchButton.Enabled = False
             SearchButton.Enabled = False
             SearchButton.BackColor = Color.LightGray
             ResolveButton.Enabled = False
-            ToolBarButton2.Enabled = False
-            ToolBarButton3.Enabled = False
+            SearchItem.Enabled = False
+            NewItem.Enabled = False
         End If
 
     End Sub
@@ -371,7 +371,7 @@ Partial Friend NotInheritable Class MainForm7
 
 #Region " Mouse "
 
-    Private Sub OnOutputMouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub OnOutputMouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles TextEditor.MouseDown
         On Error Resume Next
 
         ' Captures the selection before AddHashTags can change it.
@@ -380,7 +380,7 @@ Partial Friend NotInheritable Class MainForm7
 
         If e.Button = Windows.Forms.MouseButtons.Left Then
             If Not tmpstring.Contains("[") = True Or Not tmpstring.Contains("]") = True Then
-                TextWrapper2.AddHashTags(TextEditor, "[", "]")
+                TextWrapper2.alr(TextEditor, "[", "]")
             End If
         End If
 
@@ -403,7 +403,7 @@ Partial Friend NotInheritable Class MainForm7
 
     End Sub
 
-    Private Sub OnOutputRightClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub OnOutputRightClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles TextEditor.MouseUp
         On Error Resume Next
 
         Dim tmpstringb As String = TextEditor.SelectedText
@@ -454,13 +454,13 @@ Partial Friend NotInheritable Class MainForm7
             RefreshSelectionState()
             ' Converting to client coordinates and back yields the cursor's screen position, where
             ' the menu opens.
-            CopyMenu.Show(Me.PointToScreen(Me.PointToClient(Cursor.Position)))
+            rcmenu_main.Show(Me.PointToScreen(Me.PointToClient(Cursor.Position)))
 
         End If
 
     End Sub
 
-    Private Sub OnOutputMouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub OnOutputMouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles TextEditor.MouseUp
         On Error Resume Next
         If e.Button = Windows.Forms.MouseButtons.Left Then
             ' A zero length means a plain click with no drag.

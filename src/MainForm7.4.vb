@@ -12,101 +12,101 @@ Partial Friend NotInheritable Class MainForm7
 
 #Region "  RichTextbox Context "
 
-    Private Sub OnLookUpMenuClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnLookUpMenuClick(ByVal sender As Object, ByVal e As EventArgs) Handles TelnetContextMenu.Click
         ' With On Error Resume Next, an error raised inside the called handler is dropped, and the
         ' menu click returns normally.
         On Error Resume Next
         LookUpSelection(sender, e)
     End Sub
 
-    Private Sub OnSearchMenuClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnSearchMenuClick(ByVal sender As Object, ByVal e As EventArgs) Handles RloginContextMenu.Click
         On Error Resume Next
         OnWebSearchClick(sender, e)
     End Sub
 
-    Private Sub OnReferenceClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnReferenceClick(ByVal sender As Object, ByVal e As EventArgs) Handles RawContextMenu.Click
         On Error Resume Next
         OnSelectionReferenceLookup(sender, e)
     End Sub
 
-    Private Sub OnShareSelectionClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnShareSelectionClick(ByVal sender As Object, ByVal e As EventArgs) Handles AlexaContextMenu.Click
         On Error Resume Next
         OnSelectionShareLookup(sender, e)
     End Sub
 
-    Private Sub OnMailSelectionClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnMailSelectionClick(ByVal sender As Object, ByVal e As EventArgs) Handles InternetArchiveContextMenu.Click
         On Error Resume Next
         OnSelectionMailLookup(sender, e)
     End Sub
 
-    Private Sub OnTweetSelectionClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnTweetSelectionClick(ByVal sender As Object, ByVal e As EventArgs) Handles SearchEngineContextMenu.Click
         On Error Resume Next
         OnSelectionTweetLookup(sender, e)
     End Sub
 
 
-    Private Sub OnCustomActionClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnCustomActionClick(ByVal sender As Object, ByVal e As EventArgs) Handles SaveOutputItem.Click
         On Error Resume Next
         RefreshResults(sender, e)
     End Sub
 
 
-    Private Sub OnPrintPreviewClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnPrintPreviewClick(ByVal sender As Object, ByVal e As EventArgs) Handles PrintPreviewItem.Click
         On Error Resume Next
         ShowPrintPreview(sender, e)
     End Sub
 
 
-    Private Sub OnPrintMenuPreviewClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnPrintMenuPreviewClick(ByVal sender As Object, ByVal e As EventArgs) Handles PrintItem.Click
         On Error Resume Next
         ShowPrintPreview(sender, e)
 
     End Sub
 
 
-    Private Sub OnOpenFileClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnOpenFileClick(ByVal sender As Object, ByVal e As EventArgs) Handles ExitItem.Click
         On Error Resume Next
 
         CloseForm(sender, e)
     End Sub
 
-    Private Sub OnPageSetupClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnPageSetupClick(ByVal sender As Object, ByVal e As EventArgs) Handles CopyItem.Click
         On Error Resume Next
 
         CopySelection(sender, e)
     End Sub
 
-    Private Sub OnPrintSetupClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnPrintSetupClick(ByVal sender As Object, ByVal e As EventArgs) Handles SelectAllItem.Click
         On Error Resume Next
 
         SelectAllText(sender, e)
     End Sub
-    Private Sub OnPrinterSetupClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnPrinterSetupClick(ByVal sender As Object, ByVal e As EventArgs) Handles FindItem.Click
         On Error Resume Next
 
         OpenSearchWindow(sender, e)
     End Sub
 
 
-    Private Sub OnFontSettingsClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnFontSettingsClick(ByVal sender As Object, ByVal e As EventArgs) Handles ExpandItem.Click
         On Error Resume Next
 
         ZoomIn(sender, e)
     End Sub
 
-    Private Sub OnColorSettingsClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnColorSettingsClick(ByVal sender As Object, ByVal e As EventArgs) Handles ReduceItem.Click
         On Error Resume Next
 
         ZoomOut(sender, e)
     End Sub
 
-    Private Sub OnAboutClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnAboutClick(ByVal sender As Object, ByVal e As EventArgs) Handles AboutMenuItem.Click
         On Error Resume Next
 
         OnAboutBoxClick(sender, e)
     End Sub
 
-    Private Sub OnContentsClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnContentsClick(ByVal sender As Object, ByVal e As EventArgs) Handles HelpToolButton.Click, HelpSubMenu.Click
         On Error Resume Next
         ' The window is opened with an empty second argument, so no selected text is passed.
         ProcessLauncher.OpenWindow(StringLookup.GetString2(-118237074), String.Empty)
@@ -123,7 +123,7 @@ Partial Friend NotInheritable Class MainForm7
 
     Private Sub SaveDocument()
         Try
-            Dim save As SaveFileDialog = SaveDialog
+            Dim save As SaveFileDialog = sfd_ExportRange
             ' Every date part is formatted with the same looked-up format string. The save time
             ' string and the file name therefore use matching fields.
             Dim sd As String = DateAndTime.DatePart(StringLookup.GetString2(-118228572), Now).ToString(StringLookup.GetString2(-118228547))
@@ -163,7 +163,7 @@ Partial Friend NotInheritable Class MainForm7
             ' The default file name joins a resource prefix, the address text, the date and the
             ' hour and minute. A looked-up substring is then replaced before the name is offered.
             Dim parsedTitle As String = (sb0.ToString()).Replace(StringLookup.GetString2(-118228972), ResourceStrings.Texts(189))
-            SaveDialog.FileName = parsedTitle
+            sfd_ExportRange.FileName = parsedTitle
             Dim t0 As String = (sb0.ToString()).Replace(StringLookup.GetString2(-118228972), ResourceStrings.Texts(190)) & StringLookup.GetString2(-118228748)
             Dim t1 As String = (sb0.ToString()).Replace(StringLookup.GetString2(-118228972), ResourceStrings.Texts(191)) & StringLookup.GetString2(-118228748)
             save.InitialDirectory = save.FileName
@@ -276,7 +276,7 @@ Partial Friend NotInheritable Class MainForm7
                         .Font = TextEditor.Font
                         .Clear()
                         .AppendText(TextEditor.Text)
-                        .SaveFile(SaveDialog.FileName, RichTextBoxStreamType.RichText)
+                        .SaveFile(sfd_ExportRange.FileName, RichTextBoxStreamType.RichText)
                     End With
                     rtb.Dispose()
                     If dtc = 1 Then
@@ -284,7 +284,7 @@ Partial Friend NotInheritable Class MainForm7
                     ElseIf dtc = 2 Then
                         Clipboard.SetImage(CType(data, Image))
                     ElseIf dtc = 3 Then
-                        Clipboard.SetAudio(CType(data, Byte()))
+                        Clipboard.SetAudio(CType(data, IO.Stream))
                     ElseIf dtc = 4 Then
                         Clipboard.SetFileDropList(CType(data, Collections.Specialized.StringCollection))
                     Else
@@ -307,15 +307,15 @@ Partial Friend NotInheritable Class MainForm7
 #Region "       Preview     "
 
     ''' <summary>
-    ''' A new preview dialog is created each time and shows TextPrintDocument at 100 percent zoom.
+    ''' A new preview dialog is created each time and shows PrintDocument1 at 100 percent zoom.
     ''' </summary>
-    Private Sub ShowPrintPreview(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub ShowPrintPreview(ByVal sender As Object, ByVal e As EventArgs) Handles PrintButton.Click
         Try
             Dim acp As New PrintPreviewDialog
             With acp
                 .Width = 900
                 .Height = 700
-                .Document = TextPrintDocument
+                .Document = PrintDocument1
                 .Text = ResourceStrings.Texts(196)
                 .PrintPreviewControl.Zoom = 1.0
                 .FormBorderStyle = System.Windows.Forms.FormBorderStyle.Fixed3D
@@ -330,7 +330,7 @@ Partial Friend NotInheritable Class MainForm7
 
 #Region "       Common      "
 
-    Private Sub BeginPrintJob(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintEventArgs)
+    Private Sub BeginPrintJob(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintEventArgs) Handles PrintDocument1.BeginPrint
         On Error Resume Next
         ' Each job starts from the first character. Leaving a previous offset here would skip text
         ' or print nothing.
@@ -350,12 +350,12 @@ Partial Friend NotInheritable Class MainForm7
         If Preferences.OptionEnabledD Then
             _imageLoader = New ImageSource(Preferences.SecondaryHost)
             If _imageLoader.HasImage() Then
-                _pageImage = New Bitmap(_imageLoader.ImagePath())
+                _pageImage = New Bitmap(_imageLoader.GetImagePath())
             End If
         End If
     End Sub
 
-    Private Sub PrintPage(ByVal sender As Object, ByVal e As PrintPageEventArgs)
+    Private Sub PrintPage(ByVal sender As Object, ByVal e As PrintPageEventArgs) Handles PrintDocument1.PrintPage
         On Error Resume Next
         Dim s0 As New StringFormat(StringFormatFlags.LineLimit)
         ' The page number is raised before anything is drawn, so the first page is 1. The header
@@ -382,14 +382,14 @@ Partial Friend NotInheritable Class MainForm7
         End If
         ' Positions come from PaperSize, which does not swap for orientation. Portrait is forced
         ' so the header, footer and page number land on the page.
-        TextPrintDocument.DefaultPageSettings.Landscape = False
+        PrintDocument1.DefaultPageSettings.Landscape = False
         Dim tmp5 As System.Text.StringBuilder = New System.Text.StringBuilder()
         ' The same text also becomes the document name shown for the job.
         tmp5.Append((ResourceStrings.Texts(527)).Replace(StringLookup.GetString2(-118242308), AddressBox.Text))
         tmp5.Append(StringLookup.GetString2(-118243281))
         tmp5.Append(Me._printHeader)
         Dim t2 As String = tmp5.ToString()
-        TextPrintDocument.DocumentName = t2
+        PrintDocument1.DocumentName = t2
         ' Header, footer and page number all use the same 8.25 point font.
         Dim printFont As Font = New Font(StringLookup.GetString2(-118237614), 8.25!, FontStyle.Regular, GraphicsUnit.Point, CType(0, Byte))
         Dim boxWidth As Integer
@@ -399,7 +399,7 @@ Partial Friend NotInheritable Class MainForm7
         Dim textSize As SizeF = e.Graphics.MeasureString(t2, printFont, New SizeF(boxWidth, boxHeight), s0, Nothing, Nothing)
         ' The header is centred on the paper. For example, a paper width of 850 and a text width
         ' of 200 give x = 425 - 100 = 325.
-        e.Graphics.DrawString(t2, printFont, Brushes.Black, CInt((TextPrintDocument.DefaultPageSettings.PaperSize.Width * 0.5)) - CInt((textSize.Width * 0.5)), 10, New StringFormat(StringFormatFlags.LineLimit))
+        e.Graphics.DrawString(t2, printFont, Brushes.Black, CInt((PrintDocument1.DefaultPageSettings.PaperSize.Width * 0.5)) - CInt((textSize.Width * 0.5)), 10, New StringFormat(StringFormatFlags.LineLimit))
         Dim tmp4 As System.Text.StringBuilder = New System.Text.StringBuilder()
         tmp4.Append(ResourceStrings.Texts(193))
         tmp4.Append(StringLookup.GetString2(-118237091))
@@ -407,7 +407,7 @@ Partial Friend NotInheritable Class MainForm7
         textSize = e.Graphics.MeasureString(t2, printFont, New SizeF(boxWidth, boxHeight), s0, Nothing, Nothing)
         ' The footer sits 55 units above the bottom edge. For example, a paper height of 1100 and
         ' a text height of 13 put it at y = 1032.
-        e.Graphics.DrawString(t2, printFont, Brushes.Black, CInt((TextPrintDocument.DefaultPageSettings.PaperSize.Width * 0.5)) - CInt((textSize.Width * 0.5)), TextPrintDocument.DefaultPageSettings.PaperSize.Height - textSize.Height - 55, New StringFormat(StringFormatFlags.LineLimit))
+        e.Graphics.DrawString(t2, printFont, Brushes.Black, CInt((PrintDocument1.DefaultPageSettings.PaperSize.Width * 0.5)) - CInt((textSize.Width * 0.5)), PrintDocument1.DefaultPageSettings.PaperSize.Height - textSize.Height - 55, New StringFormat(StringFormatFlags.LineLimit))
         Dim tmp6 As System.Text.StringBuilder = New System.Text.StringBuilder()
         tmp6.Append(ResourceStrings.Texts(199))
         tmp6.Append(" "c)
@@ -417,7 +417,7 @@ Partial Friend NotInheritable Class MainForm7
         textSize = e.Graphics.MeasureString(t2, printFont, New SizeF(boxWidth, boxHeight), s0, Nothing, Nothing)
         ' The page number is right-aligned, 65 units in from the right paper edge, on the same
         ' baseline as the footer.
-        e.Graphics.DrawString(t2, printFont, Brushes.Black, (TextPrintDocument.DefaultPageSettings.PaperSize.Width - textSize.Width) - 65, (TextPrintDocument.DefaultPageSettings.PaperSize.Height - textSize.Height) - 55, New StringFormat(StringFormatFlags.LineLimit))
+        e.Graphics.DrawString(t2, printFont, Brushes.Black, (PrintDocument1.DefaultPageSettings.PaperSize.Width - textSize.Width) - 65, (PrintDocument1.DefaultPageSettings.PaperSize.Height - textSize.Height) - 55, New StringFormat(StringFormatFlags.LineLimit))
         ' PrintPage returns the character offset where the next page must start. More pages are
         ' requested until that offset reaches TextLength, so the offset has to carry over between
         ' calls through _printOffset.
@@ -457,7 +457,7 @@ Partial Friend NotInheritable Class MainForm7
     ''' The buffer is flushed, cleared and disposed after each job. BeginPrintJob always creates a
     ''' new one for the next job.
     ''' </summary>
-    Private Sub EndPrintJob(ByVal sender As Object, ByVal e As PrintEventArgs)
+    Private Sub EndPrintJob(ByVal sender As Object, ByVal e As PrintEventArgs) Handles PrintDocument1.EndPrint
         On Error Resume Next
         With _printBuffer
             .FlushPrintCache()
@@ -470,7 +470,7 @@ Partial Friend NotInheritable Class MainForm7
 
 #End Region
 
-    Private Sub OnCopyClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnCopyClick(ByVal sender As Object, ByVal e As EventArgs) Handles CopyContextMenu.Click
         On Error Resume Next
         ' Copy runs only when something is selected, so an empty selection leaves the clipboard
         ' unchanged.
@@ -479,52 +479,52 @@ Partial Friend NotInheritable Class MainForm7
         End If
     End Sub
 
-    Private Sub OnSelectAllClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnSelectAllClick(ByVal sender As Object, ByVal e As EventArgs) Handles SelectAllContextMenu.Click
         On Error Resume Next
         TextEditor.SelectAll()
     End Sub
 
-    Private Sub OnPasteClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnPasteClick(ByVal sender As Object, ByVal e As EventArgs) Handles SaveOutputContextMenu.Click
         On Error Resume Next
 
         RefreshResults(sender, e)
     End Sub
 
-    Private Sub OnDefineWordClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnDefineWordClick(ByVal sender As Object, ByVal e As EventArgs) Handles PingHostButton.Click
         On Error Resume Next
         ' The selected text is passed as it is. An empty selection is sent as an empty string.
         ProcessLauncher.OpenWindow(StringLookup.GetString2(-118236858), TextEditor.SelectedText)
     End Sub
 
-    Private Sub OnSynonymClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnSynonymClick(ByVal sender As Object, ByVal e As EventArgs) Handles TraceRouteButton.Click
         On Error Resume Next
         ProcessLauncher.OpenWindow(StringLookup.GetString2(-118236895), TextEditor.SelectedText)
 
     End Sub
 
-    Private Sub OnWikiSearchClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnWikiSearchClick(ByVal sender As Object, ByVal e As EventArgs) Handles ResolveDomainButton.Click
         On Error Resume Next
         ProcessLauncher.OpenWindow(StringLookup.GetString2(-118236904), TextEditor.SelectedText)
     End Sub
 
-    Private Sub OnSpellCheckClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnSpellCheckClick(ByVal sender As Object, ByVal e As EventArgs) Handles WhoisDomainButton.Click
         On Error Resume Next
         ProcessLauncher.OpenWindow(StringLookup.GetString2(-118236688), TextEditor.SelectedText)
 
     End Sub
 
-    Private Sub OnTranslateWordClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnTranslateWordClick(ByVal sender As Object, ByVal e As EventArgs) Handles PortScanButton.Click
         On Error Resume Next
         ProcessLauncher.OpenWindow(StringLookup.GetString2(-118236700), TextEditor.SelectedText)
 
     End Sub
 
-    Private Sub OnImageSearchClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnImageSearchClick(ByVal sender As Object, ByVal e As EventArgs) Handles WmiQueryButton.Click
         On Error Resume Next
         ProcessLauncher.OpenWindow(StringLookup.GetString2(-118236707), TextEditor.SelectedText)
     End Sub
 
-    Private Sub OnContextSearchClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnContextSearchClick(ByVal sender As Object, ByVal e As EventArgs) Handles TextEditorMenu.Click
         On Error Resume Next
         With TextEditor
             ' With text selected, the selection is sent to the lookup. With nothing selected, the
@@ -537,62 +537,62 @@ Partial Friend NotInheritable Class MainForm7
         End With
     End Sub
 
-    Private Sub OnPreviewMenuClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnPreviewMenuClick(ByVal sender As Object, ByVal e As EventArgs) Handles PrintMenu.Click
         On Error Resume Next
         ShowPrintPreview(sender, e)
     End Sub
 
-    Private Sub OnMapSelectionClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnMapSelectionClick(ByVal sender As Object, ByVal e As EventArgs) Handles NavigateButton.Click
         On Error Resume Next
         ProcessLauncher.OpenWindow(StringLookup.GetString2(-118242681), TextEditor.SelectedText)
     End Sub
 
-    Private Sub OnEmailSelectionClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnEmailSelectionClick(ByVal sender As Object, ByVal e As EventArgs) Handles RemoteDesktopButton.Click
         On Error Resume Next
         ProcessLauncher.LaunchTool(StringLookup.GetString2(-118236724), TextEditor.SelectedText)
     End Sub
 
-    Private Sub OnNewsSearchClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnNewsSearchClick(ByVal sender As Object, ByVal e As EventArgs) Handles SshButton.Click
         On Error Resume Next
         ProcessLauncher.LaunchTool(StringLookup.GetString2(-118241806), TextEditor.SelectedText)
     End Sub
 
-    Private Sub LookUpSelection(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub LookUpSelection(ByVal sender As Object, ByVal e As EventArgs) Handles TelnetButton.Click
         On Error Resume Next
         ProcessLauncher.LaunchTool(StringLookup.GetString2(-118241809), TextEditor.SelectedText)
     End Sub
 
 
-    Private Sub OnWebSearchClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnWebSearchClick(ByVal sender As Object, ByVal e As EventArgs) Handles RloginButton.Click
         On Error Resume Next
         ProcessLauncher.LaunchTool(StringLookup.GetString2(-118241843), TextEditor.SelectedText)
     End Sub
 
-    Private Sub OnSelectionReferenceLookup(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnSelectionReferenceLookup(ByVal sender As Object, ByVal e As EventArgs) Handles RawButton.Click
         On Error Resume Next
         ProcessLauncher.LaunchTool(StringLookup.GetString2(-118241882), TextEditor.SelectedText)
     End Sub
 
-    Private Sub OnSelectionShareLookup(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnSelectionShareLookup(ByVal sender As Object, ByVal e As EventArgs) Handles AlexaButton.Click
         On Error Resume Next
         ProcessLauncher.OpenWindow(StringLookup.GetString2(-118236768), TextEditor.SelectedText)
     End Sub
 
 
-    Private Sub OnSelectionMailLookup(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnSelectionMailLookup(ByVal sender As Object, ByVal e As EventArgs) Handles InternetArchiveButton.Click
         On Error Resume Next
         ProcessLauncher.OpenWindow(StringLookup.GetString2(-118236777), TextEditor.SelectedText)
     End Sub
 
 
-    Private Sub OnSelectionTweetLookup(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnSelectionTweetLookup(ByVal sender As Object, ByVal e As EventArgs) Handles SearchEngineButton.Click
         On Error Resume Next
         ProcessLauncher.OpenWindow(StringLookup.GetString2(-118237068), TextEditor.SelectedText)
     End Sub
 
 #Region "   Overload    "
 
-    Private Sub OnSelectAllIfEmptyClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnSelectAllIfEmptyClick(ByVal sender As Object, ByVal e As EventArgs) Handles AddressBox.Click, AddressBox.Enter
         On Error Resume Next
         ' Everything is selected only when nothing is selected already, so a selection the user
         ' made is kept.

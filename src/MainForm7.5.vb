@@ -13,18 +13,18 @@ Partial Friend NotInheritable Class MainForm7
     Inherits System.Windows.Forms.Form
 
 
-    Private Sub LookupClicked(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub LookupClicked(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AddressBox.TextChanged
         ' Any failing statement is skipped and the handler goes on, so the fields can end partly
         ' filled.
         On Error Resume Next
 
         Dim _IP As String = NormalizeDomain(AddressBox.Text)
-        ExtensionField.Text = String.Empty : DomainNameField.Text = String.Empty : KindField.Text = String.Empty : IpAddressField.Text = String.Empty
+        DomainExtensionLabel.Text = String.Empty : DomainNameLabel.Text = String.Empty : DotLabel.Text = String.Empty : IpAddressLabel.Text = String.Empty
 
         ' This is tested on the raw text, not the normalized one. A match is copied unchanged to
         ' the IP field and skips all name splitting.
         If MatchesPattern(AddressBox.Text) = True Then
-            IpAddressField.Text = AddressBox.Text
+            IpAddressLabel.Text = AddressBox.Text
             UpdateButtonStates()
             Exit Sub
         End If
@@ -36,9 +36,9 @@ Partial Friend NotInheritable Class MainForm7
         If ayNombre.Count < 2 Then
 
             If LCase(_IP) = "melnetra" Then
-                ExtensionField.Text = String.Empty : DomainNameField.Text = "melnetra" : KindField.Text = String.Empty : IpAddressField.Text = String.Empty
+                DomainExtensionLabel.Text = String.Empty : DomainNameLabel.Text = "melnetra" : DotLabel.Text = String.Empty : IpAddressLabel.Text = String.Empty
             Else
-                ExtensionField.Text = String.Empty : DomainNameField.Text = String.Empty : KindField.Text = String.Empty : IpAddressField.Text = String.Empty
+                DomainExtensionLabel.Text = String.Empty : DomainNameLabel.Text = String.Empty : DotLabel.Text = String.Empty : IpAddressLabel.Text = String.Empty
             End If
 
         ElseIf ayNombre.Count = 2 Then
@@ -46,9 +46,9 @@ Partial Friend NotInheritable Class MainForm7
             ' the name.
             i = ayNombre(1)
             If HashtableCache._entries.ContainsKey(i) Then
-                ExtensionField.Text = i : DomainNameField.Text = ayNombre(0) : KindField.Text = "/" : IpAddressField.Text = String.Empty
+                DomainExtensionLabel.Text = i : DomainNameLabel.Text = ayNombre(0) : DotLabel.Text = "/" : IpAddressLabel.Text = String.Empty
             Else
-                ExtensionField.Text = String.Empty : DomainNameField.Text = String.Empty : KindField.Text = String.Empty : IpAddressField.Text = String.Empty
+                DomainExtensionLabel.Text = String.Empty : DomainNameLabel.Text = String.Empty : DotLabel.Text = String.Empty : IpAddressLabel.Text = String.Empty
             End If
 
         ElseIf ayNombre.Count = 3 Then
@@ -62,13 +62,13 @@ Partial Friend NotInheritable Class MainForm7
             i = sTemp.ToString()
 
             If HashtableCache._entries.ContainsKey(i) Then
-                ExtensionField.Text = i : DomainNameField.Text = ayNombre(0) : KindField.Text = "/" : IpAddressField.Text = String.Empty
+                DomainExtensionLabel.Text = i : DomainNameLabel.Text = ayNombre(0) : DotLabel.Text = "/" : IpAddressLabel.Text = String.Empty
 
             Else
                 i = ayNombre(2)
 
                 If HashtableCache._entries.ContainsKey(i) Then
-                    ExtensionField.Text = i : DomainNameField.Text = ayNombre(1) : KindField.Text = "/" : IpAddressField.Text = String.Empty
+                    DomainExtensionLabel.Text = i : DomainNameLabel.Text = ayNombre(1) : DotLabel.Text = "/" : IpAddressLabel.Text = String.Empty
                 End If
 
             End If
@@ -90,13 +90,13 @@ Partial Friend NotInheritable Class MainForm7
                 i = sTemp.ToString()
 
                 If HashtableCache._entries.ContainsKey(i) Then
-                    ExtensionField.Text = i : DomainNameField.Text = ayNombre(ayTemp - 2) : KindField.Text = "/" : IpAddressField.Text = String.Empty : Exit For
+                    DomainExtensionLabel.Text = i : DomainNameLabel.Text = ayNombre(ayTemp - 2) : DotLabel.Text = "/" : IpAddressLabel.Text = String.Empty : Exit For
                 End If
 
 
                 i = ayNombre(ayTemp)
                 If HashtableCache._entries.ContainsKey(i) Then
-                    ExtensionField.Text = i : DomainNameField.Text = ayNombre(ayTemp - 1) : KindField.Text = "/" : IpAddressField.Text = String.Empty : Exit For
+                    DomainExtensionLabel.Text = i : DomainNameLabel.Text = ayNombre(ayTemp - 1) : DotLabel.Text = "/" : IpAddressLabel.Text = String.Empty : Exit For
                 End If
             Next
 
@@ -106,7 +106,7 @@ Partial Friend NotInheritable Class MainForm7
         ' Fallback when no dot split found an extension. Each HostNamePattern match in the raw
         ' text is split on slashes, and with more than two pieces the last must be a known
         ' extension. Later matches overwrite earlier ones, and a miss clears all fields again.
-        If ExtensionField.Text = String.Empty And LCase(DomainNameField.Text) <> "melnetra" Then
+        If DomainExtensionLabel.Text = String.Empty And LCase(DomainNameLabel.Text) <> "melnetra" Then
             For Each _Match As Match In TextPatterns.HostNamePattern.Matches(AddressBox.Text)
                 If _Match.Value <> String.Empty Then
                     _IP = LCase(_Match.Value)
@@ -115,9 +115,9 @@ Partial Friend NotInheritable Class MainForm7
                     If ayNombre.Count > 2 Then
                         i = ayNombre(ayNombre.Count - 1)
                         If HashtableCache._entries.ContainsKey(i) Then
-                            ExtensionField.Text = i : DomainNameField.Text = ayNombre(ayNombre.Count - 2) : KindField.Text = "/" : IpAddressField.Text = String.Empty
+                            DomainExtensionLabel.Text = i : DomainNameLabel.Text = ayNombre(ayNombre.Count - 2) : DotLabel.Text = "/" : IpAddressLabel.Text = String.Empty
                         Else
-                            ExtensionField.Text = String.Empty : DomainNameField.Text = String.Empty : KindField.Text = String.Empty : IpAddressField.Text = String.Empty
+                            DomainExtensionLabel.Text = String.Empty : DomainNameLabel.Text = String.Empty : DotLabel.Text = String.Empty : IpAddressLabel.Text = String.Empty
                         End If
                     End If
                 End If
@@ -125,10 +125,10 @@ Partial Friend NotInheritable Class MainForm7
         End If
 
         ' With still no extension, the last non-empty IP match in the raw text fills the IP field.
-        If ExtensionField.Text = String.Empty Then
+        If DomainExtensionLabel.Text = String.Empty Then
             For Each _Match As Match In TextPatterns.IpAddressPattern.Matches(AddressBox.Text)
                 If _Match.Value <> String.Empty Then
-                    IpAddressField.Text = _Match.Value
+                    IpAddressLabel.Text = _Match.Value
                 End If
             Next
         End If
@@ -252,10 +252,10 @@ Partial Friend NotInheritable Class MainForm7
         If _isMaximized = True Then
             ' Rebuild when the key changed or the saved-item count no longer matches the menu.
             ' Both menus are cleared, so positions restart at zero.
-            If _lastMenuKey <> SharedState2._currentKey Or GetCustomMenu.DropDownItems.Count <> SharedState2._itemsByName.Count Then
+            If _lastMenuKey <> SharedState2._currentKey Or CustomMenu.DropDownItems.Count <> SharedState2._itemsByName.Count Then
                 _isMaximized = False
-                GetCustomMenu.DropDownItems.Clear()
-                GetCustomItem.DropDownItems.Clear()
+                CustomMenu.DropDownItems.Clear()
+                CustomItem.DropDownItems.Clear()
                 _lastMenuKey = SharedState2._currentKey
             End If
         Else
@@ -283,7 +283,7 @@ Partial Friend NotInheritable Class MainForm7
                     selectedWord = TextEditor.SelectedText
                 End If
 
-                Dim menuItems As ToolStripItemCollection = EditorContextMenu.Items
+                Dim menuItems As ToolStripItemCollection = rcmenu_main.Items
                 ' matchKind is 0 for no selection, 1 for an IP address or melnetra, 2 for a host
                 ' name and 3 for anything else. IP is tested first, so text matching both patterns
                 ' counts as 1.
@@ -308,33 +308,33 @@ Partial Friend NotInheritable Class MainForm7
 
                 ' The caption is Arguments with every "dominio", in any case, replaced by the
                 ' selected word (empty with no selection), and with ^ and ? removed.
-                GetCustomMenu.DropDownItems.Add(New ToolStripMenuItem(TextReplacer.ReplaceIgnoreCase(item.Arguments, "dominio", selectedWord).Replace("^", String.Empty).Replace("?", String.Empty), _
+                CustomMenu.DropDownItems.Add(New ToolStripMenuItem(TextReplacer.ReplaceIgnoreCase(item.Arguments, "dominio", selectedWord).Replace("^", String.Empty).Replace("?", String.Empty), _
             ImageResources.GetBitmap47(), AddressOf OnMenuItemClick, index.ToString))
-                GetCustomItem.DropDownItems.Add(New ToolStripMenuItem(TextReplacer.ReplaceIgnoreCase(item.Arguments, "dominio", selectedWord).Replace("^", String.Empty).Replace("?", String.Empty), _
+                CustomItem.DropDownItems.Add(New ToolStripMenuItem(TextReplacer.ReplaceIgnoreCase(item.Arguments, "dominio", selectedWord).Replace("^", String.Empty).Replace("?", String.Empty), _
             ImageResources.GetBitmap47(), AddressOf OnMenuItemClick, index.ToString))
 
-                ' enNo is always enabled and enSi never. Other kinds need a selected word. enAmbo
-                ' takes any word, an IP (kind 1) enables soloIp and enClase, a host name (kind 2)
-                ' enables soloIp and soloMac, and kind 3 enables none of them.
-                If item.Kind = SavedItem.ItemKind.enNo Then
+                ' Always is always enabled and Disabled never. Other kinds need a selected word.
+                ' AnyText takes any word, an IP (kind 1) enables IpOrHost and IpAddress, a host name
+                ' (kind 2) enables IpOrHost and HostName, and kind 3 enables none of them.
+                If item.Kind = SavedItem.ItemKind.Always Then
                     isEnabled = True
-                ElseIf item.Kind = SavedItem.ItemKind.enSi Then
+                ElseIf item.Kind = SavedItem.ItemKind.Disabled Then
                     isEnabled = False
                 Else
 
                     If selectedWord <> String.Empty Then
 
-                        If item.Kind = SavedItem.ItemKind.enAmbo Then
+                        If item.Kind = SavedItem.ItemKind.AnyText Then
                             isEnabled = True
                         Else
                             Select Case matchKind
                                 Case 1
-                                    If item.Kind = SavedItem.ItemKind.soloIp Or item.Kind = SavedItem.ItemKind.enClase Then
+                                    If item.Kind = SavedItem.ItemKind.IpOrHost Or item.Kind = SavedItem.ItemKind.IpAddress Then
                                         isEnabled = True
 
                                     End If
                                 Case 2
-                                    If item.Kind = SavedItem.ItemKind.soloIp Or item.Kind = SavedItem.ItemKind.soloMac Then
+                                    If item.Kind = SavedItem.ItemKind.IpOrHost Or item.Kind = SavedItem.ItemKind.HostName Then
                                         isEnabled = True
 
                                     End If
@@ -345,8 +345,8 @@ Partial Friend NotInheritable Class MainForm7
                 End If
 
 
-                GetCustomMenu.DropDownItems(index).Enabled = isEnabled
-                GetCustomItem.DropDownItems(index).Enabled = isEnabled
+                CustomMenu.DropDownItems(index).Enabled = isEnabled
+                CustomItem.DropDownItems(index).Enabled = isEnabled
 
                 If isEnabled = True Then enabledCount += 1
 
@@ -357,18 +357,18 @@ Partial Friend NotInheritable Class MainForm7
 
             ' The parent menus stay usable only while at least one child is enabled.
             If enabledCount > 0 Then
-                GetCustomMenu.Enabled = True
-                GetCustomItem.Enabled = True
+                CustomMenu.Enabled = True
+                CustomItem.Enabled = True
             Else
-                GetCustomMenu.Enabled = False
-                GetCustomItem.Enabled = False
+                CustomMenu.Enabled = False
+                CustomItem.Enabled = False
             End If
 
         End If
 
     End Sub
 
-    Private Sub RefreshMenusOnClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub RefreshMenusOnClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles rcmenu_main.Opening
         On Error Resume Next
         RefreshDropDownMenus()
     End Sub
@@ -377,7 +377,7 @@ Partial Friend NotInheritable Class MainForm7
     ''' Paint fires often, so every call goes through the key and item-count check in
     ''' RefreshDropDownMenus before anything is rebuilt.
     ''' </summary>
-    Private Sub RefreshMenusOnPaint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs)
+    Private Sub RefreshMenusOnPaint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles TextEditor.Paint
         On Error Resume Next
         RefreshDropDownMenus()
     End Sub
@@ -389,96 +389,96 @@ Partial Friend NotInheritable Class MainForm7
     Private Sub ApplyLocalizedText()
 
         AboutMenuItem.Text = ResourceStrings.Texts(247)
-        GetHelpSubMenu.Text = ResourceStrings.Texts(241)
-        MacAddressItem.Text = ResourceStrings.Texts(240)
-        GetAlexaMenu.Text = ResourceStrings.Texts(216)
-        UserNameItem.Text = ResourceStrings.Texts(238)
-        IpAddressItem.Text = ResourceStrings.Texts(241)
-        BrandItem.Text = ResourceStrings.Texts(216)
+        HelpSubMenu.Text = ResourceStrings.Texts(241)
+        HelpMenu.Text = ResourceStrings.Texts(240)
+        AlexaMenu.Text = ResourceStrings.Texts(216)
+        ExpandItem.Text = ResourceStrings.Texts(238)
+        HelpToolButton.Text = ResourceStrings.Texts(241)
+        AlexaButton.Text = ResourceStrings.Texts(216)
         ExpandButton.Text = ResourceStrings.Texts(238)
         CopyButton.Text = ResourceStrings.Texts(220)
         EditTextButton.Text = ResourceStrings.Texts(235)
-        CloseTaskItem.Text = ResourceStrings.Texts(221)
-        ProcessesItem.Text = ResourceStrings.Texts(225)
-        GetInternetArchiveButton.Text = ResourceStrings.Texts(217)
+        SaveOutputButton.Text = ResourceStrings.Texts(221)
+        PrintButton.Text = ResourceStrings.Texts(225)
+        InternetArchiveButton.Text = ResourceStrings.Texts(217)
         FindButton.Text = ResourceStrings.Texts(236)
-        GetSearchEngineButton.Text = ResourceStrings.Texts(218)
-        SharedTasksItem.Text = ResourceStrings.Texts(209)
+        SearchEngineButton.Text = ResourceStrings.Texts(218)
+        NavigateButton.Text = ResourceStrings.Texts(209)
         PingHostButton.Text = ResourceStrings.Texts(229)
         PortScanButton.Text = ResourceStrings.Texts(233)
-        GetRawButton.Text = ResourceStrings.Texts(214)
+        RawButton.Text = ResourceStrings.Texts(214)
         ReduceButton.Text = ResourceStrings.Texts(239)
-        CmdCommandItem.Text = ResourceStrings.Texts(234)
+        RemoteDesktopButton.Text = ResourceStrings.Texts(234)
         ResolveDomainButton.Text = ResourceStrings.Texts(231)
-        FileCountItem.Text = ResourceStrings.Texts(213)
-        ResetUacItem.Text = ResourceStrings.Texts(226)
+        RloginButton.Text = ResourceStrings.Texts(213)
+        ExitItem.Text = ResourceStrings.Texts(226)
         SelectAllButton.Text = ResourceStrings.Texts(219)
-        OpenUsbItem.Text = ResourceStrings.Texts(211)
+        SshButton.Text = ResourceStrings.Texts(211)
         BotSystemTrayButton.Text = ResourceStrings.Texts(244)
-        FindFolderItem.Text = ResourceStrings.Texts(212)
+        TelnetButton.Text = ResourceStrings.Texts(212)
         TraceRouteButton.Text = ResourceStrings.Texts(230)
         WhoisDomainButton.Text = ResourceStrings.Texts(232)
-        GetWmiQueryButton.Text = ResourceStrings.Texts(280)
+        WmiQueryButton.Text = ResourceStrings.Texts(280)
         SearchButton.Text = ResourceStrings.Texts(528)
-        GetConnectMenu.Text = ResourceStrings.Texts(210)
-        DomainItem.Text = ResourceStrings.Texts(220)
-        GetCustomItem.Text = ResourceStrings.Texts(246)
-        QueryItem.Text = ResourceStrings.Texts(235)
-        GetTextEditorItem.Text = ResourceStrings.Texts(137)
-        ToolItem227.Text = ResourceStrings.Texts(227)
-        ToolItem222.Text = ResourceStrings.Texts(222)
-        CloseTaskMenuItem.Text = ResourceStrings.Texts(221)
-        ProcessesMenuItem.Text = ResourceStrings.Texts(225)
-        GetInternetArchiveMenu.Text = ResourceStrings.Texts(217)
+        ConnectMenu.Text = ResourceStrings.Texts(210)
+        CopyContextMenu.Text = ResourceStrings.Texts(220)
+        CustomItem.Text = ResourceStrings.Texts(246)
+        TextEditorItem.Text = ResourceStrings.Texts(235)
+        TextEditorItem.Text = ResourceStrings.Texts(137)
+        EditMenu.Text = ResourceStrings.Texts(227)
+        FileMenu.Text = ResourceStrings.Texts(222)
+        SaveOutputItem.Text = ResourceStrings.Texts(221)
+        PrintItem.Text = ResourceStrings.Texts(225)
+        InternetArchiveMenu.Text = ResourceStrings.Texts(217)
         LabelAddress.Text = ResourceStrings.Texts(513) & ":"
-        SharedFoldersItem.Text = ResourceStrings.Texts(236)
+        FindItem.Text = ResourceStrings.Texts(236)
         ' The filter must alternate description and pattern. The order PNG, JPG, BMP, all files
         ' gives FilterIndex 1 to 4.
         ImageSaveDialog.Filter = ResourceStrings.Texts(328) & "|*.png|" & ResourceStrings.Texts(329) & "|*.jpg|" & ResourceStrings.Texts(330) & "|*.bmp|" & ResourceStrings.Texts(266) & "|*.*"
-        BrandMenuItem.Text = ResourceStrings.Texts(216)
-        ConnectItem.Text = ResourceStrings.Texts(210)
-        DomainMenuItem.Text = ResourceStrings.Texts(220)
-        GetCustomMenu.Text = ResourceStrings.Texts(246)
-        GetTextEditorMenu.Text = ResourceStrings.Texts(137)
-        CloseTaskMenu.Text = ResourceStrings.Texts(221)
-        GetPrintMenu.Text = ResourceStrings.Texts(225)
-        PcInfoMenuItem.Text = ResourceStrings.Texts(217)
-        AdapterInfoMenuItem.Text = ResourceStrings.Texts(218)
-        SharedTasksMenuItem.Text = ResourceStrings.Texts(209)
-        PermissionsMenuItem.Text = ResourceStrings.Texts(229)
-        SendMessageMenuItem.Text = ResourceStrings.Texts(233)
-        GetWmiQueriesMenu.Text = ResourceStrings.Texts(280)
-        WindowCountMenuItem.Text = ResourceStrings.Texts(214)
-        NetshCommandMenuItem.Text = ResourceStrings.Texts(231)
-        FileCountMenuItem.Text = ResourceStrings.Texts(213)
-        EditRegistryMenuItem.Text = ResourceStrings.Texts(219)
-        OpenUsbMenuItem.Text = ResourceStrings.Texts(211)
-        FindFolderMenuItem.Text = ResourceStrings.Texts(212)
-        AddressMenuItem.Text = ResourceStrings.Texts(230)
-        FindFileMenuItem.Text = ResourceStrings.Texts(215)
-        FilePathMenuItem.Text = ResourceStrings.Texts(232)
-        GetSearchEngineMenu.Text = ResourceStrings.Texts(218)
-        GetNavigateMenu.Text = ResourceStrings.Texts(209)
-        SearchMenuItem.Text = ResourceStrings.Texts(528)
-        PermissionsButton.Text = ResourceStrings.Texts(229)
-        SendMessageButton.Text = ResourceStrings.Texts(233)
-        ToolItem224.Text = ResourceStrings.Texts(224)
-        GetWmiQueriesItem.Text = ResourceStrings.Texts(280)
-        GetRawMenu.Text = ResourceStrings.Texts(214)
-        ReconnectButton.Text = ResourceStrings.Texts(239)
-        GetRemoteDesktopMenu.Text = ResourceStrings.Texts(234)
-        NetshCommandButton.Text = ResourceStrings.Texts(231)
-        SearchItemButton.Text = ResourceStrings.Texts(528)
-        GetRloginMenu.Text = ResourceStrings.Texts(213)
-        ResetUacButton.Text = ResourceStrings.Texts(226)
-        EditRegistryButton.Text = ResourceStrings.Texts(219)
-        GetSshMenu.Text = ResourceStrings.Texts(211)
+        AlexaContextMenu.Text = ResourceStrings.Texts(216)
+        ConnectContextMenu.Text = ResourceStrings.Texts(210)
+        CopyItem.Text = ResourceStrings.Texts(220)
+        CustomMenu.Text = ResourceStrings.Texts(246)
+        TextEditorMenu.Text = ResourceStrings.Texts(137)
+        SaveOutputContextMenu.Text = ResourceStrings.Texts(221)
+        PrintMenu.Text = ResourceStrings.Texts(225)
+        InternetArchiveContextMenu.Text = ResourceStrings.Texts(217)
+        SearchEngineContextMenu.Text = ResourceStrings.Texts(218)
+        NavigateContextMenu.Text = ResourceStrings.Texts(209)
+        PingHostItem.Text = ResourceStrings.Texts(229)
+        PortScanItem.Text = ResourceStrings.Texts(233)
+        WmiQueriesMenu.Text = ResourceStrings.Texts(280)
+        RawContextMenu.Text = ResourceStrings.Texts(214)
+        ResolveDomainItem.Text = ResourceStrings.Texts(231)
+        RloginContextMenu.Text = ResourceStrings.Texts(213)
+        SelectAllItem.Text = ResourceStrings.Texts(219)
+        SshContextMenu.Text = ResourceStrings.Texts(211)
+        TelnetContextMenu.Text = ResourceStrings.Texts(212)
+        TraceRouteItem.Text = ResourceStrings.Texts(230)
+        WebUtilitiesContextMenu.Text = ResourceStrings.Texts(215)
+        WhoisDomainItem.Text = ResourceStrings.Texts(232)
+        SearchEngineMenu.Text = ResourceStrings.Texts(218)
+        NavigateMenu.Text = ResourceStrings.Texts(209)
+        NewItem.Text = ResourceStrings.Texts(528)
+        PingHostContextMenu.Text = ResourceStrings.Texts(229)
+        PortScanContextMenu.Text = ResourceStrings.Texts(233)
+        ToolsMenu.Text = ResourceStrings.Texts(224)
+        WmiQueriesItem.Text = ResourceStrings.Texts(280)
+        RawMenu.Text = ResourceStrings.Texts(214)
+        ReduceItem.Text = ResourceStrings.Texts(239)
+        RemoteDesktopMenu.Text = ResourceStrings.Texts(234)
+        ResolveDomainContextMenu.Text = ResourceStrings.Texts(231)
+        SearchItem.Text = ResourceStrings.Texts(528)
+        RloginMenu.Text = ResourceStrings.Texts(213)
+        ExitButton.Text = ResourceStrings.Texts(226)
+        SelectAllContextMenu.Text = ResourceStrings.Texts(219)
+        SshMenu.Text = ResourceStrings.Texts(211)
         SystemTrayMenuItem.Text = ResourceStrings.Texts(244)
-        GetTelnetMenu.Text = ResourceStrings.Texts(212)
-        AddressButton.Text = ResourceStrings.Texts(230)
-        GetWebUtilitiesMenu.Text = ResourceStrings.Texts(215)
-        ToolItem237.Text = ResourceStrings.Texts(237)
-        FilePathButton.Text = ResourceStrings.Texts(232)
+        TelnetMenu.Text = ResourceStrings.Texts(212)
+        TraceRouteContextMenu.Text = ResourceStrings.Texts(230)
+        WebUtilitiesMenu.Text = ResourceStrings.Texts(215)
+        ViewMenu.Text = ResourceStrings.Texts(237)
+        WhoisDomainContextMenu.Text = ResourceStrings.Texts(232)
         ResolveButton.Text = ResourceStrings.Texts(528)
 
         ' ç in the title template is replaced by the current address. Setting Me.Text raises

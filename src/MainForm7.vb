@@ -59,76 +59,76 @@ Partial Friend NotInheritable Class MainForm7
     Friend WithEvents ToolBarSeparator7 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents EditTextButton As System.Windows.Forms.ToolStripButton
     Friend WithEvents ToolBarSeparator8 As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents SaveButton As System.Windows.Forms.ToolStripButton
+    Friend WithEvents SaveOutputButton As System.Windows.Forms.ToolStripButton
     Friend WithEvents ToolBarSeparator9 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents PrintButton As System.Windows.Forms.ToolStripButton
     Friend WithEvents ToolBarSeparator10 As System.Windows.Forms.ToolStripSeparator
     ''' <summary>
-    ''' Shadows hides the inherited Form.HelpButton Boolean property. Inside this class the name
-    ''' refers to this toolbar button, so the form's own help-button setting can only be reached as
-    ''' MyBase.HelpButton.
+    ''' The toolbar's help button. Its name differs from the inherited Form.HelpButton Boolean
+    ''' property, so nothing here hides that property and the form's own help-button setting is
+    ''' still reached as HelpButton.
     ''' </summary>
-    Friend Shadows WithEvents HelpButton As System.Windows.Forms.ToolStripButton
+    Friend WithEvents HelpToolButton As System.Windows.Forms.ToolStripButton
     Friend WithEvents ExitButton As System.Windows.Forms.ToolStripButton
-    Friend WithEvents PrintPreviewDialog As System.Windows.Forms.PrintPreviewDialog
-    Friend WithEvents SaveFileDialog As System.Windows.Forms.SaveFileDialog
-    Friend WithEvents EditorContextMenu As System.Windows.Forms.ContextMenuStrip
-    Friend WithEvents MenuPing As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents MenuTraceRoute As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents MenuResolveDns As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents MenuWhoisDomain As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents MenuPortScan As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents MenuSeparator2 As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents MenuSelectAll As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents MenuCopy As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents MenuSeparator3 As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents MenuSave As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents PrintDocumentComponent As System.Drawing.Printing.PrintDocument
-    Friend WithEvents MenuStrip As System.Windows.Forms.MenuStrip
-    Friend WithEvents FileMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents NewMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents SaveMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents MenuSeparator9 As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents PreviewMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents PrintMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents MenuSeparator8 As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents ExitMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents ToolsMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents ResolveMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents MenuSeparator13 As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents PingHostMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents TraceRouteMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents ResolveDnsMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents WhoisDomainMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents PortScannerMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents EditMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents CopyMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents MenuSeparator10 As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents SelectAllMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents MenuSeparator11 As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents FindMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents ViewMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents ZoomInMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents ZoomOutMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents HelpMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ppd1 As System.Windows.Forms.PrintPreviewDialog
+    Friend WithEvents sfd_ExportRange As System.Windows.Forms.SaveFileDialog
+    Friend WithEvents rcmenu_main As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents PingHostContextMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TraceRouteContextMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ResolveDomainContextMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents WhoisDomainContextMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PortScanContextMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ContextSeparator2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents SelectAllContextMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CopyContextMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ContextSeparator3 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents SaveOutputContextMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PrintDocument1 As System.Drawing.Printing.PrintDocument
+    Friend WithEvents MenuStrip1 As System.Windows.Forms.MenuStrip
+    Friend WithEvents FileMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NewItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SaveOutputItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents FileSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents PrintPreviewItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PrintItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents FileSeparator2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ExitItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolsMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SearchItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolsSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents PingHostItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TraceRouteItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ResolveDomainItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents WhoisDomainItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PortScanItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents EditMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CopyItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents EditSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents SelectAllItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents EditSeparator2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents FindItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ViewMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ExpandItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ReduceItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents HelpMenu As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents DomainNameLabel As System.Windows.Forms.Label
     Friend WithEvents DomainExtensionLabel As System.Windows.Forms.Label
     Friend WithEvents IpAddressLabel As System.Windows.Forms.Label
     Friend WithEvents DotLabel As System.Windows.Forms.Label
-    Friend WithEvents MenuSeparator1 As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents WebUtilitiesMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents AlexaMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents InternetArchiveMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents SearchEngineMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents ConnectMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents SshMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents TelnetMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents RloginMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents RawMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents BrowserMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents RemoteDesktopMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ContextSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents WebUtilitiesContextMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AlexaContextMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents InternetArchiveContextMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SearchEngineContextMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ConnectContextMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SshContextMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TelnetContextMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RloginContextMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RawContextMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NavigateContextMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RemoteDesktopContextMenu As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ToolBarSeparator2 As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents BrowseButton As System.Windows.Forms.ToolStripButton
+    Friend WithEvents NavigateButton As System.Windows.Forms.ToolStripButton
     Friend WithEvents ToolBarSeparator3 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents RemoteDesktopButton As System.Windows.Forms.ToolStripButton
     Friend WithEvents SshButton As System.Windows.Forms.ToolStripButton
@@ -139,8 +139,8 @@ Partial Friend NotInheritable Class MainForm7
     Friend WithEvents AlexaButton As System.Windows.Forms.ToolStripButton
     Friend WithEvents InternetArchiveButton As System.Windows.Forms.ToolStripButton
     Friend WithEvents SearchEngineButton As System.Windows.Forms.ToolStripButton
-    Friend WithEvents BrowseMenuSeparator As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents BrowseMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Separator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents NavigateMenu As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ConnectMenu As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents RemoteDesktopMenu As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents SshMenu As System.Windows.Forms.ToolStripMenuItem
@@ -151,16 +151,16 @@ Partial Friend NotInheritable Class MainForm7
     Friend WithEvents AlexaMenu As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents InternetArchiveMenu As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents SearchEngineMenu As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents MenuTextEditor As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents MenuPrint As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TextEditorMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PrintMenu As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents Separator2 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents TextEditorItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents CustomMenu As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents CustomItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents WmiQueryButton As System.Windows.Forms.ToolStripButton
     Friend WithEvents Separator3 As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents QueriesWmiToolMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents QueriesWmiMenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents WmiQueriesItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents WmiQueriesMenu As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents MenuSeparator4 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents HelpSubMenu As System.Windows.Forms.ToolStripMenuItem
 

@@ -15,7 +15,7 @@ Partial Friend NotInheritable Class MainForm8
         ' after every change.
         SuspendLayout()
 
-        Toolbar.Height = 32
+        _toolBar.Height = 32
         Dim iAtFooter As Integer = 700
 
         ' The starting height is also the minimum, so the window can only grow from 1200 by 700.
@@ -23,16 +23,16 @@ Partial Friend NotInheritable Class MainForm8
         Width = 1200
         Height = iAtFooter
 
-        Toolbar.Stretch = True
+        _toolBar.Stretch = True
 
-        Toolbar.Top = MainMenu.Bottom
+        _toolBar.Top = _menuStrip.Bottom
 
 
-        With pnTopHeader
+        With _mainButtonsPanel
             .SuspendLayout()
 
             .Left = 10
-            .Top = Toolbar.Bottom + 10
+            .Top = _toolBar.Bottom + 10
             .Height = 33
             ' The 402 pixels are the 10 left margin, the 10 gap, the 372-wide summary panel and a
             ' 10 right margin. With Width 1200 and a 4-pixel border this gives 790.
@@ -43,74 +43,74 @@ Partial Friend NotInheritable Class MainForm8
             Dim iExtraSpacing As Integer = CType((.Width - 50) * 0.25, Integer)
             Dim iExtra As Integer
 
-            GetActionButton04.Width = iExtraSpacing
-            GetActionButton03.Width = iExtraSpacing
-            GetActionButton02.Width = iExtraSpacing
-            GetActionButton01.Width = iExtraSpacing
-            GetActionButton04.Height = 27
-            GetActionButton03.Height = 27
-            GetActionButton02.Height = 27
-            GetActionButton01.Height = 27
+            _pingButton.Width = iExtraSpacing
+            _stopButton.Width = iExtraSpacing
+            _pauseButton.Width = iExtraSpacing
+            _exitButton.Width = iExtraSpacing
+            _pingButton.Height = 27
+            _stopButton.Height = 27
+            _pauseButton.Height = 27
+            _exitButton.Height = 27
 
-            iExtra = CType((.Height - GetActionButton04.Height) * 0.5, Integer)
-            GetActionButton04.Top = 2
-            GetActionButton03.Top = GetActionButton04.Top
-            GetActionButton02.Top = GetActionButton04.Top
-            GetActionButton01.Top = GetActionButton04.Top
+            iExtra = CType((.Height - _pingButton.Height) * 0.5, Integer)
+            _pingButton.Top = 2
+            _stopButton.Top = _pingButton.Top
+            _pauseButton.Top = _pingButton.Top
+            _exitButton.Top = _pingButton.Top
             ' The leftover width is split into the three gaps between four buttons: (790 - 740) /
             ' 3 rounds to 17. Rounding can push the last button a pixel past the panel's edge.
-            iExtraSpacing = CType((.Width - GetActionButton04.Width * 4) * 0.3333333, Integer)
+            iExtraSpacing = CType((.Width - _pingButton.Width * 4) * 0.3333333, Integer)
 
-            GetActionButton04.Left = 0
-            GetActionButton03.Left = GetActionButton04.Right + iExtraSpacing
-            GetActionButton02.Left = GetActionButton03.Right + iExtraSpacing
-            GetActionButton01.Left = GetActionButton02.Right + iExtraSpacing
+            _pingButton.Left = 0
+            _stopButton.Left = _pingButton.Right + iExtraSpacing
+            _pauseButton.Left = _stopButton.Right + iExtraSpacing
+            _exitButton.Left = _pauseButton.Right + iExtraSpacing
 
             .ResumeLayout()
         End With
 
-        With GetHostPanel04
+        With _statisticsPanel
             .SuspendLayout()
             .Left = 10
-            .Top = pnTopHeader.Bottom + 10
+            .Top = _mainButtonsPanel.Bottom + 10
             .Height = 34
-            .Width = pnTopHeader.Width
+            .Width = _mainButtonsPanel.Width
 
-            With GetCaptionLabel09
-                .AutoSize = True
-            End With
-
-            With Label4
+            With _sentLabel
                 .AutoSize = True
             End With
 
-            With Label5
+            With _noReplyLabel
                 .AutoSize = True
             End With
 
-            With Label6
+            With _maxLabel
                 .AutoSize = True
             End With
-            With GetCaptionLabel10
+
+            With _minLabel
                 .AutoSize = True
             End With
-            With GetCheckOption05
+            With _averageLabel
+                .AutoSize = True
+            End With
+            With _autoUpdateStatsCheck
                 .AutoSize = True
             End With
 
             ' The AutoSize settings above must come first, because these widths are read back
             ' right after.
-            Dim iTotalLabelsAndCheckbox As Integer = GetCheckOption05.Width + GetCaptionLabel09.Width + Label4.Width + Label5.Width + Label6.Width + GetCaptionLabel10.Width
+            Dim iTotalLabelsAndCheckbox As Integer = _autoUpdateStatsCheck.Width + _sentLabel.Width + _noReplyLabel.Width + _maxLabel.Width + _minLabel.Width + _averageLabel.Width
             Dim iTempSpace As Integer = .Width - iTotalLabelsAndCheckbox
             ' Five value labels share the space. Each is clamped to 40 to 70 pixels, so long
             ' captions can push the row past the panel.
-            Dim iValueWidth As Integer = CType(Math.Floor((iTempSpace - GetCheckOption05.Width - 15 - 60) / 5), Integer)
+            Dim iValueWidth As Integer = CType(Math.Floor((iTempSpace - _autoUpdateStatsCheck.Width - 15 - 60) / 5), Integer)
             If iValueWidth < 40 Then iValueWidth = 40
             If iValueWidth > 70 Then iValueWidth = 70
 
             Dim iValueSpacing As Integer
 
-            iTempSpace = iTempSpace - iValueWidth * 5 - GetCheckOption05.Width
+            iTempSpace = iTempSpace - iValueWidth * 5 - _autoUpdateStatsCheck.Width
 
             iValueSpacing = CType((iTempSpace - 15) / 7, Integer)
             If iValueSpacing < 6 Then iValueSpacing = 7
@@ -123,135 +123,135 @@ Partial Friend NotInheritable Class MainForm8
             If iValueSpacing < 3 Then iValueSpacing = 3
             If iValueSpacing > 5 Then iValueSpacing = 5
 
-            With GetCaptionLabel09
+            With _sentLabel
                 .Top = 6
                 .Left = iLabelSpacing
             End With
 
             ' The other value labels copy this Top, so they stay on one line with it.
-            With lbl_PingCount
+            With _sentBox
                 .Width = iValueWidth
-                .Left = GetCaptionLabel09.Right + iValueSpacing
+                .Left = _sentLabel.Right + iValueSpacing
                 .Top = 6
                 .Height = 20
             End With
 
-            With Label4
+            With _noReplyLabel
                 .Top = 6
-                .Left = lbl_PingCount.Right + iLabelSpacing
+                .Left = _sentBox.Right + iLabelSpacing
             End With
-            With GetCaptionLabel11
+            With _noReplyBox
                 .Width = iValueWidth
-                .Left = Label4.Right + iValueSpacing
-                .Top = lbl_PingCount.Top
+                .Left = _noReplyLabel.Right + iValueSpacing
+                .Top = _sentBox.Top
                 .Height = 20
             End With
 
-            With Label5
+            With _maxLabel
                 .Top = 6
-                .Left = GetCaptionLabel11.Right + iLabelSpacing
+                .Left = _noReplyBox.Right + iLabelSpacing
             End With
-            With lbl_PcFailedPing
+            With _maxBox
                 .Width = iValueWidth
-                .Left = Label5.Right + iValueSpacing
-                .Top = lbl_PingCount.Top
+                .Left = _maxLabel.Right + iValueSpacing
+                .Top = _sentBox.Top
                 .Height = 20
             End With
 
-            With Label6
+            With _minLabel
                 .Top = 6
-                .Left = lbl_PcFailedPing.Right + iLabelSpacing
+                .Left = _maxBox.Right + iLabelSpacing
             End With
-            With lbl_LineCount
+            With _minBox
                 .Width = iValueWidth
-                .Left = Label6.Right + iValueSpacing
-                .Top = lbl_PingCount.Top
+                .Left = _minLabel.Right + iValueSpacing
+                .Top = _sentBox.Top
                 .Height = 20
             End With
 
-            With GetCaptionLabel10
+            With _averageLabel
                 .Top = 6
-                .Left = lbl_LineCount.Right + iLabelSpacing
+                .Left = _minBox.Right + iLabelSpacing
             End With
-            With GetCaptionLabel12
+            With _averageBox
                 .Width = iValueWidth
-                .Left = GetCaptionLabel10.Right + iValueSpacing
-                .Top = lbl_PingCount.Top
+                .Left = _averageLabel.Right + iValueSpacing
+                .Top = _sentBox.Top
                 .Height = 20
             End With
 
-            With GetCheckOption05
-                .Left = GetCaptionLabel12.Right + iLabelSpacing
-                .Top = lbl_PingCount.Top
+            With _autoUpdateStatsCheck
+                .Left = _averageBox.Right + iLabelSpacing
+                .Top = _sentBox.Top
             End With
             .ResumeLayout()
         End With
 
-        With ContentPanel
+        With _automationPanel
             .SuspendLayout()
             .Left = 10
-            .Top = GetHostPanel04.Bottom + 10
-            ' This uses StatusBar.Height as it stands here. The status bar is resized only near
+            .Top = _statisticsPanel.Bottom + 10
+            ' This uses _statusBar.Height as it stands here. The status bar is resized only near
             ' the end, so a change in its initial height changes this panel.
-            .Height = (Height - GetHostPanel04.Bottom - 20 - StatusBar.Height - Toolbar.Height - 4)
+            .Height = (Height - _statisticsPanel.Bottom - 20 - _statusBar.Height - _toolBar.Height - 4)
             .Width = 200
 
-            With Label1
+            With _filterLabel
                 .AutoSize = True
                 .Top = 10
                 .Left = 10
             End With
 
-            With SearchBox
+            With _searchTextBox
                 .Top = 10
                 .Height = 20
-                ' The search box fills the width left after Label1 and is right-aligned with a
+                ' The search box fills the width left after _filterLabel and is right-aligned with a
                 ' 12-pixel margin.
-                .Width = (ContentPanel.Width - Label1.Width - 30)
-                .Left = ContentPanel.Width - 10 - 2 - .Width
+                .Width = (_automationPanel.Width - _filterLabel.Width - 30)
+                .Left = _automationPanel.Width - 10 - 2 - .Width
             End With
 
-            With ItemList
-                .Top = SearchBox.Bottom + 10
+            With _wordListBox
+                .Top = _searchTextBox.Bottom + 10
                 .Left = 10
-                .Width = ContentPanel.Width - 20 - 2
+                .Width = _automationPanel.Width - 20 - 2
                 ' The 190 pixels below the list hold the button, the centred checkbox and the
                 ' 68-pixel button panel, with their gaps.
-                .Height = ContentPanel.Height - 190 - 3
+                .Height = _automationPanel.Height - 190 - 3
             End With
 
-            With FirstButton
-                .Top = ItemList.Bottom + 10
+            With _pingSelectedButton
+                .Top = _wordListBox.Bottom + 10
                 .Left = 10
-                .Width = ItemList.Width
+                .Width = _wordListBox.Width
                 .Height = 20
             End With
 
-            With GetCheckOption04
+            With _autoPingCheck
                 .AutoSize = True
-                .Top = FirstButton.Bottom + 10 + 1
+                .Top = _pingSelectedButton.Bottom + 10 + 1
                 ' The division yields a Double that is converted on assignment, which centres the
                 ' checkbox to the nearest pixel.
-                .Left = (ContentPanel.Width - .Width - 2) / 2
+                .Left = (_automationPanel.Width - .Width - 2) / 2
             End With
 
-            With GetHostPanel06
-                .Top = GetCheckOption04.Bottom + 10
+            With _showHtmlPanel
+                .Top = _autoPingCheck.Bottom + 10
                 .Left = 10
-                .Width = ItemList.Width
+                .Width = _wordListBox.Width
                 .Height = 68
 
-                With SecondButton
+                With _showHtmlButton
                     .Top = 9
                     .Left = 10
-                    .Width = GetHostPanel06.Width - 20
+                    .Width = _showHtmlPanel.Width - 20
                     .Height = 20
                 End With
 
-                With ThirdButton
-                    .Top = SecondButton.Bottom + 10 - 2
+                With _openInBrowserButton
+                    .Top = _showHtmlButton.Bottom + 10 - 2
                     .Left = 10
-                    .Width = GetHostPanel06.Width - 20
+                    .Width = _showHtmlPanel.Width - 20
                     .Height = 20
                 End With
 
@@ -260,60 +260,60 @@ Partial Friend NotInheritable Class MainForm8
             .ResumeLayout()
         End With
 
-        With tpMain
+        With _tabControl
             .SuspendLayout()
 
-            .Top = ContentPanel.Top
-            .Left = ContentPanel.Right + 10
-            .Height = ContentPanel.Height + 1
+            .Top = _automationPanel.Top
+            .Left = _automationPanel.Right + 10
+            .Height = _automationPanel.Height + 1
             ' The tab control fills the space from the host list to the header's right edge.
-            .Width = pnTopHeader.Right - 10 - (ContentPanel.Right) + 2
+            .Width = _mainButtonsPanel.Right - 10 - (_automationPanel.Right) + 2
 
-            With ThirdTab
+            With _generalTabPage
                 .SuspendLayout()
-                With objShowResp_Tab1
+                With _offlineTable
                     .SuspendLayout()
-                    .Height = ThirdTab.Height - 3
-                    .Width = ThirdTab.Width - 2
+                    .Height = _generalTabPage.Height - 3
+                    .Width = _generalTabPage.Width - 2
                     .Top = 2
                     .Left = 0
                     .ResumeLayout()
                 End With
 
-                With objShowResp_Tab2
+                With _filterTable
                     .SuspendLayout()
 
-                    With c_fastPerform
+                    With _filteredWhiteCheck
                         .AutoSize = True
                         .Left = 0
                         .Top = 5
                     End With
 
-                    With OptionTwo
+                    With _filteredYellowCheck
                         .AutoSize = True
-                        .Left = c_fastPerform.Right + 10
-                        .Top = c_fastPerform.Top
+                        .Left = _filteredWhiteCheck.Right + 10
+                        .Top = _filteredWhiteCheck.Top
                     End With
 
-                    With OptionOne
+                    With _filteredRedCheck
                         .AutoSize = True
-                        .Left = OptionTwo.Right + 10
-                        .Top = c_fastPerform.Top
+                        .Left = _filteredYellowCheck.Right + 10
+                        .Top = _filteredWhiteCheck.Top
                     End With
 
                     ' The second tab's view starts under the row of option checkboxes. Its height
                     ' loses that row plus two 5-pixel margins.
-                    .Top = c_fastPerform.Bottom + 5 - 1
+                    .Top = _filteredWhiteCheck.Bottom + 5 - 1
                     .Left = 0
-                    .Height = ThirdTab.Height - c_fastPerform.Height - 5 - 5
-                    .Width = ThirdTab.Width - 2
+                    .Height = _generalTabPage.Height - _filteredWhiteCheck.Height - 5 - 5
+                    .Width = _generalTabPage.Width - 2
                     .ResumeLayout()
                 End With
 
-                With objShowResp_Tab3
+                With _mainTable
                     .SuspendLayout()
-                    .Height = ThirdTab.Height - 3
-                    .Width = ThirdTab.Width - 2
+                    .Height = _generalTabPage.Height - 3
+                    .Width = _generalTabPage.Width - 2
                     .Top = 2
                     .Left = 0
                     .ResumeLayout()
@@ -324,43 +324,43 @@ Partial Friend NotInheritable Class MainForm8
 
         End With
 
-        With cTcpControlPanel
-            With cTcpAlwaysKeepTopMost
+        With _extraCommandsPanel
+            With _forceStopCheck
                 .AutoSize = True
             End With
 
             .Height = 21
             ' The width depends on the checkbox's auto-sized width, so AutoSize is set before this
             ' line.
-            .Width = cTcpAlwaysKeepTopMost.Width + 10
+            .Width = _forceStopCheck.Width + 10
 
             ' This is 5 pixels above the tab control's top, so the panel sits at the tab strip's
             ' level, right-aligned to the tab control.
-            .Top = GetHostPanel04.Bottom + 5
-            .Left = tpMain.Right - .Width - 2
+            .Top = _statisticsPanel.Bottom + 5
+            .Left = _tabControl.Right - .Width - 2
 
-            With cTcpAlwaysKeepTopMost
+            With _forceStopCheck
                 .AutoSize = True
-                .Top = CType((cTcpControlPanel.Height - .Height) / 2, Integer)
+                .Top = CType((_extraCommandsPanel.Height - .Height) / 2, Integer)
                 .Left = 5
             End With
 
         End With
 
 
-        With pnPckSummary
+        With _rightChartPanel
             .SuspendLayout()
-            .Top = pnTopHeader.Top
-            .Left = pnTopHeader.Right + 10
+            .Top = _mainButtonsPanel.Top
+            .Left = _mainButtonsPanel.Right + 10
             ' The summary panel spans from the header's top down to the content panel's bottom.
-            .Height = ContentPanel.Height + (ContentPanel.Top - pnTopHeader.Top)
+            .Height = _automationPanel.Height + (_automationPanel.Top - _mainButtonsPanel.Top)
             .Width = 372
             .BorderStyle = Windows.Forms.BorderStyle.FixedSingle
             .BackColor = Color.LightCyan
             .ResumeLayout()
         End With
 
-        With pnSubDetailsContainer
+        With _chartParametersPanel
             .SuspendLayout()
 
             .Top = 10
@@ -370,105 +370,105 @@ Partial Friend NotInheritable Class MainForm8
             .Height = 24
             .BackColor = Color.White
 
-            GetChoiceButton04.Height = 20
-            GetChoiceButton03.Height = 20
-            GetChoiceButton02.Height = 20
-            GetChoiceButton01.Height = 20
+            _maxValueRadio.Height = 20
+            _minValueRadio.Height = 20
+            _averageValueRadio.Height = 20
+            _lastValueRadio.Height = 20
 
-            GetChoiceButton04.AutoSize = True
-            GetChoiceButton03.AutoSize = True
-            GetChoiceButton02.AutoSize = True
-            GetChoiceButton01.AutoSize = True
+            _maxValueRadio.AutoSize = True
+            _minValueRadio.AutoSize = True
+            _averageValueRadio.AutoSize = True
+            _lastValueRadio.AutoSize = True
             ' This centres the 20-pixel buttons vertically: (24 - 20) * 0.5 = 2.
             Dim iExtra As Integer = CType(((.Height - 20) * 0.5), Integer)
-            GetChoiceButton04.Top = iExtra
-            GetChoiceButton03.Top = iExtra
-            GetChoiceButton02.Top = iExtra
-            GetChoiceButton01.Top = iExtra
+            _maxValueRadio.Top = iExtra
+            _minValueRadio.Top = iExtra
+            _averageValueRadio.Top = iExtra
+            _lastValueRadio.Top = iExtra
 
             ' The leftover width is split into five equal gaps: before, between and after the four
             ' auto-sized buttons.
-            Dim iExtraSpacing As Integer = CType((.Width - (GetChoiceButton04.Width + GetChoiceButton03.Width + GetChoiceButton02.Width + GetChoiceButton01.Width)) * 0.2, Integer)
+            Dim iExtraSpacing As Integer = CType((.Width - (_maxValueRadio.Width + _minValueRadio.Width + _averageValueRadio.Width + _lastValueRadio.Width)) * 0.2, Integer)
 
-            GetChoiceButton04.Left = iExtraSpacing
-            GetChoiceButton03.Left = GetChoiceButton04.Right + iExtraSpacing
-            GetChoiceButton02.Left = GetChoiceButton03.Right + iExtraSpacing
-            GetChoiceButton01.Left = GetChoiceButton02.Right + iExtraSpacing
+            _maxValueRadio.Left = iExtraSpacing
+            _minValueRadio.Left = _maxValueRadio.Right + iExtraSpacing
+            _averageValueRadio.Left = _minValueRadio.Right + iExtraSpacing
+            _lastValueRadio.Left = _averageValueRadio.Right + iExtraSpacing
 
             .ResumeLayout()
         End With
 
-        With GetImageView04
+        With _lineChartBox
 
             .SuspendLayout()
             .Left = 10
             ' The 1-pixel overlap makes the two single borders meet as one line.
-            .Top = pnSubDetailsContainer.Bottom - 1
+            .Top = _chartParametersPanel.Bottom - 1
             .Width = 350
             .Height = 230
             .ResumeLayout()
         End With
 
-        With GetCheckOption02
+        With _autoUpdateLineChartCheck
             .SuspendLayout()
 
             .AutoSize = True
 
-            .Left = GetImageView04.Left + 10
-            .Top = GetImageView04.Top + 5
+            .Left = _lineChartBox.Left + 10
+            .Top = _lineChartBox.Top + 5
             .BackColor = Color.White
 
             .ResumeLayout()
         End With
 
-        With GetCheckOption01
+        With _linePointsCheck
 
             .SuspendLayout()
 
             .AutoSize = True
-            .Left = GetImageView04.Left + 10
-            .Top = GetCheckOption02.Bottom + 1
+            .Left = _lineChartBox.Left + 10
+            .Top = _autoUpdateLineChartCheck.Bottom + 1
             .BackColor = Color.White
             .Checked = True
             .ResumeLayout()
         End With
 
 
-        With GetImageView01
+        With _saveLineChartButton
             .SuspendLayout()
             .Width = 20
             .Height = 20
-            .Left = GetImageView04.Right - 5 - .Width
-            .Top = GetImageView04.Bottom - .Height - 5
+            .Left = _lineChartBox.Right - 5 - .Width
+            .Top = _lineChartBox.Bottom - .Height - 5
 
             .ResumeLayout()
         End With
 
 
-        With radioPanel
+        With _lineTimesPanel
             .SuspendLayout()
 
             .AutoSize = False
             .Width = 70
             .Height = 45
-            .Left = GetImageView04.Right - .Width - 5 - 1
-            .Top = GetImageView04.Top + 5
+            .Left = _lineChartBox.Right - .Width - 5 - 1
+            .Top = _lineChartBox.Top + 5
 
-            With radioIsPc
+            With _lineOnlinePercentRadio
                 .SuspendLayout()
                 .AutoSize = True
                 ' The spare height is split into three equal gaps around two radios. For example,
                 ' with 17-pixel radios, (45 - 34) / 3 rounds to 4.
-                .Top = (radioPanel.Height - .Height * 2) / 3
+                .Top = (_lineTimesPanel.Height - .Height * 2) / 3
                 .Left = 10
                 .ResumeLayout()
             End With
 
-            With RadioIsHost
+            With _lineTimesRadio
                 .SuspendLayout()
                 .AutoSize = True
-                .Top = radioIsPc.Bottom + CType((radioPanel.Height - .Height * 2) / 3, Integer)
-                .Left = radioIsPc.Left
+                .Top = _lineOnlinePercentRadio.Bottom + CType((_lineTimesPanel.Height - .Height * 2) / 3, Integer)
+                .Left = _lineOnlinePercentRadio.Left
 
                 .ResumeLayout()
             End With
@@ -476,20 +476,20 @@ Partial Friend NotInheritable Class MainForm8
             .ResumeLayout()
         End With
 
-        With GetHostPanel02
+        With _trackBarPanel
             .BackColor = Color.White
             .BorderStyle = Windows.Forms.BorderStyle.FixedSingle
-            .Width = pnSubDetailsContainer.Width
+            .Width = _chartParametersPanel.Width
             .Height = 26
-            .Top = GetImageView04.Bottom - 1
-            .Left = pnSubDetailsContainer.Left
+            .Top = _lineChartBox.Bottom - 1
+            .Left = _chartParametersPanel.Left
 
-            With GetScrollTrack01
+            With _trackBar
                 .Value = _chartSpacing
                 .Minimum = 1
                 .Maximum = 50
                 .BackColor = Color.White
-                .Width = GetHostPanel02.Width - 4
+                .Width = _trackBarPanel.Width - 4
                 .Left = 1
                 .Height = 22
                 .Top = 1
@@ -497,89 +497,89 @@ Partial Friend NotInheritable Class MainForm8
 
         End With
 
-        With GetImageView03
+        With _pieChartBox
             .SuspendLayout()
             .Width = 350
             .Height = 252
-            .Top = GetHostPanel02.Bottom + 10
+            .Top = _trackBarPanel.Bottom + 10
             .Left = 10
             ' Sent to back so the checkbox, captions and input boxes placed over it stay visible.
             .SendToBack()
-            GetInputBox02.TextAlign = HorizontalAlignment.Right
-            GetInputBox01.TextAlign = HorizontalAlignment.Right
-            GetInputBox02.AutoSize = False
-            GetInputBox01.AutoSize = False
-            GetInputBox02.Height = 20
-            GetInputBox01.Height = 20
-            GetInputBox02.Width = 35
-            GetInputBox01.Width = 35
+            _orangeLimitBox.TextAlign = HorizontalAlignment.Right
+            _redLimitBox.TextAlign = HorizontalAlignment.Right
+            _orangeLimitBox.AutoSize = False
+            _redLimitBox.AutoSize = False
+            _orangeLimitBox.Height = 20
+            _redLimitBox.Height = 20
+            _orangeLimitBox.Width = 35
+            _redLimitBox.Width = 35
             ' These allow at most two and three characters.
-            GetInputBox02.MaxLength = 2
-            GetInputBox01.MaxLength = 3
-            GetInputBox02.BorderStyle = BorderStyle.FixedSingle
-            GetInputBox01.BorderStyle = BorderStyle.FixedSingle
-            ' Positions are taken from GetImageView03's Top and Right, so the boxes are placed in
+            _orangeLimitBox.MaxLength = 2
+            _redLimitBox.MaxLength = 3
+            _orangeLimitBox.BorderStyle = BorderStyle.FixedSingle
+            _redLimitBox.BorderStyle = BorderStyle.FixedSingle
+            ' Positions are taken from _pieChartBox's Top and Right, so the boxes are placed in
             ' the same parent as the image, not inside it.
-            GetInputBox02.Top = GetImageView03.Top + 9
-            GetInputBox01.Top = GetInputBox02.Bottom + 8
-            GetInputBox02.Left = GetImageView03.Right - GetInputBox02.Width - 5 - 10
-            GetInputBox01.Left = GetImageView03.Right - (GetInputBox01.Width) - 5 - 10
+            _orangeLimitBox.Top = _pieChartBox.Top + 9
+            _redLimitBox.Top = _orangeLimitBox.Bottom + 8
+            _orangeLimitBox.Left = _pieChartBox.Right - _orangeLimitBox.Width - 5 - 10
+            _redLimitBox.Left = _pieChartBox.Right - (_redLimitBox.Width) - 5 - 10
             ' Each caption ends where its box starts and is centred on the box vertically.
-            GetCaptionLabel02.Left = GetInputBox02.Left - GetCaptionLabel02.Width
-            GetCaptionLabel01.Left = GetInputBox01.Left - GetCaptionLabel01.Width
-            GetCaptionLabel02.Top = GetInputBox02.Top + CType(((GetInputBox02.Height - GetCaptionLabel02.Height) / 2), Integer)
-            GetCaptionLabel01.Top = GetInputBox01.Top + CType(((GetInputBox01.Height - GetCaptionLabel01.Height) / 2), Integer)
+            _orangeLimitLabel.Left = _orangeLimitBox.Left - _orangeLimitLabel.Width
+            _redLimitLabel.Left = _redLimitBox.Left - _redLimitLabel.Width
+            _orangeLimitLabel.Top = _orangeLimitBox.Top + CType(((_orangeLimitBox.Height - _orangeLimitLabel.Height) / 2), Integer)
+            _redLimitLabel.Top = _redLimitBox.Top + CType(((_redLimitBox.Height - _redLimitLabel.Height) / 2), Integer)
 
             .ResumeLayout()
         End With
 
-        With GetCheckOption03
+        With _autoUpdatePieChartCheck
             .SuspendLayout()
 
             .Width = 80
             .Height = 35
-            .Left = GetImageView03.Left + 10
-            .Top = GetImageView03.Top + 5
+            .Left = _pieChartBox.Left + 10
+            .Top = _pieChartBox.Top + 5
             .BackColor = Color.White
 
             .ResumeLayout()
         End With
 
-        With GetImageView02
+        With _savePieChartButton
             .SuspendLayout()
 
             .Width = 20
             .Height = 20
-            .Left = GetImageView03.Right - 5 - .Width
-            .Top = GetImageView03.Bottom - .Height - 5
+            .Left = _pieChartBox.Right - 5 - .Width
+            .Top = _pieChartBox.Bottom - .Height - 5
 
 
             .ResumeLayout()
         End With
 
-        With PnRadio
+        With _pieTimesPanel
             .SuspendLayout()
 
             .AutoSize = False
             .Width = 80
             .Height = 45
-            ' The 45-pixel inset leaves room for the 20-pixel GetImageView02 icon in the corner.
-            .Left = GetImageView03.Right - .Width - 45 - 1
-            .Top = GetImageView03.Bottom - .Height - 2
+            ' The 45-pixel inset leaves room for the 20-pixel _savePieChartButton icon in the corner.
+            .Left = _pieChartBox.Right - .Width - 45 - 1
+            .Top = _pieChartBox.Bottom - .Height - 2
 
-            With Rad_onlySetValues
+            With _pieOnlinePercentRadio
                 .SuspendLayout()
                 .AutoSize = True
-                .Top = (PnRadio.Height - .Height * 2) / 3
+                .Top = (_pieTimesPanel.Height - .Height * 2) / 3
                 .Left = 10
                 .ResumeLayout()
             End With
 
-            With Rad_autoAutoValues
+            With _pieTimesRadio
                 .SuspendLayout()
                 .AutoSize = True
-                .Top = Rad_onlySetValues.Bottom + CType((PnRadio.Height - .Height * 2) / 3, Integer)
-                .Left = Rad_onlySetValues.Left
+                .Top = _pieOnlinePercentRadio.Bottom + CType((_pieTimesPanel.Height - .Height * 2) / 3, Integer)
+                .Left = _pieOnlinePercentRadio.Left
 
                 .ResumeLayout()
             End With
@@ -587,7 +587,7 @@ Partial Friend NotInheritable Class MainForm8
             .ResumeLayout()
         End With
 
-        With StatusBar
+        With _statusBar
             .Height = 20
             .AutoSize = False
             .Stretch = True
@@ -599,5 +599,84 @@ Partial Friend NotInheritable Class MainForm8
 
     End Sub
 
+
+    ''' <summary>
+    ''' Follows a resize: the right chart column keeps its width and moves with the right edge,
+    ''' the header, statistics and tables take the width left of it, and the host list and tables
+    ''' take the height down to the status bar. The ping parameters sit in a row beside the
+    ''' force-stop check, over the right end of the tab strip.
+    ''' </summary>
+    Private Sub LayoutControls(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Resize
+        On Error Resume Next
+        If _rightChartPanel Is Nothing Then Exit Sub
+        SuspendLayout()
+        Dim spacing As Integer
+
+        _rightChartPanel.Left = ClientSize.Width - _rightChartPanel.Width - 10
+        With _mainButtonsPanel
+            .Width = _rightChartPanel.Left - 20
+            _pingButton.Width = CType((.Width - 50) * 0.25, Integer)
+            _stopButton.Width = _pingButton.Width
+            _pauseButton.Width = _pingButton.Width
+            _exitButton.Width = _pingButton.Width
+            spacing = CType((.Width - _pingButton.Width * 4) * 0.3333333, Integer)
+            _stopButton.Left = _pingButton.Right + spacing
+            _pauseButton.Left = _stopButton.Right + spacing
+            _exitButton.Left = _pauseButton.Right + spacing
+        End With
+        _statisticsPanel.Width = _mainButtonsPanel.Width
+        ' The captions get their texts after InitializeLayout placed them, so each value label, the
+        ' filter box and the band checks follow their captions again.
+        spacing = 10
+        For Each pair As Control() In New Control()() {New Control() {_sentLabel, _sentBox}, New Control() {_noReplyLabel, _noReplyBox},
+            New Control() {_maxLabel, _maxBox}, New Control() {_minLabel, _minBox}, New Control() {_averageLabel, _averageBox}}
+            pair(0).Left = spacing
+            pair(1).Left = pair(0).Right + 4
+            spacing = pair(1).Right + 10
+        Next
+        _autoUpdateStatsCheck.Left = spacing
+        _filteredYellowCheck.Left = _filteredWhiteCheck.Right + 10
+        _filteredRedCheck.Left = _filteredYellowCheck.Right + 10
+        _searchTextBox.Left = _filterLabel.Right + 5
+        _searchTextBox.Width = _automationPanel.Width - 12 - _searchTextBox.Left
+
+        With _automationPanel
+            .Height = _statusBar.Top - .Top - 10
+            _wordListBox.Height = .Height - 190 - 3
+            _pingSelectedButton.Top = _wordListBox.Bottom + 10
+            _autoPingCheck.Top = _pingSelectedButton.Bottom + 10 + 1
+            _showHtmlPanel.Top = _autoPingCheck.Bottom + 10
+        End With
+        _rightChartPanel.Height = _automationPanel.Bottom - _rightChartPanel.Top
+
+        With _tabControl
+            .Width = _mainButtonsPanel.Right - .Left
+            .Height = _automationPanel.Height + 1
+            _mainTable.Size = New Size(_generalTabPage.Width - 2, _generalTabPage.Height - 3)
+            _offlineTable.Size = New Size(_offlineTabPage.Width - 2, _offlineTabPage.Height - 3)
+            _filterTable.Size = New Size(_filteredTabPage.Width - 2, _filteredTabPage.Height - _filterTable.Top - 3)
+        End With
+
+        With _extraCommandsPanel
+            Dim left As Integer = 2
+            For Each pair As Control() In New Control()() {
+                New Control() {_pingTimeLabel, _pingTimeBox}, New Control() {_pingTimeoutLabel, _pingTimeoutBox},
+                New Control() {_pingCountLabel, _pingCountBox}, New Control() {_pingTtlLabel, _pingTtlBox},
+                New Control() {_pingSizeLabel, _pingSizeBox}}
+                pair(0).AutoSize = True
+                pair(0).Left = left
+                pair(0).Top = CType((.Height - pair(0).Height) / 2, Integer)
+                pair(1).Width = 45
+                pair(1).Height = 19
+                pair(1).Left = pair(0).Right + 2
+                pair(1).Top = 1
+                left = pair(1).Right + 8
+            Next
+            _forceStopCheck.Left = left
+            .Width = _forceStopCheck.Right + 5
+            .Left = _tabControl.Right - .Width - 2
+        End With
+        ResumeLayout()
+    End Sub
 
 End Class

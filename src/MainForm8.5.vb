@@ -26,17 +26,17 @@ Partial Friend NotInheritable Class MainForm8
 
         ' The plural copy label is used only when more than one row is selected. Zero or one
         ' selected rows get the singular text.
-        If ResultsListView.SelectedItems.Count > 1 Then
-            CopyRowsMenuItem.Text = ResourceStrings.Texts(185)
+        If _mainTable.SelectedItems.Count > 1 Then
+            _copyContextItem.Text = ResourceStrings.Texts(185)
         Else
-            CopyRowsMenuItem.Text = ResourceStrings.Texts(186)
+            _copyContextItem.Text = ResourceStrings.Texts(186)
         End If
 
         ' An empty address skips substitution entirely. Every command then gets a fixed text from
         ' 170 to 184 and is disabled.
         If address.Length > 0 Then
 
-            Dim lefItemCollection As ToolStripItemCollection = ResultsContextMenu.Items
+            Dim lefItemCollection As ToolStripItemCollection = _editorContextMenu.Items
 
             Dim SB As System.Text.StringBuilder
 
@@ -49,142 +49,142 @@ Partial Friend NotInheritable Class MainForm8
                 ' also takes this branch. In every text, the placeholder from
                 ' GetString2(-118242308) is replaced with the address.
                 SB.Append(ResourceStrings.Texts(138).Replace(StringLookup.GetString2(-118242308), address))
-                ContextMenuItem01.Text = SB.ToString
-                ContextMenuItem01.Enabled = True
-                FourthToolbarButton.Text = SB.ToString
-                FourthToolbarButton.Enabled = True
-                FileMenuItemTen.Text = SB.ToString
-                FileMenuItemTen.Enabled = True
+                _pingMenuItem.Text = SB.ToString
+                _pingMenuItem.Enabled = True
+                _toolBarPingHostButton.Text = SB.ToString
+                _toolBarPingHostButton.Enabled = True
+                _pingHostMenuItem.Text = SB.ToString
+                _pingHostMenuItem.Enabled = True
 
                 SB = New System.Text.StringBuilder
                 SB.Append(ResourceStrings.Texts(139).Replace(StringLookup.GetString2(-118242308), address))
-                ContextMenuItem02.Text = SB.ToString
-                ContextMenuItem02.Enabled = True
-                FifthToolbarButton.Text = SB.ToString
-                FifthToolbarButton.Enabled = True
-                FileMenuItemEleven.Text = SB.ToString
-                FileMenuItemEleven.Enabled = True
+                _traceRouteContextItem.Text = SB.ToString
+                _traceRouteContextItem.Enabled = True
+                _toolBarTraceRouteButton.Text = SB.ToString
+                _toolBarTraceRouteButton.Enabled = True
+                _traceRouteMenuItem.Text = SB.ToString
+                _traceRouteMenuItem.Enabled = True
 
                 SB = New System.Text.StringBuilder
                 SB.Append(ResourceStrings.Texts(140).Replace(StringLookup.GetString2(-118242308), address))
                 ' Items 03 and 04 use texts 140 and 141 here but 153 and 154 for host names. Items
                 ' 05 to 13 use the same texts 142 to 149 in both branches.
-                ContextMenuItem03.Text = SB.ToString
-                ContextMenuItem03.Enabled = True
-                SixthToolbarButton.Text = SB.ToString
-                SixthToolbarButton.Enabled = True
-                FileMenuItemTwelve.Text = SB.ToString
-                FileMenuItemTwelve.Enabled = True
+                _resolveDnsContextItem.Text = SB.ToString
+                _resolveDnsContextItem.Enabled = True
+                _toolBarResolveDnsButton.Text = SB.ToString
+                _toolBarResolveDnsButton.Enabled = True
+                _resolveDnsMenuItem.Text = SB.ToString
+                _resolveDnsMenuItem.Enabled = True
 
                 SB = New System.Text.StringBuilder
                 SB.Append(ResourceStrings.Texts(141).Replace(StringLookup.GetString2(-118242308), address))
-                ContextMenuItem04.Text = SB.ToString
-                ContextMenuItem04.Enabled = True
-                SeventhToolbarButton.Text = SB.ToString
-                SeventhToolbarButton.Enabled = True
-                FileMenuItemThirteen.Text = SB.ToString
-                FileMenuItemThirteen.Enabled = True
+                _whoisContextItem.Text = SB.ToString
+                _whoisContextItem.Enabled = True
+                _toolBarWhoisButton.Text = SB.ToString
+                _toolBarWhoisButton.Enabled = True
+                _whoisMenuItem.Text = SB.ToString
+                _whoisMenuItem.Enabled = True
 
                 SB = New System.Text.StringBuilder
                 SB.Append(ResourceStrings.Texts(142).Replace(StringLookup.GetString2(-118242308), address))
-                ContextMenuItem05.Text = SB.ToString
-                ContextMenuItem05.Enabled = True
-                EighthToolbarButton.Text = SB.ToString
-                EighthToolbarButton.Enabled = True
-                FileMenuItemFourteen.Text = SB.ToString
-                FileMenuItemFourteen.Enabled = True
+                _portScanContextItem.Text = SB.ToString
+                _portScanContextItem.Enabled = True
+                _toolBarPortScanButton.Text = SB.ToString
+                _toolBarPortScanButton.Enabled = True
+                _portScanMenuItem.Text = SB.ToString
+                _portScanMenuItem.Enabled = True
 
                 SB = New System.Text.StringBuilder
                 SB.Append(ResourceStrings.Texts(143).Replace(StringLookup.GetString2(-118242308), address))
-                ContextMenuItem06.Text = SB.ToString
-                ContextMenuItem06.Enabled = True
-                GetToolButton02.Text = SB.ToString
-                GetToolButton02.Enabled = True
-                FileMenuItemFifteen.Text = SB.ToString
-                FileMenuItemFifteen.Enabled = True
+                _wmiContextItem.Text = SB.ToString
+                _wmiContextItem.Enabled = True
+                _toolBarWmiQueryButton.Text = SB.ToString
+                _toolBarWmiQueryButton.Enabled = True
+                _wmiQueriesMenuItem.Text = SB.ToString
+                _wmiQueriesMenuItem.Enabled = True
 
                 SB = New System.Text.StringBuilder
                 SB.Append(ResourceStrings.Texts(144).Replace(StringLookup.GetString2(-118242308), address))
-                ContextMenuItem07.Text = SB.ToString
-                ContextMenuItem07.Enabled = True
-                GetToolButton03.Text = SB.ToString
-                GetToolButton03.Enabled = True
-                FileMenuItemSixteen.Text = SB.ToString
-                FileMenuItemSixteen.Enabled = True
+                _browseContextItem.Text = SB.ToString
+                _browseContextItem.Enabled = True
+                _toolBarBrowseButton.Text = SB.ToString
+                _toolBarBrowseButton.Enabled = True
+                _browseMenuItem.Text = SB.ToString
+                _browseMenuItem.Enabled = True
 
                 SB = New System.Text.StringBuilder
                 SB.Append(ResourceStrings.Texts(145).Replace(StringLookup.GetString2(-118242308), address))
-                ContextMenuItem09.Text = SB.ToString
-                ContextMenuItem09.Enabled = True
-                GetToolButton04.Text = SB.ToString
-                GetToolButton04.Enabled = True
-                FileMenuItemEighteen.Text = SB.ToString
-                FileMenuItemEighteen.Enabled = True
+                _remoteDesktopContextItem.Text = SB.ToString
+                _remoteDesktopContextItem.Enabled = True
+                _toolBarRemoteDesktopButton.Text = SB.ToString
+                _toolBarRemoteDesktopButton.Enabled = True
+                _remoteDesktopMenuItem.Text = SB.ToString
+                _remoteDesktopMenuItem.Enabled = True
 
                 SB = New System.Text.StringBuilder
                 SB.Append(ResourceStrings.Texts(146).Replace(StringLookup.GetString2(-118242308), address))
-                ContextMenuItem10.Text = SB.ToString
-                ContextMenuItem10.Enabled = True
-                GetToolButton05.Text = SB.ToString
-                GetToolButton05.Enabled = True
-                FileMenuItemNineteen.Text = SB.ToString
-                FileMenuItemNineteen.Enabled = True
+                _sshContextItem.Text = SB.ToString
+                _sshContextItem.Enabled = True
+                _toolBarSshButton.Text = SB.ToString
+                _toolBarSshButton.Enabled = True
+                _sshMenuItem.Text = SB.ToString
+                _sshMenuItem.Enabled = True
 
                 SB = New System.Text.StringBuilder
                 SB.Append(ResourceStrings.Texts(147).Replace(StringLookup.GetString2(-118242308), address))
-                ContextMenuItem11.Text = SB.ToString
-                ContextMenuItem11.Enabled = True
-                GetToolButton06.Text = SB.ToString
-                GetToolButton06.Enabled = True
-                FileMenuItemTwenty.Text = SB.ToString
-                FileMenuItemTwenty.Enabled = True
+                _telnetContextItem.Text = SB.ToString
+                _telnetContextItem.Enabled = True
+                _toolBarTelnetButton.Text = SB.ToString
+                _toolBarTelnetButton.Enabled = True
+                _telnetMenuItem.Text = SB.ToString
+                _telnetMenuItem.Enabled = True
 
                 SB = New System.Text.StringBuilder
                 SB.Append(ResourceStrings.Texts(148).Replace(StringLookup.GetString2(-118242308), address))
-                ContextMenuItem12.Text = SB.ToString
-                ContextMenuItem12.Enabled = True
-                GetToolButton07.Text = SB.ToString
-                GetToolButton07.Enabled = True
-                FileMenuItemTwentyOne.Text = SB.ToString
-                FileMenuItemTwentyOne.Enabled = True
+                _rloginContextItem.Text = SB.ToString
+                _rloginContextItem.Enabled = True
+                _toolBarRloginButton.Text = SB.ToString
+                _toolBarRloginButton.Enabled = True
+                _rloginMenuItem.Text = SB.ToString
+                _rloginMenuItem.Enabled = True
 
                 SB = New System.Text.StringBuilder
                 SB.Append(ResourceStrings.Texts(149).Replace(StringLookup.GetString2(-118242308), address))
-                ContextMenuItem13.Text = SB.ToString
-                ContextMenuItem13.Enabled = True
-                GetToolButton08.Text = SB.ToString
-                GetToolButton08.Enabled = True
-                FileMenuItemTwentyTwo.Text = SB.ToString
-                FileMenuItemTwentyTwo.Enabled = True
+                _rawContextItem.Text = SB.ToString
+                _rawContextItem.Enabled = True
+                _toolBarRawButton.Text = SB.ToString
+                _toolBarRawButton.Enabled = True
+                _rawMenuItem.Text = SB.ToString
+                _rawMenuItem.Enabled = True
 
                 SB = New System.Text.StringBuilder
                 SB.Append(ResourceStrings.Texts(150).Replace(StringLookup.GetString2(-118242308), address))
                 ' Items 15 to 17 stay disabled for an IP and use texts 150 to 152, the same as the
                 ' invalid branch. Only host names enable them, with texts 155 to 157.
-                ContextMenuItem15.Text = SB.ToString
-                ContextMenuItem15.Enabled = False
-                GetToolButton09.Text = SB.ToString
-                GetToolButton09.Enabled = False
-                FileMenuItemTwentyFour.Text = SB.ToString
-                FileMenuItemTwentyFour.Enabled = False
+                _alexaContextItem.Text = SB.ToString
+                _alexaContextItem.Enabled = False
+                _toolBarAlexaButton.Text = SB.ToString
+                _toolBarAlexaButton.Enabled = False
+                _alexaMenuItem.Text = SB.ToString
+                _alexaMenuItem.Enabled = False
 
                 SB = New System.Text.StringBuilder
                 SB.Append(ResourceStrings.Texts(151).Replace(StringLookup.GetString2(-118242308), address))
-                ContextMenuItem16.Text = SB.ToString
-                ContextMenuItem16.Enabled = False
-                GetToolButton10.Text = SB.ToString
-                GetToolButton10.Enabled = False
-                FileMenuItemTwentyFive.Text = SB.ToString
-                FileMenuItemTwentyFive.Enabled = False
+                _internetArchiveContextItem.Text = SB.ToString
+                _internetArchiveContextItem.Enabled = False
+                _toolBarInternetArchiveButton.Text = SB.ToString
+                _toolBarInternetArchiveButton.Enabled = False
+                _internetArchiveMenuItem.Text = SB.ToString
+                _internetArchiveMenuItem.Enabled = False
 
                 SB = New System.Text.StringBuilder
                 SB.Append(ResourceStrings.Texts(152).Replace(StringLookup.GetString2(-118242308), address))
-                ContextMenuItem17.Text = SB.ToString
-                ContextMenuItem17.Enabled = False
-                GetToolButton11.Text = SB.ToString
-                GetToolButton11.Enabled = False
-                FileMenuItemTwentySix.Text = SB.ToString
-                FileMenuItemTwentySix.Enabled = False
+                _searchEngineContextItem.Text = SB.ToString
+                _searchEngineContextItem.Enabled = False
+                _toolBarSearchEngineButton.Text = SB.ToString
+                _toolBarSearchEngineButton.Enabled = False
+                _searchEngineMenuItem.Text = SB.ToString
+                _searchEngineMenuItem.Enabled = False
 
 
             ElseIf TextPatterns.HostNamePattern.IsMatch(address) Then
@@ -192,138 +192,138 @@ Partial Friend NotInheritable Class MainForm8
                 SB = New System.Text.StringBuilder
                 ' Host names enable every command, including 15 to 17.
                 SB.Append(ResourceStrings.Texts(138).Replace(StringLookup.GetString2(-118242308), address))
-                ContextMenuItem01.Text = SB.ToString
-                ContextMenuItem01.Enabled = True
-                FourthToolbarButton.Text = SB.ToString
-                FourthToolbarButton.Enabled = True
-                FileMenuItemTen.Text = SB.ToString
-                FileMenuItemTen.Enabled = True
+                _pingMenuItem.Text = SB.ToString
+                _pingMenuItem.Enabled = True
+                _toolBarPingHostButton.Text = SB.ToString
+                _toolBarPingHostButton.Enabled = True
+                _pingHostMenuItem.Text = SB.ToString
+                _pingHostMenuItem.Enabled = True
 
                 SB = New System.Text.StringBuilder
                 SB.Append(ResourceStrings.Texts(139).Replace(StringLookup.GetString2(-118242308), address))
-                ContextMenuItem02.Text = SB.ToString
-                ContextMenuItem02.Enabled = True
-                FifthToolbarButton.Text = SB.ToString
-                FifthToolbarButton.Enabled = True
-                FileMenuItemEleven.Text = SB.ToString
-                FileMenuItemEleven.Enabled = True
+                _traceRouteContextItem.Text = SB.ToString
+                _traceRouteContextItem.Enabled = True
+                _toolBarTraceRouteButton.Text = SB.ToString
+                _toolBarTraceRouteButton.Enabled = True
+                _traceRouteMenuItem.Text = SB.ToString
+                _traceRouteMenuItem.Enabled = True
 
                 SB = New System.Text.StringBuilder
                 SB.Append(ResourceStrings.Texts(153).Replace(StringLookup.GetString2(-118242308), address))
-                ContextMenuItem03.Text = SB.ToString
-                ContextMenuItem03.Enabled = True
-                SixthToolbarButton.Text = SB.ToString
-                SixthToolbarButton.Enabled = True
-                FileMenuItemTwelve.Text = SB.ToString
-                FileMenuItemTwelve.Enabled = True
+                _resolveDnsContextItem.Text = SB.ToString
+                _resolveDnsContextItem.Enabled = True
+                _toolBarResolveDnsButton.Text = SB.ToString
+                _toolBarResolveDnsButton.Enabled = True
+                _resolveDnsMenuItem.Text = SB.ToString
+                _resolveDnsMenuItem.Enabled = True
 
                 SB = New System.Text.StringBuilder
                 SB.Append(ResourceStrings.Texts(154).Replace(StringLookup.GetString2(-118242308), address))
-                ContextMenuItem04.Text = SB.ToString
-                ContextMenuItem04.Enabled = True
-                SeventhToolbarButton.Text = SB.ToString
-                SeventhToolbarButton.Enabled = True
-                FileMenuItemThirteen.Text = SB.ToString
-                FileMenuItemThirteen.Enabled = True
+                _whoisContextItem.Text = SB.ToString
+                _whoisContextItem.Enabled = True
+                _toolBarWhoisButton.Text = SB.ToString
+                _toolBarWhoisButton.Enabled = True
+                _whoisMenuItem.Text = SB.ToString
+                _whoisMenuItem.Enabled = True
 
                 SB = New System.Text.StringBuilder
                 SB.Append(ResourceStrings.Texts(142).Replace(StringLookup.GetString2(-118242308), address))
-                ContextMenuItem05.Text = SB.ToString
-                ContextMenuItem05.Enabled = True
-                EighthToolbarButton.Text = SB.ToString
-                EighthToolbarButton.Enabled = True
-                FileMenuItemFourteen.Text = SB.ToString
-                FileMenuItemFourteen.Enabled = True
+                _portScanContextItem.Text = SB.ToString
+                _portScanContextItem.Enabled = True
+                _toolBarPortScanButton.Text = SB.ToString
+                _toolBarPortScanButton.Enabled = True
+                _portScanMenuItem.Text = SB.ToString
+                _portScanMenuItem.Enabled = True
 
                 SB = New System.Text.StringBuilder
                 SB.Append(ResourceStrings.Texts(143).Replace(StringLookup.GetString2(-118242308), address))
-                ContextMenuItem06.Text = SB.ToString
-                ContextMenuItem06.Enabled = True
-                GetToolButton02.Text = SB.ToString
-                GetToolButton02.Enabled = True
-                FileMenuItemFifteen.Text = SB.ToString
-                FileMenuItemFifteen.Enabled = True
+                _wmiContextItem.Text = SB.ToString
+                _wmiContextItem.Enabled = True
+                _toolBarWmiQueryButton.Text = SB.ToString
+                _toolBarWmiQueryButton.Enabled = True
+                _wmiQueriesMenuItem.Text = SB.ToString
+                _wmiQueriesMenuItem.Enabled = True
 
                 SB = New System.Text.StringBuilder
                 SB.Append(ResourceStrings.Texts(144).Replace(StringLookup.GetString2(-118242308), address))
-                ContextMenuItem07.Text = SB.ToString
-                ContextMenuItem07.Enabled = True
-                GetToolButton03.Text = SB.ToString
-                GetToolButton03.Enabled = True
-                FileMenuItemSixteen.Text = SB.ToString
-                FileMenuItemSixteen.Enabled = True
+                _browseContextItem.Text = SB.ToString
+                _browseContextItem.Enabled = True
+                _toolBarBrowseButton.Text = SB.ToString
+                _toolBarBrowseButton.Enabled = True
+                _browseMenuItem.Text = SB.ToString
+                _browseMenuItem.Enabled = True
 
                 SB = New System.Text.StringBuilder
                 SB.Append(ResourceStrings.Texts(145).Replace(StringLookup.GetString2(-118242308), address))
-                ContextMenuItem09.Text = SB.ToString
-                ContextMenuItem09.Enabled = True
-                GetToolButton04.Text = SB.ToString
-                GetToolButton04.Enabled = True
-                FileMenuItemEighteen.Text = SB.ToString
-                FileMenuItemEighteen.Enabled = True
+                _remoteDesktopContextItem.Text = SB.ToString
+                _remoteDesktopContextItem.Enabled = True
+                _toolBarRemoteDesktopButton.Text = SB.ToString
+                _toolBarRemoteDesktopButton.Enabled = True
+                _remoteDesktopMenuItem.Text = SB.ToString
+                _remoteDesktopMenuItem.Enabled = True
 
                 SB = New System.Text.StringBuilder
                 SB.Append(ResourceStrings.Texts(146).Replace(StringLookup.GetString2(-118242308), address))
-                ContextMenuItem10.Text = SB.ToString
-                ContextMenuItem10.Enabled = True
-                GetToolButton05.Text = SB.ToString
-                GetToolButton05.Enabled = True
-                FileMenuItemNineteen.Text = SB.ToString
-                FileMenuItemNineteen.Enabled = True
+                _sshContextItem.Text = SB.ToString
+                _sshContextItem.Enabled = True
+                _toolBarSshButton.Text = SB.ToString
+                _toolBarSshButton.Enabled = True
+                _sshMenuItem.Text = SB.ToString
+                _sshMenuItem.Enabled = True
 
                 SB = New System.Text.StringBuilder
                 SB.Append(ResourceStrings.Texts(147).Replace(StringLookup.GetString2(-118242308), address))
-                ContextMenuItem11.Text = SB.ToString
-                ContextMenuItem11.Enabled = True
-                GetToolButton06.Text = SB.ToString
-                GetToolButton06.Enabled = True
-                FileMenuItemTwenty.Text = SB.ToString
-                FileMenuItemTwenty.Enabled = True
+                _telnetContextItem.Text = SB.ToString
+                _telnetContextItem.Enabled = True
+                _toolBarTelnetButton.Text = SB.ToString
+                _toolBarTelnetButton.Enabled = True
+                _telnetMenuItem.Text = SB.ToString
+                _telnetMenuItem.Enabled = True
 
                 SB = New System.Text.StringBuilder
                 SB.Append(ResourceStrings.Texts(148).Replace(StringLookup.GetString2(-118242308), address))
-                ContextMenuItem12.Text = SB.ToString
-                ContextMenuItem12.Enabled = True
-                GetToolButton07.Text = SB.ToString
-                GetToolButton07.Enabled = True
-                FileMenuItemTwentyOne.Text = SB.ToString
-                FileMenuItemTwentyOne.Enabled = True
+                _rloginContextItem.Text = SB.ToString
+                _rloginContextItem.Enabled = True
+                _toolBarRloginButton.Text = SB.ToString
+                _toolBarRloginButton.Enabled = True
+                _rloginMenuItem.Text = SB.ToString
+                _rloginMenuItem.Enabled = True
 
                 SB = New System.Text.StringBuilder
                 SB.Append(ResourceStrings.Texts(149).Replace(StringLookup.GetString2(-118242308), address))
-                ContextMenuItem13.Text = SB.ToString
-                ContextMenuItem13.Enabled = True
-                GetToolButton08.Text = SB.ToString
-                GetToolButton08.Enabled = True
-                FileMenuItemTwentyTwo.Text = SB.ToString
-                FileMenuItemTwentyTwo.Enabled = True
+                _rawContextItem.Text = SB.ToString
+                _rawContextItem.Enabled = True
+                _toolBarRawButton.Text = SB.ToString
+                _toolBarRawButton.Enabled = True
+                _rawMenuItem.Text = SB.ToString
+                _rawMenuItem.Enabled = True
 
                 SB = New System.Text.StringBuilder
                 SB.Append(ResourceStrings.Texts(155).Replace(StringLookup.GetString2(-118242308), address))
-                ContextMenuItem15.Text = SB.ToString
-                ContextMenuItem15.Enabled = True
-                GetToolButton09.Text = SB.ToString
-                GetToolButton09.Enabled = True
-                FileMenuItemTwentyFour.Text = SB.ToString
-                FileMenuItemTwentyFour.Enabled = True
+                _alexaContextItem.Text = SB.ToString
+                _alexaContextItem.Enabled = True
+                _toolBarAlexaButton.Text = SB.ToString
+                _toolBarAlexaButton.Enabled = True
+                _alexaMenuItem.Text = SB.ToString
+                _alexaMenuItem.Enabled = True
 
                 SB = New System.Text.StringBuilder
                 SB.Append(ResourceStrings.Texts(156).Replace(StringLookup.GetString2(-118242308), address))
-                ContextMenuItem16.Text = SB.ToString
-                ContextMenuItem16.Enabled = True
-                GetToolButton10.Text = SB.ToString
-                GetToolButton10.Enabled = True
-                FileMenuItemTwentyFive.Text = SB.ToString
-                FileMenuItemTwentyFive.Enabled = True
+                _internetArchiveContextItem.Text = SB.ToString
+                _internetArchiveContextItem.Enabled = True
+                _toolBarInternetArchiveButton.Text = SB.ToString
+                _toolBarInternetArchiveButton.Enabled = True
+                _internetArchiveMenuItem.Text = SB.ToString
+                _internetArchiveMenuItem.Enabled = True
 
                 SB = New System.Text.StringBuilder
                 SB.Append(ResourceStrings.Texts(157).Replace(StringLookup.GetString2(-118242308), address))
-                ContextMenuItem17.Text = SB.ToString
-                ContextMenuItem17.Enabled = True
-                GetToolButton11.Text = SB.ToString
-                GetToolButton11.Enabled = True
-                FileMenuItemTwentySix.Text = SB.ToString
-                FileMenuItemTwentySix.Enabled = True
+                _searchEngineContextItem.Text = SB.ToString
+                _searchEngineContextItem.Enabled = True
+                _toolBarSearchEngineButton.Text = SB.ToString
+                _toolBarSearchEngineButton.Enabled = True
+                _searchEngineMenuItem.Text = SB.ToString
+                _searchEngineMenuItem.Enabled = True
 
             Else
 
@@ -332,138 +332,138 @@ Partial Friend NotInheritable Class MainForm8
                 ' Neither pattern matched. Texts 158 to 169 still carry the address, but every
                 ' command is disabled.
                 SB.Append(ResourceStrings.Texts(158).Replace(StringLookup.GetString2(-118242308), address))
-                ContextMenuItem01.Text = SB.ToString
-                ContextMenuItem01.Enabled = False
-                FourthToolbarButton.Text = SB.ToString
-                FourthToolbarButton.Enabled = False
-                FileMenuItemTen.Text = SB.ToString
-                FileMenuItemTen.Enabled = False
+                _pingMenuItem.Text = SB.ToString
+                _pingMenuItem.Enabled = False
+                _toolBarPingHostButton.Text = SB.ToString
+                _toolBarPingHostButton.Enabled = False
+                _pingHostMenuItem.Text = SB.ToString
+                _pingHostMenuItem.Enabled = False
 
                 SB = New System.Text.StringBuilder
                 SB.Append(ResourceStrings.Texts(159).Replace(StringLookup.GetString2(-118242308), address))
-                ContextMenuItem02.Text = SB.ToString
-                ContextMenuItem02.Enabled = False
-                FifthToolbarButton.Text = SB.ToString
-                FifthToolbarButton.Enabled = False
-                FileMenuItemEleven.Text = SB.ToString
-                FileMenuItemEleven.Enabled = False
+                _traceRouteContextItem.Text = SB.ToString
+                _traceRouteContextItem.Enabled = False
+                _toolBarTraceRouteButton.Text = SB.ToString
+                _toolBarTraceRouteButton.Enabled = False
+                _traceRouteMenuItem.Text = SB.ToString
+                _traceRouteMenuItem.Enabled = False
 
                 SB = New System.Text.StringBuilder
                 SB.Append(ResourceStrings.Texts(160).Replace(StringLookup.GetString2(-118242308), address))
-                ContextMenuItem03.Text = SB.ToString
-                ContextMenuItem03.Enabled = False
-                SixthToolbarButton.Text = SB.ToString
-                SixthToolbarButton.Enabled = False
-                FileMenuItemTwelve.Text = SB.ToString
-                FileMenuItemTwelve.Enabled = False
+                _resolveDnsContextItem.Text = SB.ToString
+                _resolveDnsContextItem.Enabled = False
+                _toolBarResolveDnsButton.Text = SB.ToString
+                _toolBarResolveDnsButton.Enabled = False
+                _resolveDnsMenuItem.Text = SB.ToString
+                _resolveDnsMenuItem.Enabled = False
 
                 SB = New System.Text.StringBuilder
                 SB.Append(ResourceStrings.Texts(161).Replace(StringLookup.GetString2(-118242308), address))
-                ContextMenuItem04.Text = SB.ToString
-                ContextMenuItem04.Enabled = False
-                SeventhToolbarButton.Text = SB.ToString
-                SeventhToolbarButton.Enabled = False
-                FileMenuItemThirteen.Text = SB.ToString
-                FileMenuItemThirteen.Enabled = False
+                _whoisContextItem.Text = SB.ToString
+                _whoisContextItem.Enabled = False
+                _toolBarWhoisButton.Text = SB.ToString
+                _toolBarWhoisButton.Enabled = False
+                _whoisMenuItem.Text = SB.ToString
+                _whoisMenuItem.Enabled = False
 
                 SB = New System.Text.StringBuilder
                 SB.Append(ResourceStrings.Texts(162).Replace(StringLookup.GetString2(-118242308), address))
-                ContextMenuItem05.Text = SB.ToString
-                ContextMenuItem05.Enabled = False
-                EighthToolbarButton.Text = SB.ToString
-                EighthToolbarButton.Enabled = False
-                FileMenuItemFourteen.Text = SB.ToString
-                FileMenuItemFourteen.Enabled = False
+                _portScanContextItem.Text = SB.ToString
+                _portScanContextItem.Enabled = False
+                _toolBarPortScanButton.Text = SB.ToString
+                _toolBarPortScanButton.Enabled = False
+                _portScanMenuItem.Text = SB.ToString
+                _portScanMenuItem.Enabled = False
 
                 SB = New System.Text.StringBuilder
                 SB.Append(ResourceStrings.Texts(163).Replace(StringLookup.GetString2(-118242308), address))
-                ContextMenuItem06.Text = SB.ToString
-                ContextMenuItem06.Enabled = False
-                GetToolButton02.Text = SB.ToString
-                GetToolButton02.Enabled = False
-                FileMenuItemFifteen.Text = SB.ToString
-                FileMenuItemFifteen.Enabled = False
+                _wmiContextItem.Text = SB.ToString
+                _wmiContextItem.Enabled = False
+                _toolBarWmiQueryButton.Text = SB.ToString
+                _toolBarWmiQueryButton.Enabled = False
+                _wmiQueriesMenuItem.Text = SB.ToString
+                _wmiQueriesMenuItem.Enabled = False
 
                 SB = New System.Text.StringBuilder
                 SB.Append(ResourceStrings.Texts(164).Replace(StringLookup.GetString2(-118242308), address))
-                ContextMenuItem07.Text = SB.ToString
-                ContextMenuItem07.Enabled = False
-                GetToolButton03.Text = SB.ToString
-                GetToolButton03.Enabled = False
-                FileMenuItemSixteen.Text = SB.ToString
-                FileMenuItemSixteen.Enabled = False
+                _browseContextItem.Text = SB.ToString
+                _browseContextItem.Enabled = False
+                _toolBarBrowseButton.Text = SB.ToString
+                _toolBarBrowseButton.Enabled = False
+                _browseMenuItem.Text = SB.ToString
+                _browseMenuItem.Enabled = False
 
                 SB = New System.Text.StringBuilder
                 SB.Append(ResourceStrings.Texts(165).Replace(StringLookup.GetString2(-118242308), address))
-                ContextMenuItem09.Text = SB.ToString
-                ContextMenuItem09.Enabled = False
-                GetToolButton04.Text = SB.ToString
-                GetToolButton04.Enabled = False
-                FileMenuItemEighteen.Text = SB.ToString
-                FileMenuItemEighteen.Enabled = False
+                _remoteDesktopContextItem.Text = SB.ToString
+                _remoteDesktopContextItem.Enabled = False
+                _toolBarRemoteDesktopButton.Text = SB.ToString
+                _toolBarRemoteDesktopButton.Enabled = False
+                _remoteDesktopMenuItem.Text = SB.ToString
+                _remoteDesktopMenuItem.Enabled = False
 
                 SB = New System.Text.StringBuilder
                 SB.Append(ResourceStrings.Texts(166).Replace(StringLookup.GetString2(-118242308), address))
-                ContextMenuItem10.Text = SB.ToString
-                ContextMenuItem10.Enabled = False
-                GetToolButton05.Text = SB.ToString
-                GetToolButton05.Enabled = False
-                FileMenuItemNineteen.Text = SB.ToString
-                FileMenuItemNineteen.Enabled = False
+                _sshContextItem.Text = SB.ToString
+                _sshContextItem.Enabled = False
+                _toolBarSshButton.Text = SB.ToString
+                _toolBarSshButton.Enabled = False
+                _sshMenuItem.Text = SB.ToString
+                _sshMenuItem.Enabled = False
 
                 SB = New System.Text.StringBuilder
                 SB.Append(ResourceStrings.Texts(167).Replace(StringLookup.GetString2(-118242308), address))
-                ContextMenuItem11.Text = SB.ToString
-                ContextMenuItem11.Enabled = False
-                GetToolButton06.Text = SB.ToString
-                GetToolButton06.Enabled = False
-                FileMenuItemTwenty.Text = SB.ToString
-                FileMenuItemTwenty.Enabled = False
+                _telnetContextItem.Text = SB.ToString
+                _telnetContextItem.Enabled = False
+                _toolBarTelnetButton.Text = SB.ToString
+                _toolBarTelnetButton.Enabled = False
+                _telnetMenuItem.Text = SB.ToString
+                _telnetMenuItem.Enabled = False
 
                 SB = New System.Text.StringBuilder
                 SB.Append(ResourceStrings.Texts(168).Replace(StringLookup.GetString2(-118242308), address))
-                ContextMenuItem12.Text = SB.ToString
-                ContextMenuItem12.Enabled = False
-                GetToolButton07.Text = SB.ToString
-                GetToolButton07.Enabled = False
-                FileMenuItemTwentyOne.Text = SB.ToString
-                FileMenuItemTwentyOne.Enabled = False
+                _rloginContextItem.Text = SB.ToString
+                _rloginContextItem.Enabled = False
+                _toolBarRloginButton.Text = SB.ToString
+                _toolBarRloginButton.Enabled = False
+                _rloginMenuItem.Text = SB.ToString
+                _rloginMenuItem.Enabled = False
 
                 SB = New System.Text.StringBuilder
                 SB.Append(ResourceStrings.Texts(169).Replace(StringLookup.GetString2(-118242308), address))
-                ContextMenuItem13.Text = SB.ToString
-                ContextMenuItem13.Enabled = False
-                GetToolButton08.Text = SB.ToString
-                GetToolButton08.Enabled = False
-                FileMenuItemTwentyTwo.Text = SB.ToString
-                FileMenuItemTwentyTwo.Enabled = False
+                _rawContextItem.Text = SB.ToString
+                _rawContextItem.Enabled = False
+                _toolBarRawButton.Text = SB.ToString
+                _toolBarRawButton.Enabled = False
+                _rawMenuItem.Text = SB.ToString
+                _rawMenuItem.Enabled = False
 
                 SB = New System.Text.StringBuilder
                 SB.Append(ResourceStrings.Texts(150).Replace(StringLookup.GetString2(-118242308), address))
-                ContextMenuItem15.Text = SB.ToString
-                ContextMenuItem15.Enabled = False
-                GetToolButton09.Text = SB.ToString
-                GetToolButton09.Enabled = False
-                FileMenuItemTwentyFour.Text = SB.ToString
-                FileMenuItemTwentyFour.Enabled = False
+                _alexaContextItem.Text = SB.ToString
+                _alexaContextItem.Enabled = False
+                _toolBarAlexaButton.Text = SB.ToString
+                _toolBarAlexaButton.Enabled = False
+                _alexaMenuItem.Text = SB.ToString
+                _alexaMenuItem.Enabled = False
 
                 SB = New System.Text.StringBuilder
                 SB.Append(ResourceStrings.Texts(151).Replace(StringLookup.GetString2(-118242308), address))
-                ContextMenuItem16.Text = SB.ToString
-                ContextMenuItem16.Enabled = False
-                GetToolButton10.Text = SB.ToString
-                GetToolButton10.Enabled = False
-                FileMenuItemTwentyFive.Text = SB.ToString
-                FileMenuItemTwentyFive.Enabled = False
+                _internetArchiveContextItem.Text = SB.ToString
+                _internetArchiveContextItem.Enabled = False
+                _toolBarInternetArchiveButton.Text = SB.ToString
+                _toolBarInternetArchiveButton.Enabled = False
+                _internetArchiveMenuItem.Text = SB.ToString
+                _internetArchiveMenuItem.Enabled = False
 
                 SB = New System.Text.StringBuilder
                 SB.Append(ResourceStrings.Texts(152).Replace(StringLookup.GetString2(-118242308), address))
-                ContextMenuItem17.Text = SB.ToString
-                ContextMenuItem17.Enabled = False
-                GetToolButton11.Text = SB.ToString
-                GetToolButton11.Enabled = False
-                FileMenuItemTwentySix.Text = SB.ToString
-                FileMenuItemTwentySix.Enabled = False
+                _searchEngineContextItem.Text = SB.ToString
+                _searchEngineContextItem.Enabled = False
+                _toolBarSearchEngineButton.Text = SB.ToString
+                _toolBarSearchEngineButton.Enabled = False
+                _searchEngineMenuItem.Text = SB.ToString
+                _searchEngineMenuItem.Enabled = False
 
             End If
             lefItemCollection = Nothing
@@ -471,137 +471,137 @@ Partial Friend NotInheritable Class MainForm8
         Else
 
             'Setting Disabled Menus
-            Dim RouteDrawerMenuItemCollection As ToolStripItemCollection = ResultsContextMenu.Items
+            Dim RouteDrawerMenuItemCollection As ToolStripItemCollection = _editorContextMenu.Items
 
-            ContextMenuItem01.Text = ResourceStrings.Texts(170)
-            ContextMenuItem01.Enabled = False
-            FourthToolbarButton.Text = ResourceStrings.Texts(170)
-            FourthToolbarButton.Enabled = False
-            FileMenuItemTen.Text = ResourceStrings.Texts(170)
-            FileMenuItemTen.Enabled = False
+            _pingMenuItem.Text = ResourceStrings.Texts(170)
+            _pingMenuItem.Enabled = False
+            _toolBarPingHostButton.Text = ResourceStrings.Texts(170)
+            _toolBarPingHostButton.Enabled = False
+            _pingHostMenuItem.Text = ResourceStrings.Texts(170)
+            _pingHostMenuItem.Enabled = False
 
-            ContextMenuItem02.Text = ResourceStrings.Texts(171)
-            ContextMenuItem02.Enabled = False
-            FifthToolbarButton.Text = ResourceStrings.Texts(171)
-            FifthToolbarButton.Enabled = False
-            FileMenuItemEleven.Text = ResourceStrings.Texts(171)
-            FileMenuItemEleven.Enabled = False
+            _traceRouteContextItem.Text = ResourceStrings.Texts(171)
+            _traceRouteContextItem.Enabled = False
+            _toolBarTraceRouteButton.Text = ResourceStrings.Texts(171)
+            _toolBarTraceRouteButton.Enabled = False
+            _traceRouteMenuItem.Text = ResourceStrings.Texts(171)
+            _traceRouteMenuItem.Enabled = False
 
-            ContextMenuItem03.Text = ResourceStrings.Texts(172)
-            ContextMenuItem03.Enabled = False
-            SixthToolbarButton.Text = ResourceStrings.Texts(172)
-            SixthToolbarButton.Enabled = False
-            FileMenuItemTwelve.Text = ResourceStrings.Texts(172)
-            FileMenuItemTwelve.Enabled = False
+            _resolveDnsContextItem.Text = ResourceStrings.Texts(172)
+            _resolveDnsContextItem.Enabled = False
+            _toolBarResolveDnsButton.Text = ResourceStrings.Texts(172)
+            _toolBarResolveDnsButton.Enabled = False
+            _resolveDnsMenuItem.Text = ResourceStrings.Texts(172)
+            _resolveDnsMenuItem.Enabled = False
 
-            ContextMenuItem04.Text = ResourceStrings.Texts(173)
-            ContextMenuItem04.Enabled = False
-            SeventhToolbarButton.Text = ResourceStrings.Texts(173)
-            SeventhToolbarButton.Enabled = False
-            FileMenuItemThirteen.Text = ResourceStrings.Texts(173)
-            FileMenuItemThirteen.Enabled = False
+            _whoisContextItem.Text = ResourceStrings.Texts(173)
+            _whoisContextItem.Enabled = False
+            _toolBarWhoisButton.Text = ResourceStrings.Texts(173)
+            _toolBarWhoisButton.Enabled = False
+            _whoisMenuItem.Text = ResourceStrings.Texts(173)
+            _whoisMenuItem.Enabled = False
 
-            ContextMenuItem05.Text = ResourceStrings.Texts(174)
-            ContextMenuItem05.Enabled = False
-            EighthToolbarButton.Text = ResourceStrings.Texts(174)
-            EighthToolbarButton.Enabled = False
-            FileMenuItemFourteen.Text = ResourceStrings.Texts(174)
-            FileMenuItemFourteen.Enabled = False
+            _portScanContextItem.Text = ResourceStrings.Texts(174)
+            _portScanContextItem.Enabled = False
+            _toolBarPortScanButton.Text = ResourceStrings.Texts(174)
+            _toolBarPortScanButton.Enabled = False
+            _portScanMenuItem.Text = ResourceStrings.Texts(174)
+            _portScanMenuItem.Enabled = False
 
-            ContextMenuItem06.Text = ResourceStrings.Texts(175)
-            ContextMenuItem06.Enabled = False
-            GetToolButton02.Text = ResourceStrings.Texts(175)
-            GetToolButton02.Enabled = False
-            FileMenuItemFifteen.Text = ResourceStrings.Texts(175)
-            FileMenuItemFifteen.Enabled = False
+            _wmiContextItem.Text = ResourceStrings.Texts(175)
+            _wmiContextItem.Enabled = False
+            _toolBarWmiQueryButton.Text = ResourceStrings.Texts(175)
+            _toolBarWmiQueryButton.Enabled = False
+            _wmiQueriesMenuItem.Text = ResourceStrings.Texts(175)
+            _wmiQueriesMenuItem.Enabled = False
 
-            ContextMenuItem07.Text = ResourceStrings.Texts(176)
-            ContextMenuItem07.Enabled = False
-            GetToolButton03.Text = ResourceStrings.Texts(176)
-            GetToolButton03.Enabled = False
-            FileMenuItemSixteen.Text = ResourceStrings.Texts(176)
-            FileMenuItemSixteen.Enabled = False
+            _browseContextItem.Text = ResourceStrings.Texts(176)
+            _browseContextItem.Enabled = False
+            _toolBarBrowseButton.Text = ResourceStrings.Texts(176)
+            _toolBarBrowseButton.Enabled = False
+            _browseMenuItem.Text = ResourceStrings.Texts(176)
+            _browseMenuItem.Enabled = False
 
-            ContextMenuItem09.Text = ResourceStrings.Texts(177)
-            ContextMenuItem09.Enabled = False
-            GetToolButton04.Text = ResourceStrings.Texts(177)
-            GetToolButton04.Enabled = False
-            FileMenuItemEighteen.Text = ResourceStrings.Texts(177)
-            FileMenuItemEighteen.Enabled = False
+            _remoteDesktopContextItem.Text = ResourceStrings.Texts(177)
+            _remoteDesktopContextItem.Enabled = False
+            _toolBarRemoteDesktopButton.Text = ResourceStrings.Texts(177)
+            _toolBarRemoteDesktopButton.Enabled = False
+            _remoteDesktopMenuItem.Text = ResourceStrings.Texts(177)
+            _remoteDesktopMenuItem.Enabled = False
 
-            ContextMenuItem10.Text = ResourceStrings.Texts(178)
-            ContextMenuItem10.Enabled = False
-            GetToolButton05.Text = ResourceStrings.Texts(178)
-            GetToolButton05.Enabled = False
-            FileMenuItemNineteen.Text = ResourceStrings.Texts(178)
-            FileMenuItemNineteen.Enabled = False
+            _sshContextItem.Text = ResourceStrings.Texts(178)
+            _sshContextItem.Enabled = False
+            _toolBarSshButton.Text = ResourceStrings.Texts(178)
+            _toolBarSshButton.Enabled = False
+            _sshMenuItem.Text = ResourceStrings.Texts(178)
+            _sshMenuItem.Enabled = False
 
-            ContextMenuItem11.Text = ResourceStrings.Texts(179)
-            ContextMenuItem11.Enabled = False
-            GetToolButton06.Text = ResourceStrings.Texts(179)
-            GetToolButton06.Enabled = False
-            FileMenuItemTwenty.Text = ResourceStrings.Texts(179)
-            FileMenuItemTwenty.Enabled = False
+            _telnetContextItem.Text = ResourceStrings.Texts(179)
+            _telnetContextItem.Enabled = False
+            _toolBarTelnetButton.Text = ResourceStrings.Texts(179)
+            _toolBarTelnetButton.Enabled = False
+            _telnetMenuItem.Text = ResourceStrings.Texts(179)
+            _telnetMenuItem.Enabled = False
 
-            ContextMenuItem12.Text = ResourceStrings.Texts(180)
-            ContextMenuItem12.Enabled = False
-            GetToolButton07.Text = ResourceStrings.Texts(180)
-            GetToolButton07.Enabled = False
-            FileMenuItemTwentyOne.Text = ResourceStrings.Texts(180)
-            FileMenuItemTwentyOne.Enabled = False
+            _rloginContextItem.Text = ResourceStrings.Texts(180)
+            _rloginContextItem.Enabled = False
+            _toolBarRloginButton.Text = ResourceStrings.Texts(180)
+            _toolBarRloginButton.Enabled = False
+            _rloginMenuItem.Text = ResourceStrings.Texts(180)
+            _rloginMenuItem.Enabled = False
 
-            ContextMenuItem13.Text = ResourceStrings.Texts(181)
-            ContextMenuItem13.Enabled = False
-            GetToolButton08.Text = ResourceStrings.Texts(181)
-            GetToolButton08.Enabled = False
-            FileMenuItemTwentyTwo.Text = ResourceStrings.Texts(181)
-            FileMenuItemTwentyTwo.Enabled = False
+            _rawContextItem.Text = ResourceStrings.Texts(181)
+            _rawContextItem.Enabled = False
+            _toolBarRawButton.Text = ResourceStrings.Texts(181)
+            _toolBarRawButton.Enabled = False
+            _rawMenuItem.Text = ResourceStrings.Texts(181)
+            _rawMenuItem.Enabled = False
 
-            ContextMenuItem15.Text = ResourceStrings.Texts(182)
-            ContextMenuItem15.Enabled = False
-            GetToolButton09.Text = ResourceStrings.Texts(182)
-            GetToolButton09.Enabled = False
-            FileMenuItemTwentyFour.Text = ResourceStrings.Texts(182)
-            FileMenuItemTwentyFour.Enabled = False
+            _alexaContextItem.Text = ResourceStrings.Texts(182)
+            _alexaContextItem.Enabled = False
+            _toolBarAlexaButton.Text = ResourceStrings.Texts(182)
+            _toolBarAlexaButton.Enabled = False
+            _alexaMenuItem.Text = ResourceStrings.Texts(182)
+            _alexaMenuItem.Enabled = False
 
-            ContextMenuItem16.Text = ResourceStrings.Texts(183)
-            ContextMenuItem16.Enabled = False
-            GetToolButton10.Text = ResourceStrings.Texts(183)
-            GetToolButton10.Enabled = False
-            FileMenuItemTwentyFive.Text = ResourceStrings.Texts(183)
-            FileMenuItemTwentyFive.Enabled = False
+            _internetArchiveContextItem.Text = ResourceStrings.Texts(183)
+            _internetArchiveContextItem.Enabled = False
+            _toolBarInternetArchiveButton.Text = ResourceStrings.Texts(183)
+            _toolBarInternetArchiveButton.Enabled = False
+            _internetArchiveMenuItem.Text = ResourceStrings.Texts(183)
+            _internetArchiveMenuItem.Enabled = False
 
-            ContextMenuItem17.Text = ResourceStrings.Texts(184)
-            ContextMenuItem17.Enabled = False
-            GetToolButton11.Text = ResourceStrings.Texts(184)
-            GetToolButton11.Enabled = False
-            FileMenuItemTwentySix.Text = ResourceStrings.Texts(184)
-            FileMenuItemTwentySix.Enabled = False
+            _searchEngineContextItem.Text = ResourceStrings.Texts(184)
+            _searchEngineContextItem.Enabled = False
+            _toolBarSearchEngineButton.Text = ResourceStrings.Texts(184)
+            _toolBarSearchEngineButton.Enabled = False
+            _searchEngineMenuItem.Text = ResourceStrings.Texts(184)
+            _searchEngineMenuItem.Enabled = False
 
             RouteDrawerMenuItemCollection = Nothing
 
         End If
 
         'Determines When To Enable Or Disable The First Group's Parent Menu-Items
-        If ContextMenuItem09.Enabled = True Or ContextMenuItem10.Enabled = True Or ContextMenuItem11.Enabled = True Or ContextMenuItem12.Enabled = True Or ContextMenuItem13.Enabled = True Then
+        If _remoteDesktopContextItem.Enabled = True Or _sshContextItem.Enabled = True Or _telnetContextItem.Enabled = True Or _rloginContextItem.Enabled = True Or _rawContextItem.Enabled = True Then
             ' These parent states are derived from the children's Enabled values, so this must
             ' stay after the branches that set them.
-            ContextMenuItem08.Enabled = True
-            FileMenuItemSeventeen.Enabled = True
+            _connectContextItem.Enabled = True
+            _connectMenuItem.Enabled = True
         Else
-            ContextMenuItem08.Enabled = False
-            FileMenuItemSeventeen.Enabled = False
+            _connectContextItem.Enabled = False
+            _connectMenuItem.Enabled = False
         End If
 
         'Determines When To Enable Or Disable The Second Group's Parent Menu-Items
-        If ContextMenuItem15.Enabled = True Or ContextMenuItem16.Enabled = True Or ContextMenuItem17.Enabled = True Then
+        If _alexaContextItem.Enabled = True Or _internetArchiveContextItem.Enabled = True Or _searchEngineContextItem.Enabled = True Then
             ' Worked outcomes: an IP turns group one on and group two off. A host name turns both
             ' on. An invalid or empty address turns both off.
-            ContextMenuItem14.Enabled = True
-            FileMenuItemTwentyThree.Enabled = True
+            _webToolsContextItem.Enabled = True
+            _webToolsMenuItem.Enabled = True
         Else
-            ContextMenuItem14.Enabled = False
-            FileMenuItemTwentyThree.Enabled = False
+            _webToolsContextItem.Enabled = False
+            _webToolsMenuItem.Enabled = False
         End If
 
         'Rebuilds The Saved-Entry Menu-Items
@@ -616,7 +616,7 @@ Partial Friend NotInheritable Class MainForm8
     Private Sub OnMenuItemClick(ByVal sender As Object, ByVal e As System.EventArgs)
         On Error Resume Next
         'Determins Addressed To Lookup
-        Dim ipAddress As String = ResultsListView.SelectedItems(0).SubItems(0).Text
+        Dim ipAddress As String = _mainTable.SelectedItems(0).SubItems(0).Text
         ' With no selection, the read above fails and is skipped, leaving ipAddress as Nothing.
         ' VB's = treats Nothing as equal to String.Empty, so the handler exits in that case too.
         If ipAddress = String.Empty Then Exit Sub
@@ -627,7 +627,7 @@ Partial Friend NotInheritable Class MainForm8
     End Sub
 
     ''' <summary>
-    ''' Fills ContextMenuItem18 and FileMenuItemTwentySeven with one item per saved entry, in key
+    ''' Fills _customContextItem and _customMenuItem with one item per saved entry, in key
     ''' enumeration order. Each item is enabled by its Kind checked against the address type. Built
     ''' items are reused until the key or the entry count changes. While they are reused, their
     ''' texts and Enabled states stay as they were built.
@@ -644,12 +644,12 @@ Partial Friend NotInheritable Class MainForm8
         If _isUpdatingCharts Then
             ' A count mismatch between _itemsByName and the built drop-down forces a rebuild. An
             ' edit that keeps both the count and the key does not.
-            If Not _currentLabel = SharedState2._currentKey Or Not SharedState2._itemsByName.Count = ContextMenuItem18.DropDownItems.Count Then
+            If Not _currentLabel = SharedState2._currentKey Or Not SharedState2._itemsByName.Count = _customContextItem.DropDownItems.Count Then
                 _isUpdatingCharts = False
                 ' Both lists are cleared because the loop starts menuIndex at 0 and addresses
                 ' items by that index. Leftover items would shift every index.
-                ContextMenuItem18.DropDownItems.Clear()
-                FileMenuItemTwentySeven.DropDownItems.Clear()
+                _customContextItem.DropDownItems.Clear()
+                _customMenuItem.DropDownItems.Clear()
                 _currentLabel = SharedState2._currentKey
             End If
         Else
@@ -678,7 +678,7 @@ Partial Friend NotInheritable Class MainForm8
                 If LCase(AddressToLookup).Contains(LCase(address)) Then AddressToLookup = address
 
                 'Function To Determine AddressToLookup Type
-                Dim RouteDrawerMenuItemCollection As ToolStripItemCollection = ResultsContextMenu.Items
+                Dim RouteDrawerMenuItemCollection As ToolStripItemCollection = _editorContextMenu.Items
 
                 If TextPatterns.IpAddressPattern.IsMatch(AddressToLookup) Or LCase(AddressToLookup) = StringLookup.GetString2(-118236842) Then
                     keysCount = 1
@@ -703,14 +703,14 @@ Partial Friend NotInheritable Class MainForm8
                 DrawerState = False
 
                 'Drop-Down Path Tranfering Menu-Items
-                ContextMenuItem18.DropDownItems.Add(New ToolStripMenuItem(TextReplacer.ReplaceIgnoreCase(DeviceObjectX.Arguments, StringLookup.GetString2(-118242994), AddressToLookup).Replace(StringLookup.GetString2(-118236818), String.Empty).Replace(StringLookup.GetString2(-118237532), String.Empty), ImageResources.GetBitmap47(), AddressOf OnMenuItemClick, menuIndex.ToString()))
+                _customContextItem.DropDownItems.Add(New ToolStripMenuItem(TextReplacer.ReplaceIgnoreCase(DeviceObjectX.Arguments, StringLookup.GetString2(-118242994), AddressToLookup).Replace(StringLookup.GetString2(-118236818), String.Empty).Replace(StringLookup.GetString2(-118237532), String.Empty), ImageResources.GetBitmap47(), AddressOf OnMenuItemClick, menuIndex.ToString()))
                 ' Both menus get identical text. The text is Arguments with the
                 ' GetString2(-118242994) placeholder replaced case-insensitively by the address,
                 ' and then the GetString2(-118236818) and GetString2(-118237532) strings removed.
                 ' With an empty address, the placeholder is replaced by an empty string.
-                FileMenuItemTwentySeven.DropDownItems.Add(New ToolStripMenuItem(TextReplacer.ReplaceIgnoreCase(DeviceObjectX.Arguments, StringLookup.GetString2(-118242994), AddressToLookup).Replace(StringLookup.GetString2(-118236818), String.Empty).Replace(StringLookup.GetString2(-118237532), String.Empty), ImageResources.GetBitmap47(), AddressOf OnMenuItemClick, menuIndex.ToString()))
+                _customMenuItem.DropDownItems.Add(New ToolStripMenuItem(TextReplacer.ReplaceIgnoreCase(DeviceObjectX.Arguments, StringLookup.GetString2(-118242994), AddressToLookup).Replace(StringLookup.GetString2(-118236818), String.Empty).Replace(StringLookup.GetString2(-118237532), String.Empty), ImageResources.GetBitmap47(), AddressOf OnMenuItemClick, menuIndex.ToString()))
 
-                ' Always is enabled even with no address, and Disabled never is. AnyAddress needs
+                ' Always is enabled even with no address, and Disabled never is. AnyText needs
                 ' only a non-empty address, even one that matches neither pattern. IpOrHost needs
                 ' type 1 or 2, IpAddress only type 1, and HostName only type 2. Any other kind
                 ' stays disabled.
@@ -722,7 +722,7 @@ Partial Friend NotInheritable Class MainForm8
 
                     'Addresses Enabled / Disabled Menus
                     If Not AddressToLookup = String.Empty Then
-                        If DeviceObjectX.Kind = SavedItem.ItemKind.AnyAddress Then
+                        If DeviceObjectX.Kind = SavedItem.ItemKind.AnyText Then
                             DrawerState = True
                         Else
                             Select Case keysCount
@@ -741,10 +741,10 @@ Partial Friend NotInheritable Class MainForm8
                 End If
 
                 'Enabling / Disabling Menus
-                ContextMenuItem18.DropDownItems.Item(menuIndex).Enabled = DrawerState
+                _customContextItem.DropDownItems.Item(menuIndex).Enabled = DrawerState
                 ' Indexing by menuIndex assumes each item was just added at that position. This
                 ' holds only because the lists were cleared before the loop.
-                FileMenuItemTwentySeven.DropDownItems.Item(menuIndex).Enabled = DrawerState
+                _customMenuItem.DropDownItems.Item(menuIndex).Enabled = DrawerState
 
                 If DrawerState Then enabledMenus += 1
                 menuIndex += 1
@@ -754,11 +754,11 @@ Partial Friend NotInheritable Class MainForm8
             If enabledMenus > 0 Then
                 ' The parent items are enabled only when at least one child is. With no saved
                 ' entries, both stay disabled.
-                ContextMenuItem18.Enabled = True
-                FileMenuItemTwentySeven.Enabled = True
+                _customContextItem.Enabled = True
+                _customMenuItem.Enabled = True
             Else
-                ContextMenuItem18.Enabled = False
-                FileMenuItemTwentySeven.Enabled = False
+                _customContextItem.Enabled = False
+                _customMenuItem.Enabled = False
             End If
 
         End If
@@ -771,7 +771,7 @@ Partial Friend NotInheritable Class MainForm8
     ''' GetString2(-118243313) string. For columns A and B and one selected row x, y, the result is
     ''' "A&lt;tab&gt;B&lt;tab&gt;", a line end, "x&lt;tab&gt;y&lt;tab&gt;", and another line end.
     ''' </summary>
-    Private Sub CopySelectedRows(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub CopySelectedRows(ByVal sender As Object, ByVal e As System.EventArgs) Handles _copyContextItem.Click
         On Error Resume Next
         Dim selectedData As New System.Text.StringBuilder
 
@@ -780,8 +780,8 @@ Partial Friend NotInheritable Class MainForm8
         Dim LoopY As Integer
 
         'Copy Column-Headers
-        With ResultsListView
-            For LoopX = 0 To ResultsListView.Columns.Count - 1
+        With _mainTable
+            For LoopX = 0 To _mainTable.Columns.Count - 1
                 selectedData.Append(.Columns.Item(LoopX).Text) : selectedData.Append(Chr(9))
             Next
         End With
@@ -789,15 +789,15 @@ Partial Friend NotInheritable Class MainForm8
 
         ' With nothing selected, the clipboard is left untouched, even though the header text was
         ' already built.
-        If ResultsListView.SelectedItems.Count > 0 Then
+        If _mainTable.SelectedItems.Count > 0 Then
             'Row-By-Row
-            For LoopX2 = 0 To ResultsListView.Items.Count - 1
+            For LoopX2 = 0 To _mainTable.Items.Count - 1
                 ' The loop walks Items rather than SelectedItems, so rows come out in the order of
                 ' Items.
-                If ResultsListView.Items.Item(LoopX2).Selected = True Then
-                    With ResultsListView.Items.Item(LoopX2)
+                If _mainTable.Items.Item(LoopX2).Selected = True Then
+                    With _mainTable.Items.Item(LoopX2)
                         'Column-By-Column
-                        For LoopY = 0 To ResultsListView.Columns.Count - 1
+                        For LoopY = 0 To _mainTable.Columns.Count - 1
                             ' A row with fewer subitems than columns fails here. The error is
                             ' skipped and the tab on the next line is still appended, so every row
                             ' keeps one field per column.
@@ -816,16 +816,16 @@ Partial Friend NotInheritable Class MainForm8
     ''' <summary>
     ''' Selects every row one at a time. Errors are skipped.
     ''' </summary>
-    Private Sub SelectAllItems(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub SelectAllItems(ByVal sender As Object, ByVal e As System.EventArgs) Handles _selectAllContextItem.Click
         On Error Resume Next
         Dim LoopX As Integer
-        For LoopX = 0 To ResultsListView.Items.Count - 1
-            ResultsListView.Items.Item(LoopX).Selected = True
+        For LoopX = 0 To _mainTable.Items.Count - 1
+            _mainTable.Items.Item(LoopX).Selected = True
         Next
 
     End Sub
 
-    Private Sub ForwardClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ForwardClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles _toolBarSaveButton.Click
         On Error Resume Next
         ' Errors raised inside OnMenuStart are caught by this handler and ignored.
         OnMenuStart(sender, e)
@@ -836,33 +836,33 @@ Partial Friend NotInheritable Class MainForm8
     ''' The three OpenSelected handlers differ only in the lookup string passed as the first
     ''' argument.
     ''' </summary>
-    Private Sub OpenSelectedFirst(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OpenSelectedFirst(ByVal sender As Object, ByVal e As System.EventArgs) Handles _pingMenuItem.Click
         On Error Resume Next
         'Determins Addressed To Lookup
-        If ResultsListView.SelectedItems.Count < 1 Then Exit Sub
-        Dim ipAddress As String = ResultsListView.SelectedItems(0).SubItems(0).Text
+        If _mainTable.SelectedItems.Count < 1 Then Exit Sub
+        Dim ipAddress As String = _mainTable.SelectedItems(0).SubItems(0).Text
         If ipAddress = String.Empty Then Exit Sub
 
         ProcessLauncher.OpenWindow(StringLookup.GetString2(-118236858), ipAddress)
 
     End Sub
 
-    Private Sub OpenSelectedSecond(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OpenSelectedSecond(ByVal sender As Object, ByVal e As System.EventArgs) Handles _traceRouteContextItem.Click
         On Error Resume Next
         'Determins Addressed To Lookup
-        If ResultsListView.SelectedItems.Count < 1 Then Exit Sub
-        Dim ipAddress As String = ResultsListView.SelectedItems(0).SubItems(0).Text
+        If _mainTable.SelectedItems.Count < 1 Then Exit Sub
+        Dim ipAddress As String = _mainTable.SelectedItems(0).SubItems(0).Text
         If ipAddress = String.Empty Then Exit Sub
 
         ProcessLauncher.OpenWindow(StringLookup.GetString2(-118236895), ipAddress)
 
     End Sub
 
-    Private Sub OpenSelectedThird(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OpenSelectedThird(ByVal sender As Object, ByVal e As System.EventArgs) Handles _resolveDnsContextItem.Click
         On Error Resume Next
         'Determins Addressed To Lookup
-        If ResultsListView.SelectedItems.Count < 1 Then Exit Sub
-        Dim ipAddress As String = ResultsListView.SelectedItems(0).SubItems(0).Text
+        If _mainTable.SelectedItems.Count < 1 Then Exit Sub
+        Dim ipAddress As String = _mainTable.SelectedItems(0).SubItems(0).Text
         If ipAddress = String.Empty Then Exit Sub
 
         ProcessLauncher.OpenWindow(StringLookup.GetString2(-118236904), ipAddress)

@@ -16,51 +16,51 @@ Partial Friend NotInheritable Class MainForm8
     ''' The Open* handlers pass the first column of the first selected item and skip an empty value.
     ''' The Show* handlers below pass it even when empty.
     ''' </summary>
-    Private Sub OpenSelectedEntry(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OpenSelectedEntry(ByVal sender As Object, ByVal e As System.EventArgs) Handles _whoisContextItem.Click
         On Error Resume Next
-        If lve.SelectedItems.Count < 1 Then Exit Sub
+        If _mainTable.SelectedItems.Count < 1 Then Exit Sub
 
-        Dim sSelection As String = lve.SelectedItems(0).SubItems(0).Text
+        Dim sSelection As String = _mainTable.SelectedItems(0).SubItems(0).Text
 
         If sSelection <> String.Empty Then : ProcessLauncher.OpenWindow(StringLookup.GetString2(-118236688), sSelection) : End If
 
     End Sub
 
-    Private Sub OpenSelectedLink(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OpenSelectedLink(ByVal sender As Object, ByVal e As System.EventArgs) Handles _portScanContextItem.Click
         On Error Resume Next
-        If lve.SelectedItems.Count < 1 Then Exit Sub
+        If _mainTable.SelectedItems.Count < 1 Then Exit Sub
 
-        Dim sSelection As String = lve.SelectedItems(0).SubItems(0).Text
+        Dim sSelection As String = _mainTable.SelectedItems(0).SubItems(0).Text
 
         If sSelection <> String.Empty Then : ProcessLauncher.OpenWindow(StringLookup.GetString2(-118236700), sSelection) : End If
 
     End Sub
 
-    Private Sub OpenSelectedFile(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OpenSelectedFile(ByVal sender As Object, ByVal e As System.EventArgs) Handles _wmiContextItem.Click
         On Error Resume Next
-        If lve.SelectedItems.Count < 1 Then Exit Sub
+        If _mainTable.SelectedItems.Count < 1 Then Exit Sub
 
-        Dim sSelection As String = lve.SelectedItems(0).SubItems(0).Text
+        Dim sSelection As String = _mainTable.SelectedItems(0).SubItems(0).Text
 
         If sSelection <> String.Empty Then : ProcessLauncher.OpenWindow(StringLookup.GetString2(-118236707), sSelection) : End If
 
     End Sub
 
-    Private Sub OnCopyReportClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnCopyReportClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles _toolBarEditTextButton.Click
         On Error Resume Next
         CopyReportToClipboard(sender, e)
     End Sub
 
-    Private Sub OnSecondaryExportClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnSecondaryExportClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles _toolBarPrintButton.Click
         On Error Resume Next
         ShowPrintPreview(sender, e)
     End Sub
 
-    Private Sub OpenSelectedFolder(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OpenSelectedFolder(ByVal sender As Object, ByVal e As System.EventArgs) Handles _browseContextItem.Click
         On Error Resume Next
-        If lve.SelectedItems.Count < 1 Then Exit Sub
+        If _mainTable.SelectedItems.Count < 1 Then Exit Sub
 
-        Dim sSelection As String = lve.SelectedItems(0).SubItems(0).Text
+        Dim sSelection As String = _mainTable.SelectedItems(0).SubItems(0).Text
 
         If sSelection <> String.Empty Then : ProcessLauncher.OpenWindow(StringLookup.GetString2(-118242681), sSelection) : End If
 
@@ -69,76 +69,76 @@ Partial Friend NotInheritable Class MainForm8
     ''' <summary>
     ''' Unlike the Open* handlers, this calls LaunchTool even when the selected text is empty.
     ''' </summary>
-    Private Sub ShowSelectedDetails(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ShowSelectedDetails(ByVal sender As Object, ByVal e As System.EventArgs) Handles _remoteDesktopContextItem.Click
         On Error Resume Next
-        If lve.SelectedItems.Count < 1 Then Exit Sub
+        If _mainTable.SelectedItems.Count < 1 Then Exit Sub
 
-        Dim sSelection As String = lve.SelectedItems(0).SubItems(0).Text
+        Dim sSelection As String = _mainTable.SelectedItems(0).SubItems(0).Text
 
         ProcessLauncher.LaunchTool(StringLookup.GetString2(-118236724), sSelection)
     End Sub
 
-    Private Sub ShowSelectedHistory(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ShowSelectedHistory(ByVal sender As Object, ByVal e As System.EventArgs) Handles _sshContextItem.Click
         On Error Resume Next
-        If lve.SelectedItems.Count < 1 Then Exit Sub
+        If _mainTable.SelectedItems.Count < 1 Then Exit Sub
 
-        Dim sSelection As String = lve.SelectedItems(0).SubItems(0).Text
+        Dim sSelection As String = _mainTable.SelectedItems(0).SubItems(0).Text
 
         ProcessLauncher.LaunchTool(StringLookup.GetString2(-118241806), sSelection)
     End Sub
 
-    Private Sub ShowSelectedSummary(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ShowSelectedSummary(ByVal sender As Object, ByVal e As System.EventArgs) Handles _telnetContextItem.Click
         On Error Resume Next
-        If lve.SelectedItems.Count < 1 Then Exit Sub
+        If _mainTable.SelectedItems.Count < 1 Then Exit Sub
 
-        Dim sSelection As String = lve.SelectedItems(0).SubItems(0).Text
+        Dim sSelection As String = _mainTable.SelectedItems(0).SubItems(0).Text
 
         ProcessLauncher.LaunchTool(StringLookup.GetString2(-118241809), sSelection)
     End Sub
 
-    Private Sub ShowSelectedNotes(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ShowSelectedNotes(ByVal sender As Object, ByVal e As System.EventArgs) Handles _rloginContextItem.Click
         On Error Resume Next
-        If lve.SelectedItems.Count < 1 Then Exit Sub
+        If _mainTable.SelectedItems.Count < 1 Then Exit Sub
 
-        Dim sSelection As String = lve.SelectedItems(0).SubItems(0).Text
+        Dim sSelection As String = _mainTable.SelectedItems(0).SubItems(0).Text
 
         ProcessLauncher.LaunchTool(StringLookup.GetString2(-118241843), sSelection)
     End Sub
 
-    Private Sub ShowSelectedTrace(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ShowSelectedTrace(ByVal sender As Object, ByVal e As System.EventArgs) Handles _rawContextItem.Click
         On Error Resume Next
-        If lve.SelectedItems.Count < 1 Then Exit Sub
+        If _mainTable.SelectedItems.Count < 1 Then Exit Sub
 
-        Dim sSelection As String = lve.SelectedItems(0).SubItems(0).Text
+        Dim sSelection As String = _mainTable.SelectedItems(0).SubItems(0).Text
 
         ProcessLauncher.LaunchTool(StringLookup.GetString2(-118241882), sSelection)
     End Sub
 
-    Private Sub OpenSelectedSource(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OpenSelectedSource(ByVal sender As Object, ByVal e As System.EventArgs) Handles _alexaContextItem.Click
         On Error Resume Next
-        If lve.SelectedItems.Count < 1 Then Exit Sub
+        If _mainTable.SelectedItems.Count < 1 Then Exit Sub
 
-        Dim sSelection As String = lve.SelectedItems(0).SubItems(0).Text
+        Dim sSelection As String = _mainTable.SelectedItems(0).SubItems(0).Text
 
         If sSelection <> String.Empty Then : ProcessLauncher.OpenWindow(StringLookup.GetString2(-118236768), sSelection) : End If
 
     End Sub
 
-    Private Sub OpenSelectedTarget(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OpenSelectedTarget(ByVal sender As Object, ByVal e As System.EventArgs) Handles _internetArchiveContextItem.Click
         On Error Resume Next
-        If lve.SelectedItems.Count < 1 Then Exit Sub
+        If _mainTable.SelectedItems.Count < 1 Then Exit Sub
 
-        Dim sSelection As String = lve.SelectedItems(0).SubItems(0).Text
+        Dim sSelection As String = _mainTable.SelectedItems(0).SubItems(0).Text
 
         If sSelection <> String.Empty Then : ProcessLauncher.OpenWindow(StringLookup.GetString2(-118236777), sSelection) : End If
 
     End Sub
 
-    Private Sub OpenSelectedOrigin(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OpenSelectedOrigin(ByVal sender As Object, ByVal e As System.EventArgs) Handles _searchEngineContextItem.Click
         On Error Resume Next
-        If lve.SelectedItems.Count < 1 Then Exit Sub
+        If _mainTable.SelectedItems.Count < 1 Then Exit Sub
 
-        Dim sSelection As String = lve.SelectedItems(0).SubItems(0).Text
+        Dim sSelection As String = _mainTable.SelectedItems(0).SubItems(0).Text
 
         If sSelection <> String.Empty Then : ProcessLauncher.OpenWindow(StringLookup.GetString2(-118237068), sSelection) : End If
 
@@ -158,11 +158,11 @@ Partial Friend NotInheritable Class MainForm8
             If useMarkup Then
                 .Append(StringLookup.GetString2(-118380446))
             End If
-            With lve
+            With _mainTable
                 If useMarkup Then
                     sb.Append(StringLookup.GetString2(-118380451))
                 End If
-                For col = 0 To lve.Columns.Count - 1
+                For col = 0 To _mainTable.Columns.Count - 1
                     If useMarkup Then
                         sb.Append(StringLookup.GetString2(-118380489))
                     End If
@@ -182,14 +182,14 @@ Partial Friend NotInheritable Class MainForm8
 
             ' Selected rows are found by scanning every item, so the report keeps list order
             ' rather than selection order.
-            If lve.SelectedItems.Count > 0 Then
-                For row = 0 To lve.Items.Count - 1
-                    If lve.Items(row).Selected Then
-                        With lve.Items(row)
+            If _mainTable.SelectedItems.Count > 0 Then
+                For row = 0 To _mainTable.Items.Count - 1
+                    If _mainTable.Items(row).Selected Then
+                        With _mainTable.Items(row)
                             If useMarkup Then
                                 sb.Append(StringLookup.GetString2(-118380520))
                             End If
-                            For cell = 0 To lve.Columns.Count - 1
+                            For cell = 0 To _mainTable.Columns.Count - 1
                                 If useMarkup Then
                                     sb.Append(StringLookup.GetString2(-118380489))
                                 End If
@@ -217,18 +217,15 @@ Partial Friend NotInheritable Class MainForm8
                                 sb.Append(StringLookup.GetString2(-118243313))
                             End If
                         End With
-                        If useMarkup Then
-                            sb.Append(StringLookup.GetString2(-118380500))
-                        End If
                     End If
                 Next
             Else
-                For itemRow = 0 To lve.Items.Count - 1
-                    With lve.Items(itemRow)
+                For itemRow = 0 To _mainTable.Items.Count - 1
+                    With _mainTable.Items(itemRow)
                         If useMarkup Then
                             sb.Append(StringLookup.GetString2(-118380520))
                         End If
-                        For itemCell = 0 To lve.Columns.Count - 1
+                        For itemCell = 0 To _mainTable.Columns.Count - 1
                             If useMarkup Then
                                 sb.Append(StringLookup.GetString2(-118380489))
                             End If
@@ -266,10 +263,10 @@ Partial Friend NotInheritable Class MainForm8
             End If
 
             ' A count of exactly 1 uses text 372. Every other count, including 0, uses text 373.
-            If lve.Items.Count = 1 Then
-                .Append(ResourceStrings.Texts(372).Replace(StringLookup.GetString2(-118242308), lve.Items.Count.ToString()))
+            If _mainTable.Items.Count = 1 Then
+                .Append(ResourceStrings.Texts(372).Replace(StringLookup.GetString2(-118242308), _mainTable.Items.Count.ToString()))
             Else
-                .Append(ResourceStrings.Texts(373).Replace(StringLookup.GetString2(-118242308), lve.Items.Count.ToString()))
+                .Append(ResourceStrings.Texts(373).Replace(StringLookup.GetString2(-118242308), _mainTable.Items.Count.ToString()))
             End If
             .Append(":"c)
             If useMarkup Then
@@ -282,7 +279,7 @@ Partial Friend NotInheritable Class MainForm8
             .Append(StringLookup.GetString2(-118228491))
             .Append(ResourceStrings.Texts(295))
             .Append(StringLookup.GetString2(-118380310))
-            .Append(tbxIp.Text)
+            .Append(_sentBox.Text)
             .Append(StringLookup.GetString2(-118228528))
             .Append(ResourceStrings.Texts(375))
             .Append(StringLookup.GetString2(-118228506))
@@ -292,7 +289,7 @@ Partial Friend NotInheritable Class MainForm8
             .Append(StringLookup.GetString2(-118228528))
             .Append(ResourceStrings.Texts(376))
             .Append(StringLookup.GetString2(-118228506))
-            .Append(GetCaptionLabel11.Text)
+            .Append(_noReplyBox.Text)
             .Append(StringLookup.GetString2(-118228733))
             ' Guards the division when nothing has been counted, which would otherwise give NaN.
             ' Example: MatchCount 3 of TotalCount 40 gives 7.50. The division is floating point,
@@ -321,19 +318,19 @@ Partial Friend NotInheritable Class MainForm8
 
             .Append(ResourceStrings.Texts(297))
             .Append(StringLookup.GetString2(-118228506))
-            .Append(FirstTimeLabel.Text)
+            .Append(_minBox.Text)
             .Append(" "c)
             .Append(ResourceStrings.Texts(363))
             .Append(StringLookup.GetString2(-118228528))
             .Append(ResourceStrings.Texts(298))
             .Append(StringLookup.GetString2(-118228506))
-            .Append(SecondTimeLabel.Text)
+            .Append(_maxBox.Text)
             .Append(" "c)
             .Append(ResourceStrings.Texts(363))
             .Append(StringLookup.GetString2(-118228528))
             .Append(ResourceStrings.Texts(379))
             .Append(StringLookup.GetString2(-118228506))
-            .Append(GetCaptionLabel12.Text)
+            .Append(_averageBox.Text)
             .Append(" "c)
             .Append(ResourceStrings.Texts(363))
             .Append("."c)
@@ -380,87 +377,87 @@ Partial Friend NotInheritable Class MainForm8
         Return sb.ToString()
     End Function
 
-    Private Sub OnEndClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnEndClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles _toolBarPingHostButton.Click
         On Error Resume Next
         OpenSelectedFirst(sender, e)
     End Sub
 
-    Private Sub OnPrimaryExportClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnPrimaryExportClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles _toolBarTraceRouteButton.Click
         On Error Resume Next
         OpenSelectedSecond(sender, e)
     End Sub
 
-    Private Sub OnSecondaryShowClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnSecondaryShowClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles _toolBarResolveDnsButton.Click
         On Error Resume Next
         OpenSelectedThird(sender, e)
     End Sub
 
-    Private Sub OnOpenEntryClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnOpenEntryClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles _toolBarWhoisButton.Click
         On Error Resume Next
         OpenSelectedEntry(sender, e)
     End Sub
 
-    Private Sub OnOpenLinkClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnOpenLinkClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles _toolBarPortScanButton.Click
         On Error Resume Next
         OpenSelectedLink(sender, e)
     End Sub
 
-    Private Sub OnOpenFileClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnOpenFileClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles _toolBarWmiQueryButton.Click
         On Error Resume Next
         OpenSelectedFile(sender, e)
     End Sub
 
-    Private Sub OnOpenFolderClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnOpenFolderClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles _toolBarBrowseButton.Click
         On Error Resume Next
         OpenSelectedFolder(sender, e)
     End Sub
 
-    Private Sub OnShowDetailsClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnShowDetailsClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles _toolBarRemoteDesktopButton.Click
         On Error Resume Next
         ShowSelectedDetails(sender, e)
     End Sub
 
-    Private Sub OnShowHistoryClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnShowHistoryClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles _toolBarSshButton.Click
         On Error Resume Next
         ShowSelectedHistory(sender, e)
     End Sub
 
-    Private Sub OnShowSummaryClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnShowSummaryClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles _toolBarTelnetButton.Click
         On Error Resume Next
         ShowSelectedSummary(sender, e)
     End Sub
 
-    Private Sub OnShowNotesClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnShowNotesClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles _toolBarRloginButton.Click
         On Error Resume Next
         ShowSelectedNotes(sender, e)
     End Sub
 
-    Private Sub OnShowTraceClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnShowTraceClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles _toolBarRawButton.Click
         On Error Resume Next
         ShowSelectedTrace(sender, e)
     End Sub
 
-    Private Sub OnOpenSourceClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnOpenSourceClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles _toolBarAlexaButton.Click
         On Error Resume Next
         OpenSelectedSource(sender, e)
     End Sub
 
-    Private Sub OnOpenTargetClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnOpenTargetClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles _toolBarInternetArchiveButton.Click
         On Error Resume Next
         OpenSelectedTarget(sender, e)
     End Sub
 
-    Private Sub OnOpenOriginClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnOpenOriginClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles _toolBarSearchEngineButton.Click
         On Error Resume Next
         OpenSelectedOrigin(sender, e)
     End Sub
 
-    Private Sub OnSecondaryCopyClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnSecondaryCopyClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles _toolBarSelectAllButton.Click
         On Error Resume Next
         SelectAllItems(sender, e)
     End Sub
 
-    Private Sub OnTertiaryCopyClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnTertiaryCopyClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles _toolBarCopyButton.Click
         On Error Resume Next
         CopySelectedRows(sender, e)
     End Sub
@@ -470,7 +467,7 @@ Partial Friend NotInheritable Class MainForm8
     ''' search term (case ignored) restarts at the top. An empty entry, or a cancelled input box,
     ''' does nothing.
     ''' </summary>
-    Private Sub FindInList(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub FindInList(ByVal sender As Object, ByVal e As System.EventArgs) Handles _toolBarFindButton.Click
         On Error Resume Next
         Dim sSearch As String = InputBox(StringLookup.GetString2(-118380329) & ResourceStrings.Texts(383) & StringLookup.GetString2(-118228933), ResourceStrings.Texts(384), String.Empty)
         If sSearch.ToLower() <> LastSearch.ToLower() Then
@@ -479,19 +476,19 @@ Partial Friend NotInheritable Class MainForm8
         End If
 
         Dim blFound As Boolean = False
-        If Not sSearch = String.Empty And lve.Items.Count > 0 Then
-            For i As Integer = SearchIndex To lve.Items.Count - 1
-                If lve.Items(i).SubItems(0).Text.ToLower().Contains(sSearch.ToLower()) Then
+        If Not sSearch = String.Empty And _mainTable.Items.Count > 0 Then
+            For i As Integer = SearchIndex To _mainTable.Items.Count - 1
+                If _mainTable.Items(i).SubItems(0).Text.ToLower().Contains(sSearch.ToLower()) Then
                     ' With MultiSelect off, selecting this item replaces the current selection
                     ' instead of adding to it. MultiSelect is then turned back on.
-                    lve.MultiSelect = False
-                    lve.Items(i).Selected = True
-                    lve.Items(i).Focused = True
-                    lve.MultiSelect = True
+                    _mainTable.MultiSelect = False
+                    _mainTable.Items(i).Selected = True
+                    _mainTable.Items(i).Focused = True
+                    _mainTable.MultiSelect = True
                     blFound = True
                     SearchIndex = i + 1
                     ' A match on the last item wraps the next search back to the first item.
-                    If SearchIndex > lve.Items.Count - 1 Then
+                    If SearchIndex > _mainTable.Items.Count - 1 Then
                         SearchIndex = 0
                         Exit For
                     Else
@@ -505,15 +502,15 @@ Partial Friend NotInheritable Class MainForm8
                 ' top. This is skipped when it already started at 0, to avoid scanning twice.
                 If SearchIndex > 0 Then
                     SearchIndex = 0
-                    For j As Integer = SearchIndex To lve.Items.Count - 1
-                        If lve.Items(j).SubItems(0).Text.ToLower().Contains(sSearch.ToLower()) Then
-                            lve.MultiSelect = False
-                            lve.Items(j).Selected = True
-                            lve.Items(j).Focused = True
-                            lve.MultiSelect = True
+                    For j As Integer = SearchIndex To _mainTable.Items.Count - 1
+                        If _mainTable.Items(j).SubItems(0).Text.ToLower().Contains(sSearch.ToLower()) Then
+                            _mainTable.MultiSelect = False
+                            _mainTable.Items(j).Selected = True
+                            _mainTable.Items(j).Focused = True
+                            _mainTable.MultiSelect = True
                             blFound = True
                             SearchIndex = j + 1
-                            If SearchIndex > lve.Items.Count - 1 Then
+                            If SearchIndex > _mainTable.Items.Count - 1 Then
                                 SearchIndex = 0
                                 Exit For
                             Else
@@ -528,7 +525,7 @@ Partial Friend NotInheritable Class MainForm8
                 End If
             End If
 
-            lve.Focus()
+            _mainTable.Focus()
             ' Processes pending messages so the new selection and focus are shown before
             ' returning.
             Application.DoEvents()
@@ -540,7 +537,7 @@ Partial Friend NotInheritable Class MainForm8
     ''' opens that form on its own thread. The clipboard is used to move the images in, so its
     ''' current content is saved first and put back afterwards.
     ''' </summary>
-    Private Sub CopyReportToClipboard(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub CopyReportToClipboard(ByVal sender As Object, ByVal e As System.EventArgs) Handles _textEditorContextItem.Click
         On Error Resume Next
         Dim frmReport As New MainForm()
         Dim tPublish As Thread
@@ -579,17 +576,17 @@ Partial Friend NotInheritable Class MainForm8
             ' ahead of the report text.
             .SelectionStart = 0
             .SelectionLength = 0
-            Clipboard.SetImage(GetImageView04.Image)
+            Clipboard.SetImage(_lineChartBox.Image)
             .Paste()
             ' Lets pending messages run before the clipboard is overwritten by the next piece.
             Application.DoEvents()
             Clipboard.SetText(StringLookup.GetString2(-118236826))
             .Paste()
             Application.DoEvents()
-            Dim bmpChart As New Bitmap(GetImageView03.Image)
+            Dim bmpChart As New Bitmap(_pieChartBox.Image)
             ' The first chart is scaled to its own picture box's width and the second picture
             ' box's height before it is pasted.
-            Clipboard.SetImage(CType(PlaceholderB.ResizeImage(bmpChart, GetImageView03.Width, GetImageView04.Height), Image))
+            Clipboard.SetImage(CType(PlaceholderB.ResizeImage(bmpChart, _pieChartBox.Width, _lineChartBox.Height), Image))
             .Paste()
             Application.DoEvents()
 
@@ -626,17 +623,17 @@ Partial Friend NotInheritable Class MainForm8
         tPublish.Start()
     End Sub
 
-    Private Sub OnMenuStart(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnMenuStart(ByVal sender As Object, ByVal e As System.EventArgs) Handles _saveContextItem.Click
         On Error Resume Next
         SaveClipboardContents()
     End Sub
 
-    Private Sub OnExitClick2(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnExitClick2(ByVal sender As Object, ByVal e As System.EventArgs) Handles _toolBarExitButton.Click, _exitButton.Click
         On Error Resume Next
         Close()
     End Sub
 
-    Private Sub OnOpenHomepageClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnOpenHomepageClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles _toolBarHelpButton.Click
         On Error Resume Next
         ProcessLauncher.OpenWindow(StringLookup.GetString2(-118236806), String.Empty)
     End Sub
@@ -645,16 +642,16 @@ Partial Friend NotInheritable Class MainForm8
     ''' Clearing FileName makes SaveImageFile build a fresh default name instead of reusing the last
     ''' one.
     ''' </summary>
-    Private Sub OnSaveFirstImageClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnSaveFirstImageClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles _savePieChartButton.Click
         On Error Resume Next
-        SaveImageDialog.FileName = String.Empty
-        SaveImageFile(GetImageView03, ResourceStrings.Texts(387), String.Empty)
+        _imageSaveDialog.FileName = String.Empty
+        SaveImageFile(_pieChartBox, ResourceStrings.Texts(387), String.Empty)
     End Sub
 
-    Private Sub OnSaveSecondImageClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnSaveSecondImageClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles _saveLineChartButton.Click
         On Error Resume Next
-        SaveImageDialog.FileName = String.Empty
-        SaveImageFile(GetImageView04, ResourceStrings.Texts(388), String.Empty)
+        _imageSaveDialog.FileName = String.Empty
+        SaveImageFile(_lineChartBox, ResourceStrings.Texts(388), String.Empty)
     End Sub
 
     ''' <summary>
@@ -665,7 +662,7 @@ Partial Friend NotInheritable Class MainForm8
     Private Sub SaveImageFile(ByVal picture As PictureBox, ByVal sCaption As String, ByVal sFileName As String)
         Dim sbName As StringBuilder
         Try
-            With SaveImageDialog
+            With _imageSaveDialog
                 If sFileName <> String.Empty Then
                     .FileName = sFileName
                     .InitialDirectory = .FileName

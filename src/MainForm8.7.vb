@@ -18,7 +18,7 @@ Partial Friend NotInheritable Class MainForm8
     ''' </summary>
     Private Sub SaveClipboardContents()
         Try
-            Dim [st] As SaveFileDialog = SaveDialog
+            Dim [st] As SaveFileDialog = _saveDialog
             Dim [rtb] As New RichTextBox()
             [rtb].AppendText(BuildReport(False))
             Dim [sv] As String = DatePart(StringLookup.GetString2(-118228572), Now).ToString(StringLookup.GetString2(-118228547))
@@ -136,10 +136,10 @@ Partial Friend NotInheritable Class MainForm8
                         .Append(StringLookup.GetString2(-118228324))
                         .Append(StringLookup.GetString2(-118243313))
                         ssTitle = New Text.StringBuilder()
-                        If ResultList.Items.Count > 0 Then
-                            ssTitle.Append(ResourceStrings.Texts(400).Replace(StringLookup.GetString2(-118242308), ResultList.Items.Count.ToString))
+                        If _mainTable.Items.Count > 0 Then
+                            ssTitle.Append(ResourceStrings.Texts(400).Replace(StringLookup.GetString2(-118242308), _mainTable.Items.Count.ToString))
                         Else
-                            ssTitle.Append(ResourceStrings.Texts(401).Replace(StringLookup.GetString2(-118242308), ResultList.Items.Count.ToString))
+                            ssTitle.Append(ResourceStrings.Texts(401).Replace(StringLookup.GetString2(-118242308), _mainTable.Items.Count.ToString))
                         End If
                         ssTitle.Append(StringLookup.GetString2(-118243281))
                         ssTitle.Append(stSv)
@@ -178,9 +178,9 @@ Partial Friend NotInheritable Class MainForm8
 
                     ' The page is written before the two images. A failure while saving an image
                     ' leaves the page on disk without it.
-                    FileWriter.alm(st.FileName, ss2.ToString)
-                    SaveImageFile(GetImageView04, s2, s2)
-                    SaveImageFile(GetImageView03, s3, s3)
+                    FileWriter.WriteText(st.FileName, ss2.ToString)
+                    SaveImageFile(_lineChartBox, s2, s2)
+                    SaveImageFile(_pieChartBox, s3, s3)
                 Else
                     ' The clipboard is about to be used to paste both charts into the rich text
                     ' box. Its current contents are kept so they can be restored afterwards. Only
@@ -204,9 +204,9 @@ Partial Friend NotInheritable Class MainForm8
                     End If
                     ' The second chart is redrawn scaled to the first chart's picture size, so
                     ' both images appear at the same size.
-                    Dim [bmp] As New Bitmap(GetImageView03.Width, GetImageView03.Height)
+                    Dim [bmp] As New Bitmap(_pieChartBox.Width, _pieChartBox.Height)
                     Dim [gr] As Graphics = Graphics.FromImage(bmp)
-                    gr.DrawImage(GetImageView04.Image, 0, 0, GetImageView03.Width, GetImageView03.Height)
+                    gr.DrawImage(_lineChartBox.Image, 0, 0, _pieChartBox.Width, _pieChartBox.Height)
                     Dim [rtbTarget] As New RichTextBox()
                     With rtbTarget
                         .Font = rtb.Font
@@ -219,7 +219,7 @@ Partial Friend NotInheritable Class MainForm8
                         .Paste()
                         Application.DoEvents()
                         .AppendText(StringLookup.GetString2(-118236826))
-                        Clipboard.SetImage(GetImageView03.Image)
+                        Clipboard.SetImage(_pieChartBox.Image)
                         .SelectionStart = .TextLength
                         .SelectionLength = 0
                         .Paste()
@@ -261,115 +261,115 @@ Partial Friend NotInheritable Class MainForm8
     ''' Every menu handler below forwards to an action with On Error Resume Next. An exception in
     ''' the action is ignored and the click returns normally.
     ''' </summary>
-    Private Sub OnCommandClick01(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnCommandClick01(ByVal sender As Object, ByVal e As System.EventArgs) Handles _startPingMenuItem.Click, _startPingButton.Click, _pingButton.Click
         On Error Resume Next
         StartScan(sender, e)
     End Sub
-    Private Sub OnCommandClick02(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnCommandClick02(ByVal sender As Object, ByVal e As System.EventArgs) Handles _pausePingsMenuItem.Click, _pausePingButton.Click, _pauseButton.Click
         On Error Resume Next
         TogglePause(sender, e)
     End Sub
-    Private Sub OnCommandClick03(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnCommandClick03(ByVal sender As Object, ByVal e As System.EventArgs) Handles _stopPingsMenuItem.Click, _stopPingButton.Click, _stopButton.Click
         On Error Resume Next
         CancelScan(sender, e)
     End Sub
-    Private Sub OnCommandClick04(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnCommandClick04(ByVal sender As Object, ByVal e As System.EventArgs) Handles _pingHostMenuItem.Click
         On Error Resume Next
         OpenSelectedFirst(sender, e)
     End Sub
-    Private Sub OnCommandClick05(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnCommandClick05(ByVal sender As Object, ByVal e As System.EventArgs) Handles _traceRouteMenuItem.Click
         On Error Resume Next
         OnPrimaryExportClick(sender, e)
     End Sub
-    Private Sub OnCommandClick06(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnCommandClick06(ByVal sender As Object, ByVal e As System.EventArgs) Handles _resolveDnsMenuItem.Click
         On Error Resume Next
         OnSecondaryShowClick(sender, e)
     End Sub
-    Private Sub OnCommandClick07(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnCommandClick07(ByVal sender As Object, ByVal e As System.EventArgs) Handles _whoisMenuItem.Click
         On Error Resume Next
         OnOpenEntryClick(sender, e)
     End Sub
-    Private Sub OnCommandClick08(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnCommandClick08(ByVal sender As Object, ByVal e As System.EventArgs) Handles _portScanMenuItem.Click
         On Error Resume Next
         OnOpenLinkClick(sender, e)
     End Sub
-    Private Sub OnCommandClick09(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnCommandClick09(ByVal sender As Object, ByVal e As System.EventArgs) Handles _textEditorMenuItem.Click
         On Error Resume Next
         CopyReportToClipboard(sender, e)
     End Sub
-    Private Sub OnCommandClick10(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnCommandClick10(ByVal sender As Object, ByVal e As System.EventArgs) Handles _wmiQueriesMenuItem.Click
         On Error Resume Next
         OpenSelectedFile(sender, e)
     End Sub
-    Private Sub OnCommandClick11(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnCommandClick11(ByVal sender As Object, ByVal e As System.EventArgs) Handles _saveMenuItem.Click
         On Error Resume Next
         OnMenuStart(sender, e)
     End Sub
-    Private Sub OnPrintPreviewClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnPrintPreviewClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles _printMenuItem.Click
         On Error Resume Next
         ShowPrintPreview(sender, e)
     End Sub
-    Private Sub OnPrintPreviewMenuClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnPrintPreviewMenuClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles _previewMenuItem.Click
         On Error Resume Next
         ShowPrintPreview(sender, e)
     End Sub
-    Private Sub OnCommandClick12(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnCommandClick12(ByVal sender As Object, ByVal e As System.EventArgs) Handles _exitMenuItem.Click
         On Error Resume Next
         OnExitClick2(sender, e)
     End Sub
-    Private Sub OnCommandClick13(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnCommandClick13(ByVal sender As Object, ByVal e As System.EventArgs) Handles _copyMenuItem.Click
         On Error Resume Next
         OnTertiaryCopyClick(sender, e)
     End Sub
-    Private Sub OnCommandClick14(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnCommandClick14(ByVal sender As Object, ByVal e As System.EventArgs) Handles _selectAllMenuItem.Click
         On Error Resume Next
         OnSecondaryCopyClick(sender, e)
     End Sub
-    Private Sub OnCommandClick15(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnCommandClick15(ByVal sender As Object, ByVal e As System.EventArgs) Handles _findMenuItem.Click
         On Error Resume Next
         FindInList(sender, e)
     End Sub
-    Private Sub OnCommandClick16(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnCommandClick16(ByVal sender As Object, ByVal e As System.EventArgs) Handles _helpSubMenuItem.Click
         On Error Resume Next
         OnOpenHomepageClick(sender, e)
     End Sub
-    Private Sub ShowInfoMessage(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ShowInfoMessage(ByVal sender As Object, ByVal e As System.EventArgs) Handles _aboutMenuItem.Click
         On Error Resume Next
         ProcessLauncher.OpenWindow(StringLookup.GetString2(-118237074), String.Empty)
     End Sub
-    Private Sub OnCommandClick17(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnCommandClick17(ByVal sender As Object, ByVal e As System.EventArgs) Handles _browseMenuItem.Click
         On Error Resume Next
         OpenSelectedFolder(sender, e)
     End Sub
-    Private Sub OnCommandClick18(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnCommandClick18(ByVal sender As Object, ByVal e As System.EventArgs) Handles _remoteDesktopMenuItem.Click
         On Error Resume Next
         ShowSelectedDetails(sender, e)
     End Sub
-    Private Sub OnCommandClick19(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnCommandClick19(ByVal sender As Object, ByVal e As System.EventArgs) Handles _sshMenuItem.Click
         On Error Resume Next
         ShowSelectedHistory(sender, e)
     End Sub
-    Private Sub OnCommandClick20(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnCommandClick20(ByVal sender As Object, ByVal e As System.EventArgs) Handles _telnetMenuItem.Click
         On Error Resume Next
         ShowSelectedSummary(sender, e)
     End Sub
-    Private Sub OnCommandClick21(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnCommandClick21(ByVal sender As Object, ByVal e As System.EventArgs) Handles _rloginMenuItem.Click
         On Error Resume Next
         ShowSelectedNotes(sender, e)
     End Sub
-    Private Sub OnCommandClick22(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnCommandClick22(ByVal sender As Object, ByVal e As System.EventArgs) Handles _rawMenuItem.Click
         On Error Resume Next
         ShowSelectedTrace(sender, e)
     End Sub
-    Private Sub OnCommandClick23(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnCommandClick23(ByVal sender As Object, ByVal e As System.EventArgs) Handles _alexaMenuItem.Click
         On Error Resume Next
         OpenSelectedSource(sender, e)
     End Sub
-    Private Sub OnCommandClick24(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnCommandClick24(ByVal sender As Object, ByVal e As System.EventArgs) Handles _internetArchiveMenuItem.Click
         On Error Resume Next
         OpenSelectedTarget(sender, e)
     End Sub
-    Private Sub OnCommandClick25(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnCommandClick25(ByVal sender As Object, ByVal e As System.EventArgs) Handles _searchEngineMenuItem.Click
         On Error Resume Next
         OpenSelectedOrigin(sender, e)
     End Sub
@@ -377,9 +377,9 @@ Partial Friend NotInheritable Class MainForm8
     ''' This brings the window back from the tray. Clearing the flag ends the wait loop started by
     ''' ShowPreviewAndWait.
     ''' </summary>
-    Private Sub ShowFormAfterPreview(ByVal sender As Object, ByVal e As MouseEventArgs)
+    Private Sub ShowFormAfterPreview(ByVal sender As Object, ByVal e As MouseEventArgs) Handles _notifyIcon.MouseClick
         On Error Resume Next
-        TrayIcon.Visible = False
+        _notifyIcon.Visible = False
         _isInitialized = False
         Show()
     End Sub
@@ -388,32 +388,32 @@ Partial Friend NotInheritable Class MainForm8
     ''' flag. Messages keep being pumped meanwhile, and Sleep keeps the loop from running at full
     ''' CPU.
     ''' </summary>
-    Private Sub ShowPreviewAndWait(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ShowPreviewAndWait(ByVal sender As Object, ByVal e As System.EventArgs) Handles _toolBarSystemTrayButton.Click
         On Error Resume Next
         _isInitialized = True
-        TrayIcon.Text = Me.Text
-        TrayIcon.Visible = True
+        _notifyIcon.Text = Me.Text
+        _notifyIcon.Visible = True
         Hide()
         While _isInitialized
             Thread.Sleep(10)
             Application.DoEvents()
         End While
     End Sub
-    Private Sub OnPreviewWaitClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnPreviewWaitClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles _systemTrayMenuItem.Click
         On Error Resume Next
         ShowPreviewAndWait(sender, e)
     End Sub
     ''' <summary>
-    ''' This shows the preview for BeDoc in a fixed 900 by 700 dialog at 100 percent zoom. A failure
+    ''' This shows the preview for _printDocument in a fixed 900 by 700 dialog at 100 percent zoom. A failure
     ''' shows a single error message.
     ''' </summary>
-    Private Sub ShowPrintPreview(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ShowPrintPreview(ByVal sender As Object, ByVal e As System.EventArgs) Handles _printContextItem.Click
         Try
             Dim [ppd] As New PrintPreviewDialog()
             With ppd
                 .Width = 900
                 .Height = 700
-                .Document = BeDoc
+                .Document = _printDocument
                 .Text = ResourceStrings.Texts(196)
                 .PrintPreviewControl.Zoom = 1
                 .FormBorderStyle = Windows.Forms.FormBorderStyle.Fixed3D
@@ -428,7 +428,7 @@ Partial Friend NotInheritable Class MainForm8
     ''' blank lines, is appended to _chartRenderer. The charts are then pasted at the top. The
     ''' content is appended rather than replaced, so the box must be cleared after each job.
     ''' </summary>
-    Private Sub PreparePrintJob(ByVal sender As Object, ByVal e As PrintEventArgs)
+    Private Sub PreparePrintJob(ByVal sender As Object, ByVal e As PrintEventArgs) Handles _printDocument.BeginPrint
         On Error Resume Next
         _activeTabIndex = 0
         With _chartRenderer
@@ -438,7 +438,7 @@ Partial Friend NotInheritable Class MainForm8
             .AppendText(BuildReport(False))
             .DetectUrls = False
             .AppendText(StringLookup.GetString2(-118243313))
-            Dim [prs] As Drawing.Printing.PageSettings = BeDoc.DefaultPageSettings
+            Dim [prs] As Drawing.Printing.PageSettings = _printDocument.DefaultPageSettings
             ' Each margin is capped independently, at 35 on the right and 70 on the left, in
             ' hundredths of an inch. Smaller margins are left as they are.
             If prs.Margins.Right > 35 Then prs.Margins.Right = 35
@@ -456,18 +456,18 @@ Partial Friend NotInheritable Class MainForm8
             Dim [h1] As Integer
             ' When s1 already matches the first picture's width, that picture's current height is
             ' used instead of the ratio.
-            If s1 <> GetImageView04.Width Then
+            If s1 <> _lineChartBox.Width Then
                 ' The height keeps the 350:230 proportion of the full-size chart. For example, s1
                 ' = 298 gives 298 * 230 / 350 = 195.8, so h1 = 196.
                 h1 = CInt(s1 * 230 / 350)
             Else
-                h1 = GetImageView04.Height
+                h1 = _lineChartBox.Height
             End If
-            Dim [bmp] As New Bitmap(GetImageView04.Image)
-            Dim [bmp3] As Bitmap = New Bitmap(PlaceholderB.fc(bmp, s1, h1))
-            Dim [bmp1] As Bitmap = New Bitmap(GetImageView03.Image)
-            Dim [bmp2] As Bitmap = New Bitmap(PlaceholderB.fc(bmp1, s1, h1))
-            Dim [bmpW] As Bitmap = PlaceholderB.fc(bmp3, bmp2, vMrg, s1, h1, False)
+            Dim [bmp] As New Bitmap(_lineChartBox.Image)
+            Dim [bmp3] As Bitmap = New Bitmap(PlaceholderB.ResizeImage(bmp, s1, h1))
+            Dim [bmp1] As Bitmap = New Bitmap(_pieChartBox.Image)
+            Dim [bmp2] As Bitmap = New Bitmap(PlaceholderB.ResizeImage(bmp1, s1, h1))
+            Dim [bmpW] As Bitmap = PlaceholderB.CombineImages(bmp3, bmp2, vMrg, s1, h1, False)
             Dim [clipboardData] As Object = Nothing
             Dim [clipboardFormat] As Integer
             If Clipboard.ContainsText Then
@@ -507,12 +507,12 @@ Partial Friend NotInheritable Class MainForm8
             End If
             Application.DoEvents()
         End With
-        ' The logo is loaded once per job. _chartImage is set only when gil() returns True, and it
+        ' The logo is loaded once per job. _chartImage is set only when HasImage() returns True, and it
         ' keeps its previous value otherwise.
         If Preferences.OptionEnabledD Then
             _chartModel = New ImageSource(Preferences.SecondaryHost)
-            If _chartModel.gil() Then
-                _chartImage = New Bitmap(_chartModel.dyl())
+            If _chartModel.HasImage() Then
+                _chartImage = New Bitmap(_chartModel.GetImagePath())
             End If
         End If
     End Sub
@@ -520,7 +520,7 @@ Partial Friend NotInheritable Class MainForm8
     ''' This runs once per printed page. _currentTotal is incremented before anything is drawn, so
     ''' the first page is numbered 1.
     ''' </summary>
-    Private Sub DrawPageContent(ByVal sender As Object, ByVal e As PrintPageEventArgs)
+    Private Sub DrawPageContent(ByVal sender As Object, ByVal e As PrintPageEventArgs) Handles _printDocument.PrintPage
         On Error Resume Next
         Dim [mH] As Integer
         Dim [rxF] As Drawing.Font
@@ -549,30 +549,30 @@ Partial Friend NotInheritable Class MainForm8
             End With
 
         End If
-        BeDoc.DefaultPageSettings.Landscape = False
+        _printDocument.DefaultPageSettings.Landscape = False
         Dim [strFb0z] As New Text.StringBuilder
         ' The singular or plural wording is chosen by whether the list has more than one item.
-        If ResultList.Items.Count > 1 Then
-            strFb0z.Append(ResourceStrings.Texts(402).Replace(StringLookup.GetString2(-118242308), ResultList.Items.Count.ToString))
+        If _mainTable.Items.Count > 1 Then
+            strFb0z.Append(ResourceStrings.Texts(402).Replace(StringLookup.GetString2(-118242308), _mainTable.Items.Count.ToString))
         Else
-            strFb0z.Append(ResourceStrings.Texts(403).Replace(StringLookup.GetString2(-118242308), ResultList.Items.Count.ToString))
+            strFb0z.Append(ResourceStrings.Texts(403).Replace(StringLookup.GetString2(-118242308), _mainTable.Items.Count.ToString))
         End If
         strFb0z.Append(StringLookup.GetString2(-118243281))
         strFb0z.Append(_currentTitle)
         szRst = strFb0z.ToString
-        BeDoc.DocumentName = szRst
+        _printDocument.DocumentName = szRst
         [rxF] = New Drawing.Font(StringLookup.GetString2(-118237614), 8.25, FontStyle.Regular, GraphicsUnit.Point, CType(0, Byte))
         Dim [szSi] As SizeF = e.Graphics.MeasureString(szRst, [rxF], New System.Drawing.SizeF(mW, [mH]), [b0z], szRst.Length, 1)
         ' The header is centered horizontally at 10 from the top. For example, paper 850 wide and
         ' text 200 wide gives x = 425 - 100 = 325.
-        e.Graphics.DrawString(szRst, [rxF], Brushes.Black, CInt(BeDoc.DefaultPageSettings.PaperSize.Width * 0.5) - CInt([szSi].Width * 0.5), 10, New StringFormat(StringFormatFlags.LineLimit))
+        e.Graphics.DrawString(szRst, [rxF], Brushes.Black, CInt(_printDocument.DefaultPageSettings.PaperSize.Width * 0.5) - CInt([szSi].Width * 0.5), 10, New StringFormat(StringFormatFlags.LineLimit))
         strFb0z = New Text.StringBuilder()
         strFb0z.Append(ResourceStrings.Texts(193))
         strFb0z.Append(StringLookup.GetString2(-118237091))
         szRst = strFb0z.ToString
         [szSi] = e.Graphics.MeasureString(szRst, [rxF], New System.Drawing.SizeF(mW, [mH]), [b0z], szRst.Length, 1)
         ' The footer is centered and placed 55 above the paper's bottom edge.
-        e.Graphics.DrawString(szRst, [rxF], Brushes.Black, CInt(BeDoc.DefaultPageSettings.PaperSize.Width * 0.5) - CInt([szSi].Width * 0.5), BeDoc.DefaultPageSettings.PaperSize.Height - [szSi].Height - 55, New StringFormat(StringFormatFlags.LineLimit))
+        e.Graphics.DrawString(szRst, [rxF], Brushes.Black, CInt(_printDocument.DefaultPageSettings.PaperSize.Width * 0.5) - CInt([szSi].Width * 0.5), _printDocument.DefaultPageSettings.PaperSize.Height - [szSi].Height - 55, New StringFormat(StringFormatFlags.LineLimit))
         strFb0z = New Text.StringBuilder()
         strFb0z.Append(ResourceStrings.Texts(199))
         strFb0z.Append(" "c)
@@ -582,7 +582,7 @@ Partial Friend NotInheritable Class MainForm8
         [szSi] = e.Graphics.MeasureString(szRst, [rxF], New System.Drawing.SizeF(mW, [mH]), [b0z], szRst.Length, 1)
         ' The page number is right-aligned 65 from the paper's right edge, on the same line as the
         ' footer.
-        e.Graphics.DrawString(szRst, [rxF], Brushes.Black, BeDoc.DefaultPageSettings.PaperSize.Width - [szSi].Width - 65, BeDoc.DefaultPageSettings.PaperSize.Height - [szSi].Height - 55, New StringFormat(StringFormatFlags.LineLimit))
+        e.Graphics.DrawString(szRst, [rxF], Brushes.Black, _printDocument.DefaultPageSettings.PaperSize.Width - [szSi].Width - 65, _printDocument.DefaultPageSettings.PaperSize.Height - [szSi].Height - 55, New StringFormat(StringFormatFlags.LineLimit))
         ' The returned value becomes the start index for the next page. Pages continue while it is
         ' still below the text length.
         _activeTabIndex = _chartRenderer.PrintPage(False, e, _activeTabIndex, _chartRenderer.TextLength)
@@ -595,7 +595,7 @@ Partial Friend NotInheritable Class MainForm8
             _currentTotal = 0
             e.HasMorePages = False
         End If
-        If Preferences.OptionEnabledD And _chartModel.gil() Then
+        If Preferences.OptionEnabledD And _chartModel.HasImage() Then
             Dim imX1, imY1 As Integer
             ' Width and height are capped separately, so an oversized logo can be drawn with a
             ' different aspect ratio.
@@ -609,7 +609,7 @@ Partial Friend NotInheritable Class MainForm8
     ''' After a job the renderer is emptied, because PreparePrintJob appends to whatever text is
     ''' already there.
     ''' </summary>
-    Private Sub ResetPrintSource(ByVal sender As Object, ByVal e As PrintEventArgs)
+    Private Sub ResetPrintSource(ByVal sender As Object, ByVal e As PrintEventArgs) Handles _printDocument.EndPrint
         On Error Resume Next
         With _chartRenderer
             .FlushPrintCache()
@@ -621,24 +621,24 @@ Partial Friend NotInheritable Class MainForm8
     ''' With a selection, this filters by the first column of the first selected result. With no
     ''' selection, it uses an empty filter.
     ''' </summary>
-    Private Sub OpenSelectedItem(ByVal sender As Object, ByVal e As MouseEventArgs)
+    Private Sub OpenSelectedItem(ByVal sender As Object, ByVal e As MouseEventArgs) Handles _mainTable.MouseUp
         On Error Resume Next
-        If ResultList.SelectedItems.Count > 0 Then
-            ApplyFilter(ResultList.SelectedItems(0).SubItems(0).Text)
+        If _mainTable.SelectedItems.Count > 0 Then
+            ApplyFilter(_mainTable.SelectedItems(0).SubItems(0).Text)
         Else
             ApplyFilter(String.Empty)
         End If
     End Sub
     ''' <summary>
-    ''' This acts only when FirstButton is enabled and ItemList has a selected item whose text is
+    ''' This acts only when _pingSelectedButton is enabled and _wordListBox has a selected item whose text is
     ''' not empty.
     ''' </summary>
-    Private Sub OpenSelectedItemOnClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OpenSelectedItemOnClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles _pingSelectedButton.Click
         On Error Resume Next
-        If FirstButton.Enabled Then
-            If ItemList.SelectedItems.Count > 0 Then
-                If ItemList.SelectedItems.Item(0).ToString <> "" Then
-                    OpenSelectedItem(sender, e)
+        If _pingSelectedButton.Enabled Then
+            If _wordListBox.SelectedItems.Count > 0 Then
+                If _wordListBox.SelectedItems.Item(0).ToString <> "" Then
+                    OpenSelectedItem(sender, Nothing)
                 End If
             End If
         End If

@@ -212,9 +212,8 @@ Partial Friend NotInheritable Class MainForm8
     Friend WithEvents _printDocument As System.Drawing.Printing.PrintDocument
 
     ''' <summary>
-    ''' None of the state fields below has an initializer. Until other code assigns them, numbers
-    ''' are 0, flags are False, and collections and arrays are Nothing. Reading a member of a
-    ''' collection before it is created throws NullReferenceException.
+    ''' State fields without an initializer start at 0, False or Nothing until other code assigns
+    ''' them. Reading a member of a collection before it is created throws NullReferenceException.
     ''' </summary>
     Private ElapsedMilliseconds As Long
     Private StartTicks As Long
@@ -230,13 +229,12 @@ Partial Friend NotInheritable Class MainForm8
     ''' ArrayList stores items as Object, so each read needs a cast. An item of the wrong type only
     ''' fails at that cast, not when it is added.
     ''' </summary>
-    Private _extraColumns As ArrayList
+    Private _extraColumns As New ArrayList
     ''' <summary>
-    ''' An array declared without a size is Nothing, not an empty array, and the same holds for
-    ''' Workers, SortedNames, UnnamedKeys and _bandPercents. Check for Nothing before reading Length
-    ''' or looping over one.
+    ''' The 14 base column headers, set by ApplyLocalizedText. An array declared without a size is
+    ''' Nothing, not an empty array, and the same holds for Workers, SortedNames and UnnamedKeys.
     ''' </summary>
-    Private _baseColumnNames() As String
+    Private _baseColumnNames(13) As String
     Private _pictureSize As System.Drawing.Size
     Private _isRunning As Boolean
     Private Workers() As PingMonitor
@@ -249,18 +247,18 @@ Partial Friend NotInheritable Class MainForm8
     ''' From here to _autoStopSeconds the fields are Friend. Any code in the assembly can read and
     ''' write them, so a change to what they hold reaches beyond this form.
     ''' </summary>
-    Friend _accessGate As GeneratorOptions
-    Friend ModeOneMax As Integer
-    Friend ModeOneMin As Integer
-    Friend ModeTwoMin As Integer
-    Friend ModeTwoMax As Integer
+    Friend _accessGate As New GeneratorOptions
+    Friend ModeOneMax As Integer = Preferences.HighThreshold
+    Friend ModeOneMin As Integer = Preferences.LowThreshold
+    Friend ModeTwoMin As Integer = 100
+    Friend ModeTwoMax As Integer = 200
     Friend GroupSize As Integer
     ''' <summary>
     ''' This is Long, unlike the Integer fields above it. Assigning it to an Integer throws
     ''' OverflowException once it exceeds 2,147,483,647.
     ''' </summary>
     Friend _autoStopSeconds As Long
-    Private _columnSorter As ColumnSorter2
+    Private _columnSorter As New ColumnSorter2({"bytes", "bytes", "", "int", "int", "int", "int", "int", "int", "int", "int", "int", "", ""})
     Private UnnamedKeys() As String
     Private _documentLoaded As Boolean
     Private _autoPingEnabled As Boolean
@@ -277,15 +275,15 @@ Partial Friend NotInheritable Class MainForm8
     ''' </summary>
     Private _averageRoundTrip As Double
     Private Scanning As Boolean
-    Private _allValues As List(Of Double)
+    Private _allValues As New List(Of Double)
     Private _isFiltering As Boolean
-    Private GroupSizes As List(Of Double)
-    Private GroupKeysA As List(Of String)
-    Private CpuSamples As List(Of Double)
-    Private GroupKeysB As List(Of String)
+    Private GroupSizes As New List(Of Double)
+    Private GroupKeysA As New List(Of String)
+    Private CpuSamples As New List(Of Double)
+    Private GroupKeysB As New List(Of String)
     Private _bucketCount As Integer
     Private Initialized As Boolean
-    Private _chartSpacing As Integer
+    Private _chartSpacing As Integer = 10
     Private _chartEnabled As Boolean
     Private Dirty As Boolean
     Private _lastFirstPercent As Double
@@ -293,7 +291,7 @@ Partial Friend NotInheritable Class MainForm8
     Private _lastRoundTrip As Double
     Private _chartScale As Double
     Private _okPercent As Integer
-    Private _bandPercents() As Double
+    Private _bandPercents(3) As Double
     Private _minRoundTripMs As Double
     Private _maxRoundTripMs As Double
     Private _sumRoundTrip As Double
@@ -313,6 +311,6 @@ Partial Friend NotInheritable Class MainForm8
     Private _activeTabIndex As Integer
     Private _chartModel As ImageSource
     Private _chartImage As System.Drawing.Image
-    Private _chartRenderer As PrintableRichTextBox
+    Private _chartRenderer As New PrintableRichTextBox
 
 End Class

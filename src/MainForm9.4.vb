@@ -18,13 +18,13 @@ Partial Friend NotInheritable Class MainForm9
         Dim strSelText As String
         ' SelectedText gives an empty string when nothing is selected, so Length can be read
         ' directly.
-        strSelText = NotesRichTextBox.SelectedText
+        strSelText = BoxEditorDeTexto.SelectedText
 
         ' This caption depends only on whether anything is selected, not on the host checks below.
         If strSelText.Length > 0 Then
-            NinthMenuItem.Text = ResourceStrings.Texts(136)
+            MenuEditorDeTexto.Text = ResourceStrings.Texts(136)
         Else
-            NinthMenuItem.Text = ResourceStrings.Texts(137)
+            MenuEditorDeTexto.Text = ResourceStrings.Texts(137)
         End If
 
         ' With no selection every lookup is disabled, even when the caret sits on a word.
@@ -36,7 +36,7 @@ Partial Friend NotInheritable Class MainForm9
 
             ' The word around the caret is the default host. It is read only when something is
             ' selected, and the selection may narrow it below.
-            Dim wordInfo As New CurrentWordInfo(NotesRichTextBox)
+            Dim wordInfo As New CurrentWordInfo(BoxEditorDeTexto)
             intStart = wordInfo.GetWordStart()
             intEnd = wordInfo.GetWordStart() + wordInfo.GetWordLength()
             intLen = wordInfo.GetWordLength()
@@ -46,11 +46,11 @@ Partial Friend NotInheritable Class MainForm9
             ' the word under the caret, the selection is used and keeps its own case: word
             ' "abc-def" with selection "DEF" gives "DEF". A selection that is not part of that
             ' word leaves the whole word as the host.
-            If LCase(strHost).Contains(LCase(NotesRichTextBox.SelectedText)) Then
-                strHost = NotesRichTextBox.SelectedText
+            If LCase(strHost).Contains(LCase(BoxEditorDeTexto.SelectedText)) Then
+                strHost = BoxEditorDeTexto.SelectedText
             End If
 
-            With ContextMenu.Items
+            With MenuDoEditor.Items
                 ' The address pattern is tried before the host-name pattern, so text matching both
                 ' gets the address captions. The second test compares the lowercased host with one
                 ' fixed lookup string, so that string only matches if it is stored in lower case.
@@ -61,281 +61,281 @@ Partial Friend NotInheritable Class MainForm9
                     ' token shows no host.
                     strResults = New Text.StringBuilder
                     strResults.Append(ResourceStrings.Texts(138).Replace(StringLookup.GetString2(-118242308), strHost))
-                    MenuItemOne.Text = strResults.ToString
-                    MenuItemOne.Enabled = True
-                    Me.PopUpDnsAllDataToolStripMenuItem1.Text = strResults.ToString
-                    Me.PopUpDnsAllDataToolStripMenuItem1.Enabled = True
-                    Me.PopUpDnsAllDataToolStripMenuItem.Text = strResults.ToString
-                    Me.PopUpDnsAllDataToolStripMenuItem.Enabled = True
+                    MenuPingar.Text = strResults.ToString
+                    MenuPingar.Enabled = True
+                    Me.BFBotPingarHost.Text = strResults.ToString
+                    Me.BFBotPingarHost.Enabled = True
+                    Me.PingarHostToolStripMenuItem.Text = strResults.ToString
+                    Me.PingarHostToolStripMenuItem.Enabled = True
 
                     strResults = New Text.StringBuilder
                     strResults.Append(ResourceStrings.Texts(139).Replace(StringLookup.GetString2(-118242308), strHost))
-                    MenuItemTwo.Text = strResults.ToString
-                    MenuItemTwo.Enabled = True
-                    Me.PopUpDnsAToolStripMenuItem1.Text = strResults.ToString
-                    Me.PopUpDnsAToolStripMenuItem1.Enabled = True
-                    Me.PopUpDnsAToolStripMenuItem.Text = strResults.ToString
-                    Me.PopUpDnsAToolStripMenuItem.Enabled = True
+                    MenuTraceroute.Text = strResults.ToString
+                    MenuTraceroute.Enabled = True
+                    Me.BFBotTraceRoute.Text = strResults.ToString
+                    Me.BFBotTraceRoute.Enabled = True
+                    Me.TraceRouteToolStripMenuItem.Text = strResults.ToString
+                    Me.TraceRouteToolStripMenuItem.Enabled = True
 
                     strResults = New Text.StringBuilder
                     strResults.Append(ResourceStrings.Texts(140).Replace(StringLookup.GetString2(-118242308), strHost))
-                    MenuItemThree.Text = strResults.ToString
-                    MenuItemThree.Enabled = True
-                    Me.PopUpDnsCNAMEToolStripMenuItem1.Text = strResults.ToString
-                    Me.PopUpDnsCNAMEToolStripMenuItem1.Enabled = True
-                    Me.PopUpDnsCNAMEToolStripMenuItem.Text = strResults.ToString
-                    Me.PopUpDnsCNAMEToolStripMenuItem.Enabled = True
+                    MenuResolverNomeDns.Text = strResults.ToString
+                    MenuResolverNomeDns.Enabled = True
+                    Me.BFBotResolverDominio.Text = strResults.ToString
+                    Me.BFBotResolverDominio.Enabled = True
+                    Me.ResolverDNSToolStripMenuItem.Text = strResults.ToString
+                    Me.ResolverDNSToolStripMenuItem.Enabled = True
 
                     strResults = New Text.StringBuilder
                     strResults.Append(ResourceStrings.Texts(141).Replace(StringLookup.GetString2(-118242308), strHost))
-                    MenuItemFour.Text = strResults.ToString
-                    MenuItemFour.Enabled = True
-                    Me.PopUpDnsMHINFOToolStripMenuItem1.Text = strResults.ToString
-                    Me.PopUpDnsMHINFOToolStripMenuItem1.Enabled = True
-                    Me.PopUpDnsMHINFOToolStripMenuItem.Text = strResults.ToString
-                    Me.PopUpDnsMHINFOToolStripMenuItem.Enabled = True
+                    MenuWhoisDominio.Text = strResults.ToString
+                    MenuWhoisDominio.Enabled = True
+                    Me.BFBotWhoisDominio.Text = strResults.ToString
+                    Me.BFBotWhoisDominio.Enabled = True
+                    Me.WhoisDominioToolStripMenuItem.Text = strResults.ToString
+                    Me.WhoisDominioToolStripMenuItem.Enabled = True
 
                     strResults = New Text.StringBuilder
                     strResults.Append(ResourceStrings.Texts(142).Replace(StringLookup.GetString2(-118242308), strHost))
-                    MenuItemFive.Text = strResults.ToString
-                    MenuItemFive.Enabled = True
-                    Me.PopUpDnsMBToolStripMenuItem1.Text = strResults.ToString
-                    Me.PopUpDnsMBToolStripMenuItem1.Enabled = True
-                    Me.PopUpDnsMBToolStripMenuItem.Text = strResults.ToString
-                    Me.PopUpDnsMBToolStripMenuItem.Enabled = True
+                    MenuPortScan.Text = strResults.ToString
+                    MenuPortScan.Enabled = True
+                    Me.BFBotPortScanner.Text = strResults.ToString
+                    Me.BFBotPortScanner.Enabled = True
+                    Me.PortScannerToolStripMenuItem.Text = strResults.ToString
+                    Me.PortScannerToolStripMenuItem.Enabled = True
 
                     strResults = New Text.StringBuilder
                     strResults.Append(ResourceStrings.Texts(143).Replace(StringLookup.GetString2(-118242308), strHost))
-                    MenuItemSix.Text = strResults.ToString
-                    MenuItemSix.Enabled = True
-                    Me.PopUpDnsMDToolStripMenuItem1.Text = strResults.ToString
-                    Me.PopUpDnsMDToolStripMenuItem1.Enabled = True
-                    Me.PopUpDnsMDToolStripMenuItem.Text = strResults.ToString
-                    Me.PopUpDnsMDToolStripMenuItem.Enabled = True
+                    MenuQueriesWMI.Text = strResults.ToString
+                    MenuQueriesWMI.Enabled = True
+                    Me.BFBotWMIQuery.Text = strResults.ToString
+                    Me.BFBotWMIQuery.Enabled = True
+                    Me.QueriesWMIToolStripMenuItem.Text = strResults.ToString
+                    Me.QueriesWMIToolStripMenuItem.Enabled = True
 
                     strResults = New Text.StringBuilder
                     strResults.Append(ResourceStrings.Texts(144).Replace(StringLookup.GetString2(-118242308), strHost))
-                    MenuItemSeven.Text = strResults.ToString
-                    MenuItemSeven.Enabled = True
-                    Me.PopUpDnsMFToolStripMenuItem1.Text = strResults.ToString
-                    Me.PopUpDnsMFToolStripMenuItem1.Enabled = True
-                    Me.PopUpDnsMFToolStripMenuItem.Text = strResults.ToString
-                    Me.PopUpDnsMFToolStripMenuItem.Enabled = True
+                    MenuNavegador.Text = strResults.ToString
+                    MenuNavegador.Enabled = True
+                    Me.BFBotNavegar.Text = strResults.ToString
+                    Me.BFBotNavegar.Enabled = True
+                    Me.NavegarToolStripMenuItem.Text = strResults.ToString
+                    Me.NavegarToolStripMenuItem.Enabled = True
 
                     strResults = New Text.StringBuilder
                     strResults.Append(ResourceStrings.Texts(145).Replace(StringLookup.GetString2(-118242308), strHost))
-                    MenuItemNine.Text = strResults.ToString
-                    MenuItemNine.Enabled = True
-                    Me.PopUpDnsMINFOToolStripMenuItem1.Text = strResults.ToString
-                    Me.PopUpDnsMINFOToolStripMenuItem1.Enabled = True
-                    Me.PopUpDnsMINFOToolStripMenuItem.Text = strResults.ToString
-                    Me.PopUpDnsMINFOToolStripMenuItem.Enabled = True
+                    MenuRemoteDesktop.Text = strResults.ToString
+                    MenuRemoteDesktop.Enabled = True
+                    Me.BFBotRemoteDesktop.Text = strResults.ToString
+                    Me.BFBotRemoteDesktop.Enabled = True
+                    Me.RemoteDesktopToolStripMenuItem.Text = strResults.ToString
+                    Me.RemoteDesktopToolStripMenuItem.Enabled = True
 
                     strResults = New Text.StringBuilder
                     strResults.Append(ResourceStrings.Texts(146).Replace(StringLookup.GetString2(-118242308), strHost))
-                    MenuItemTen.Text = strResults.ToString
-                    MenuItemTen.Enabled = True
-                    Me.PopUpDnsMRToolStripMenuItem1.Text = strResults.ToString
-                    Me.PopUpDnsMRToolStripMenuItem1.Enabled = True
-                    Me.PopUpDnsMRToolStripMenuItem.Text = strResults.ToString
-                    Me.PopUpDnsMRToolStripMenuItem.Enabled = True
+                    MenuSSH.Text = strResults.ToString
+                    MenuSSH.Enabled = True
+                    Me.BFBotSSH.Text = strResults.ToString
+                    Me.BFBotSSH.Enabled = True
+                    Me.SSHToolStripMenuItem.Text = strResults.ToString
+                    Me.SSHToolStripMenuItem.Enabled = True
 
                     strResults = New Text.StringBuilder
                     strResults.Append(ResourceStrings.Texts(147).Replace(StringLookup.GetString2(-118242308), strHost))
-                    MenuItemEleven.Text = strResults.ToString
-                    MenuItemEleven.Enabled = True
-                    Me.PopUpDnsNSToolStripMenuItem1.Text = strResults.ToString
-                    Me.PopUpDnsNSToolStripMenuItem1.Enabled = True
-                    Me.PopUpDnsNSToolStripMenuItem.Text = strResults.ToString
-                    Me.PopUpDnsNSToolStripMenuItem.Enabled = True
+                    MenuTelnet.Text = strResults.ToString
+                    MenuTelnet.Enabled = True
+                    Me.BFBotTelnet.Text = strResults.ToString
+                    Me.BFBotTelnet.Enabled = True
+                    Me.TelnetToolStripMenuItem.Text = strResults.ToString
+                    Me.TelnetToolStripMenuItem.Enabled = True
 
                     strResults = New Text.StringBuilder
                     strResults.Append(ResourceStrings.Texts(148).Replace(StringLookup.GetString2(-118242308), strHost))
-                    MenuItemTwelve.Text = strResults.ToString
-                    MenuItemTwelve.Enabled = True
-                    Me.PopUpDnsPTRToolStripMenuItem1.Text = strResults.ToString
-                    Me.PopUpDnsPTRToolStripMenuItem1.Enabled = True
-                    Me.PopUpDnsPTRToolStripMenuItem.Text = strResults.ToString
-                    Me.PopUpDnsPTRToolStripMenuItem.Enabled = True
+                    MenuRlogin.Text = strResults.ToString
+                    MenuRlogin.Enabled = True
+                    Me.BFBotRlogin.Text = strResults.ToString
+                    Me.BFBotRlogin.Enabled = True
+                    Me.RloginToolStripMenuItem.Text = strResults.ToString
+                    Me.RloginToolStripMenuItem.Enabled = True
 
                     strResults = New Text.StringBuilder
                     strResults.Append(ResourceStrings.Texts(149).Replace(StringLookup.GetString2(-118242308), strHost))
-                    MenuItemThirteen.Text = strResults.ToString
-                    MenuItemThirteen.Enabled = True
-                    Me.PopUpDnsSOAToolStripMenuItem1.Text = strResults.ToString
-                    Me.PopUpDnsSOAToolStripMenuItem1.Enabled = True
-                    Me.PopUpDnsSOAToolStripMenuItem.Text = strResults.ToString
-                    Me.PopUpDnsSOAToolStripMenuItem.Enabled = True
+                    MenuRaw.Text = strResults.ToString
+                    MenuRaw.Enabled = True
+                    Me.BFBotRaw.Text = strResults.ToString
+                    Me.BFBotRaw.Enabled = True
+                    Me.RawToolStripMenuItem.Text = strResults.ToString
+                    Me.RawToolStripMenuItem.Enabled = True
 
                     ' In this branch the last three lookups still get the host in their caption
                     ' but stay disabled.
                     strResults = New Text.StringBuilder
                     strResults.Append(ResourceStrings.Texts(150).Replace(StringLookup.GetString2(-118242308), strHost))
-                    ThirdMenuItem.Text = strResults.ToString
-                    ThirdMenuItem.Enabled = False
-                    Me.PopUpDnsTXTToolStripMenuItem1.Text = strResults.ToString
-                    Me.PopUpDnsTXTToolStripMenuItem1.Enabled = False
-                    Me.PopUpDnsTXTToolStripMenuItem.Text = strResults.ToString
-                    Me.PopUpDnsTXTToolStripMenuItem.Enabled = False
+                    MenuAlexa.Text = strResults.ToString
+                    MenuAlexa.Enabled = False
+                    Me.BFBotAlexa.Text = strResults.ToString
+                    Me.BFBotAlexa.Enabled = False
+                    Me.AlexaToolStripMenuItem.Text = strResults.ToString
+                    Me.AlexaToolStripMenuItem.Enabled = False
 
                     strResults = New Text.StringBuilder
                     strResults.Append(ResourceStrings.Texts(151).Replace(StringLookup.GetString2(-118242308), strHost))
-                    FourthMenuItem.Text = strResults.ToString
-                    FourthMenuItem.Enabled = False
-                    Me.PopUpDnsWKSToolStripMenuItem1.Text = strResults.ToString
-                    Me.PopUpDnsWKSToolStripMenuItem1.Enabled = False
-                    Me.PopUpDnsWKSToolStripMenuItem.Text = strResults.ToString
-                    Me.PopUpDnsWKSToolStripMenuItem.Enabled = False
+                    MenuInternetArchive.Text = strResults.ToString
+                    MenuInternetArchive.Enabled = False
+                    Me.BFBotInternetArchive.Text = strResults.ToString
+                    Me.BFBotInternetArchive.Enabled = False
+                    Me.InternetArchiveToolStripMenuItem.Text = strResults.ToString
+                    Me.InternetArchiveToolStripMenuItem.Enabled = False
 
                     strResults = New Text.StringBuilder
                     strResults.Append(ResourceStrings.Texts(152).Replace(StringLookup.GetString2(-118242308), strHost))
-                    FifthMenuItem.Text = strResults.ToString
-                    FifthMenuItem.Enabled = False
-                    Me.PopUpDnsX25ToolStripMenuItem1.Text = strResults.ToString
-                    Me.PopUpDnsX25ToolStripMenuItem1.Enabled = False
-                    Me.PopUpDnsX25ToolStripMenuItem.Text = strResults.ToString
-                    Me.PopUpDnsX25ToolStripMenuItem.Enabled = False
+                    MenuMotorDeBusca.Text = strResults.ToString
+                    MenuMotorDeBusca.Enabled = False
+                    Me.BFBotMotorDeBusca.Text = strResults.ToString
+                    Me.BFBotMotorDeBusca.Enabled = False
+                    Me.MotorDeBuscaToolStripMenuItem.Text = strResults.ToString
+                    Me.MotorDeBuscaToolStripMenuItem.Enabled = False
                 ElseIf TextPatterns.HostNamePattern.IsMatch(strHost) Then
 
                     strResults = New Text.StringBuilder
                     strResults.Append(ResourceStrings.Texts(138).Replace(StringLookup.GetString2(-118242308), strHost))
-                    MenuItemOne.Text = strResults.ToString
-                    MenuItemOne.Enabled = True
-                    Me.PopUpDnsAllDataToolStripMenuItem1.Text = strResults.ToString
-                    Me.PopUpDnsAllDataToolStripMenuItem1.Enabled = True
-                    Me.PopUpDnsAllDataToolStripMenuItem.Text = strResults.ToString
-                    Me.PopUpDnsAllDataToolStripMenuItem.Enabled = True
+                    MenuPingar.Text = strResults.ToString
+                    MenuPingar.Enabled = True
+                    Me.BFBotPingarHost.Text = strResults.ToString
+                    Me.BFBotPingarHost.Enabled = True
+                    Me.PingarHostToolStripMenuItem.Text = strResults.ToString
+                    Me.PingarHostToolStripMenuItem.Enabled = True
 
                     strResults = New Text.StringBuilder
                     strResults.Append(ResourceStrings.Texts(139).Replace(StringLookup.GetString2(-118242308), strHost))
-                    MenuItemTwo.Text = strResults.ToString
-                    MenuItemTwo.Enabled = True
-                    Me.PopUpDnsAToolStripMenuItem1.Text = strResults.ToString
-                    Me.PopUpDnsAToolStripMenuItem1.Enabled = True
-                    Me.PopUpDnsAToolStripMenuItem.Text = strResults.ToString
-                    Me.PopUpDnsAToolStripMenuItem.Enabled = True
+                    MenuTraceroute.Text = strResults.ToString
+                    MenuTraceroute.Enabled = True
+                    Me.BFBotTraceRoute.Text = strResults.ToString
+                    Me.BFBotTraceRoute.Enabled = True
+                    Me.TraceRouteToolStripMenuItem.Text = strResults.ToString
+                    Me.TraceRouteToolStripMenuItem.Enabled = True
 
                     ' For a host name, CNAME and MHINFO use their own templates, 153 and 154. The
                     ' address branch uses 140 and 141 for the same items. The remaining items
                     ' share the address templates.
                     strResults = New Text.StringBuilder
                     strResults.Append(ResourceStrings.Texts(153).Replace(StringLookup.GetString2(-118242308), strHost))
-                    MenuItemThree.Text = strResults.ToString
-                    MenuItemThree.Enabled = True
-                    Me.PopUpDnsCNAMEToolStripMenuItem1.Text = strResults.ToString
-                    Me.PopUpDnsCNAMEToolStripMenuItem1.Enabled = True
-                    Me.PopUpDnsCNAMEToolStripMenuItem.Text = strResults.ToString
-                    Me.PopUpDnsCNAMEToolStripMenuItem.Enabled = True
+                    MenuResolverNomeDns.Text = strResults.ToString
+                    MenuResolverNomeDns.Enabled = True
+                    Me.BFBotResolverDominio.Text = strResults.ToString
+                    Me.BFBotResolverDominio.Enabled = True
+                    Me.ResolverDNSToolStripMenuItem.Text = strResults.ToString
+                    Me.ResolverDNSToolStripMenuItem.Enabled = True
 
                     strResults = New Text.StringBuilder
                     strResults.Append(ResourceStrings.Texts(154).Replace(StringLookup.GetString2(-118242308), strHost))
-                    MenuItemFour.Text = strResults.ToString
-                    MenuItemFour.Enabled = True
-                    Me.PopUpDnsMHINFOToolStripMenuItem1.Text = strResults.ToString
-                    Me.PopUpDnsMHINFOToolStripMenuItem1.Enabled = True
-                    Me.PopUpDnsMHINFOToolStripMenuItem.Text = strResults.ToString
-                    Me.PopUpDnsMHINFOToolStripMenuItem.Enabled = True
+                    MenuWhoisDominio.Text = strResults.ToString
+                    MenuWhoisDominio.Enabled = True
+                    Me.BFBotWhoisDominio.Text = strResults.ToString
+                    Me.BFBotWhoisDominio.Enabled = True
+                    Me.WhoisDominioToolStripMenuItem.Text = strResults.ToString
+                    Me.WhoisDominioToolStripMenuItem.Enabled = True
 
                     strResults = New Text.StringBuilder
                     strResults.Append(ResourceStrings.Texts(142).Replace(StringLookup.GetString2(-118242308), strHost))
-                    MenuItemFive.Text = strResults.ToString
-                    MenuItemFive.Enabled = True
-                    Me.PopUpDnsMBToolStripMenuItem1.Text = strResults.ToString
-                    Me.PopUpDnsMBToolStripMenuItem1.Enabled = True
-                    Me.PopUpDnsMBToolStripMenuItem.Text = strResults.ToString
-                    Me.PopUpDnsMBToolStripMenuItem.Enabled = True
+                    MenuPortScan.Text = strResults.ToString
+                    MenuPortScan.Enabled = True
+                    Me.BFBotPortScanner.Text = strResults.ToString
+                    Me.BFBotPortScanner.Enabled = True
+                    Me.PortScannerToolStripMenuItem.Text = strResults.ToString
+                    Me.PortScannerToolStripMenuItem.Enabled = True
 
                     strResults = New Text.StringBuilder
                     strResults.Append(ResourceStrings.Texts(143).Replace(StringLookup.GetString2(-118242308), strHost))
-                    MenuItemSix.Text = strResults.ToString
-                    MenuItemSix.Enabled = True
-                    Me.PopUpDnsMDToolStripMenuItem1.Text = strResults.ToString
-                    Me.PopUpDnsMDToolStripMenuItem1.Enabled = True
-                    Me.PopUpDnsMDToolStripMenuItem.Text = strResults.ToString
-                    Me.PopUpDnsMDToolStripMenuItem.Enabled = True
+                    MenuQueriesWMI.Text = strResults.ToString
+                    MenuQueriesWMI.Enabled = True
+                    Me.BFBotWMIQuery.Text = strResults.ToString
+                    Me.BFBotWMIQuery.Enabled = True
+                    Me.QueriesWMIToolStripMenuItem.Text = strResults.ToString
+                    Me.QueriesWMIToolStripMenuItem.Enabled = True
 
                     strResults = New Text.StringBuilder
                     strResults.Append(ResourceStrings.Texts(144).Replace(StringLookup.GetString2(-118242308), strHost))
-                    MenuItemSeven.Text = strResults.ToString
-                    MenuItemSeven.Enabled = True
-                    Me.PopUpDnsMFToolStripMenuItem1.Text = strResults.ToString
-                    Me.PopUpDnsMFToolStripMenuItem1.Enabled = True
-                    Me.PopUpDnsMFToolStripMenuItem.Text = strResults.ToString
-                    Me.PopUpDnsMFToolStripMenuItem.Enabled = True
+                    MenuNavegador.Text = strResults.ToString
+                    MenuNavegador.Enabled = True
+                    Me.BFBotNavegar.Text = strResults.ToString
+                    Me.BFBotNavegar.Enabled = True
+                    Me.NavegarToolStripMenuItem.Text = strResults.ToString
+                    Me.NavegarToolStripMenuItem.Enabled = True
 
                     strResults = New Text.StringBuilder
                     strResults.Append(ResourceStrings.Texts(145).Replace(StringLookup.GetString2(-118242308), strHost))
-                    MenuItemNine.Text = strResults.ToString
-                    MenuItemNine.Enabled = True
-                    Me.PopUpDnsMINFOToolStripMenuItem1.Text = strResults.ToString
-                    Me.PopUpDnsMINFOToolStripMenuItem1.Enabled = True
-                    Me.PopUpDnsMINFOToolStripMenuItem.Text = strResults.ToString
-                    Me.PopUpDnsMINFOToolStripMenuItem.Enabled = True
+                    MenuRemoteDesktop.Text = strResults.ToString
+                    MenuRemoteDesktop.Enabled = True
+                    Me.BFBotRemoteDesktop.Text = strResults.ToString
+                    Me.BFBotRemoteDesktop.Enabled = True
+                    Me.RemoteDesktopToolStripMenuItem.Text = strResults.ToString
+                    Me.RemoteDesktopToolStripMenuItem.Enabled = True
 
                     strResults = New Text.StringBuilder
                     strResults.Append(ResourceStrings.Texts(146).Replace(StringLookup.GetString2(-118242308), strHost))
-                    MenuItemTen.Text = strResults.ToString
-                    MenuItemTen.Enabled = True
-                    Me.PopUpDnsMRToolStripMenuItem1.Text = strResults.ToString
-                    Me.PopUpDnsMRToolStripMenuItem1.Enabled = True
-                    Me.PopUpDnsMRToolStripMenuItem.Text = strResults.ToString
-                    Me.PopUpDnsMRToolStripMenuItem.Enabled = True
+                    MenuSSH.Text = strResults.ToString
+                    MenuSSH.Enabled = True
+                    Me.BFBotSSH.Text = strResults.ToString
+                    Me.BFBotSSH.Enabled = True
+                    Me.SSHToolStripMenuItem.Text = strResults.ToString
+                    Me.SSHToolStripMenuItem.Enabled = True
 
                     strResults = New Text.StringBuilder
                     strResults.Append(ResourceStrings.Texts(147).Replace(StringLookup.GetString2(-118242308), strHost))
-                    MenuItemEleven.Text = strResults.ToString
-                    MenuItemEleven.Enabled = True
-                    Me.PopUpDnsNSToolStripMenuItem1.Text = strResults.ToString
-                    Me.PopUpDnsNSToolStripMenuItem1.Enabled = True
-                    Me.PopUpDnsNSToolStripMenuItem.Text = strResults.ToString
-                    Me.PopUpDnsNSToolStripMenuItem.Enabled = True
+                    MenuTelnet.Text = strResults.ToString
+                    MenuTelnet.Enabled = True
+                    Me.BFBotTelnet.Text = strResults.ToString
+                    Me.BFBotTelnet.Enabled = True
+                    Me.TelnetToolStripMenuItem.Text = strResults.ToString
+                    Me.TelnetToolStripMenuItem.Enabled = True
 
                     strResults = New Text.StringBuilder
                     strResults.Append(ResourceStrings.Texts(148).Replace(StringLookup.GetString2(-118242308), strHost))
-                    MenuItemTwelve.Text = strResults.ToString
-                    MenuItemTwelve.Enabled = True
-                    Me.PopUpDnsPTRToolStripMenuItem1.Text = strResults.ToString
-                    Me.PopUpDnsPTRToolStripMenuItem1.Enabled = True
-                    Me.PopUpDnsPTRToolStripMenuItem.Text = strResults.ToString
-                    Me.PopUpDnsPTRToolStripMenuItem.Enabled = True
+                    MenuRlogin.Text = strResults.ToString
+                    MenuRlogin.Enabled = True
+                    Me.BFBotRlogin.Text = strResults.ToString
+                    Me.BFBotRlogin.Enabled = True
+                    Me.RloginToolStripMenuItem.Text = strResults.ToString
+                    Me.RloginToolStripMenuItem.Enabled = True
 
                     strResults = New Text.StringBuilder
                     strResults.Append(ResourceStrings.Texts(149).Replace(StringLookup.GetString2(-118242308), strHost))
-                    MenuItemThirteen.Text = strResults.ToString
-                    MenuItemThirteen.Enabled = True
-                    Me.PopUpDnsSOAToolStripMenuItem1.Text = strResults.ToString
-                    Me.PopUpDnsSOAToolStripMenuItem1.Enabled = True
-                    Me.PopUpDnsSOAToolStripMenuItem.Text = strResults.ToString
-                    Me.PopUpDnsSOAToolStripMenuItem.Enabled = True
+                    MenuRaw.Text = strResults.ToString
+                    MenuRaw.Enabled = True
+                    Me.BFBotRaw.Text = strResults.ToString
+                    Me.BFBotRaw.Enabled = True
+                    Me.RawToolStripMenuItem.Text = strResults.ToString
+                    Me.RawToolStripMenuItem.Enabled = True
 
                     ' These three are enabled only in this branch, which is what turns
                     ' SecondMenuItem on in the group check below.
                     strResults = New Text.StringBuilder
                     strResults.Append(ResourceStrings.Texts(155).Replace(StringLookup.GetString2(-118242308), strHost))
-                    ThirdMenuItem.Text = strResults.ToString
-                    ThirdMenuItem.Enabled = True
-                    Me.PopUpDnsTXTToolStripMenuItem1.Text = strResults.ToString
-                    Me.PopUpDnsTXTToolStripMenuItem1.Enabled = True
-                    Me.PopUpDnsTXTToolStripMenuItem.Text = strResults.ToString
-                    Me.PopUpDnsTXTToolStripMenuItem.Enabled = True
+                    MenuAlexa.Text = strResults.ToString
+                    MenuAlexa.Enabled = True
+                    Me.BFBotAlexa.Text = strResults.ToString
+                    Me.BFBotAlexa.Enabled = True
+                    Me.AlexaToolStripMenuItem.Text = strResults.ToString
+                    Me.AlexaToolStripMenuItem.Enabled = True
 
                     strResults = New Text.StringBuilder
                     strResults.Append(ResourceStrings.Texts(156).Replace(StringLookup.GetString2(-118242308), strHost))
-                    FourthMenuItem.Text = strResults.ToString
-                    FourthMenuItem.Enabled = True
-                    Me.PopUpDnsWKSToolStripMenuItem1.Text = strResults.ToString
-                    Me.PopUpDnsWKSToolStripMenuItem1.Enabled = True
-                    Me.PopUpDnsWKSToolStripMenuItem.Text = strResults.ToString
-                    Me.PopUpDnsWKSToolStripMenuItem.Enabled = True
+                    MenuInternetArchive.Text = strResults.ToString
+                    MenuInternetArchive.Enabled = True
+                    Me.BFBotInternetArchive.Text = strResults.ToString
+                    Me.BFBotInternetArchive.Enabled = True
+                    Me.InternetArchiveToolStripMenuItem.Text = strResults.ToString
+                    Me.InternetArchiveToolStripMenuItem.Enabled = True
 
                     strResults = New Text.StringBuilder
                     strResults.Append(ResourceStrings.Texts(157).Replace(StringLookup.GetString2(-118242308), strHost))
-                    FifthMenuItem.Text = strResults.ToString
-                    FifthMenuItem.Enabled = True
-                    Me.PopUpDnsX25ToolStripMenuItem1.Text = strResults.ToString
-                    Me.PopUpDnsX25ToolStripMenuItem1.Enabled = True
-                    Me.PopUpDnsX25ToolStripMenuItem.Text = strResults.ToString
-                    Me.PopUpDnsX25ToolStripMenuItem.Enabled = True
+                    MenuMotorDeBusca.Text = strResults.ToString
+                    MenuMotorDeBusca.Enabled = True
+                    Me.BFBotMotorDeBusca.Text = strResults.ToString
+                    Me.BFBotMotorDeBusca.Enabled = True
+                    Me.MotorDeBuscaToolStripMenuItem.Text = strResults.ToString
+                    Me.MotorDeBuscaToolStripMenuItem.Enabled = True
 
                 Else
 
@@ -344,265 +344,265 @@ Partial Friend NotInheritable Class MainForm9
                     ' reuse 150 to 152 from the address branch.
                     strResults = New Text.StringBuilder
                     strResults.Append(ResourceStrings.Texts(158).Replace(StringLookup.GetString2(-118242308), strHost))
-                    MenuItemOne.Text = strResults.ToString
-                    MenuItemOne.Enabled = False
-                    Me.PopUpDnsAllDataToolStripMenuItem1.Text = strResults.ToString
-                    Me.PopUpDnsAllDataToolStripMenuItem1.Enabled = False
-                    Me.PopUpDnsAllDataToolStripMenuItem.Text = strResults.ToString
-                    Me.PopUpDnsAllDataToolStripMenuItem.Enabled = False
+                    MenuPingar.Text = strResults.ToString
+                    MenuPingar.Enabled = False
+                    Me.BFBotPingarHost.Text = strResults.ToString
+                    Me.BFBotPingarHost.Enabled = False
+                    Me.PingarHostToolStripMenuItem.Text = strResults.ToString
+                    Me.PingarHostToolStripMenuItem.Enabled = False
 
                     strResults = New Text.StringBuilder
                     strResults.Append(ResourceStrings.Texts(159).Replace(StringLookup.GetString2(-118242308), strHost))
-                    MenuItemTwo.Text = strResults.ToString
-                    MenuItemTwo.Enabled = False
-                    Me.PopUpDnsAToolStripMenuItem1.Text = strResults.ToString
-                    Me.PopUpDnsAToolStripMenuItem1.Enabled = False
-                    Me.PopUpDnsAToolStripMenuItem.Text = strResults.ToString
-                    Me.PopUpDnsAToolStripMenuItem.Enabled = False
+                    MenuTraceroute.Text = strResults.ToString
+                    MenuTraceroute.Enabled = False
+                    Me.BFBotTraceRoute.Text = strResults.ToString
+                    Me.BFBotTraceRoute.Enabled = False
+                    Me.TraceRouteToolStripMenuItem.Text = strResults.ToString
+                    Me.TraceRouteToolStripMenuItem.Enabled = False
 
                     strResults = New Text.StringBuilder
                     strResults.Append(ResourceStrings.Texts(160).Replace(StringLookup.GetString2(-118242308), strHost))
-                    MenuItemThree.Text = strResults.ToString
-                    MenuItemThree.Enabled = False
-                    Me.PopUpDnsCNAMEToolStripMenuItem1.Text = strResults.ToString
-                    Me.PopUpDnsCNAMEToolStripMenuItem1.Enabled = False
-                    Me.PopUpDnsCNAMEToolStripMenuItem.Text = strResults.ToString
-                    Me.PopUpDnsCNAMEToolStripMenuItem.Enabled = False
+                    MenuResolverNomeDns.Text = strResults.ToString
+                    MenuResolverNomeDns.Enabled = False
+                    Me.BFBotResolverDominio.Text = strResults.ToString
+                    Me.BFBotResolverDominio.Enabled = False
+                    Me.ResolverDNSToolStripMenuItem.Text = strResults.ToString
+                    Me.ResolverDNSToolStripMenuItem.Enabled = False
 
                     strResults = New Text.StringBuilder
                     strResults.Append(ResourceStrings.Texts(161).Replace(StringLookup.GetString2(-118242308), strHost))
-                    MenuItemFour.Text = strResults.ToString
-                    MenuItemFour.Enabled = False
-                    Me.PopUpDnsMHINFOToolStripMenuItem1.Text = strResults.ToString
-                    Me.PopUpDnsMHINFOToolStripMenuItem1.Enabled = False
-                    Me.PopUpDnsMHINFOToolStripMenuItem.Text = strResults.ToString
-                    Me.PopUpDnsMHINFOToolStripMenuItem.Enabled = False
+                    MenuWhoisDominio.Text = strResults.ToString
+                    MenuWhoisDominio.Enabled = False
+                    Me.BFBotWhoisDominio.Text = strResults.ToString
+                    Me.BFBotWhoisDominio.Enabled = False
+                    Me.WhoisDominioToolStripMenuItem.Text = strResults.ToString
+                    Me.WhoisDominioToolStripMenuItem.Enabled = False
 
                     strResults = New Text.StringBuilder
                     strResults.Append(ResourceStrings.Texts(162).Replace(StringLookup.GetString2(-118242308), strHost))
-                    MenuItemFive.Text = strResults.ToString
-                    MenuItemFive.Enabled = False
-                    Me.PopUpDnsMBToolStripMenuItem1.Text = strResults.ToString
-                    Me.PopUpDnsMBToolStripMenuItem1.Enabled = False
-                    Me.PopUpDnsMBToolStripMenuItem.Text = strResults.ToString
-                    Me.PopUpDnsMBToolStripMenuItem.Enabled = False
+                    MenuPortScan.Text = strResults.ToString
+                    MenuPortScan.Enabled = False
+                    Me.BFBotPortScanner.Text = strResults.ToString
+                    Me.BFBotPortScanner.Enabled = False
+                    Me.PortScannerToolStripMenuItem.Text = strResults.ToString
+                    Me.PortScannerToolStripMenuItem.Enabled = False
 
                     strResults = New Text.StringBuilder
                     strResults.Append(ResourceStrings.Texts(163).Replace(StringLookup.GetString2(-118242308), strHost))
-                    MenuItemSix.Text = strResults.ToString
-                    MenuItemSix.Enabled = False
-                    Me.PopUpDnsMDToolStripMenuItem1.Text = strResults.ToString
-                    Me.PopUpDnsMDToolStripMenuItem1.Enabled = False
-                    Me.PopUpDnsMDToolStripMenuItem.Text = strResults.ToString
-                    Me.PopUpDnsMDToolStripMenuItem.Enabled = False
+                    MenuQueriesWMI.Text = strResults.ToString
+                    MenuQueriesWMI.Enabled = False
+                    Me.BFBotWMIQuery.Text = strResults.ToString
+                    Me.BFBotWMIQuery.Enabled = False
+                    Me.QueriesWMIToolStripMenuItem.Text = strResults.ToString
+                    Me.QueriesWMIToolStripMenuItem.Enabled = False
 
                     strResults = New Text.StringBuilder
                     strResults.Append(ResourceStrings.Texts(164).Replace(StringLookup.GetString2(-118242308), strHost))
-                    MenuItemSeven.Text = strResults.ToString
-                    MenuItemSeven.Enabled = False
-                    Me.PopUpDnsMFToolStripMenuItem1.Text = strResults.ToString
-                    Me.PopUpDnsMFToolStripMenuItem1.Enabled = False
-                    Me.PopUpDnsMFToolStripMenuItem.Text = strResults.ToString
-                    Me.PopUpDnsMFToolStripMenuItem.Enabled = False
+                    MenuNavegador.Text = strResults.ToString
+                    MenuNavegador.Enabled = False
+                    Me.BFBotNavegar.Text = strResults.ToString
+                    Me.BFBotNavegar.Enabled = False
+                    Me.NavegarToolStripMenuItem.Text = strResults.ToString
+                    Me.NavegarToolStripMenuItem.Enabled = False
 
                     strResults = New Text.StringBuilder
                     strResults.Append(ResourceStrings.Texts(165).Replace(StringLookup.GetString2(-118242308), strHost))
-                    MenuItemNine.Text = strResults.ToString
-                    MenuItemNine.Enabled = False
-                    Me.PopUpDnsMINFOToolStripMenuItem1.Text = strResults.ToString
-                    Me.PopUpDnsMINFOToolStripMenuItem1.Enabled = False
-                    Me.PopUpDnsMINFOToolStripMenuItem.Text = strResults.ToString
-                    Me.PopUpDnsMINFOToolStripMenuItem.Enabled = False
+                    MenuRemoteDesktop.Text = strResults.ToString
+                    MenuRemoteDesktop.Enabled = False
+                    Me.BFBotRemoteDesktop.Text = strResults.ToString
+                    Me.BFBotRemoteDesktop.Enabled = False
+                    Me.RemoteDesktopToolStripMenuItem.Text = strResults.ToString
+                    Me.RemoteDesktopToolStripMenuItem.Enabled = False
 
                     strResults = New Text.StringBuilder
                     strResults.Append(ResourceStrings.Texts(166).Replace(StringLookup.GetString2(-118242308), strHost))
-                    MenuItemTen.Text = strResults.ToString
-                    MenuItemTen.Enabled = False
-                    Me.PopUpDnsMRToolStripMenuItem1.Text = strResults.ToString
-                    Me.PopUpDnsMRToolStripMenuItem1.Enabled = False
-                    Me.PopUpDnsMRToolStripMenuItem.Text = strResults.ToString
-                    Me.PopUpDnsMRToolStripMenuItem.Enabled = False
+                    MenuSSH.Text = strResults.ToString
+                    MenuSSH.Enabled = False
+                    Me.BFBotSSH.Text = strResults.ToString
+                    Me.BFBotSSH.Enabled = False
+                    Me.SSHToolStripMenuItem.Text = strResults.ToString
+                    Me.SSHToolStripMenuItem.Enabled = False
 
                     strResults = New Text.StringBuilder
                     strResults.Append(ResourceStrings.Texts(167).Replace(StringLookup.GetString2(-118242308), strHost))
-                    MenuItemEleven.Text = strResults.ToString
-                    MenuItemEleven.Enabled = False
-                    Me.PopUpDnsNSToolStripMenuItem1.Text = strResults.ToString
-                    Me.PopUpDnsNSToolStripMenuItem1.Enabled = False
-                    Me.PopUpDnsNSToolStripMenuItem.Text = strResults.ToString
-                    Me.PopUpDnsNSToolStripMenuItem.Enabled = False
+                    MenuTelnet.Text = strResults.ToString
+                    MenuTelnet.Enabled = False
+                    Me.BFBotTelnet.Text = strResults.ToString
+                    Me.BFBotTelnet.Enabled = False
+                    Me.TelnetToolStripMenuItem.Text = strResults.ToString
+                    Me.TelnetToolStripMenuItem.Enabled = False
 
                     strResults = New Text.StringBuilder
                     strResults.Append(ResourceStrings.Texts(168).Replace(StringLookup.GetString2(-118242308), strHost))
-                    MenuItemTwelve.Text = strResults.ToString
-                    MenuItemTwelve.Enabled = False
-                    Me.PopUpDnsPTRToolStripMenuItem1.Text = strResults.ToString
-                    Me.PopUpDnsPTRToolStripMenuItem1.Enabled = False
-                    Me.PopUpDnsPTRToolStripMenuItem.Text = strResults.ToString
-                    Me.PopUpDnsPTRToolStripMenuItem.Enabled = False
+                    MenuRlogin.Text = strResults.ToString
+                    MenuRlogin.Enabled = False
+                    Me.BFBotRlogin.Text = strResults.ToString
+                    Me.BFBotRlogin.Enabled = False
+                    Me.RloginToolStripMenuItem.Text = strResults.ToString
+                    Me.RloginToolStripMenuItem.Enabled = False
 
                     strResults = New Text.StringBuilder
                     strResults.Append(ResourceStrings.Texts(169).Replace(StringLookup.GetString2(-118242308), strHost))
-                    MenuItemThirteen.Text = strResults.ToString
-                    MenuItemThirteen.Enabled = False
-                    Me.PopUpDnsSOAToolStripMenuItem1.Text = strResults.ToString
-                    Me.PopUpDnsSOAToolStripMenuItem1.Enabled = False
-                    Me.PopUpDnsSOAToolStripMenuItem.Text = strResults.ToString
-                    Me.PopUpDnsSOAToolStripMenuItem.Enabled = False
+                    MenuRaw.Text = strResults.ToString
+                    MenuRaw.Enabled = False
+                    Me.BFBotRaw.Text = strResults.ToString
+                    Me.BFBotRaw.Enabled = False
+                    Me.RawToolStripMenuItem.Text = strResults.ToString
+                    Me.RawToolStripMenuItem.Enabled = False
 
                     strResults = New Text.StringBuilder
                     strResults.Append(ResourceStrings.Texts(150).Replace(StringLookup.GetString2(-118242308), strHost))
-                    ThirdMenuItem.Text = strResults.ToString
-                    ThirdMenuItem.Enabled = False
-                    Me.PopUpDnsTXTToolStripMenuItem1.Text = strResults.ToString
-                    Me.PopUpDnsTXTToolStripMenuItem1.Enabled = False
-                    Me.PopUpDnsTXTToolStripMenuItem.Text = strResults.ToString
-                    Me.PopUpDnsTXTToolStripMenuItem.Enabled = False
+                    MenuAlexa.Text = strResults.ToString
+                    MenuAlexa.Enabled = False
+                    Me.BFBotAlexa.Text = strResults.ToString
+                    Me.BFBotAlexa.Enabled = False
+                    Me.AlexaToolStripMenuItem.Text = strResults.ToString
+                    Me.AlexaToolStripMenuItem.Enabled = False
 
                     strResults = New Text.StringBuilder
                     strResults.Append(ResourceStrings.Texts(151).Replace(StringLookup.GetString2(-118242308), strHost))
-                    FourthMenuItem.Text = strResults.ToString
-                    FourthMenuItem.Enabled = False
-                    Me.PopUpDnsWKSToolStripMenuItem1.Text = strResults.ToString
-                    Me.PopUpDnsWKSToolStripMenuItem1.Enabled = False
-                    Me.PopUpDnsWKSToolStripMenuItem.Text = strResults.ToString
-                    Me.PopUpDnsWKSToolStripMenuItem.Enabled = False
+                    MenuInternetArchive.Text = strResults.ToString
+                    MenuInternetArchive.Enabled = False
+                    Me.BFBotInternetArchive.Text = strResults.ToString
+                    Me.BFBotInternetArchive.Enabled = False
+                    Me.InternetArchiveToolStripMenuItem.Text = strResults.ToString
+                    Me.InternetArchiveToolStripMenuItem.Enabled = False
 
                     strResults = New Text.StringBuilder
                     strResults.Append(ResourceStrings.Texts(152).Replace(StringLookup.GetString2(-118242308), strHost))
-                    FifthMenuItem.Text = strResults.ToString
-                    FifthMenuItem.Enabled = False
-                    Me.PopUpDnsX25ToolStripMenuItem1.Text = strResults.ToString
-                    Me.PopUpDnsX25ToolStripMenuItem1.Enabled = False
-                    Me.PopUpDnsX25ToolStripMenuItem.Text = strResults.ToString
-                    Me.PopUpDnsX25ToolStripMenuItem.Enabled = False
+                    MenuMotorDeBusca.Text = strResults.ToString
+                    MenuMotorDeBusca.Enabled = False
+                    Me.BFBotMotorDeBusca.Text = strResults.ToString
+                    Me.BFBotMotorDeBusca.Enabled = False
+                    Me.MotorDeBuscaToolStripMenuItem.Text = strResults.ToString
+                    Me.MotorDeBuscaToolStripMenuItem.Enabled = False
                 End If
             End With
         Else
             ' Set all the menu options to inactive (grey)
 
-            With ContextMenu.Items
+            With MenuDoEditor.Items
                 ' No host exists here, so templates 170 to 184 are shown as they are, without
                 ' substitution.
-                MenuItemOne.Text = ResourceStrings.Texts(170)
-                MenuItemOne.Enabled = False
-                PopUpDnsAllDataToolStripMenuItem1.Text = ResourceStrings.Texts(170)
-                PopUpDnsAllDataToolStripMenuItem1.Enabled = False
-                PopUpDnsAllDataToolStripMenuItem.Text = ResourceStrings.Texts(170)
-                PopUpDnsAllDataToolStripMenuItem.Enabled = False
-                MenuItemTwo.Text = ResourceStrings.Texts(171)
-                MenuItemTwo.Enabled = False
-                PopUpDnsAToolStripMenuItem1.Text = ResourceStrings.Texts(171)
-                PopUpDnsAToolStripMenuItem1.Enabled = False
-                PopUpDnsAToolStripMenuItem.Text = ResourceStrings.Texts(171)
-                PopUpDnsAToolStripMenuItem.Enabled = False
-                MenuItemThree.Text = ResourceStrings.Texts(172)
-                MenuItemThree.Enabled = False
-                PopUpDnsCNAMEToolStripMenuItem1.Text = ResourceStrings.Texts(172)
-                PopUpDnsCNAMEToolStripMenuItem1.Enabled = False
-                PopUpDnsCNAMEToolStripMenuItem.Text = ResourceStrings.Texts(172)
-                PopUpDnsCNAMEToolStripMenuItem.Enabled = False
-                MenuItemFour.Text = ResourceStrings.Texts(173)
-                MenuItemFour.Enabled = False
-                PopUpDnsMHINFOToolStripMenuItem1.Text = ResourceStrings.Texts(173)
-                PopUpDnsMHINFOToolStripMenuItem1.Enabled = False
-                PopUpDnsMHINFOToolStripMenuItem.Text = ResourceStrings.Texts(173)
-                PopUpDnsMHINFOToolStripMenuItem.Enabled = False
-                MenuItemFive.Text = ResourceStrings.Texts(174)
-                MenuItemFive.Enabled = False
-                PopUpDnsMBToolStripMenuItem1.Text = ResourceStrings.Texts(174)
-                PopUpDnsMBToolStripMenuItem1.Enabled = False
-                PopUpDnsMBToolStripMenuItem.Text = ResourceStrings.Texts(174)
-                PopUpDnsMBToolStripMenuItem.Enabled = False
-                MenuItemSix.Text = ResourceStrings.Texts(175)
-                MenuItemSix.Enabled = False
-                PopUpDnsMDToolStripMenuItem1.Text = ResourceStrings.Texts(175)
-                PopUpDnsMDToolStripMenuItem1.Enabled = False
-                PopUpDnsMDToolStripMenuItem.Text = ResourceStrings.Texts(175)
-                PopUpDnsMDToolStripMenuItem.Enabled = False
-                MenuItemSeven.Text = ResourceStrings.Texts(176)
-                MenuItemSeven.Enabled = False
-                PopUpDnsMFToolStripMenuItem1.Text = ResourceStrings.Texts(176)
-                PopUpDnsMFToolStripMenuItem1.Enabled = False
-                PopUpDnsMFToolStripMenuItem.Text = ResourceStrings.Texts(176)
-                PopUpDnsMFToolStripMenuItem.Enabled = False
-                MenuItemNine.Text = ResourceStrings.Texts(177)
-                MenuItemNine.Enabled = False
-                PopUpDnsMINFOToolStripMenuItem1.Text = ResourceStrings.Texts(177)
-                PopUpDnsMINFOToolStripMenuItem1.Enabled = False
-                PopUpDnsMINFOToolStripMenuItem.Text = ResourceStrings.Texts(177)
-                PopUpDnsMINFOToolStripMenuItem.Enabled = False
-                MenuItemTen.Text = ResourceStrings.Texts(178)
-                MenuItemTen.Enabled = False
-                PopUpDnsMRToolStripMenuItem1.Text = ResourceStrings.Texts(178)
-                PopUpDnsMRToolStripMenuItem1.Enabled = False
-                PopUpDnsMRToolStripMenuItem.Text = ResourceStrings.Texts(178)
-                PopUpDnsMRToolStripMenuItem.Enabled = False
-                MenuItemEleven.Text = ResourceStrings.Texts(179)
-                MenuItemEleven.Enabled = False
-                PopUpDnsNSToolStripMenuItem1.Text = ResourceStrings.Texts(179)
-                PopUpDnsNSToolStripMenuItem1.Enabled = False
-                PopUpDnsNSToolStripMenuItem.Text = ResourceStrings.Texts(179)
-                PopUpDnsNSToolStripMenuItem.Enabled = False
-                MenuItemTwelve.Text = ResourceStrings.Texts(180)
-                MenuItemTwelve.Enabled = False
-                PopUpDnsPTRToolStripMenuItem1.Text = ResourceStrings.Texts(180)
-                PopUpDnsPTRToolStripMenuItem1.Enabled = False
-                PopUpDnsPTRToolStripMenuItem.Text = ResourceStrings.Texts(180)
-                PopUpDnsPTRToolStripMenuItem.Enabled = False
-                MenuItemThirteen.Text = ResourceStrings.Texts(181)
-                MenuItemThirteen.Enabled = False
-                PopUpDnsSOAToolStripMenuItem1.Text = ResourceStrings.Texts(181)
-                PopUpDnsSOAToolStripMenuItem1.Enabled = False
-                PopUpDnsSOAToolStripMenuItem.Text = ResourceStrings.Texts(181)
-                PopUpDnsSOAToolStripMenuItem.Enabled = False
-                ThirdMenuItem.Text = ResourceStrings.Texts(182)
-                ThirdMenuItem.Enabled = False
-                PopUpDnsTXTToolStripMenuItem1.Text = ResourceStrings.Texts(182)
-                PopUpDnsTXTToolStripMenuItem1.Enabled = False
-                PopUpDnsTXTToolStripMenuItem.Text = ResourceStrings.Texts(182)
-                PopUpDnsTXTToolStripMenuItem.Enabled = False
-                FourthMenuItem.Text = ResourceStrings.Texts(183)
-                FourthMenuItem.Enabled = False
-                PopUpDnsWKSToolStripMenuItem1.Text = ResourceStrings.Texts(183)
-                PopUpDnsWKSToolStripMenuItem1.Enabled = False
-                PopUpDnsWKSToolStripMenuItem.Text = ResourceStrings.Texts(183)
-                PopUpDnsWKSToolStripMenuItem.Enabled = False
-                FifthMenuItem.Text = ResourceStrings.Texts(184)
-                FifthMenuItem.Enabled = False
-                PopUpDnsX25ToolStripMenuItem1.Text = ResourceStrings.Texts(184)
-                PopUpDnsX25ToolStripMenuItem1.Enabled = False
-                PopUpDnsX25ToolStripMenuItem.Text = ResourceStrings.Texts(184)
-                PopUpDnsX25ToolStripMenuItem.Enabled = False
+                MenuPingar.Text = ResourceStrings.Texts(170)
+                MenuPingar.Enabled = False
+                BFBotPingarHost.Text = ResourceStrings.Texts(170)
+                BFBotPingarHost.Enabled = False
+                PingarHostToolStripMenuItem.Text = ResourceStrings.Texts(170)
+                PingarHostToolStripMenuItem.Enabled = False
+                MenuTraceroute.Text = ResourceStrings.Texts(171)
+                MenuTraceroute.Enabled = False
+                BFBotTraceRoute.Text = ResourceStrings.Texts(171)
+                BFBotTraceRoute.Enabled = False
+                TraceRouteToolStripMenuItem.Text = ResourceStrings.Texts(171)
+                TraceRouteToolStripMenuItem.Enabled = False
+                MenuResolverNomeDns.Text = ResourceStrings.Texts(172)
+                MenuResolverNomeDns.Enabled = False
+                BFBotResolverDominio.Text = ResourceStrings.Texts(172)
+                BFBotResolverDominio.Enabled = False
+                ResolverDNSToolStripMenuItem.Text = ResourceStrings.Texts(172)
+                ResolverDNSToolStripMenuItem.Enabled = False
+                MenuWhoisDominio.Text = ResourceStrings.Texts(173)
+                MenuWhoisDominio.Enabled = False
+                BFBotWhoisDominio.Text = ResourceStrings.Texts(173)
+                BFBotWhoisDominio.Enabled = False
+                WhoisDominioToolStripMenuItem.Text = ResourceStrings.Texts(173)
+                WhoisDominioToolStripMenuItem.Enabled = False
+                MenuPortScan.Text = ResourceStrings.Texts(174)
+                MenuPortScan.Enabled = False
+                BFBotPortScanner.Text = ResourceStrings.Texts(174)
+                BFBotPortScanner.Enabled = False
+                PortScannerToolStripMenuItem.Text = ResourceStrings.Texts(174)
+                PortScannerToolStripMenuItem.Enabled = False
+                MenuQueriesWMI.Text = ResourceStrings.Texts(175)
+                MenuQueriesWMI.Enabled = False
+                BFBotWMIQuery.Text = ResourceStrings.Texts(175)
+                BFBotWMIQuery.Enabled = False
+                QueriesWMIToolStripMenuItem.Text = ResourceStrings.Texts(175)
+                QueriesWMIToolStripMenuItem.Enabled = False
+                MenuNavegador.Text = ResourceStrings.Texts(176)
+                MenuNavegador.Enabled = False
+                BFBotNavegar.Text = ResourceStrings.Texts(176)
+                BFBotNavegar.Enabled = False
+                NavegarToolStripMenuItem.Text = ResourceStrings.Texts(176)
+                NavegarToolStripMenuItem.Enabled = False
+                MenuRemoteDesktop.Text = ResourceStrings.Texts(177)
+                MenuRemoteDesktop.Enabled = False
+                BFBotRemoteDesktop.Text = ResourceStrings.Texts(177)
+                BFBotRemoteDesktop.Enabled = False
+                RemoteDesktopToolStripMenuItem.Text = ResourceStrings.Texts(177)
+                RemoteDesktopToolStripMenuItem.Enabled = False
+                MenuSSH.Text = ResourceStrings.Texts(178)
+                MenuSSH.Enabled = False
+                BFBotSSH.Text = ResourceStrings.Texts(178)
+                BFBotSSH.Enabled = False
+                SSHToolStripMenuItem.Text = ResourceStrings.Texts(178)
+                SSHToolStripMenuItem.Enabled = False
+                MenuTelnet.Text = ResourceStrings.Texts(179)
+                MenuTelnet.Enabled = False
+                BFBotTelnet.Text = ResourceStrings.Texts(179)
+                BFBotTelnet.Enabled = False
+                TelnetToolStripMenuItem.Text = ResourceStrings.Texts(179)
+                TelnetToolStripMenuItem.Enabled = False
+                MenuRlogin.Text = ResourceStrings.Texts(180)
+                MenuRlogin.Enabled = False
+                BFBotRlogin.Text = ResourceStrings.Texts(180)
+                BFBotRlogin.Enabled = False
+                RloginToolStripMenuItem.Text = ResourceStrings.Texts(180)
+                RloginToolStripMenuItem.Enabled = False
+                MenuRaw.Text = ResourceStrings.Texts(181)
+                MenuRaw.Enabled = False
+                BFBotRaw.Text = ResourceStrings.Texts(181)
+                BFBotRaw.Enabled = False
+                RawToolStripMenuItem.Text = ResourceStrings.Texts(181)
+                RawToolStripMenuItem.Enabled = False
+                MenuAlexa.Text = ResourceStrings.Texts(182)
+                MenuAlexa.Enabled = False
+                BFBotAlexa.Text = ResourceStrings.Texts(182)
+                BFBotAlexa.Enabled = False
+                AlexaToolStripMenuItem.Text = ResourceStrings.Texts(182)
+                AlexaToolStripMenuItem.Enabled = False
+                MenuInternetArchive.Text = ResourceStrings.Texts(183)
+                MenuInternetArchive.Enabled = False
+                BFBotInternetArchive.Text = ResourceStrings.Texts(183)
+                BFBotInternetArchive.Enabled = False
+                InternetArchiveToolStripMenuItem.Text = ResourceStrings.Texts(183)
+                InternetArchiveToolStripMenuItem.Enabled = False
+                MenuMotorDeBusca.Text = ResourceStrings.Texts(184)
+                MenuMotorDeBusca.Enabled = False
+                BFBotMotorDeBusca.Text = ResourceStrings.Texts(184)
+                BFBotMotorDeBusca.Enabled = False
+                MotorDeBuscaToolStripMenuItem.Text = ResourceStrings.Texts(184)
+                MotorDeBuscaToolStripMenuItem.Enabled = False
             End With
         End If
 
         ' Set the enables for the various sub menus
-        If MenuItemNine.Enabled Or _
-        MenuItemTen.Enabled Or _
-        MenuItemEleven.Enabled Or _
-        MenuItemTwelve.Enabled Or _
-        MenuItemThirteen.Enabled Then
+        If MenuRemoteDesktop.Enabled Or _
+        MenuSSH.Enabled Or _
+        MenuTelnet.Enabled Or _
+        MenuRlogin.Enabled Or _
+        MenuRaw.Enabled Then
             ' A group parent follows its children: it is enabled when any of MenuItemNine to
             ' MenuItemThirteen is enabled. This reads the Enabled values set above, so it must run
             ' after all the branches.
-            MenuItemEight.Enabled = True
-            PopUpDnsGroupToolStripMenuItem.Enabled = True
+            MenuConectar.Enabled = True
+            ConectarToolStripMenuItem.Enabled = True
         Else
-            MenuItemEight.Enabled = False
-            PopUpDnsGroupToolStripMenuItem.Enabled = False
+            MenuConectar.Enabled = False
+            ConectarToolStripMenuItem.Enabled = False
         End If
 
         ' SecondMenuItem and its popup group follow Third, Fourth and Fifth. Only the host-name
         ' branch enables those three, so this group is enabled only for host names.
-        If ThirdMenuItem.Enabled Or _
-        FourthMenuItem.Enabled Or _
-        FifthMenuItem.Enabled Then
-            SecondMenuItem.Enabled = True
-            PopUpDnsUnusedGroupToolStripMenuItem.Enabled = True
+        If MenuAlexa.Enabled Or _
+        MenuInternetArchive.Enabled Or _
+        MenuMotorDeBusca.Enabled Then
+            MenuUtilidadesWeb.Enabled = True
+            UtilidadesWebToolStripMenuItem.Enabled = True
         Else
-            SecondMenuItem.Enabled = False
-            PopUpDnsUnusedGroupToolStripMenuItem.Enabled = False
+            MenuUtilidadesWeb.Enabled = False
+            UtilidadesWebToolStripMenuItem.Enabled = False
         End If
 
         ' Runs last, once every caption and Enabled value is final.
@@ -611,124 +611,119 @@ Partial Friend NotInheritable Class MainForm9
     End Sub
 
     ''' <summary>
-    ''' Menu handlers only forward to the Perform routines. With On Error Resume Next, an error
-    ''' there is swallowed and the click has no further effect.
+    ''' Menu handlers only forward to the text area's own routines. With On Error Resume Next, an
+    ''' error there is swallowed and the click has no further effect.
     ''' </summary>
     Private Sub OnUndoClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
         On Error Resume Next
-        PerformUndo(sender, e)
+        BoxEditorDeTexto.Undo()
     End Sub
 
     Private Sub OnRedoClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
         On Error Resume Next
-        PerformRedo(sender, e)
+        BoxEditorDeTexto.Redo()
     End Sub
 
     Private Sub OnCutClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
         On Error Resume Next
-        PerformCut(sender, e)
+        BoxEditorDeTexto.Cut()
     End Sub
 
     Private Sub OnPasteClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
         On Error Resume Next
-        PerformPaste(sender, e)
+        BoxEditorDeTexto.Paste()
     End Sub
 
     Private Sub OnDeleteClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
         On Error Resume Next
-        PerformDelete(sender, e)
+        BoxEditorDeTexto.SelectedText = String.Empty
     End Sub
 
-    Private Sub OnFindClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OnFindClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LocalizarToolStripMenuItem.Click
         On Error Resume Next
-        PerformFind(sender, e)
+        SendToFindWindow(sender, e)
     End Sub
 
     Private Sub OnReplaceClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
         On Error Resume Next
-        PerformReplace(sender, e)
-    End Sub
-
-    Private Sub OnBookmarkClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        On Error Resume Next
-        PerformBookmark(sender, e)
+        SendToFindWindow(sender, e)
     End Sub
 
     Private Sub OnWrapClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
         On Error Resume Next
-        PerformWrap(sender, e)
+        BoxEditorDeTexto.WordWrap = Not BoxEditorDeTexto.WordWrap
     End Sub
 
-    Private Sub OnPrintClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OnPrintClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ImprimirToolStripMenuItem.Click, BFBotImprimir.Click, MenuImprimir.Click
         On Error Resume Next
-        PerformPrint(sender, e)
+        PrintText(sender, e)
     End Sub
 
-    Private Sub OnPreviewClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OnPreviewClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PreverToolStripMenuItem.Click
         On Error Resume Next
-        PerformPreview(sender, e)
+        PreviewText(sender, e)
     End Sub
 
     Private Sub OnExportClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
         On Error Resume Next
-        PerformExport(sender, e)
+        ExportReport(sender, e)
     End Sub
 
     Private Sub OnSaveClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
         On Error Resume Next
-        PerformSave(sender, e)
+        FindReplace()
     End Sub
 
     Private Sub OnOpenClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
         On Error Resume Next
-        PerformOpen(sender, e)
+        ExportReport(sender, e)
     End Sub
 
-    Private Sub OnNewClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OnNewClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NovoToolStripMenuItem.Click
         On Error Resume Next
-        PerformNew(sender, e)
+        BoxEditorDeTexto.Clear()
     End Sub
 
     Private Sub ZoomOut(ByVal sender As Object, _
-    ByVal e As System.EventArgs)
+    ByVal e As System.EventArgs) Handles ReduzirToolStripMenuItem.Click, BFBotReduzir.Click
         On Error Resume Next
 
         ' Steps by whole units. Starting from the default of 1.0, the factor stays between 1 and
         ' 10. A fractional value set elsewhere, such as 1.5, would step out to 0.5, because only
         ' the starting value is checked.
-        If NotesRichTextBox.ZoomFactor > 1.0F Then
-            NotesRichTextBox.ZoomFactor = NotesRichTextBox.ZoomFactor - 1.0F
+        If BoxEditorDeTexto.ZoomFactor > 1.0F Then
+            BoxEditorDeTexto.ZoomFactor = BoxEditorDeTexto.ZoomFactor - 1.0F
         End If
 
     End Sub
 
     Private Sub ZoomIn(ByVal sender As System.Object, _
-                        ByVal e As System.EventArgs)
+                        ByVal e As System.EventArgs) Handles AmpliarToolStripMenuItem.Click, BFBotAmpliar.Click
         On Error Resume Next
 
         ' 10 is the upper stop. From 9.5, one more step still gives 10.5.
-        If NotesRichTextBox.ZoomFactor < 10.0F Then
-            NotesRichTextBox.ZoomFactor = NotesRichTextBox.ZoomFactor + 1.0F
+        If BoxEditorDeTexto.ZoomFactor < 10.0F Then
+            BoxEditorDeTexto.ZoomFactor = BoxEditorDeTexto.ZoomFactor + 1.0F
         End If
 
     End Sub
 
     Private Sub SelectAll(ByVal sender As System.Object, _
-                                    ByVal e As System.EventArgs)
+                                    ByVal e As System.EventArgs) Handles SeleccionarTudoToolStripMenuItem.Click, BFBotSeleccionarTudo.Click, MenuSeleccionarTudo.Click
         On Error Resume Next
 
         ' Select all
-        NotesRichTextBox.Focus()
+        BoxEditorDeTexto.Focus()
         ' Focus comes first because, with the default HideSelection, a selection in an unfocused
         ' box is not drawn.
-        NotesRichTextBox.SelectionStart = 0
-        NotesRichTextBox.SelectionLength = NotesRichTextBox.TextLength
+        BoxEditorDeTexto.SelectionStart = 0
+        BoxEditorDeTexto.SelectionLength = BoxEditorDeTexto.TextLength
     End Sub
 
     Private Sub CopyText(ByVal sender As System.Object, _
-                                 ByVal e As System.EventArgs)
+                                 ByVal e As System.EventArgs) Handles CopiarToolStripMenuItem.Click, BFBotCopiar.Click, MenuCopiar.Click
         On Error Resume Next
-        NotesRichTextBox.Copy()
+        BoxEditorDeTexto.Copy()
 
     End Sub
 
@@ -738,28 +733,28 @@ Partial Friend NotInheritable Class MainForm9
                             ByVal e As System.EventArgs)
         On Error Resume Next
 
-        NotesRichTextBox.Focus()
+        BoxEditorDeTexto.Focus()
 
         ' The find box is cleared when nothing is selected, so text from an earlier search is not
         ' carried over.
-        If NotesRichTextBox.SelectedText <> String.Empty Then
-            MyInstances.GetForms().FindForm.FindTextBox.Text = NotesRichTextBox.SelectedText
+        If BoxEditorDeTexto.SelectedText <> String.Empty Then
+            My.Forms.FichasWMI.TextBoxDescripcion.Text = BoxEditorDeTexto.SelectedText
         Else
-            MyInstances.GetForms().FindForm.FindTextBox.Text = String.Empty
+            My.Forms.FichasWMI.TextBoxDescripcion.Text = String.Empty
         End If
 
-        MyInstances.GetForms().FindForm.SetParentControl(NotesRichTextBox)
-        MyInstances.GetForms().FindForm.SetParentControl(Me)
+        My.Forms.FichasWMI.AsignaRichtextBox(BoxEditorDeTexto)
+        My.Forms.FichasWMI.AsignaForm(Me)
 
-        NotesRichTextBox.Focus()
+        BoxEditorDeTexto.Focus()
 
         ' TopMost keeps the find window above this and other ordinary windows while the user moves
         ' between them.
-        MyInstances.GetForms().FindForm.TopMost = True
+        My.Forms.FichasWMI.TopMost = True
         ' Show must come before focusing FindTextBox, because a control on a hidden form cannot
         ' take focus.
-        MyInstances.GetForms().FindForm.Show()
-        MyInstances.GetForms().FindForm.FindTextBox.Focus()
+        My.Forms.FichasWMI.Show()
+        My.Forms.FichasWMI.TextBoxDescripcion.Focus()
 
     End Sub
 
@@ -768,7 +763,7 @@ Partial Friend NotInheritable Class MainForm9
     ''' Runs FindReplace and nothing else.
     ''' </summary>
     Private Sub RefreshView(ByVal sender As System.Object, _
-                    ByVal e As System.EventArgs)
+                    ByVal e As System.EventArgs) Handles GravarToolStripMenuItem.Click, BFBotGuardar.Click, MenuGravar.Click
         On Error Resume Next
         FindReplace()
     End Sub
@@ -791,8 +786,8 @@ Partial Friend NotInheritable Class MainForm9
         ' Only the font and the plain text are copied. The export therefore uses one font
         ' throughout and carries no colour or per-run formatting from the notes box.
         With _renderBuffer
-            .Font = NotesRichTextBox.Font
-            .Text = NotesRichTextBox.Text
+            .Font = BoxEditorDeTexto.Font
+            .Text = BoxEditorDeTexto.Text
         End With
 
         ' CaptureRtf must take everything it needs from the buffer before it returns, because the
@@ -807,10 +802,10 @@ Partial Friend NotInheritable Class MainForm9
 
         ' The name is template 187 with its token replaced by three parts: the search box text, a
         ' fixed separator string, and the number parsed from FormatComboBox after it passes
-        ' through PlaceholderA.FormatValue.
-        exporter._fileName = ResourceStrings.Texts(187).Replace(StringLookup.GetString2(-118242308), SearchTextBox.Text & StringLookup.GetString2(-118242823) & PlaceholderA.FormatValue(IntegerParser.ParseInteger(FormatComboBox.Text).ToString(), StringLookup.GetString2(-118234831), 2, 1, 0))
+        ' through PlaceholderA.PadText.
+        exporter._fileName = ResourceStrings.Texts(187).Replace(StringLookup.GetString2(-118242308), BoxEnderecoIPCalc.Text & StringLookup.GetString2(-118242823) & PlaceholderA.PadText(IntegerParser.ParseInteger(ComboMasks.Text).ToString(), StringLookup.GetString2(-118234831), 2, 1, 0))
 
-        worker = New ReportExportWorker(worker)
+        worker = New ReportExportWorker()
         ' Target is assigned before Start, so it is already in place when Run begins on the new
         ' thread.
         worker.Target = exporter
@@ -825,7 +820,7 @@ Partial Friend NotInheritable Class MainForm9
 
     End Sub
 
-    Private Sub CloseForm(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CloseForm(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SairToolStripMenuItem.Click, BFBotSair.Click
         On Error Resume Next
 
         ' Close the window
@@ -871,13 +866,299 @@ Partial Friend NotInheritable Class MainForm9
         ExportReport(sender, e)
     End Sub
 
-    Private Sub OnFindToolClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OnFindToolClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BFBotLocalizar.Click
         On Error Resume Next
-        PerformFind(sender, e)
+        SendToFindWindow(sender, e)
     End Sub
 
     Private Sub OnPreviewToolClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
         On Error Resume Next
-        PerformReplace(sender, e)
+        SendToFindWindow(sender, e)
+    End Sub
+
+    ''' <summary>
+    ''' The host the tools act on: the word around the selection, or the selection alone when it
+    ''' lies inside that word, as UpdateMenuState captions it. Empty with nothing selected.
+    ''' </summary>
+    Private Function SelectedHost() As String
+        If BoxEditorDeTexto.SelectedText.Length = 0 Then Return String.Empty
+        Dim host As String = New CurrentWordInfo(BoxEditorDeTexto).GetWord()
+        If LCase(host).Contains(LCase(BoxEditorDeTexto.SelectedText)) Then host = BoxEditorDeTexto.SelectedText
+        Return host
+    End Function
+
+    ''' <summary>
+    ''' Rebuilds the Custom submenus of the Tools menu and of the context menu from the saved
+    ''' commands, each captioned with the host in place of its placeholder and enabled by its kind.
+    ''' </summary>
+    Private Sub RebuildMenus()
+        On Error Resume Next
+
+        Dim host As String = SelectedHost()
+        Dim kind As Integer
+        If host = String.Empty Then
+            kind = 0
+        ElseIf TextPatterns.IpAddressPattern.IsMatch(host) Or LCase(host) = StringLookup.GetString2(-118236842) Then
+            kind = 1
+        ElseIf TextPatterns.HostNamePattern.IsMatch(host) Then
+            kind = 2
+        Else
+            kind = 3
+        End If
+
+        CustomizadosToolStripMenuItem.DropDownItems.Clear()
+        MenuCustomizados.DropDownItems.Clear()
+        Dim index As Integer = 0
+        For Each item As SavedItem In SharedState2._itemsByName.Values
+            Dim caption As String = TextReplacer.ReplaceIgnoreCase(item.Arguments, StringLookup.GetString2(-118242994), host)
+            Dim enable As Boolean
+            Select Case item.Kind
+                Case SavedItem.ItemKind.Always : enable = True
+                Case SavedItem.ItemKind.Disabled : enable = False
+                Case SavedItem.ItemKind.AnyText : enable = (kind > 0)
+                Case SavedItem.ItemKind.IpOrHost : enable = (kind = 1 Or kind = 2)
+                Case SavedItem.ItemKind.IpAddress : enable = (kind = 1)
+                Case SavedItem.ItemKind.HostName : enable = (kind = 2)
+            End Select
+            For Each menu As ToolStripMenuItem In New ToolStripMenuItem() {CustomizadosToolStripMenuItem, MenuCustomizados}
+                Dim entry As New ToolStripMenuItem(caption, Nothing, AddressOf RunSavedEntry)
+                entry.Tag = index
+                entry.Enabled = enable
+                menu.DropDownItems.Add(entry)
+            Next
+            index += 1
+        Next
+    End Sub
+
+    Private Sub RunSavedEntry(ByVal sender As Object, ByVal e As EventArgs)
+        On Error Resume Next
+        ProcessLauncher.LaunchSavedEntry(CInt(CType(sender, ToolStripMenuItem).Tag), SelectedHost())
+    End Sub
+
+    ''' <summary>
+    ''' Saves the text area to the file chosen in the save dialog, as rich text when the name ends
+    ''' in .rtf and as plain text otherwise.
+    ''' </summary>
+    Private Sub FindReplace()
+        If SaveFileDialog.ShowDialog(Me) <> Windows.Forms.DialogResult.OK Then Exit Sub
+        If SaveFileDialog.FileName.ToLower.EndsWith(".rtf") Then
+            BoxEditorDeTexto.SaveFile(SaveFileDialog.FileName, RichTextBoxStreamType.RichText)
+        Else
+            BoxEditorDeTexto.SaveFile(SaveFileDialog.FileName, RichTextBoxStreamType.PlainText)
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Character of the text area where the next printed page starts.
+    ''' </summary>
+    Private _printPosition As Integer
+
+    Private Function NewTextDocument() As Drawing.Printing.PrintDocument
+        Dim document As New Drawing.Printing.PrintDocument
+        AddHandler document.PrintPage, AddressOf DrawTextPage
+        _printPosition = 0
+        Return document
+    End Function
+
+    Private Sub PrintText(ByVal sender As Object, ByVal e As EventArgs)
+        Dim dialog As New PrintDialog
+        dialog.Document = NewTextDocument()
+        If dialog.ShowDialog(Me) = Windows.Forms.DialogResult.OK Then dialog.Document.Print()
+    End Sub
+
+    Private Sub PreviewText(ByVal sender As Object, ByVal e As EventArgs)
+        Dim preview As New PrintPreviewDialog
+        preview.Document = NewTextDocument()
+        preview.ShowDialog(Me)
+    End Sub
+
+    ''' <summary>
+    ''' Draws as much of the text area as fits within the margins, and asks for another page while
+    ''' text is left.
+    ''' </summary>
+    Private Sub DrawTextPage(ByVal sender As Object, ByVal e As Drawing.Printing.PrintPageEventArgs)
+        Dim rest As String = BoxEditorDeTexto.Text.Substring(_printPosition)
+        Dim chars, lines As Integer
+        e.Graphics.MeasureString(rest, BoxEditorDeTexto.Font, e.MarginBounds.Size, StringFormat.GenericTypographic, chars, lines)
+        e.Graphics.DrawString(rest.Substring(0, chars), BoxEditorDeTexto.Font, Brushes.Black, e.MarginBounds, StringFormat.GenericTypographic)
+        _printPosition += chars
+        e.HasMorePages = chars > 0 And _printPosition < BoxEditorDeTexto.TextLength
+        If Not e.HasMorePages Then _printPosition = 0
+    End Sub
+
+    ''' <summary>
+    ''' Captions and enables the host tools for the current selection whenever it changes and
+    ''' whenever the context menu or the Tools menu opens.
+    ''' </summary>
+    Private Sub OnSelectionChanged(ByVal sender As Object, ByVal e As EventArgs) Handles BoxEditorDeTexto.SelectionChanged, MenuDoEditor.Opening, FerramentasToolStripMenuItem.DropDownOpening
+        UpdateMenuState()
+    End Sub
+
+    ''' <summary>
+    ''' Opens the selection in the editor window, or the whole text through ExportReport when
+    ''' nothing is selected.
+    ''' </summary>
+    Private Sub OpenInEditor(ByVal sender As Object, ByVal e As EventArgs) Handles EditorDeTextoToolStripMenuItem.Click, BFBotEditarTexto.Click, MenuEditorDeTexto.Click
+        On Error Resume Next
+        If BoxEditorDeTexto.SelectedText <> String.Empty Then
+            ProcessLauncher.OpenWindow(StringLookup.GetString2(-118237660), BoxEditorDeTexto.SelectedText)
+        Else
+            ExportReport(sender, e)
+        End If
+    End Sub
+
+    Private Sub OnPingHostClick(ByVal sender As Object, ByVal e As EventArgs) Handles PingarHostToolStripMenuItem.Click, BFBotPingarHost.Click, MenuPingar.Click
+        On Error Resume Next
+        ProcessLauncher.OpenWindow(StringLookup.GetString2(-118236858), SelectedHost())
+    End Sub
+
+    Private Sub OnTraceRouteClick(ByVal sender As Object, ByVal e As EventArgs) Handles TraceRouteToolStripMenuItem.Click, BFBotTraceRoute.Click, MenuTraceroute.Click
+        On Error Resume Next
+        ProcessLauncher.OpenWindow(StringLookup.GetString2(-118236895), SelectedHost())
+    End Sub
+
+    Private Sub OnResolveClick(ByVal sender As Object, ByVal e As EventArgs) Handles ResolverDNSToolStripMenuItem.Click, BFBotResolverDominio.Click, MenuResolverNomeDns.Click
+        On Error Resume Next
+        ProcessLauncher.OpenWindow(StringLookup.GetString2(-118236904), SelectedHost())
+    End Sub
+
+    Private Sub OnWhoisClick(ByVal sender As Object, ByVal e As EventArgs) Handles WhoisDominioToolStripMenuItem.Click, BFBotWhoisDominio.Click, MenuWhoisDominio.Click
+        On Error Resume Next
+        ProcessLauncher.OpenWindow(StringLookup.GetString2(-118236688), SelectedHost())
+    End Sub
+
+    Private Sub OnPortScanClick(ByVal sender As Object, ByVal e As EventArgs) Handles PortScannerToolStripMenuItem.Click, BFBotPortScanner.Click, MenuPortScan.Click
+        On Error Resume Next
+        ProcessLauncher.OpenWindow(StringLookup.GetString2(-118236700), SelectedHost())
+    End Sub
+
+    Private Sub OnWmiClick(ByVal sender As Object, ByVal e As EventArgs) Handles QueriesWMIToolStripMenuItem.Click, BFBotWMIQuery.Click, MenuQueriesWMI.Click
+        On Error Resume Next
+        ProcessLauncher.OpenWindow(StringLookup.GetString2(-118236707), SelectedHost())
+    End Sub
+
+    Private Sub OnBrowseClick(ByVal sender As Object, ByVal e As EventArgs) Handles NavegarToolStripMenuItem.Click, BFBotNavegar.Click, MenuNavegador.Click
+        On Error Resume Next
+        ProcessLauncher.OpenWindow(StringLookup.GetString2(-118242681), SelectedHost())
+    End Sub
+
+    Private Sub OnRemoteDesktopClick(ByVal sender As Object, ByVal e As EventArgs) Handles RemoteDesktopToolStripMenuItem.Click, BFBotRemoteDesktop.Click, MenuRemoteDesktop.Click
+        On Error Resume Next
+        ProcessLauncher.LaunchTool(StringLookup.GetString2(-118236724), SelectedHost())
+    End Sub
+
+    Private Sub OnSshClick(ByVal sender As Object, ByVal e As EventArgs) Handles SSHToolStripMenuItem.Click, BFBotSSH.Click, MenuSSH.Click
+        On Error Resume Next
+        ProcessLauncher.LaunchTool(StringLookup.GetString2(-118241806), SelectedHost())
+    End Sub
+
+    Private Sub OnTelnetClick(ByVal sender As Object, ByVal e As EventArgs) Handles TelnetToolStripMenuItem.Click, BFBotTelnet.Click, MenuTelnet.Click
+        On Error Resume Next
+        ProcessLauncher.LaunchTool(StringLookup.GetString2(-118241809), SelectedHost())
+    End Sub
+
+    Private Sub OnRloginClick(ByVal sender As Object, ByVal e As EventArgs) Handles RloginToolStripMenuItem.Click, BFBotRlogin.Click, MenuRlogin.Click
+        On Error Resume Next
+        ProcessLauncher.LaunchTool(StringLookup.GetString2(-118241843), SelectedHost())
+    End Sub
+
+    Private Sub OnRawClick(ByVal sender As Object, ByVal e As EventArgs) Handles RawToolStripMenuItem.Click, BFBotRaw.Click, MenuRaw.Click
+        On Error Resume Next
+        ProcessLauncher.LaunchTool(StringLookup.GetString2(-118241882), SelectedHost())
+    End Sub
+
+    Private Sub OnAlexaClick(ByVal sender As Object, ByVal e As EventArgs) Handles AlexaToolStripMenuItem.Click, BFBotAlexa.Click, MenuAlexa.Click
+        On Error Resume Next
+        ProcessLauncher.OpenWindow(StringLookup.GetString2(-118236768), SelectedHost())
+    End Sub
+
+    Private Sub OnInternetArchiveClick(ByVal sender As Object, ByVal e As EventArgs) Handles InternetArchiveToolStripMenuItem.Click, BFBotInternetArchive.Click, MenuInternetArchive.Click
+        On Error Resume Next
+        ProcessLauncher.OpenWindow(StringLookup.GetString2(-118236777), SelectedHost())
+    End Sub
+
+    Private Sub OnSearchEngineClick(ByVal sender As Object, ByVal e As EventArgs) Handles MotorDeBuscaToolStripMenuItem.Click, BFBotMotorDeBusca.Click, MenuMotorDeBusca.Click
+        On Error Resume Next
+        ProcessLauncher.OpenWindow(StringLookup.GetString2(-118237068), SelectedHost())
+    End Sub
+
+    ''' <summary>
+    ''' The tools panel: each button runs its tool on the text of the box beside it.
+    ''' </summary>
+    Private Sub OnPanelPingClick(ByVal sender As Object, ByVal e As EventArgs) Handles BotPingar.Click
+        On Error Resume Next
+        ProcessLauncher.OpenWindow(StringLookup.GetString2(-118236858), BoxPingar.Text)
+    End Sub
+
+    Private Sub OnPanelTraceRouteClick(ByVal sender As Object, ByVal e As EventArgs) Handles BotTraceRoute.Click
+        On Error Resume Next
+        ProcessLauncher.OpenWindow(StringLookup.GetString2(-118236895), BoxTraceRoute.Text)
+    End Sub
+
+    Private Sub OnPanelResolveClick(ByVal sender As Object, ByVal e As EventArgs) Handles BotResolver.Click
+        On Error Resume Next
+        ProcessLauncher.OpenWindow(StringLookup.GetString2(-118236904), BoxResolver.Text)
+    End Sub
+
+    Private Sub OnPanelWhoisClick(ByVal sender As Object, ByVal e As EventArgs) Handles BotWhois.Click
+        On Error Resume Next
+        ProcessLauncher.OpenWindow(StringLookup.GetString2(-118236688), BoxWhois.Text)
+    End Sub
+
+    Private Sub OnPanelPortScanClick(ByVal sender As Object, ByVal e As EventArgs) Handles BotPortScan.Click
+        On Error Resume Next
+        ProcessLauncher.OpenWindow(StringLookup.GetString2(-118236700), BoxPortScan.Text)
+    End Sub
+
+    Private Sub OnPanelWmiClick(ByVal sender As Object, ByVal e As EventArgs) Handles BotQueriesWMI.Click
+        On Error Resume Next
+        ProcessLauncher.OpenWindow(StringLookup.GetString2(-118236707), BoxQueriesWMI.Text)
+    End Sub
+
+    Private Sub OnHelpClick(ByVal sender As Object, ByVal e As EventArgs) Handles AjudaSubToolStripMenuItem.Click, BFBotAjuda.Click
+        On Error Resume Next
+        ProcessLauncher.OpenWindow(StringLookup.GetString2(-118236806), String.Empty)
+    End Sub
+
+    Private Sub OnAboutClick(ByVal sender As Object, ByVal e As EventArgs) Handles AcercaToolStripMenuItem.Click
+        On Error Resume Next
+        ProcessLauncher.OpenWindow(StringLookup.GetString2(-118237074), String.Empty)
+    End Sub
+
+    ''' <summary>
+    ''' The homepage opens as the main window's homepage button opens it.
+    ''' </summary>
+    Private Sub OnVisitHomepageClick(ByVal sender As Object, ByVal e As EventArgs) Handles VisitHomePageToolStripMenuItem.Click, BFBotVisitHomepage.Click
+        On Error Resume Next
+        ProcessLauncher.OpenWindow(StringLookup.GetString2(-118236806), String.Empty)
+    End Sub
+
+    ''' <summary>
+    ''' Hides the window behind its tray icon; a click on the icon brings it back.
+    ''' </summary>
+    Private Sub HideToTray(ByVal sender As Object, ByVal e As EventArgs) Handles BFBotSystemTray.Click, SystemTrayToolStripMenuItem.Click
+        On Error Resume Next
+        NotifyIcon.Text = Me.Text
+        NotifyIcon.Visible = True
+        Me.Hide()
+    End Sub
+
+    Private Sub OnTrayIconClick(ByVal sender As Object, ByVal e As MouseEventArgs) Handles NotifyIcon.MouseClick
+        On Error Resume Next
+        NotifyIcon.Visible = False
+        Me.Show()
+        Me.Activate()
+    End Sub
+
+    ''' <summary>
+    ''' Closes every tool window, leaving this window and the main window (the first one opened)
+    ''' open.
+    ''' </summary>
+    Private Sub CloseToolWindows(ByVal sender As Object, ByVal e As EventArgs) Handles BotFecharJanelas.Click
+        On Error Resume Next
+        Dim mainWindow As Form = Application.OpenForms(0)
+        For Each openForm As Form In Application.OpenForms.Cast(Of Form)().ToList()
+            If openForm IsNot Me AndAlso openForm IsNot mainWindow Then openForm.Close()
+        Next
     End Sub
 End Class

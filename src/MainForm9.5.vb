@@ -1,7 +1,7 @@
 Partial Friend NotInheritable Class MainForm9
     Inherits Form
 
-    Private Sub LoadSelectedEntry(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub LoadSelectedEntry(ByVal sender As Object, ByVal e As EventArgs) Handles ListBoxSitesConfig.SelectedIndexChanged
         ' Any failing statement is skipped and execution continues with the next one.
         On Error Resume Next
 
@@ -14,47 +14,45 @@ Partial Friend NotInheritable Class MainForm9
         Dim milliseconds, hours, minutes, totalSeconds, seconds As Integer
         Dim entry As GeneratorOptions
 
-        If GetItemList.Items.Count > 0 Then
+        If ListBoxSitesConfig.Items.Count > 0 Then
             Dim key As String
-            key = GetItemList.SelectedItems(0).ToString
+            key = ListBoxSitesConfig.SelectedItems(0).ToString
             If SharedState2._handlersByName.ContainsKey(key) Then
                 ' ActiveEntry receives a copy, while entry refers to the stored object itself.
                 ' UpdateSaveState later reads ActiveEntry.Title.
                 ActiveEntry.CopyFrom(SharedState2._handlersByName(key))
                 entry = SharedState2._handlersByName(key)
                 If entry.Locked Then
-                    GetRadioButton25.Checked = True
-                    GetRadioButton13.Checked = False
+                    RadioSessoesAutoBrowsing.Checked = True
+                    RadioSessoesIntervaloManual.Checked = False
                 Else
-                    GetRadioButton25.Checked = False
-                    GetRadioButton13.Checked = True
+                    RadioSessoesAutoBrowsing.Checked = False
+                    RadioSessoesIntervaloManual.Checked = True
                 End If
-                GetTextBox15.Text = entry.Caption
-                GetTextBox14.Text = entry.Tooltip
+                BoxSessoesEndereco.Text = entry.Caption
+                BoxSessoesProxy.Text = entry.Tooltip
                 If entry.Hidden Then
-                    GetRadioButton30.Checked = True
-                    GetRadioButton29.Checked = False
+                    RadioSessoesComAutomacao.Checked = True
+                    RadioSessoesSemAutomacao.Checked = False
                 Else
-                    GetRadioButton30.Checked = False
-                    GetRadioButton29.Checked = True
+                    RadioSessoesComAutomacao.Checked = False
+                    RadioSessoesSemAutomacao.Checked = True
                 End If
-                ' These two boxes are only ever set to checked here. A False value leaves the box
-                ' as it was.
-                If entry.ReadOnly Then GetCheckBox31.Checked = True
-                If entry.IsDefault Then GetCheckBox32.Checked = True
-                GetTextBox13.Text = entry.Offset.ToString
-                GetTextBox12.Text = entry.Prefix
-                GetTextBox11.Text = entry.Suffix
-                GetSearchTextBox.Text = entry.Separator
-                GetTextBox102.Text = entry.Spacing.ToString
-                GetTextBox9.Text = entry.Columns.ToString
-                GetTextBox8.Text = entry.Rows.ToString
-                GetTextBox7.Text = entry.Header
-                GetTextBox82.Text = entry.Footer
-                GetTextBox72.Text = entry.Body
-                GetTextBox10.Text = entry.Note
-                GetSizeComboBox.Text = entry.MaxLength.ToString
-                GetPathTextBox.Text = entry.Title
+                CheckSessoesExtrairIPS.Checked = entry.ReadOnly
+                CheckSessoesExtrairDominios.Checked = entry.IsDefault
+                BoxSessoesNumForm.Text = entry.Offset.ToString
+                BoxSessoesNomeCampoPrimario.Text = entry.Prefix
+                BoxSessoesNomeCampoSecundario.Text = entry.Suffix
+                BoxSessoesNomeDoCampo.Text = entry.Separator
+                BoxSessoesNumTabelaSacar.Text = entry.Spacing.ToString
+                BoxSessoesColunaIP.Text = entry.Columns.ToString
+                BoxSessoesLinhaHeader.Text = entry.Rows.ToString
+                BoxSessoesCelulaEscolhida.Text = entry.Header
+                BoxSessoesIPInicial.Text = entry.Footer
+                BoxSessoesIPFinal.Text = entry.Body
+                BoxSessoesEnderecoIPMascara.Text = entry.Note
+                ComboSessoesMascaraMascara.Text = entry.MaxLength.ToString
+                BoxSessoesDadosComunsNomeSessao.Text = entry.Title
                 ' Delay is in milliseconds and is split into display fields. For example, 3723456
                 ' splits into 3723 whole seconds, then 1 hour, 2 minutes, 3 seconds and 456 ms.
                 ' Hours are not capped at 24.
@@ -63,47 +61,47 @@ Partial Friend NotInheritable Class MainForm9
                 minutes = CInt(Math.Floor((totalSeconds - (hours * 60 * 60)) / 60))
                 seconds = totalSeconds - (hours * 60 * 60) - (minutes * 60)
                 milliseconds = CInt(entry.Delay - (totalSeconds * 1000))
-                InputTextBox.Text = hours.ToString
-                ThirdComboBox.Text = PlaceholderA.PadText(minutes.ToString, StringLookup.GetString2(-118234831), 2, 1, 0)
-                SecondComboBox.Text = PlaceholderA.PadText(seconds.ToString, StringLookup.GetString2(-118234831), 2, 1, 0)
-                FirstComboBox.Text = PlaceholderA.PadText(milliseconds.ToString, StringLookup.GetString2(-118234831), 3, 1, 0)
-                GetCheckBox2.Checked = entry.Enabled
-                GetLimitTextBox.Text = entry.Padding.ToString
+                BoxSessoesDadosComunsHora.Text = hours.ToString
+                ComboSessoesDadosComunsMinutos.Text = PlaceholderA.PadText(minutes.ToString, StringLookup.GetString2(-118234831), 2, 1, 0)
+                ComboSessoesDadosComunsSegundos.Text = PlaceholderA.PadText(seconds.ToString, StringLookup.GetString2(-118234831), 2, 1, 0)
+                ComboSessoesDadosComunsMs.Text = PlaceholderA.PadText(milliseconds.ToString, StringLookup.GetString2(-118234831), 3, 1, 0)
+                CheckSessoesActivoNoArranque.Checked = entry.Enabled
+                BoxSessoesDadosComunsNumeroPings.Text = entry.Padding.ToString
                 entry = Nothing
-                With GetButton8()
+                With BotSessoesApagarSessao
                     .BackColor = Color.Red
                     .Enabled = True
                 End With
-                With GetNewButton()
+                With BotSessoesNovaSessao
                     .BackColor = Color.DarkSlateBlue
                     .Enabled = True
                 End With
-                With GetButton26()
+                With BotSessoesModificarSessao
                     .BackColor = Color.DarkSlateBlue
                     .Enabled = True
                 End With
-                With GetActionButton()
+                With BotMassPingCelula
                     .BackColor = Color.DarkSlateBlue
                     .Enabled = True
                 End With
-                With GetEditorPanel()
+                With PainelSessoesDadosComuns
                     .Enabled = False
                 End With
-                With GetSaveButton()
+                With BotSessoesGuardarSessao
                     .BackColor = Color.LightGray
                     .Enabled = False
                 End With
-                With GetButton16()
+                With BotSessoesCancelar
                     .BackColor = Color.LightGray
                     .Enabled = False
                 End With
-                With GetPanel2()
+                With PainelSessoesNavegacaoAutomatizada
                     .Enabled = False
                 End With
-                With GetPanel3()
+                With PainelSessoesRangeManual
                     .Enabled = False
                 End With
-                With GetPanel23()
+                With PainelSessoesAlterarGravar
                     .Enabled = False
                 End With
             End If
@@ -114,61 +112,61 @@ Partial Friend NotInheritable Class MainForm9
 
 
         ' With no entries, New is the only enabled action.
-        With GetButton8()
+        With BotSessoesApagarSessao
             .BackColor = Color.LightGray
             .Enabled = False
         End With
-        With GetNewButton()
+        With BotSessoesNovaSessao
             .BackColor = Color.DarkSlateBlue
             .Enabled = True
         End With
-        With GetButton26()
+        With BotSessoesModificarSessao
             .BackColor = Color.LightGray
             .Enabled = False
         End With
-        With GetActionButton()
+        With BotMassPingCelula
             .BackColor = Color.LightGray
             .Enabled = False
         End With
-        With GetEditorPanel()
+        With PainelSessoesDadosComuns
             .Enabled = False
         End With
-        With GetSaveButton()
+        With BotSessoesGuardarSessao
             .BackColor = Color.LightGray
             .Enabled = False
         End With
-        With GetButton16()
+        With BotSessoesCancelar
             .BackColor = Color.LightGray
             .Enabled = False
         End With
-        With GetPanel2()
+        With PainelSessoesNavegacaoAutomatizada
             .Enabled = False
         End With
-        With GetPanel3()
+        With PainelSessoesRangeManual
             .Enabled = False
         End With
-        With GetPanel23()
+        With PainelSessoesAlterarGravar
             .Enabled = False
         End With
     End Sub
 
-    Private Sub DeleteSelectedEntry(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub DeleteSelectedEntry(ByVal sender As Object, ByVal e As EventArgs) Handles BotSessoesApagarSessao.Click
         On Error Resume Next
 
-        If GetItemList.Items.Count <= 0 Or GetItemList.SelectedItem.ToString = String.Empty Then
-            If GetItemList.Items.Count <= 0 Then ClearInputs()
+        If ListBoxSitesConfig.Items.Count <= 0 Or ListBoxSitesConfig.SelectedItem.ToString = String.Empty Then
+            If ListBoxSitesConfig.Items.Count <= 0 Then ClearInputs()
             Exit Sub
         End If
 
-        If GetItemList.Items.Count > 0 Then
-            If SharedState2._handlersByName.ContainsKey(GetItemList.SelectedItem.ToString) Then
+        If ListBoxSitesConfig.Items.Count > 0 Then
+            If SharedState2._handlersByName.ContainsKey(ListBoxSitesConfig.SelectedItem.ToString) Then
                 ' The confirmation text and title have their placeholders replaced by the selected
                 ' entry's name.
-                If MsgBox(ResourceStrings.Texts(204).Replace(StringLookup.GetString2(-118243327), StringLookup.GetString2(-118243313)).Replace(StringLookup.GetString2(-118242308), GetItemList.SelectedItem.ToString), MsgBoxStyle.YesNo, ResourceStrings.Texts(205).Replace(StringLookup.GetString2(-118242308), GetItemList.SelectedItem.ToString)) = MsgBoxResult.Yes Then
+                If MsgBox(ResourceStrings.Texts(204).Replace(StringLookup.GetString2(-118243327), StringLookup.GetString2(-118243313)).Replace(StringLookup.GetString2(-118242308), ListBoxSitesConfig.SelectedItem.ToString), MsgBoxStyle.YesNo, ResourceStrings.Texts(205).Replace(StringLookup.GetString2(-118242308), ListBoxSitesConfig.SelectedItem.ToString)) = MsgBoxResult.Yes Then
                     ' The entry is removed before ExportEntries runs, so the exported set no
                     ' longer holds it. RefreshEntryList then rebuilds the list from the
                     ' dictionary.
-                    SharedState2._handlersByName.Remove(GetItemList.SelectedItem.ToString)
+                    SharedState2._handlersByName.Remove(ListBoxSitesConfig.SelectedItem.ToString)
                     ExportEntries()
                     RefreshEntryList()
                 End If
@@ -179,32 +177,32 @@ Partial Friend NotInheritable Class MainForm9
     Private Sub ClearInputs()
         On Error Resume Next
 
-        GetRadioButton25.Checked = True
-        GetRadioButton13.Checked = False
-        GetTextBox15.Text = String.Empty
-        GetTextBox14.Text = String.Empty
-        GetRadioButton29.Checked = False
-        GetCheckBox31.Checked = True
-        GetCheckBox32.Checked = True
-        GetRadioButton30.Checked = True
-        GetTextBox13.Text = String.Empty
-        GetTextBox102.Text = String.Empty
-        GetTextBox12.Text = String.Empty
-        GetTextBox11.Text = String.Empty
-        GetTextBox9.Text = String.Empty
-        GetTextBox8.Text = String.Empty
-        GetTextBox7.Text = String.Empty
-        GetTextBox82.Text = String.Empty
-        GetTextBox72.Text = String.Empty
-        GetTextBox10.Text = String.Empty
-        GetSizeComboBox.Text = String.Empty
-        GetPathTextBox.Text = String.Empty
-        InputTextBox.Text = StringLookup.GetString2(-118234831)
-        ThirdComboBox.Text = StringLookup.GetString2(-118228547)
-        SecondComboBox.Text = StringLookup.GetString2(-118228547)
-        FirstComboBox.Text = StringLookup.GetString2(-118397882)
-        GetCheckBox2.Checked = False
-        GetLimitTextBox.Text = String.Empty
+        RadioSessoesAutoBrowsing.Checked = True
+        RadioSessoesIntervaloManual.Checked = False
+        BoxSessoesEndereco.Text = String.Empty
+        BoxSessoesProxy.Text = String.Empty
+        RadioSessoesSemAutomacao.Checked = False
+        CheckSessoesExtrairIPS.Checked = True
+        CheckSessoesExtrairDominios.Checked = True
+        RadioSessoesComAutomacao.Checked = True
+        BoxSessoesNumForm.Text = String.Empty
+        BoxSessoesNumTabelaSacar.Text = String.Empty
+        BoxSessoesNomeCampoPrimario.Text = String.Empty
+        BoxSessoesNomeCampoSecundario.Text = String.Empty
+        BoxSessoesColunaIP.Text = String.Empty
+        BoxSessoesLinhaHeader.Text = String.Empty
+        BoxSessoesCelulaEscolhida.Text = String.Empty
+        BoxSessoesIPInicial.Text = String.Empty
+        BoxSessoesIPFinal.Text = String.Empty
+        BoxSessoesEnderecoIPMascara.Text = String.Empty
+        ComboSessoesMascaraMascara.Text = String.Empty
+        BoxSessoesDadosComunsNomeSessao.Text = String.Empty
+        BoxSessoesDadosComunsHora.Text = StringLookup.GetString2(-118234831)
+        ComboSessoesDadosComunsMinutos.Text = StringLookup.GetString2(-118228547)
+        ComboSessoesDadosComunsSegundos.Text = StringLookup.GetString2(-118228547)
+        ComboSessoesDadosComunsMs.Text = StringLookup.GetString2(-118397882)
+        CheckSessoesActivoNoArranque.Checked = False
+        BoxSessoesDadosComunsNumeroPings.Text = String.Empty
     End Sub
 
     Private Sub RefreshEntryList()
@@ -215,26 +213,26 @@ Partial Friend NotInheritable Class MainForm9
         ' Keys are sorted so the list order does not depend on dictionary order.
         list1.Sort()
 
-        GetItemList.Items.Clear()
+        ListBoxSitesConfig.Items.Clear()
 
         For Each key As String In list1
-            GetItemList.Items.Add(key)
-            If SharedState2._handlersByName(key).Enabled Then GetItemList.SelectedIndex = GetItemList.Items.Count - 1
+            ListBoxSitesConfig.Items.Add(key)
+            If SharedState2._handlersByName(key).Enabled Then ListBoxSitesConfig.SelectedIndex = ListBoxSitesConfig.Items.Count - 1
         Next
 
         ' When any entries exist, selection always ends on the first sorted key, replacing
         ' whatever the loop selected.
-        If GetItemList.Items.Count > 0 Then
-            GetItemList.SelectedIndex = 0
+        If ListBoxSitesConfig.Items.Count > 0 Then
+            ListBoxSitesConfig.SelectedIndex = 0
         Else
             ClearInputs()
         End If
     End Sub
 
-    Private Sub NormalizeFirstNumber(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub NormalizeFirstNumber(ByVal sender As Object, ByVal e As EventArgs) Handles BoxSessoesNumForm.Leave
         On Error Resume Next
 
-        With GetTextBox13()
+        With BoxSessoesNumForm
             ' An empty field is left alone, and any value below 1 is reset to a fixed text. The
             ' three methods below follow the same rule.
             If .Text <> String.Empty Then
@@ -245,10 +243,10 @@ Partial Friend NotInheritable Class MainForm9
         End With
     End Sub
 
-    Private Sub NormalizeSecondNumber(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub NormalizeSecondNumber(ByVal sender As Object, ByVal e As EventArgs) Handles BoxSessoesNumTabelaSacar.Leave
         On Error Resume Next
 
-        With GetTextBox102()
+        With BoxSessoesNumTabelaSacar
             If .Text <> String.Empty Then
                 Dim value As Integer
                 value = IntegerParser.ParseInteger(.Text)
@@ -257,10 +255,10 @@ Partial Friend NotInheritable Class MainForm9
         End With
     End Sub
 
-    Private Sub NormalizeThirdNumber(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub NormalizeThirdNumber(ByVal sender As Object, ByVal e As EventArgs) Handles BoxSessoesColunaIP.Leave
         On Error Resume Next
 
-        With GetTextBox9()
+        With BoxSessoesColunaIP
             If .Text <> String.Empty Then
                 Dim value As Integer
                 value = IntegerParser.ParseInteger(.Text)
@@ -269,10 +267,10 @@ Partial Friend NotInheritable Class MainForm9
         End With
     End Sub
 
-    Private Sub NormalizeFourthNumber(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub NormalizeFourthNumber(ByVal sender As Object, ByVal e As EventArgs) Handles BoxSessoesLinhaHeader.Leave
         On Error Resume Next
 
-        With GetTextBox8()
+        With BoxSessoesLinhaHeader
             If .Text <> String.Empty Then
                 Dim value As Integer
                 value = IntegerParser.ParseInteger(.Text)
@@ -288,8 +286,8 @@ Partial Friend NotInheritable Class MainForm9
     Private Sub UpdateSaveState()
         On Error Resume Next
 
-        If GetPathTextBox.Text = String.Empty Then
-            With GetSaveButton()
+        If BoxSessoesDadosComunsNomeSessao.Text = String.Empty Then
+            With BotSessoesGuardarSessao
                 .BackColor = Color.LightGray
                 .Enabled = False
             End With
@@ -298,24 +296,24 @@ Partial Friend NotInheritable Class MainForm9
         End If
 
         Dim cont As Boolean
-        For Each item As String In GetItemList.Items
+        For Each item As String In ListBoxSitesConfig.Items
             ' This compares case-insensitively against the listed names. The dictionary check
             ' below uses the dictionary's own key comparison.
-            If item.ToLower = GetPathTextBox.Text.ToLower Then
+            If item.ToLower = BoxSessoesDadosComunsNomeSessao.Text.ToLower Then
                 cont = True
                 Exit For
             End If
         Next
 
-        If SharedState2._handlersByName.ContainsKey(GetPathTextBox.Text) Or cont Then
+        If SharedState2._handlersByName.ContainsKey(BoxSessoesDadosComunsNomeSessao.Text) Or cont Then
             Dim isSameEntry As Boolean
             ' Editing may keep the entry's own name, but only if the title matches exactly.
             ' Editing "Host" into "host" still hits the case-insensitive list match above, so Save
             ' stays disabled.
-            isSameEntry = _currentMode = EditMode.Edit And ActiveEntry.Title = GetPathTextBox.Text
+            isSameEntry = _currentMode = EditMode.Edit And ActiveEntry.Title = BoxSessoesDadosComunsNomeSessao.Text
 
             If isSameEntry = False Then
-                With GetSaveButton()
+                With BotSessoesGuardarSessao
                     .BackColor = Color.LightGray
                     .Enabled = False
                 End With
@@ -325,8 +323,8 @@ Partial Friend NotInheritable Class MainForm9
         End If
 
         ' The limit field must be filled and must not be negative.
-        If GetLimitTextBox.Text = String.Empty Or IntegerParser.ParseInteger(GetLimitTextBox.Text) < 0 Then
-            With GetSaveButton()
+        If BoxSessoesDadosComunsNumeroPings.Text = String.Empty Or IntegerParser.ParseInteger(BoxSessoesDadosComunsNumeroPings.Text) < 0 Then
+            With BotSessoesGuardarSessao
                 .BackColor = Color.LightGray
                 .Enabled = False
             End With
@@ -336,9 +334,9 @@ Partial Friend NotInheritable Class MainForm9
 
 
         ' In this mode both range fields must be filled and must pass the address pattern.
-        If GetRadioButton13.Checked = True Then
-            If GetTextBox82.Text = String.Empty Or GetTextBox72.Text = String.Empty Or TextPatterns.MatchesIpAddress(GetTextBox72.Text) = False Or TextPatterns.MatchesIpAddress(GetTextBox82.Text) = False Then
-                With GetSaveButton()
+        If RadioSessoesIntervaloManual.Checked = True Then
+            If BoxSessoesIPInicial.Text = String.Empty Or BoxSessoesIPFinal.Text = String.Empty Or TextPatterns.MatchesIpAddress(BoxSessoesIPFinal.Text) = False Or TextPatterns.MatchesIpAddress(BoxSessoesIPInicial.Text) = False Then
+                With BotSessoesGuardarSessao
                     .BackColor = Color.LightGray
                     .Enabled = False
                 End With
@@ -347,8 +345,8 @@ Partial Friend NotInheritable Class MainForm9
             End If
 
         Else
-            If GetTextBox15.Text = String.Empty Then
-                With GetSaveButton()
+            If BoxSessoesEndereco.Text = String.Empty Then
+                With BotSessoesGuardarSessao
                     .BackColor = Color.LightGray
                     .Enabled = False
                 End With
@@ -356,11 +354,11 @@ Partial Friend NotInheritable Class MainForm9
                 Exit Sub
             End If
 
-            If GetRadioButton30.Checked Then
+            If RadioSessoesComAutomacao.Checked Then
                 ' TextBox13 is checked only through its parsed value. The other three must also be
                 ' non-empty.
-                If IntegerParser.ParseInteger(GetTextBox13.Text) < 1 Or GetTextBox102.Text = String.Empty Or IntegerParser.ParseInteger(GetTextBox102.Text) < 1 Or GetTextBox9.Text = String.Empty Or IntegerParser.ParseInteger(GetTextBox9.Text) < 1 Or GetTextBox8.Text = String.Empty Or IntegerParser.ParseInteger(GetTextBox8.Text) < 1 Then
-                    With GetSaveButton()
+                If IntegerParser.ParseInteger(BoxSessoesNumForm.Text) < 1 Or BoxSessoesNumTabelaSacar.Text = String.Empty Or IntegerParser.ParseInteger(BoxSessoesNumTabelaSacar.Text) < 1 Or BoxSessoesColunaIP.Text = String.Empty Or IntegerParser.ParseInteger(BoxSessoesColunaIP.Text) < 1 Or BoxSessoesLinhaHeader.Text = String.Empty Or IntegerParser.ParseInteger(BoxSessoesLinhaHeader.Text) < 1 Then
+                    With BotSessoesGuardarSessao
                         .BackColor = Color.LightGray
                         .Enabled = False
                     End With
@@ -370,9 +368,9 @@ Partial Friend NotInheritable Class MainForm9
 
                 ' Filling any one of these three fields makes all of them, plus TextBox13,
                 ' required.
-                If GetTextBox12.Text <> String.Empty Or GetTextBox11.Text <> String.Empty Or GetSearchTextBox.Text <> String.Empty Then
-                    If GetTextBox13.Text = String.Empty Or GetTextBox12.Text = String.Empty Or GetTextBox11.Text = String.Empty Or GetSearchTextBox.Text = String.Empty Then
-                        With GetSaveButton()
+                If BoxSessoesNomeCampoPrimario.Text <> String.Empty Or BoxSessoesNomeCampoSecundario.Text <> String.Empty Or BoxSessoesNomeDoCampo.Text <> String.Empty Then
+                    If BoxSessoesNumForm.Text = String.Empty Or BoxSessoesNomeCampoPrimario.Text = String.Empty Or BoxSessoesNomeCampoSecundario.Text = String.Empty Or BoxSessoesNomeDoCampo.Text = String.Empty Then
+                        With BotSessoesGuardarSessao
                             .BackColor = Color.LightGray
                             .Enabled = False
                         End With
@@ -382,8 +380,8 @@ Partial Friend NotInheritable Class MainForm9
                 End If
             Else
                 ' In this branch at least one of the two boxes must stay checked.
-                If GetCheckBox31.Checked = False And GetCheckBox32.Checked = False Then
-                    With GetSaveButton()
+                If CheckSessoesExtrairIPS.Checked = False And CheckSessoesExtrairDominios.Checked = False Then
+                    With BotSessoesGuardarSessao
                         .BackColor = Color.LightGray
                         .Enabled = False
                     End With
@@ -393,164 +391,164 @@ Partial Friend NotInheritable Class MainForm9
             End If
         End If
 
-        With GetSaveButton()
+        With BotSessoesGuardarSessao
             .BackColor = Color.DarkSlateBlue
             .Enabled = True
         End With
     End Sub
 
-    Private Sub OnFieldsChanged(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnFieldsChanged(ByVal sender As Object, ByVal e As EventArgs) Handles BoxSessoesDadosComunsNomeSessao.TextChanged, BoxSessoesDadosComunsNumeroPings.TextChanged, BoxSessoesEndereco.TextChanged, CheckSessoesExtrairIPS.CheckedChanged, CheckSessoesExtrairDominios.CheckedChanged
         On Error Resume Next
 
         UpdateSaveState()
     End Sub
 
-    Private Sub BeginNewEntry(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub BeginNewEntry(ByVal sender As Object, ByVal e As EventArgs) Handles BotSessoesNovaSessao.Click
         On Error Resume Next
 
         ' The mode is set before ClearInputs and validation run, so UpdateSaveState sees Add.
         _currentMode = EditMode.Add
         ClearInputs()
 
-        With GetItemList()
+        With ListBoxSitesConfig
             .Enabled = False
         End With
 
-        With GetNewButton()
+        With BotSessoesNovaSessao
             .BackColor = Color.LightGray
             .Enabled = False
         End With
-        With GetButton26()
+        With BotSessoesModificarSessao
             .BackColor = Color.LightGray
             .Enabled = False
         End With
-        With GetActionButton()
+        With BotMassPingCelula
             .BackColor = Color.LightGray
             .Enabled = False
         End With
-        With GetEditorPanel()
+        With PainelSessoesDadosComuns
             .Enabled = True
         End With
-        With GetSaveButton()
+        With BotSessoesGuardarSessao
             .BackColor = Color.DarkSlateBlue
             .Enabled = True
         End With
-        With GetButton16()
+        With BotSessoesCancelar
             .BackColor = Color.DarkSlateBlue
             .Enabled = True
         End With
 
         ' ClearInputs has just checked RadioButton25, so this branch enables Panel2. The check of
         ' RadioButton13 below then changes the choice.
-        If GetRadioButton25.Checked Then
-            With GetPanel2()
+        If RadioSessoesAutoBrowsing.Checked Then
+            With PainelSessoesNavegacaoAutomatizada
                 .Enabled = True
             End With
-            With GetPanel3()
+            With PainelSessoesRangeManual
                 .Enabled = False
             End With
         Else
-            With GetPanel2()
+            With PainelSessoesNavegacaoAutomatizada
                 .Enabled = False
             End With
-            With GetPanel3()
+            With PainelSessoesRangeManual
                 .Enabled = True
             End With
         End If
 
-        With GetPanel23()
+        With PainelSessoesAlterarGravar
             .Enabled = True
         End With
 
-        GetRadioButton13.Checked = True
+        RadioSessoesIntervaloManual.Checked = True
 
-        GetTextBox13.Text = StringLookup.GetString2(-118234807)
-        GetTextBox102.Text = StringLookup.GetString2(-118234807)
-        GetTextBox12.Text = StringLookup.GetString2(-118399177)
-        GetTextBox11.Text = StringLookup.GetString2(-118399198)
-        GetTextBox9.Text = StringLookup.GetString2(-118234807)
-        GetTextBox8.Text = StringLookup.GetString2(-118234807)
-        GetSizeComboBox.Text = StringLookup.GetString2(-118334599)
-        GetLimitTextBox.Text = StringLookup.GetString2(-118234831)
+        BoxSessoesNumForm.Text = StringLookup.GetString2(-118234807)
+        BoxSessoesNumTabelaSacar.Text = StringLookup.GetString2(-118234807)
+        BoxSessoesNomeCampoPrimario.Text = StringLookup.GetString2(-118399177)
+        BoxSessoesNomeCampoSecundario.Text = StringLookup.GetString2(-118399198)
+        BoxSessoesColunaIP.Text = StringLookup.GetString2(-118234807)
+        BoxSessoesLinhaHeader.Text = StringLookup.GetString2(-118234807)
+        ComboSessoesMascaraMascara.Text = StringLookup.GetString2(-118334599)
+        BoxSessoesDadosComunsNumeroPings.Text = StringLookup.GetString2(-118234831)
 
         ' Save was forced on above, so it is re-evaluated once the defaults are filled in.
         UpdateSaveState()
     End Sub
 
-    Private Sub BeginEditEntry(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub BeginEditEntry(ByVal sender As Object, ByVal e As EventArgs) Handles BotSessoesModificarSessao.Click
         On Error Resume Next
 
         _currentMode = EditMode.Edit
-        GetItemList.Enabled = False
+        ListBoxSitesConfig.Enabled = False
 
-        With GetButton8()
+        With BotSessoesApagarSessao
             .BackColor = Color.LightGray
             .Enabled = False
         End With
-        With GetNewButton()
+        With BotSessoesNovaSessao
             .BackColor = Color.LightGray
             .Enabled = False
         End With
-        With GetButton26()
+        With BotSessoesModificarSessao
             .BackColor = Color.LightGray
             .Enabled = False
         End With
-        With GetActionButton()
+        With BotMassPingCelula
             .BackColor = Color.LightGray
             .Enabled = False
         End With
-        With GetEditorPanel()
+        With PainelSessoesDadosComuns
             .Enabled = True
         End With
-        With GetSaveButton()
+        With BotSessoesGuardarSessao
             .BackColor = Color.DarkSlateBlue
             .Enabled = True
         End With
-        With GetButton16()
+        With BotSessoesCancelar
             .BackColor = Color.DarkSlateBlue
             .Enabled = True
         End With
 
         ' If neither radio button is checked, Panel2 and Panel3 keep their current state.
-        If GetRadioButton25.Checked Then
-            With GetPanel3()
+        If RadioSessoesAutoBrowsing.Checked Then
+            With PainelSessoesRangeManual
                 .Enabled = False
             End With
-            With GetPanel2()
+            With PainelSessoesNavegacaoAutomatizada
                 .Enabled = True
             End With
         End If
 
-        If GetRadioButton13.Checked Then
-            With GetPanel3()
+        If RadioSessoesIntervaloManual.Checked Then
+            With PainelSessoesRangeManual
                 .Enabled = True
             End With
-            With GetPanel2()
+            With PainelSessoesNavegacaoAutomatizada
                 .Enabled = False
             End With
         End If
 
-        With GetPanel23()
+        With PainelSessoesAlterarGravar
             .Enabled = True
         End With
     End Sub
 
-    Private Sub OnPrimaryModeChecked(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnPrimaryModeChecked(ByVal sender As Object, ByVal e As EventArgs) Handles RadioSessoesAutoBrowsing.CheckedChanged
         On Error Resume Next
 
-        If GetRadioButton25.Checked Then
-            GetPanel3.Enabled = False
+        If RadioSessoesAutoBrowsing.Checked Then
+            PainelSessoesRangeManual.Enabled = False
 
             ' Panel2 is enabled only while the editor is open. Panel3 is disabled either way.
-            If GetEditorPanel.Enabled Then
-                GetPanel2.Enabled = True
+            If PainelSessoesDadosComuns.Enabled Then
+                PainelSessoesNavegacaoAutomatizada.Enabled = True
 
-                If GetRadioButton30.Checked Then
-                    GetPanel33.Enabled = True
-                    GetPanel34.Enabled = False
+                If RadioSessoesComAutomacao.Checked Then
+                    PainelSessoesComAutoNavegacao.Enabled = True
+                    PainelSessoesSemAutoNavegacao.Enabled = False
                 Else
-                    GetPanel33.Enabled = False
-                    GetPanel34.Enabled = True
+                    PainelSessoesComAutoNavegacao.Enabled = False
+                    PainelSessoesSemAutoNavegacao.Enabled = True
                 End If
             End If
         End If
@@ -558,56 +556,56 @@ Partial Friend NotInheritable Class MainForm9
         UpdateSaveState()
     End Sub
 
-    Private Sub OnSecondaryModeChecked(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnSecondaryModeChecked(ByVal sender As Object, ByVal e As EventArgs) Handles RadioSessoesIntervaloManual.CheckedChanged
         On Error Resume Next
 
         ' Panel3 is enabled only while the editor is open. Panel2 is disabled either way.
-        If GetRadioButton13.Checked Then
-            If GetEditorPanel.Enabled Then
-                GetPanel3.Enabled = True
+        If RadioSessoesIntervaloManual.Checked Then
+            If PainelSessoesDadosComuns.Enabled Then
+                PainelSessoesRangeManual.Enabled = True
             End If
 
-            GetPanel2.Enabled = False
+            PainelSessoesNavegacaoAutomatizada.Enabled = False
         End If
 
         UpdateSaveState()
     End Sub
 
-    Private Sub OnIntervalToggled(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnIntervalToggled(ByVal sender As Object, ByVal e As EventArgs) Handles RadioSessoesComAutomacao.CheckedChanged
         On Error Resume Next
 
-        If GetRadioButton30.Checked Then
-            GetPanel33.Enabled = True
-            GetPanel34.Enabled = False
+        If RadioSessoesComAutomacao.Checked Then
+            PainelSessoesComAutoNavegacao.Enabled = True
+            PainelSessoesSemAutoNavegacao.Enabled = False
         Else
-            GetPanel33.Enabled = False
-            GetPanel34.Enabled = True
+            PainelSessoesComAutoNavegacao.Enabled = False
+            PainelSessoesSemAutoNavegacao.Enabled = True
         End If
 
         UpdateSaveState()
     End Sub
 
-    Private Sub OnIntervalToggleRefresh(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnIntervalToggleRefresh(ByVal sender As Object, ByVal e As EventArgs) Handles RadioSessoesSemAutomacao.CheckedChanged
         On Error Resume Next
 
-        If GetRadioButton30.Checked Then
-            GetPanel33.Enabled = True
-            GetPanel34.Enabled = False
+        If RadioSessoesComAutomacao.Checked Then
+            PainelSessoesComAutoNavegacao.Enabled = True
+            PainelSessoesSemAutoNavegacao.Enabled = False
         Else
-            GetPanel33.Enabled = False
-            GetPanel34.Enabled = True
+            PainelSessoesComAutoNavegacao.Enabled = False
+            PainelSessoesSemAutoNavegacao.Enabled = True
         End If
 
         UpdateSaveState()
     End Sub
 
-    Private Sub OnRangeStartChanged(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnRangeStartChanged(ByVal sender As Object, ByVal e As EventArgs) Handles BoxSessoesIPInicial.Leave
         On Error Resume Next
 
         EnforceRangeLimits()
     End Sub
 
-    Private Sub OnRangeEndChanged(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnRangeEndChanged(ByVal sender As Object, ByVal e As EventArgs) Handles BoxSessoesIPFinal.Leave
         On Error Resume Next
 
         EnforceRangeLimits()
@@ -620,15 +618,15 @@ Partial Friend NotInheritable Class MainForm9
         Dim endValue As Long
 
         ' Emptying the start also empties the end, so an end is never left without a start.
-        If GetTextBox82.Text = String.Empty Then GetTextBox72.Text = String.Empty
+        If BoxSessoesIPInicial.Text = String.Empty Then BoxSessoesIPFinal.Text = String.Empty
 
-        startValue = LongParser.ConvertAddress(GetTextBox82.Text)
-        endValue = LongParser.ConvertAddress(GetTextBox72.Text)
+        startValue = LongParser.ConvertAddress(BoxSessoesIPInicial.Text)
+        endValue = LongParser.ConvertAddress(BoxSessoesIPFinal.Text)
 
         ' An end below the start is replaced by the start text. The function returns before the
         ' size cap, which cannot apply here anyway.
         If endValue < startValue Then
-            If GetTextBox72.Text <> String.Empty Then GetTextBox72.Text = GetTextBox82.Text
+            If BoxSessoesIPFinal.Text <> String.Empty Then BoxSessoesIPFinal.Text = BoxSessoesIPInicial.Text
             Exit Sub
         End If
 
@@ -640,31 +638,31 @@ Partial Friend NotInheritable Class MainForm9
             ' 4294967295 is the largest 32-bit value, so the capped end never goes past the top of
             ' the address space.
             If limit > 4294967295L Then limit = 4294967295L
-            GetTextBox72.Text = LongParser.ConvertAddress(limit)
+            BoxSessoesIPFinal.Text = LongParser.ConvertAddress(limit)
         End If
     End Sub
 
-    Private Sub OnValueEdited(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnValueEdited(ByVal sender As Object, ByVal e As EventArgs) Handles BoxSessoesIPInicial.TextChanged, BoxSessoesIPFinal.TextChanged, BoxSessoesNumForm.TextChanged, BoxSessoesNumTabelaSacar.TextChanged, BoxSessoesColunaIP.TextChanged, BoxSessoesLinhaHeader.TextChanged, BoxSessoesNomeCampoPrimario.TextChanged, BoxSessoesNomeCampoSecundario.TextChanged, BoxSessoesNomeDoCampo.TextChanged
         On Error Resume Next
 
         UpdateSaveState()
     End Sub
 
-    Private Sub OnFormatKeyDown(ByVal sender As Object, ByVal e As KeyEventArgs)
+    Private Sub OnFormatKeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles ComboSessoesMascaraMascara.KeyDown
         On Error Resume Next
 
         Dim cb As ComboBox
-        cb = GetSizeComboBox()
+        cb = ComboSessoesMascaraMascara
 
         KeyInputFilter.FilterKeyPress(cb, e, 2, 30L)
         SetComboBox11(cb)
     End Sub
 
-    Private Sub ValidateFormatInput(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub ValidateFormatInput(ByVal sender As Object, ByVal e As EventArgs) Handles ComboSessoesMascaraMascara.Leave
         On Error Resume Next
 
         Dim cb As ComboBox
-        cb = GetSizeComboBox()
+        cb = ComboSessoesMascaraMascara
 
         With cb
             ' The size must be between 16 and 30. Otherwise it falls back to the last selected
@@ -679,11 +677,11 @@ Partial Friend NotInheritable Class MainForm9
         End With
     End Sub
 
-    Private Sub OnFormatSelected(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnFormatSelected(ByVal sender As Object, ByVal e As EventArgs) Handles ComboSessoesMascaraMascara.SelectedIndexChanged
         On Error Resume Next
 
         Dim cb As ComboBox
-        cb = GetSizeComboBox()
+        cb = ComboSessoesMascaraMascara
 
         ' A non-empty selection is kept as the fallback for ValidateFormatInput.
         If cb.Text <> String.Empty Then _lastFilePath = cb.Text
@@ -691,11 +689,120 @@ Partial Friend NotInheritable Class MainForm9
         UpdateSaveState()
     End Sub
 
-    Private Sub OnFormatEdited(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnFormatEdited(ByVal sender As Object, ByVal e As EventArgs) Handles ComboSessoesMascaraMascara.TextChanged, BoxSessoesEnderecoIPMascara.TextChanged
         On Error Resume Next
 
         RecalculateTotals()
         UpdateSaveState()
     End Sub
 
+    ''' <summary>
+    ''' Writes the settings file: the report of every setting, session and saved command,
+    ''' encrypted.
+    ''' </summary>
+    Private Sub ExportEntries()
+        FileWriter.WriteText(StringLookup.GetString2(-118242847), New TripleDesCipher().Encrypt(Preferences.BuildSettingsReport(SelectedDay, DateStamp)))
+    End Sub
+
+    ''' <summary>
+    ''' The range of the address and mask typed in the manual range panel: the first and the last
+    ''' host address go into the start and end boxes, and the number of hosts under them.
+    ''' </summary>
+    Private Sub RecalculateTotals()
+        On Error Resume Next
+
+        Dim bits As Integer = IntegerParser.ParseInteger(ComboSessoesMascaraMascara.Text)
+        Dim address As Long = LongParser.ConvertAddress(BoxSessoesEnderecoIPMascara.Text)
+        If address >= 0 And bits >= 16 And bits <= 30 Then
+            Dim size As Long = CLng(2 ^ (32 - bits))
+            Dim network As Long = address - (address Mod size)
+            BoxSessoesIPInicial.Text = LongParser.ConvertAddress(network + 1)
+            BoxSessoesIPFinal.Text = LongParser.ConvertAddress(network + size - 2)
+        End If
+
+        Dim first As Long = LongParser.ConvertAddress(BoxSessoesIPInicial.Text)
+        Dim last As Long = LongParser.ConvertAddress(BoxSessoesIPFinal.Text)
+        If first >= 0 And last >= first Then
+            LabSessoesNumeroDeHosts.Text = (last - first + 1).ToString
+        Else
+            LabSessoesNumeroDeHosts.Text = String.Empty
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Keeps a mask typed into the box as the fallback of ValidateFormatInput once it is one of the
+    ''' accepted sizes.
+    ''' </summary>
+    Private Sub SetComboBox11(ByVal box As ComboBox)
+        Dim bits As Integer = IntegerParser.ParseInteger(box.Text)
+        If bits >= 16 And bits <= 30 Then _lastFilePath = box.Text
+    End Sub
+
+    ''' <summary>
+    ''' The number shown in one of the delay boxes, without the padding in front of it.
+    ''' </summary>
+    Private Function ReadPaddedNumber(ByVal text As String) As Integer
+        Dim fill As String = StringLookup.GetString2(-118234831)
+        While text.StartsWith(fill) And text.Length > fill.Length
+            text = text.Substring(fill.Length)
+        End While
+        Return IntegerParser.ParseInteger(text)
+    End Function
+
+    ''' <summary>
+    ''' Stores the session in the editor under its name (replacing the edited one), writes the
+    ''' settings file and lists the sessions again with this one selected.
+    ''' </summary>
+    Private Sub SaveEntry(ByVal sender As Object, ByVal e As EventArgs) Handles BotSessoesGuardarSessao.Click
+        On Error Resume Next
+
+        Dim entry As New GeneratorOptions
+        With entry
+            .Title = BoxSessoesDadosComunsNomeSessao.Text
+            .Locked = RadioSessoesAutoBrowsing.Checked
+            .Caption = BoxSessoesEndereco.Text
+            .Tooltip = BoxSessoesProxy.Text
+            .Hidden = RadioSessoesComAutomacao.Checked
+            .ReadOnly = CheckSessoesExtrairIPS.Checked
+            .IsDefault = CheckSessoesExtrairDominios.Checked
+            .Offset = IntegerParser.ParseInteger(BoxSessoesNumForm.Text)
+            .Prefix = BoxSessoesNomeCampoPrimario.Text
+            .Suffix = BoxSessoesNomeCampoSecundario.Text
+            .Separator = BoxSessoesNomeDoCampo.Text
+            .Spacing = IntegerParser.ParseInteger(BoxSessoesNumTabelaSacar.Text)
+            .Columns = IntegerParser.ParseInteger(BoxSessoesColunaIP.Text)
+            .Rows = IntegerParser.ParseInteger(BoxSessoesLinhaHeader.Text)
+            .Header = BoxSessoesCelulaEscolhida.Text
+            .Footer = BoxSessoesIPInicial.Text
+            .Body = BoxSessoesIPFinal.Text
+            .Note = BoxSessoesEnderecoIPMascara.Text
+            .MaxLength = IntegerParser.ParseInteger(ComboSessoesMascaraMascara.Text)
+            .Delay = CLng(IntegerParser.ParseInteger(BoxSessoesDadosComunsHora.Text)) * 3600000 + ReadPaddedNumber(ComboSessoesDadosComunsMinutos.Text) * 60000 + ReadPaddedNumber(ComboSessoesDadosComunsSegundos.Text) * 1000 + ReadPaddedNumber(ComboSessoesDadosComunsMs.Text)
+            .Enabled = CheckSessoesActivoNoArranque.Checked
+            .Padding = IntegerParser.ParseInteger(BoxSessoesDadosComunsNumeroPings.Text)
+        End With
+
+        If _currentMode = EditMode.Edit Then SharedState2._handlersByName.Remove(ActiveEntry.Title)
+        SharedState2._handlersByName(entry.Title) = entry
+        ExportEntries()
+
+        _currentMode = EditMode.GrowUp
+        ListBoxSitesConfig.Enabled = True
+        RefreshEntryList()
+        ListBoxSitesConfig.SelectedItem = entry.Title
+        LoadSelectedEntry(sender, e)
+    End Sub
+
+    ''' <summary>
+    ''' Leaves the editor without saving and shows the selected session again.
+    ''' </summary>
+    Private Sub CancelEntry(ByVal sender As Object, ByVal e As EventArgs) Handles BotSessoesCancelar.Click
+        On Error Resume Next
+
+        _currentMode = EditMode.GrowUp
+        ListBoxSitesConfig.Enabled = True
+        If ListBoxSitesConfig.Items.Count > 0 And ListBoxSitesConfig.SelectedIndex < 0 Then ListBoxSitesConfig.SelectedIndex = 0
+        If ListBoxSitesConfig.Items.Count = 0 Then ClearInputs()
+        LoadSelectedEntry(sender, e)
+    End Sub
 End Class

@@ -76,19 +76,19 @@ Friend Module Preferences
             .Append(StringLookup.GetString2(-118236561))
             ' These five values are the live checkbox states of the default MainForm9 instance,
             ' not stored settings.
-            .Append(My.Forms.MainForm9.GetCheckBox4.Checked.ToString)
+            .Append(My.Forms.MainForm9.CheckAutoLimpar.Checked.ToString)
             .Append(StringLookup.GetString2(-118243313))
             .Append(StringLookup.GetString2(-118236604))
-            .Append(My.Forms.MainForm9.GetCheckBox3.Checked.ToString)
+            .Append(My.Forms.MainForm9.CheckAutoColar.Checked.ToString)
             .Append(StringLookup.GetString2(-118243313))
             .Append(StringLookup.GetString2(-118236613))
-            .Append(My.Forms.MainForm9.FirstOptionCheckBox.Checked.ToString)
+            .Append(My.Forms.MainForm9.CheckExtraccaoAutomatica.Checked.ToString)
             .Append(StringLookup.GetString2(-118243313))
             .Append(StringLookup.GetString2(-118236647))
-            .Append(My.Forms.MainForm9.SecondOptionCheckBox.Checked.ToString)
+            .Append(My.Forms.MainForm9.CheckSacarIPs.Checked.ToString)
             .Append(StringLookup.GetString2(-118243313))
             .Append(StringLookup.GetString2(-118236431))
-            .Append(My.Forms.MainForm9.ThirdOptionCheckBox.Checked.ToString)
+            .Append(My.Forms.MainForm9.CheckSacarDominios.Checked.ToString)
             .Append(StringLookup.GetString2(-118243313))
 
             ' From here on the values come from module fields, which change only when something
@@ -203,38 +203,38 @@ Friend Module Preferences
 
             ' ComboBox2 feeds RetryCount and ComboBox1 feeds IntervalSeconds, in the reverse order
             ' of how the report writes them.
-            numServerPort = IntegerParser.ParseInteger(.GetComboBox2.Text)
+            numServerPort = IntegerParser.ParseInteger(.ComboPingsLaranja.Text)
             RetryCount = numServerPort
 
-            numServerPort = IntegerParser.ParseInteger(.GetComboBox1.Text)
+            numServerPort = IntegerParser.ParseInteger(.ComboPingsVermelhos.Text)
             IntervalSeconds = numServerPort
 
             ' The letters run against the controls: A takes the sixth box, B the fifth and C the
             ' fourth.
-            OptionEnabledA = .SixthOptionCheckBox.Checked
-            OptionEnabledB = .FifthOptionCheckBox.Checked
-            OptionEnabledC = .FourthOptionCheckBox.Checked
+            OptionEnabledA = .CheckTabMostrarAlertasVermelhos.Checked
+            OptionEnabledB = .CheckTabMostrarAlertasAmarelos.Checked
+            OptionEnabledC = .CheckTabMostrarAlertasBrancos.Checked
 
-            PrimaryHost = .SecondTextBox.Text
-            SecondaryHost = .CaptionTextBox.Text
+            PrimaryHost = .BoxFicheiroLogoPrincipal.Text
+            SecondaryHost = .BoxFicheiroLogoImpressao.Text
 
-            OptionEnabledD = .SeventhOptionCheckBox.Checked
+            OptionEnabledD = .CheckImprimirLogo.Checked
 
             ' Stored negated: a checked box means SkipValidation is False.
-            SkipValidation = Not .EighthOptionCheckBox.Checked
+            SkipValidation = Not .CheckResolverNomesPersistente.Checked
 
-            numServerPort = IntegerParser.ParseInteger(.FourthTextBox.Text)
+            numServerPort = IntegerParser.ParseInteger(.BoxTempoLaranjaQueijo.Text)
             LowThreshold = numServerPort
 
-            numServerPort = IntegerParser.ParseInteger(.FifthTextBox.Text)
+            numServerPort = IntegerParser.ParseInteger(.BoxTempoVermelhoQueijo.Text)
             HighThreshold = numServerPort
 
-            numServerPort = IntegerParser.ParseInteger(.SixthTextBox.Text)
+            numServerPort = IntegerParser.ParseInteger(.BoxNumMaxThreads.Text)
             BatchSize = numServerPort
 
             ' TimeoutSeconds is a Long, but here it only receives Integer-range values from
             ' ParseInteger.
-            numServerPort = IntegerParser.ParseInteger(.SeventhTextBox.Text)
+            numServerPort = IntegerParser.ParseInteger(.BoxTimeoutAberturaPaginas.Text)
             TimeoutSeconds = numServerPort
 
         End With

@@ -89,6 +89,30 @@ Friend NotInheritable Class PrintableRichTextBox : Inherits System.Windows.Forms
         System.Runtime.InteropServices.Marshal.FreeCoTaskMem(lParam)
         ' and release the device context
         e.Graphics.ReleaseHdc(hdc)
+        ' Where the window message is not there (Mono answers 0), nothing advances: the plain text
+        ' from charFrom is then fitted into the margins in whole lines and drawn through
+        ' System.Drawing; the next page starts after the last character that fitted, and when
+        ' nothing fits any more the run ends at charTo.
+        If res <= charFrom Then
+            Dim rest As String = Mid(Me.Text, charFrom + 1, charTo - charFrom)
+            Dim fmt As New StringFormat(StringFormatFlags.LineLimit)
+            Dim fitted, lines As Integer
+            ' Mono scales text on printer pages by 100/72, so the text is measured and drawn in
+            ' hundredths of an inch on an image of the margin area (two pixels to the unit), and
+            ' the image is drawn.
+            Dim area As New Bitmap(e.MarginBounds.Width * 2, e.MarginBounds.Height * 2)
+            area.SetResolution(100, 100)
+            Dim g As Graphics = Graphics.FromImage(area)
+            g.ScaleTransform(2, 2)
+            g.MeasureString(rest, Me.Font, e.MarginBounds.Size, fmt, fitted, lines)
+            If Not measureOnly Then
+                g.DrawString(rest, Me.Font, Brushes.Black, New RectangleF(0, 0, e.MarginBounds.Width, e.MarginBounds.Height), fmt)
+                e.Graphics.DrawImage(area, e.MarginBounds)
+            End If
+            g.Dispose()
+            area.Dispose()
+            res = If(fitted > 0, charFrom + fitted, charTo)
+        End If
         Return res
     End Function
     <Runtime.InteropServices.StructLayout(Runtime.InteropServices.LayoutKind.Sequential)>

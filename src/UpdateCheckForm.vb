@@ -43,6 +43,13 @@ Friend Class UpdateCheckForm
     End Sub
 
     ''' <summary>
+    ''' The stamp after the check: today once a reply was read, otherwise the one given.
+    ''' </summary>
+    Friend Function GetDateStamp() As String
+        Return _reportID
+    End Function
+
+    ''' <summary>
     ''' The wait loops in Loaded check _cancelled, so this cuts the post-check delay short.
     ''' </summary>
     Private Sub cancel(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BotCancelar.Click
@@ -123,10 +130,10 @@ Friend Class UpdateCheckForm
         Dim _versionAsString As String
         Dim _changes As String
 
-        _availableUpdatesWebs = HttpWebRequest.Create(_availableUpdatesURL)
-
         Dim sender As TripleDesCipher = New TripleDesCipher
         Try
+            If My.Settings.UpdateServerUrl <> String.Empty Then _availableUpdatesURL = My.Settings.UpdateServerUrl
+            _availableUpdatesWebs = HttpWebRequest.Create(_availableUpdatesURL)
 
             Dim responseStream As WebResponse = _availableUpdatesWebs.GetResponse()
             Dim reader As New StreamReader(responseStream.GetResponseStream())
@@ -149,7 +156,7 @@ Friend Class UpdateCheckForm
                     ' branch writes it twice.
                     If (Not _sendreports) Then
                         sender = New TripleDesCipher
-                        FileWriter.alm(_availableUpdatesFileSave, sender.Encrypt(Preferences.BuildSettingsReport(_versionID, _reportID)))
+                        FileWriter.WriteText(_availableUpdatesFileSave, sender.Encrypt(SettingsReport()))
                     End If
                 Else
                     If (_sendreports) Then
@@ -157,7 +164,7 @@ Friend Class UpdateCheckForm
                         _thereIsAnUpdate = True
                     Else
                         sender = New TripleDesCipher
-                        FileWriter.alm(_availableUpdatesFileSave, sender.Encrypt(Preferences.BuildSettingsReport(_versionID, _reportID)))
+                        FileWriter.WriteText(_availableUpdatesFileSave, sender.Encrypt(SettingsReport()))
                     End If
                 End If
                 ' Month and day are padded to two digits, so month 3 becomes 03.
@@ -166,7 +173,7 @@ Friend Class UpdateCheckForm
                              Date.Now.Day.ToString.PadLeft(2, "0"c)
 
                 sender = New TripleDesCipher
-                FileWriter.alm(_availableUpdatesFileSave, sender.Encrypt(Preferences.BuildSettingsReport(_versionID, _reportID)))
+                FileWriter.WriteText(_availableUpdatesFileSave, sender.Encrypt(SettingsReport()))
             Else
                 ' A response that is too short or lacks the separator is reported only when
                 ' messages are enabled.
@@ -188,6 +195,14 @@ Friend Class UpdateCheckForm
         _downloadingAvailableUpdates = False
 
     End Sub
+
+    ''' <summary>
+    ''' BuildSettingsReport reads the settings window through My.Forms, whose forms belong to the
+    ''' thread that asks, so the report is built on this dialog's own thread.
+    ''' </summary>
+    Private Function SettingsReport() As String
+        Return CStr(Me.Invoke(New Func(Of String)(Function() Preferences.BuildSettingsReport(_versionID, _reportID))))
+    End Function
 
     'Arrancando a pagina de actualizacoes para que o utilizador a possa visitar
     Private Sub GoToDownloadsPage()

@@ -38,5 +38,20 @@ Namespace My
                 Return defaultInstance
             End Get
         End Property
+
+        ''' <summary>The whois server asked in place of the ones the code names; empty keeps the code's own.</summary>
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(), Global.System.Configuration.DefaultSettingValueAttribute("")>
+        Public ReadOnly Property WhoisServer() As String
+            Get
+                Return CType(Me("WhoisServer"), String)
+            End Get
+        End Property
+
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(), Global.System.Configuration.DefaultSettingValueAttribute("43")>
+        Public ReadOnly Property WhoisPort() As Integer
+            Get
+                Return CType(Me("WhoisPort"), Integer)
+            End Get
+        End Property
     End Class
 End Namespace

@@ -1,0 +1,9 @@
+''' <summary>
+''' What the sessions editor of MainForm9 is doing: nothing yet (GrowUp, the start), a new entry
+''' (Add) or a change to the selected one (Edit).
+''' </summary>
+Friend Enum EditMode
+    GrowUp
+    Add
+    Edit
+End Enum
