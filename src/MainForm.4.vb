@@ -944,30 +944,21 @@ Partial Friend NotInheritable Class MainForm
     ''' Rebuilds the saved custom entries in both Custom submenus from SharedState2._itemsByName,
     ''' each caption with the placeholder replaced by the selected word, and enables each entry by its
     ''' kind and what is selected. The statics keep the last build, so it is redone only when the
-    ''' selection, the shared key or the number of entries has changed.
+    ''' selection or the number of entries has changed.
     ''' </summary>
     Private Sub RefreshMenuState()
         Dim index, enabledCount As Integer
         Static _isBuilt As Boolean
-        Static _lastMenuKey As String
         Static _lastSelectedText As String
         On Error Resume Next
-        If TextBox1.SelectionLength = 0 Or Not (TextBox1.SelectedText = _lastSelectedText) Then
-            _lastMenuKey = String.Empty
-            _lastSelectedText = TextBox1.SelectedText
-        End If
-        If _isBuilt Then
-            If Not (_lastMenuKey = SharedState2._currentKey) Or Not (SharedState2._itemsByName.Count = CustomizedMenuItem.DropDownItems.Count) Then
-                _isBuilt = False
-                CustomizedMenuItem.DropDownItems.Clear()
-                MenuCustom.DropDownItems.Clear()
-                _lastMenuKey = SharedState2._currentKey
-            End If
-        Else
-            _lastMenuKey = SharedState2._currentKey
+        If _isBuilt And (TextBox1.SelectedText <> _lastSelectedText Or SharedState2._itemsByName.Count <> CustomizedMenuItem.DropDownItems.Count) Then
+            _isBuilt = False
+            CustomizedMenuItem.DropDownItems.Clear()
+            MenuCustom.DropDownItems.Clear()
         End If
         If Not _isBuilt Then
             _isBuilt = True
+            _lastSelectedText = TextBox1.SelectedText
             Dim enable As Boolean
             Dim word As String = String.Empty
             Dim kind As Integer

@@ -143,7 +143,6 @@ Partial Friend NotInheritable Class MainForm2
                     ' Exits without writing the summary when the form is closing.
                     If IsClosing Then Exit Sub
                     Thread.Sleep(1)
-                    Application.DoEvents()
                 End While
                 lastTicks = Now.Ticks
                 If Not IsRunning Then Exit While
@@ -330,12 +329,10 @@ Partial Friend NotInheritable Class MainForm2
                         ' away instead of finishing the delay.
                         If Not IsRunning Or IsPaused Then Exit While
                         Thread.Sleep(1)
-                        Application.DoEvents()
                     End While
                 End If
             End If
 
-            Application.DoEvents()
 
         End While
 

@@ -96,9 +96,9 @@ Partial Friend NotInheritable Class MainForm2
         If _printCharIndex < _editor.TextLength Then
             Ev.HasMorePages = True
         Else
-            ' Resetting the static counter makes the next job number its pages from 1 again and
-            ' take a new timestamp.
-            _printPageNumberReset = 0
+            ' Resetting the index and the static counter makes the next job start at the first
+            ' character, number its pages from 1 again and take a new timestamp.
+            _printCharIndex = 0
             _defaultTtl = 0
             Ev.HasMorePages = False
         End If
@@ -164,7 +164,18 @@ Partial Friend NotInheritable Class MainForm2
     End Sub
 
     ''' <summary>
-    ''' Shows the log's pages in the preview dialog; its print button prints the same document.
+    ''' Prints the log on the default printer.
+    ''' </summary>
+    Private Sub PrintLog(ByVal e As System.Object, ByVal i As System.EventArgs) Handles UndoToolButton.Click, Menu1Item7.Click
+        Try
+            LogPrintDocument.Print()
+        Catch ex As Exception
+            MsgBox(ResourceStrings.Texts(197), MsgBoxStyle.Critical, ResourceStrings.Texts(198))
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Shows the log's pages in the preview dialog.
     ''' </summary>
     Private Sub PasteItemToTextBox(ByVal e As System.Object, ByVal i As System.EventArgs)
         Try
@@ -241,7 +252,7 @@ Partial Friend NotInheritable Class MainForm2
         End If
     End Sub
 
-    Private Sub OnInsertClick(ByVal e As System.Object, ByVal i As System.EventArgs) Handles UndoToolButton.Click, Menu1Item6.Click, Menu1Item7.Click, ContextItem11.Click
+    Private Sub OnInsertClick(ByVal e As System.Object, ByVal i As System.EventArgs) Handles Menu1Item6.Click, ContextItem11.Click
         On Error Resume Next
         PasteItemToTextBox(e, i)
     End Sub
@@ -253,7 +264,7 @@ Partial Friend NotInheritable Class MainForm2
     Private Sub ClearALLRichTextboxResults(ByVal e As System.Object, ByVal i As System.EventArgs)
         Try
             With SaveDialog
-                Dim weekText As String = DatePart(StringLookup.GetString2(-118228572), Now).ToString(StringLookup.GetString2(-118228547))
+                Dim weekText As String = DatePart("ww", Now).ToString(StringLookup.GetString2(-118228547))
                 Dim monthText As String = Month(Now).ToString(StringLookup.GetString2(-118228547))
                 Dim yearText As String = Year(Now).ToString(StringLookup.GetString2(-118228547))
                 Dim hourText As String = Hour(Now).ToString(StringLookup.GetString2(-118228547))

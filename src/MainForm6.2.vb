@@ -22,52 +22,52 @@ Partial Friend NotInheritable Class MainForm6
         '-----------------------------------------------------------------
         ' List
         '---------------------------------------------------------------------------------
-        ResultView.BeginUpdate()
-        ResultView.View = View.Details
-        ResultView.LabelEdit = False
-        ResultView.AllowColumnReorder = True
-        ResultView.CheckBoxes = False
-        ResultView.FullRowSelect = True
-        ResultView.GridLines = False
-        ResultView.Sorting = SortOrder.None
-        ResultView.SmallImageList = IconList
-        ResultView.Dock = DockStyle.None
+        _resultTable.BeginUpdate()
+        _resultTable.View = View.Details
+        _resultTable.LabelEdit = False
+        _resultTable.AllowColumnReorder = True
+        _resultTable.CheckBoxes = False
+        _resultTable.FullRowSelect = True
+        _resultTable.GridLines = False
+        _resultTable.Sorting = SortOrder.None
+        _resultTable.SmallImageList = _iconList
+        _resultTable.Dock = DockStyle.None
 
-        ResultView.Columns.Add(ResourceStrings.Texts(476), 150, HorizontalAlignment.Left)
-        ResultView.Columns.Add(ResourceStrings.Texts(477), 150, HorizontalAlignment.Left)
-        ResultView.Columns.Add(ResourceStrings.Texts(478), 350, HorizontalAlignment.Left)
+        _resultTable.Columns.Add(ResourceStrings.Texts(476), 150, HorizontalAlignment.Left)
+        _resultTable.Columns.Add(ResourceStrings.Texts(477), 150, HorizontalAlignment.Left)
+        _resultTable.Columns.Add(ResourceStrings.Texts(478), 350, HorizontalAlignment.Left)
         ' This uses the list width as it stands now, before the layout below resizes the list. The
         ' third column fills what the two 150-pixel columns leave, less 4, so a 791-pixel list
         ' would give 487.
-        ResultView.Columns(2).Width = ResultView.Width - 4 - (ResultView.Columns(0).Width + ResultView.Columns(1).Width)
+        _resultTable.Columns(2).Width = _resultTable.Width - 4 - (_resultTable.Columns(0).Width + _resultTable.Columns(1).Width)
 
-        ResultView.EndUpdate()
+        _resultTable.EndUpdate()
 
-        ApplyButton.BackColor = Color.GreenYellow
-        btnStop.Enabled = False
+        _makeQueriesButton.BackColor = Color.GreenYellow
+        _listButton.Enabled = False
 
         Me.AutoScaleMode = AutoScaleMode.None
-        txtNetwork.Text = StringLookup.GetString2(-118237141)
-        txtSC7.Text = String.Empty
-        SearchTextBox.Text = String.Empty
-        txtDate.Text = StringLookup.GetString2(-118228699)
-        txtDate.SelectionStart = txtDate.TextLength
+        _hostBox.Text = StringLookup.GetString2(-118237141)
+        _userBox.Text = String.Empty
+        _passwordBox.Text = String.Empty
+        _textEditorBox.Text = StringLookup.GetString2(-118228699)
+        _textEditorBox.SelectionStart = _textEditorBox.TextLength
 
-        txtDate.ScrollToCaret()
+        _textEditorBox.ScrollToCaret()
 
-        ColumnList.Size = New Size(350, 252)
-        pnlSQL.BorderStyle = BorderStyle.FixedSingle
+        _wmiClassesCheckedList.Size = New Size(350, 252)
+        _moreQueriesPanel.BorderStyle = BorderStyle.FixedSingle
 
-        btnStart.Enabled = False
-        btnStart.BackColor = Color.LightGray
-        btnDelete.Enabled = False
-        btnCancel.Enabled = False
-        btnSave.Enabled = False
-        btnSave.BackColor = Color.LightGray
-        btnChange.Enabled = False
-        btnLoad.Enabled = False
+        _pauseButton.Enabled = False
+        _pauseButton.BackColor = Color.LightGray
+        _pauseMenuItem.Enabled = False
+        _pauseToolButton.Enabled = False
+        _stopButton.Enabled = False
+        _stopButton.BackColor = Color.LightGray
+        _stopQueriesMenuItem.Enabled = False
+        _stopToolButton.Enabled = False
 
-        With sdlg
+        With _imageSaveFileDialog
 
             ' The first of each pair of strings is the legend displayed in 
             ' the drop-down combo box on Save File dialog boxes, and the extension 
@@ -78,9 +78,9 @@ Partial Friend NotInheritable Class MainForm6
                 ResourceStrings.Texts(330) & StringLookup.GetString2(-118237466) &
                 ResourceStrings.Texts(266) & StringLookup.GetString2(-118237476)
 
-            sdlg.InitialDirectory = MyInstances.GetApplication().Info.DirectoryPath
-            sdlg.DefaultExt = StringLookup.GetString2(-118237489)
-            sdlg.FileName = String.Empty
+            _imageSaveFileDialog.InitialDirectory = My.Application.Info.DirectoryPath
+            _imageSaveFileDialog.DefaultExt = StringLookup.GetString2(-118237489)
+            _imageSaveFileDialog.FileName = String.Empty
 
             ' The proposed name is a prefix, the application name, then year-month-day, an
             ' underscore, then hour and minute. Each number is formatted with the same pattern.
@@ -99,7 +99,7 @@ Partial Friend NotInheritable Class MainForm6
             strB.Append(ResourceStrings.Texts(391))
             strB.Append(Minute(Now).ToString(StringLookup.GetString2(-118228547)))
 
-            sdlg.FileName = strB.ToString()
+            _imageSaveFileDialog.FileName = strB.ToString()
 
         End With
 
@@ -110,29 +110,29 @@ Partial Friend NotInheritable Class MainForm6
         '---------------------------------------------------------------------------------
         Me.SuspendLayout()
 
-        pcaTitleBar.Height = 32
-        pcaTitleBar.BackColor = Color.White
+        _toolBar.Height = 32
+        _toolBar.BackColor = Color.White
 
         ' A client height of 672 is kept below the caption, both resize borders, the title bar and
         ' the tool bar.
         Dim intFHeight As Integer = (672 _
             + (System.Windows.Forms.SystemInformation.CaptionHeight _
             + System.Windows.Forms.SystemInformation.VerticalResizeBorderThickness * 2 _
-            + pcaTitleBar.Height _
-            + pcbToolBar.Height))
+            + _toolBar.Height _
+            + _mainMenu.Height))
 
         Me.MinimumSize = New Size(1200, intFHeight)
         Me.Width = 1200
         Me.Height = intFHeight
-        pcaTitleBar.Width = Me.Width
-        pcaTitleBar.Top = pcbToolBar.Bottom
+        _toolBar.Width = Me.Width
+        _toolBar.Top = _mainMenu.Bottom
 
-        With pnlNetwork
+        With _mainButtonsPanel
 
             .SuspendLayout()
 
             .Left = 10
-            .Top = pcaTitleBar.Bottom + 10
+            .Top = _toolBar.Bottom + 10
             .Height = 30
             .Width = Me.Width - (402 + System.Windows.Forms.SystemInformation.HorizontalResizeBorderThickness * 2)
 
@@ -141,143 +141,143 @@ Partial Friend NotInheritable Class MainForm6
             ' 740) * 0.2 = 10.
             Dim itmLeft As Integer = CInt(((.Width - 50) * 0.25))
 
-            btnStop.Width = itmLeft
-            btnStart.Width = itmLeft
-            btnSave.Width = itmLeft
-            btnPurge.Width = itmLeft
+            _listButton.Width = itmLeft
+            _pauseButton.Width = itmLeft
+            _stopButton.Width = itmLeft
+            _exitButton.Width = itmLeft
 
-            btnStop.Height = 27
-            btnStart.Height = 27
-            btnSave.Height = 27
-            btnPurge.Height = 27
+            _listButton.Height = 27
+            _pauseButton.Height = 27
+            _stopButton.Height = 27
+            _exitButton.Height = 27
 
-            itmLeft = CInt(((.Height - btnStop.Height) * 0.5))
-            btnStop.Top = itmLeft
-            btnStart.Top = itmLeft
-            btnSave.Top = itmLeft
-            btnPurge.Top = itmLeft
+            itmLeft = CInt(((.Height - _listButton.Height) * 0.5))
+            _listButton.Top = itmLeft
+            _pauseButton.Top = itmLeft
+            _stopButton.Top = itmLeft
+            _exitButton.Top = itmLeft
 
-            itmLeft = CInt(((.Width - (btnStop.Width * 4)) * 0.2))
-            btnStop.Left = itmLeft
-            btnStart.Left = btnStop.Right + itmLeft
-            btnSave.Left = btnStart.Right + itmLeft
-            btnPurge.Left = btnSave.Right + itmLeft
+            itmLeft = CInt(((.Width - (_listButton.Width * 4)) * 0.2))
+            _listButton.Left = itmLeft
+            _pauseButton.Left = _listButton.Right + itmLeft
+            _stopButton.Left = _pauseButton.Right + itmLeft
+            _exitButton.Left = _stopButton.Right + itmLeft
 
             .ResumeLayout()
 
         End With
 
-        With pnlInfo
+        With _parametersPanel
 
             .SuspendLayout()
 
             .BorderStyle = BorderStyle.FixedSingle
             .Left = 10
-            .Top = pnlNetwork.Bottom + 10
+            .Top = _mainButtonsPanel.Bottom + 10
             .Height = 40
-            .Width = pnlNetwork.Width
+            .Width = _mainButtonsPanel.Width
             .BackColor = Color.LightCyan
 
-            ApplyButton.Height = 22
-            ApplyButton.Width = 190
+            _makeQueriesButton.Height = 22
+            _makeQueriesButton.Width = 190
 
-            lblNetwork.Height = 36
-            lblSC7.Height = 36
-            StatusLabel.Height = 36
+            _hostLabel.Height = 36
+            _userLabel.Height = 36
+            _passwordLabel.Height = 36
 
-            txtNetwork.Height = 22
-            txtSC7.Height = 22
-            SearchTextBox.Height = 22
+            _hostBox.Height = 22
+            _userBox.Height = 22
+            _passwordBox.Height = 22
 
-            txtNetwork.Width = 80
-            txtSC7.Width = 80
-            SearchTextBox.Width = 80
+            _hostBox.Width = 80
+            _userBox.Width = 80
+            _passwordBox.Width = 80
 
-            Dim itmLeft As Integer = CInt(((.Height - lblNetwork.Height) * 0.5))
-            lblNetwork.Top = itmLeft
-            lblSC7.Top = itmLeft
-            StatusLabel.Top = itmLeft
+            Dim itmLeft As Integer = CInt(((.Height - _hostLabel.Height) * 0.5))
+            _hostLabel.Top = itmLeft
+            _userLabel.Top = itmLeft
+            _passwordLabel.Top = itmLeft
 
-            ApplyButton.Top = CInt((pnlInfo.Height - ApplyButton.Height) / 2)
+            _makeQueriesButton.Top = CInt((_parametersPanel.Height - _makeQueriesButton.Height) / 2)
             itmLeft = CInt(((.Height - 22) * 0.5))
-            txtNetwork.Top = itmLeft
-            txtSC7.Top = itmLeft
-            SearchTextBox.Top = itmLeft
+            _hostBox.Top = itmLeft
+            _userBox.Top = itmLeft
+            _passwordBox.Top = itmLeft
 
             ' The 30 covers the three fixed 10-pixel gaps between each label and its text box. The
             ' rest is split into five gaps, four used before the groups and one left at the right
             ' edge.
-            itmLeft = CInt(((.Width - (lblNetwork.Width +
-                lblSC7.Width +
-                StatusLabel.Width +
-                (txtNetwork.Width +
-                txtSC7.Width +
-                SearchTextBox.Width) +
-                ApplyButton.Width) - 30) / 5))
+            itmLeft = CInt(((.Width - (_hostLabel.Width +
+                _userLabel.Width +
+                _passwordLabel.Width +
+                (_hostBox.Width +
+                _userBox.Width +
+                _passwordBox.Width) +
+                _makeQueriesButton.Width) - 30) / 5))
 
             ' When the controls are wider than the panel, the gap is held at zero rather than
             ' shifting the controls to the left.
             If itmLeft < 0 Then itmLeft = 0
 
-            lblNetwork.Left = itmLeft
-            txtNetwork.Left = lblNetwork.Right + 10
-            lblSC7.Left = txtNetwork.Right + itmLeft
-            txtSC7.Left = lblSC7.Right + 10
-            StatusLabel.Left = txtSC7.Right + itmLeft
-            SearchTextBox.Left = StatusLabel.Right + 10
-            ApplyButton.Left = SearchTextBox.Right + itmLeft
+            _hostLabel.Left = itmLeft
+            _hostBox.Left = _hostLabel.Right + 10
+            _userLabel.Left = _hostBox.Right + itmLeft
+            _userBox.Left = _userLabel.Right + 10
+            _passwordLabel.Left = _userBox.Right + itmLeft
+            _passwordBox.Left = _passwordLabel.Right + 10
+            _makeQueriesButton.Left = _passwordBox.Right + itmLeft
 
             .ResumeLayout()
 
         End With
 
-        With ResultView
+        With _resultTable
 
             .SuspendLayout()
 
             .Left = 10
-            .Top = pnlInfo.Bottom + 10
+            .Top = _parametersPanel.Bottom + 10
             ' The list takes half of the height left after the fixed bars, panels and 30 pixels of
             ' gaps, less 5. The text box below is given the same height.
             .Height = CInt((Me.Height - (30 + System.Windows.Forms.SystemInformation.FrameBorderSize.Height _
-                + pnlNetwork.Height _
-                + pnlInfo.Height _
-                + pcaTitleBar.Height _
-                + pcbToolBar.Height _
+                + _mainButtonsPanel.Height _
+                + _parametersPanel.Height _
+                + _toolBar.Height _
+                + _mainMenu.Height _
                 + System.Windows.Forms.SystemInformation.CaptionHeight _
                 + System.Windows.Forms.SystemInformation.VerticalResizeBorderThickness * 2)) * 0.5) - 5
 
-            .Width = pnlNetwork.Width + 1
+            .Width = _mainButtonsPanel.Width + 1
 
             .ResumeLayout()
 
         End With
 
-        With txtDate
+        With _textEditorBox
 
             .SuspendLayout()
 
             .Left = 10
-            .Top = ResultView.Bottom + 10
-            .Height = ResultView.Height
-            .Width = pnlNetwork.Width + 1
+            .Top = _resultTable.Bottom + 10
+            .Height = _resultTable.Height
+            .Width = _mainButtonsPanel.Width + 1
 
-            DescriptionsCheck.Top = txtDate.Top + 5
-            DescriptionsCheck.Left = txtDate.Right - (DescriptionsCheck.Width + System.Windows.Forms.SystemInformation.VerticalScrollBarWidth + 5)
+            _describeCheckBox.Top = _textEditorBox.Top + 5
+            _describeCheckBox.Left = _textEditorBox.Right - (_describeCheckBox.Width + System.Windows.Forms.SystemInformation.VerticalScrollBarWidth + 5)
 
             .ResumeLayout()
 
         End With
 
-        With pnlDataLogger
+        With _sidePanel
 
             .SuspendLayout()
 
-            .Top = pnlNetwork.Top
-            .Left = pnlNetwork.Right + 10
+            .Top = _mainButtonsPanel.Top
+            .Left = _mainButtonsPanel.Right + 10
             ' The panel reaches from the top of the network panel to the bottom of the text box,
             ' so it must follow their layout.
-            .Height = txtDate.Bottom - pnlNetwork.Top - 2
+            .Height = _textEditorBox.Bottom - _mainButtonsPanel.Top - 2
             .Width = 372
             .BorderStyle = BorderStyle.FixedSingle
             .BackColor = Color.LightCyan
@@ -286,22 +286,22 @@ Partial Friend NotInheritable Class MainForm6
 
         End With
 
-        With ProgressIndicator
+        With _progressBar
 
             .SuspendLayout()
 
             .Height = 20
             .Width = 150
 
-            .Top = txtDate.Bottom - .Height - 10
-            .Left = txtDate.Right - 10 - .Width - System.Windows.Forms.SystemInformation.VerticalScrollBarWidth
+            .Top = _textEditorBox.Bottom - .Height - 10
+            .Left = _textEditorBox.Right - 10 - .Width - System.Windows.Forms.SystemInformation.VerticalScrollBarWidth
             .Visible = False
 
             .ResumeLayout()
 
         End With
 
-        With CountLabel
+        With _sideTopLabel
 
             .SuspendLayout()
 
@@ -316,56 +316,56 @@ Partial Friend NotInheritable Class MainForm6
 
         End With
 
-        With FilterList
+        With _wmiTitlesCheckedList
 
             .SuspendLayout()
 
             .Width = 350
             .Height = 190
             .Left = 10
-            .Top = CountLabel.Bottom + 10
+            .Top = _sideTopLabel.Bottom + 10
 
             .ResumeLayout()
 
         End With
 
-        With ColumnList
+        With _wmiClassesCheckedList
 
             .SuspendLayout()
 
             .Width = 350
             .Height = 150
-            .Top = FilterList.Bottom + 10
+            .Top = _wmiTitlesCheckedList.Bottom + 10
             .Left = 10
 
             .ResumeLayout()
 
         End With
 
-        With TitleLabel
+        With _infoLabel
 
             .BackColor = Color.White
             .Height = 80
-            .Top = ColumnList.Bottom + 10
-            .Left = ColumnList.Left
-            .Width = ColumnList.Width
+            .Top = _wmiClassesCheckedList.Bottom + 10
+            .Left = _wmiClassesCheckedList.Left
+            .Width = _wmiClassesCheckedList.Width
 
         End With
 
-        With pnlSQL
+        With _moreQueriesPanel
 
             .SuspendLayout()
 
-            .Top = TitleLabel.Bottom + 10
+            .Top = _infoLabel.Bottom + 10
             .Left = 10
             .Width = 350
             ' The 62 covers the five 10-pixel gaps in this column plus 12 pixels, so the SQL panel
             ' fills what the other boxes leave.
-            .Height = pnlDataLogger.Height _
-                - CountLabel.Height _
-                - FilterList.Height _
-                - ColumnList.Height _
-                - TitleLabel.Height _
+            .Height = _sidePanel.Height _
+                - _sideTopLabel.Height _
+                - _wmiTitlesCheckedList.Height _
+                - _wmiClassesCheckedList.Height _
+                - _infoLabel.Height _
                 - 62
             .BackColor = Color.LightGray
 
@@ -374,17 +374,17 @@ Partial Friend NotInheritable Class MainForm6
         End With
 
 
-        lblTitleSQLText.AutoSize = True
-        lblTitleSQLText.Width = pnlDataLogger.Width - 10
-        lblTitleSQLText.Left = CInt((5))
-        lblTitleSQLText.Top = CInt((5))
+        _manualQueriesLabel.AutoSize = True
+        _manualQueriesLabel.Width = _sidePanel.Width - 10
+        _manualQueriesLabel.Left = CInt((5))
+        _manualQueriesLabel.Top = CInt((5))
 
-        txtSQL.AutoSize = False
-        txtSQL.Width = pnlSQL.Width - (2 * 10) - 2
-        txtSQL.Left = CInt(10)
-        txtSQL.Height = pnlSQL.Height - 25 - lblTitleSQLText.Height - 2
-        txtSQL.Top = lblTitleSQLText.Bottom + 10
-        txtSQL.BackColor = Color.White
+        _manualQueriesBox.AutoSize = False
+        _manualQueriesBox.Width = _moreQueriesPanel.Width - (2 * 10) - 2
+        _manualQueriesBox.Left = CInt(10)
+        _manualQueriesBox.Height = _moreQueriesPanel.Height - 25 - _manualQueriesLabel.Height - 2
+        _manualQueriesBox.Top = _manualQueriesLabel.Bottom + 10
+        _manualQueriesBox.BackColor = Color.White
 
         Me.ResumeLayout()
 
@@ -394,66 +394,66 @@ Partial Friend NotInheritable Class MainForm6
         Me.Visible = True
         Me.Show()
         ShowInTaskbar = True
-        TrayIcon.Visible = False
-        TrayIcon.Icon = Icon
-        btnStop.Enabled = True
+        _notifyIcon.Visible = False
+        _notifyIcon.Icon = Icon
+        _listButton.Enabled = True
 
         UpdateSelectionMenus()
 
-        FilterList.CheckOnClick = False
-        ColumnList.CheckOnClick = True
+        _wmiTitlesCheckedList.CheckOnClick = False
+        _wmiClassesCheckedList.CheckOnClick = True
 
         ' The group arrays are 1-based: group n sits at list row n - 1. With ItemCount at zero no
         ' group is added.
         For itmIndex As Integer = 1 To ItemCount
 
-            FilterList.Items.Add(GroupNames(itmIndex), False)
+            _wmiTitlesCheckedList.Items.Add(GroupNames(itmIndex), False)
 
         Next
 
-        WindowHelper.RegisterForm(Me)
+        WindowHelper.ResizeForm(Me)
 
-        txtDate.AcceptsTab = False
+        _textEditorBox.AcceptsTab = False
 
-        btnStop.TabStop = True
-        btnStart.TabStop = True
-        btnSave.TabStop = True
-        btnPurge.TabStop = True
-        txtNetwork.TabStop = True
-        txtSC7.TabStop = True
-        SearchTextBox.TabStop = True
-        ApplyButton.TabStop = True
-        ResultView.TabStop = True
-        txtDate.TabStop = True
-        DescriptionsCheck.TabStop = True
-        FilterList.TabStop = True
-        ColumnList.TabStop = True
-        txtSQL.TabStop = True
-        pcaTitleBar.TabStop = True
+        _listButton.TabStop = True
+        _pauseButton.TabStop = True
+        _stopButton.TabStop = True
+        _exitButton.TabStop = True
+        _hostBox.TabStop = True
+        _userBox.TabStop = True
+        _passwordBox.TabStop = True
+        _makeQueriesButton.TabStop = True
+        _resultTable.TabStop = True
+        _textEditorBox.TabStop = True
+        _describeCheckBox.TabStop = True
+        _wmiTitlesCheckedList.TabStop = True
+        _wmiClassesCheckedList.TabStop = True
+        _manualQueriesBox.TabStop = True
+        _toolBar.TabStop = True
 
         ' Tab indexes go in steps of 3, leaving free values between neighbours.
-        pnlNetwork.TabIndex = 3
-        btnStop.TabIndex = 6
-        btnStart.TabIndex = 9
-        btnSave.TabIndex = 12
-        btnPurge.TabIndex = 15
-        pnlInfo.TabIndex = 18
-        txtNetwork.TabIndex = 21
-        txtSC7.TabIndex = 24
-        SearchTextBox.TabIndex = 27
-        ApplyButton.TabIndex = 30
-        ResultView.TabIndex = 33
-        txtDate.TabIndex = 36
-        DescriptionsCheck.TabIndex = 39
-        pnlDataLogger.TabIndex = 42
-        FilterList.TabIndex = 45
-        ColumnList.TabIndex = 48
-        pnlSQL.TabIndex = 51
-        txtSQL.TabIndex = 54
-        pcaTitleBar.TabIndex = 57
+        _mainButtonsPanel.TabIndex = 3
+        _listButton.TabIndex = 6
+        _pauseButton.TabIndex = 9
+        _stopButton.TabIndex = 12
+        _exitButton.TabIndex = 15
+        _parametersPanel.TabIndex = 18
+        _hostBox.TabIndex = 21
+        _userBox.TabIndex = 24
+        _passwordBox.TabIndex = 27
+        _makeQueriesButton.TabIndex = 30
+        _resultTable.TabIndex = 33
+        _textEditorBox.TabIndex = 36
+        _describeCheckBox.TabIndex = 39
+        _sidePanel.TabIndex = 42
+        _wmiTitlesCheckedList.TabIndex = 45
+        _wmiClassesCheckedList.TabIndex = 48
+        _moreQueriesPanel.TabIndex = 51
+        _manualQueriesBox.TabIndex = 54
+        _toolBar.TabIndex = 57
 
         ' A non-empty application name replaces the default network text set earlier.
-        If Not AppName = String.Empty Then txtNetwork.Text = AppName
+        If Not AppName = String.Empty Then _hostBox.Text = AppName
 
         _isLoaded = True
 
@@ -467,12 +467,12 @@ Partial Friend NotInheritable Class MainForm6
 
         Dim itmIndex As Integer
 
-        With ColumnList
+        With _wmiClassesCheckedList
 
             ' GetItemChecked is True for both Checked and Indeterminate, so an unchecked group
             ' turns all its items on and a checked or mixed group turns them all off. Only the
-            ' items listed in ColumnList, the shown group, are changed.
-            If Not FilterList.GetItemChecked(FilterList.SelectedIndex) Then
+            ' items listed in _wmiClassesCheckedList, the shown group, are changed.
+            If Not _wmiTitlesCheckedList.GetItemChecked(_wmiTitlesCheckedList.SelectedIndex) Then
 
                 For itmIndex = 0 To .Items.Count - 1
                     .SetItemChecked(itmIndex, True)
@@ -499,7 +499,7 @@ Partial Friend NotInheritable Class MainForm6
 
         On Error Resume Next
 
-        FilterList.SelectedIndex = -1
+        _wmiTitlesCheckedList.SelectedIndex = -1
 
     End Sub
 
@@ -507,12 +507,12 @@ Partial Friend NotInheritable Class MainForm6
 
         On Error Resume Next
 
-        If FilterList.SelectedIndex = -1 Then Exit Sub
+        If _wmiTitlesCheckedList.SelectedIndex = -1 Then Exit Sub
         ' _isLoaded is only set at the end of loading, so selection events raised while the form
         ' is built are ignored.
         If _isLoaded = False Then Exit Sub
 
-        Dim itmIndex As Integer = FilterList.SelectedIndex + 1
+        Dim itmIndex As Integer = _wmiTitlesCheckedList.SelectedIndex + 1
 
         ' The groups are 1-based, and _portIndex starts at 0, so the first selection always fills
         ' the list. Picking the shown group again does not rebuild it, even after
@@ -523,10 +523,10 @@ Partial Friend NotInheritable Class MainForm6
         Dim fc, fs As Boolean
         Dim itmCount As Integer
 
-        CountLabel.Text = GroupDetails(_portIndex)
-        TitleLabel.Text = String.Empty
+        _sideTopLabel.Text = GroupDetails(_portIndex)
+        _infoLabel.Text = String.Empty
 
-        With ColumnList
+        With _wmiClassesCheckedList
 
             .Items.Clear()
 
@@ -557,11 +557,11 @@ Partial Friend NotInheritable Class MainForm6
         ' disabled, giving Checked, and fc stays True only when none is enabled, giving Unchecked.
         ' An empty group leaves both True and shows as Checked.
         If fs Then
-            FilterList.SetItemCheckState(itmIndex - 1, CheckState.Checked)
+            _wmiTitlesCheckedList.SetItemCheckState(itmIndex - 1, CheckState.Checked)
         ElseIf fc Then
-            FilterList.SetItemCheckState(itmIndex - 1, CheckState.Unchecked)
+            _wmiTitlesCheckedList.SetItemCheckState(itmIndex - 1, CheckState.Unchecked)
         Else
-            FilterList.SetItemCheckState(itmIndex - 1, CheckState.Indeterminate)
+            _wmiTitlesCheckedList.SetItemCheckState(itmIndex - 1, CheckState.Indeterminate)
         End If
 
     End Sub
@@ -570,17 +570,17 @@ Partial Friend NotInheritable Class MainForm6
 
         On Error Resume Next
 
-        Dim itmIndexS As Integer = ColumnList.SelectedIndex
+        Dim itmIndexS As Integer = _wmiClassesCheckedList.SelectedIndex
 
         If itmIndexS = -1 Then Exit Sub
 
-        Entries(ColumnList.Items(itmIndexS).ToString()).SetEnabled(ColumnList.GetItemChecked(itmIndexS))
+        Entries(_wmiClassesCheckedList.Items(itmIndexS).ToString()).SetEnabled(_wmiClassesCheckedList.GetItemChecked(itmIndexS))
 
         Dim fc, fs As Boolean
         fc = True
         fs = True
 
-        Dim itmIndex As Integer = FilterList.SelectedIndex
+        Dim itmIndex As Integer = _wmiTitlesCheckedList.SelectedIndex
 
         ' Here fc is cleared by a disabled item and fs by an enabled one, so fc True means all are
         ' enabled and fs True means none are. An empty group counts as all enabled and shows as
@@ -599,11 +599,11 @@ Partial Friend NotInheritable Class MainForm6
 
         Next
 
-        TitleLabel.Text = String.Empty
+        _infoLabel.Text = String.Empty
         ' Details is keyed by the lowercased item text, and the title shows the second term of the
         ' set.
-        If Details.ContainsKey(LCase(ColumnList.Items(ColumnList.SelectedIndex).ToString())) Then
-            TitleLabel.Text = Details(LCase(ColumnList.Items(ColumnList.SelectedIndex).ToString())).GetTerms()(1)
+        If Details.ContainsKey(LCase(_wmiClassesCheckedList.Items(_wmiClassesCheckedList.SelectedIndex).ToString())) Then
+            _infoLabel.Text = Details(LCase(_wmiClassesCheckedList.Items(_wmiClassesCheckedList.SelectedIndex).ToString())).GetTerms()(1)
         End If
 
         ' While this flag is set, OnItemCheck returns at once, so setting the group's box from its
@@ -611,11 +611,11 @@ Partial Friend NotInheritable Class MainForm6
         _isScanning = True
 
         If fc Then
-            FilterList.SetItemCheckState(itmIndex, CheckState.Checked)
+            _wmiTitlesCheckedList.SetItemCheckState(itmIndex, CheckState.Checked)
         ElseIf fs Then
-            FilterList.SetItemCheckState(itmIndex, CheckState.Unchecked)
+            _wmiTitlesCheckedList.SetItemCheckState(itmIndex, CheckState.Unchecked)
         Else
-            FilterList.SetItemCheckState(itmIndex, CheckState.Indeterminate)
+            _wmiTitlesCheckedList.SetItemCheckState(itmIndex, CheckState.Indeterminate)
         End If
 
         _isScanning = False

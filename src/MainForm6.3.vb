@@ -27,18 +27,18 @@ Partial Friend NotInheritable Class MainForm6
 
         ' SelectedText is an empty string when nothing is selected, so Length 0 means no
         ' selection.
-        Dim selection As String = ResultTextBox.SelectedText
+        Dim selection As String = _textEditorBox.SelectedText
 
         ' The editor menu's caption shows whether a selection exists.
         If selection.Length > 0 Then
-            TextEditorMenu.Text = ResourceStrings.Texts(136)
+            _textEditorMenu.Text = ResourceStrings.Texts(136)
         Else
-            TextEditorMenu.Text = ResourceStrings.Texts(137)
+            _textEditorMenu.Text = ResourceStrings.Texts(137)
         End If
 
         If selection.Length > 0 Then
 
-            Dim wordInfo As CurrentWordInfo = New CurrentWordInfo(ResultTextBox)
+            Dim wordInfo As CurrentWordInfo = New CurrentWordInfo(_textEditorBox)
 
             Dim wordStart As Int32 = wordInfo.GetWordStart
             Dim wordEnd As Int32 = wordInfo.GetWordStart + wordInfo.GetWordLength
@@ -49,11 +49,11 @@ Partial Friend NotInheritable Class MainForm6
             ' becomes the caption. For example, the word "Example.com" with "example" selected
             ' gives the caption "example". A selection that reaches past the word, such as two
             ' words with a space, leaves the whole word as the caption.
-            If LCase(MockCaption).Contains(LCase(ResultTextBox.SelectedText)) Then
-                MockCaption = ResultTextBox.SelectedText
+            If LCase(MockCaption).Contains(LCase(_textEditorBox.SelectedText)) Then
+                MockCaption = _textEditorBox.SelectedText
             End If
 
-            With ResultContextMenu.Items
+            With _editorContextMenu.Items
 
                 ' The IP test comes before the host-name test, so text that matches both patterns
                 ' gets the IP captions. The IP branch and the host-name branch share resource
@@ -67,308 +67,308 @@ Partial Friend NotInheritable Class MainForm6
                     ' with MockCaption.
                     alt.Append(ResourceStrings.Texts(138).Replace(StringLookup.GetString2(-118242308), MockCaption))
 
-                    NewMenuItem.Text = alt.ToString
-                    NewMenuItem.Enabled = True
-                    NewButton.Text = alt.ToString
-                    NewButton.Enabled = True
-                    AboutMenuItem.Text = alt.ToString
-                    AboutMenuItem.Enabled = True
+                    _pingHostMenuItem.Text = alt.ToString
+                    _pingHostMenuItem.Enabled = True
+                    _pingHostToolButton.Text = alt.ToString
+                    _pingHostToolButton.Enabled = True
+                    _pingMenuItem.Text = alt.ToString
+                    _pingMenuItem.Enabled = True
 
                     alt = New StringBuilder
                     alt.Append(ResourceStrings.Texts(139).Replace(StringLookup.GetString2(-118242308), MockCaption))
 
-                    OpenMenuItem.Text = alt.ToString
-                    OpenMenuItem.Enabled = True
-                    OpenButton.Text = alt.ToString
-                    OpenButton.Enabled = True
-                    ImportMenuItem.Text = alt.ToString
-                    ImportMenuItem.Enabled = True
+                    _traceRouteEntryMenuItem.Text = alt.ToString
+                    _traceRouteEntryMenuItem.Enabled = True
+                    _traceRouteToolButton.Text = alt.ToString
+                    _traceRouteToolButton.Enabled = True
+                    _tracerouteMenuItem.Text = alt.ToString
+                    _tracerouteMenuItem.Enabled = True
 
                     alt = New StringBuilder
                     alt.Append(ResourceStrings.Texts(140).Replace(StringLookup.GetString2(-118242308), MockCaption))
 
-                    FileMenuItem.Text = alt.ToString
-                    FileMenuItem.Enabled = True
-                    SaveButton.Text = alt.ToString
-                    SaveButton.Enabled = True
-                    ReportMenuItem.Text = alt.ToString
-                    ReportMenuItem.Enabled = True
+                    _resolveDnsEntryMenuItem.Text = alt.ToString
+                    _resolveDnsEntryMenuItem.Enabled = True
+                    _resolveDnsToolButton.Text = alt.ToString
+                    _resolveDnsToolButton.Enabled = True
+                    _resolveDnsMenuItem.Text = alt.ToString
+                    _resolveDnsMenuItem.Enabled = True
 
                     alt = New StringBuilder
                     alt.Append(ResourceStrings.Texts(141).Replace(StringLookup.GetString2(-118242308), MockCaption))
 
-                    EditMenuItem.Text = alt.ToString
-                    EditMenuItem.Enabled = True
-                    PrintButton.Text = alt.ToString
-                    PrintButton.Enabled = True
-                    HelpMenuItem.Text = alt.ToString
-                    HelpMenuItem.Enabled = True
+                    _whoisEntryMenuItem.Text = alt.ToString
+                    _whoisEntryMenuItem.Enabled = True
+                    _whoisToolButton.Text = alt.ToString
+                    _whoisToolButton.Enabled = True
+                    _whoisMenuItem.Text = alt.ToString
+                    _whoisMenuItem.Enabled = True
 
                     alt = New StringBuilder
                     alt.Append(ResourceStrings.Texts(142).Replace(StringLookup.GetString2(-118242308), MockCaption))
 
-                    ViewMenuItem.Text = alt.ToString
-                    ViewMenuItem.Enabled = True
-                    PreviewButton.Text = alt.ToString
-                    PreviewButton.Enabled = True
-                    ExportMenuItem.Text = alt.ToString
-                    ExportMenuItem.Enabled = True
+                    _portScannerMenuItem.Text = alt.ToString
+                    _portScannerMenuItem.Enabled = True
+                    _portScannerToolButton.Text = alt.ToString
+                    _portScannerToolButton.Enabled = True
+                    _portScanMenuItem.Text = alt.ToString
+                    _portScanMenuItem.Enabled = True
 
                     alt = New StringBuilder
                     alt.Append(ResourceStrings.Texts(143).Replace(StringLookup.GetString2(-118242308), MockCaption))
 
-                    QueriesMenu.Text = alt.ToString
-                    QueriesMenu.Enabled = True
-                    QueryButton.Text = alt.ToString
-                    QueryButton.Enabled = True
-                    QueriesMenuItem.Text = alt.ToString
-                    QueriesMenuItem.Enabled = True
+                    _queriesMenu.Text = alt.ToString
+                    _queriesMenu.Enabled = True
+                    _queryButton.Text = alt.ToString
+                    _queryButton.Enabled = True
+                    _queriesMenuItem.Text = alt.ToString
+                    _queriesMenuItem.Enabled = True
 
                     alt = New StringBuilder
                     alt.Append(ResourceStrings.Texts(144).Replace(StringLookup.GetString2(-118242308), MockCaption))
 
-                    SelectAllMenuItem.Text = alt.ToString
-                    SelectAllMenuItem.Enabled = True
-                    ZoomInButton.Text = alt.ToString
-                    ZoomInButton.Enabled = True
-                    ToolsMenuItem.Text = alt.ToString
-                    ToolsMenuItem.Enabled = True
+                    _navigateMenuItem.Text = alt.ToString
+                    _navigateMenuItem.Enabled = True
+                    _browseToolButton.Text = alt.ToString
+                    _browseToolButton.Enabled = True
+                    _browserMenuItem.Text = alt.ToString
+                    _browserMenuItem.Enabled = True
 
                     alt = New StringBuilder
                     alt.Append(ResourceStrings.Texts(145).Replace(StringLookup.GetString2(-118242308), MockCaption))
 
-                    FindMenuItem.Text = alt.ToString
-                    FindMenuItem.Enabled = True
-                    ZoomOutButton.Text = alt.ToString
-                    ZoomOutButton.Enabled = True
-                    ScriptMenuItem.Text = alt.ToString
-                    ScriptMenuItem.Enabled = True
+                    _remoteDesktopTopMenuItem.Text = alt.ToString
+                    _remoteDesktopTopMenuItem.Enabled = True
+                    _remoteDesktopToolButton.Text = alt.ToString
+                    _remoteDesktopToolButton.Enabled = True
+                    _remoteDesktopMenuItem.Text = alt.ToString
+                    _remoteDesktopMenuItem.Enabled = True
 
                     alt = New StringBuilder
                     alt.Append(ResourceStrings.Texts(146).Replace(StringLookup.GetString2(-118242308), MockCaption))
 
-                    RedoMenuItem.Text = alt.ToString
-                    RedoMenuItem.Enabled = True
-                    FitButton.Text = alt.ToString
-                    FitButton.Enabled = True
-                    MacroMenuItem.Text = alt.ToString
-                    MacroMenuItem.Enabled = True
+                    _sshTopMenuItem.Text = alt.ToString
+                    _sshTopMenuItem.Enabled = True
+                    _sshToolButton.Text = alt.ToString
+                    _sshToolButton.Enabled = True
+                    _sshMenuItem.Text = alt.ToString
+                    _sshMenuItem.Enabled = True
 
                     alt = New StringBuilder
                     alt.Append(ResourceStrings.Texts(147).Replace(StringLookup.GetString2(-118242308), MockCaption))
 
-                    CopyMenuItem.Text = alt.ToString
-                    CopyMenuItem.Enabled = True
-                    ActualSizeButton.Text = alt.ToString
-                    ActualSizeButton.Enabled = True
-                    PluginMenuItem.Text = alt.ToString
-                    PluginMenuItem.Enabled = True
+                    _telnetTopMenuItem.Text = alt.ToString
+                    _telnetTopMenuItem.Enabled = True
+                    _telnetToolButton.Text = alt.ToString
+                    _telnetToolButton.Enabled = True
+                    _telnetMenuItem.Text = alt.ToString
+                    _telnetMenuItem.Enabled = True
 
                     alt = New StringBuilder
                     alt.Append(ResourceStrings.Texts(148).Replace(StringLookup.GetString2(-118242308), MockCaption))
 
-                    PasteMenuItem.Text = alt.ToString
-                    PasteMenuItem.Enabled = True
-                    RotateLeftButton.Text = alt.ToString
-                    RotateLeftButton.Enabled = True
-                    ThemeMenuItem.Text = alt.ToString
-                    ThemeMenuItem.Enabled = True
+                    _rloginTopMenuItem.Text = alt.ToString
+                    _rloginTopMenuItem.Enabled = True
+                    _rloginToolButton.Text = alt.ToString
+                    _rloginToolButton.Enabled = True
+                    _rloginMenuItem.Text = alt.ToString
+                    _rloginMenuItem.Enabled = True
 
                     alt = New StringBuilder
                     alt.Append(ResourceStrings.Texts(149).Replace(StringLookup.GetString2(-118242308), MockCaption))
 
-                    DeleteMenuItem.Text = alt.ToString
-                    DeleteMenuItem.Enabled = True
-                    RotateRightButton.Text = alt.ToString
-                    RotateRightButton.Enabled = True
-                    LanguageMenuItem.Text = alt.ToString
-                    LanguageMenuItem.Enabled = True
+                    _rawTopMenuItem.Text = alt.ToString
+                    _rawTopMenuItem.Enabled = True
+                    _rawToolButton.Text = alt.ToString
+                    _rawToolButton.Enabled = True
+                    _rawMenuItem.Text = alt.ToString
+                    _rawMenuItem.Enabled = True
 
                     alt = New StringBuilder
                     alt.Append(ResourceStrings.Texts(150).Replace(StringLookup.GetString2(-118242308), MockCaption))
 
                     ' In the IP branch the last three groups get a caption but stay disabled. Only
                     ' the host-name branch enables them.
-                    RecentMenuItem.Text = alt.ToString
-                    RecentMenuItem.Enabled = False
-                    FlipButton.Text = alt.ToString
-                    FlipButton.Enabled = False
-                    BackupMenuItem.Text = alt.ToString
-                    BackupMenuItem.Enabled = False
+                    _alexaTopMenuItem.Text = alt.ToString
+                    _alexaTopMenuItem.Enabled = False
+                    _alexaToolButton.Text = alt.ToString
+                    _alexaToolButton.Enabled = False
+                    _alexaMenuItem.Text = alt.ToString
+                    _alexaMenuItem.Enabled = False
 
                     alt = New StringBuilder
                     alt.Append(ResourceStrings.Texts(151).Replace(StringLookup.GetString2(-118242308), MockCaption))
 
-                    SettingsMenuItem.Text = alt.ToString
-                    SettingsMenuItem.Enabled = False
-                    CropButton.Text = alt.ToString
-                    CropButton.Enabled = False
-                    RestoreMenuItem.Text = alt.ToString
-                    RestoreMenuItem.Enabled = False
+                    _internetArchiveTopMenuItem.Text = alt.ToString
+                    _internetArchiveTopMenuItem.Enabled = False
+                    _internetArchiveToolButton.Text = alt.ToString
+                    _internetArchiveToolButton.Enabled = False
+                    _internetArchiveMenuItem.Text = alt.ToString
+                    _internetArchiveMenuItem.Enabled = False
 
                     alt = New StringBuilder
                     alt.Append(ResourceStrings.Texts(152).Replace(StringLookup.GetString2(-118242308), MockCaption))
 
-                    LogMenuItem.Text = alt.ToString
-                    LogMenuItem.Enabled = False
-                    ClearButton.Text = alt.ToString
-                    ClearButton.Enabled = False
-                    DebugMenuItem.Text = alt.ToString
-                    DebugMenuItem.Enabled = False
+                    _searchEngineTopMenuItem.Text = alt.ToString
+                    _searchEngineTopMenuItem.Enabled = False
+                    _searchEngineToolButton.Text = alt.ToString
+                    _searchEngineToolButton.Enabled = False
+                    _searchEngineMenuItem.Text = alt.ToString
+                    _searchEngineMenuItem.Enabled = False
 
                 ElseIf TextPatterns.HostNamePattern.IsMatch(MockCaption) Then
 
                     Dim alt As StringBuilder = New StringBuilder
                     alt.Append(ResourceStrings.Texts(138).Replace(StringLookup.GetString2(-118242308), MockCaption))
 
-                    NewMenuItem.Text = alt.ToString
-                    NewMenuItem.Enabled = True
-                    NewButton.Text = alt.ToString
-                    NewButton.Enabled = True
-                    AboutMenuItem.Text = alt.ToString
-                    AboutMenuItem.Enabled = True
+                    _pingHostMenuItem.Text = alt.ToString
+                    _pingHostMenuItem.Enabled = True
+                    _pingHostToolButton.Text = alt.ToString
+                    _pingHostToolButton.Enabled = True
+                    _pingMenuItem.Text = alt.ToString
+                    _pingMenuItem.Enabled = True
 
                     alt = New StringBuilder
                     alt.Append(ResourceStrings.Texts(139).Replace(StringLookup.GetString2(-118242308), MockCaption))
 
-                    OpenMenuItem.Text = alt.ToString
-                    OpenMenuItem.Enabled = True
-                    OpenButton.Text = alt.ToString
-                    OpenButton.Enabled = True
-                    ImportMenuItem.Text = alt.ToString
-                    ImportMenuItem.Enabled = True
+                    _traceRouteEntryMenuItem.Text = alt.ToString
+                    _traceRouteEntryMenuItem.Enabled = True
+                    _traceRouteToolButton.Text = alt.ToString
+                    _traceRouteToolButton.Enabled = True
+                    _tracerouteMenuItem.Text = alt.ToString
+                    _tracerouteMenuItem.Enabled = True
 
                     alt = New StringBuilder
                     alt.Append(ResourceStrings.Texts(153).Replace(StringLookup.GetString2(-118242308), MockCaption))
 
-                    FileMenuItem.Text = alt.ToString
-                    FileMenuItem.Enabled = True
-                    SaveButton.Text = alt.ToString
-                    SaveButton.Enabled = True
-                    ReportMenuItem.Text = alt.ToString
-                    ReportMenuItem.Enabled = True
+                    _resolveDnsEntryMenuItem.Text = alt.ToString
+                    _resolveDnsEntryMenuItem.Enabled = True
+                    _resolveDnsToolButton.Text = alt.ToString
+                    _resolveDnsToolButton.Enabled = True
+                    _resolveDnsMenuItem.Text = alt.ToString
+                    _resolveDnsMenuItem.Enabled = True
 
                     alt = New StringBuilder
                     alt.Append(ResourceStrings.Texts(154).Replace(StringLookup.GetString2(-118242308), MockCaption))
 
-                    EditMenuItem.Text = alt.ToString
-                    EditMenuItem.Enabled = True
-                    PrintButton.Text = alt.ToString
-                    PrintButton.Enabled = True
-                    HelpMenuItem.Text = alt.ToString
-                    HelpMenuItem.Enabled = True
+                    _whoisEntryMenuItem.Text = alt.ToString
+                    _whoisEntryMenuItem.Enabled = True
+                    _whoisToolButton.Text = alt.ToString
+                    _whoisToolButton.Enabled = True
+                    _whoisMenuItem.Text = alt.ToString
+                    _whoisMenuItem.Enabled = True
 
                     alt = New StringBuilder
                     alt.Append(ResourceStrings.Texts(142).Replace(StringLookup.GetString2(-118242308), MockCaption))
 
-                    ViewMenuItem.Text = alt.ToString
-                    ViewMenuItem.Enabled = True
-                    PreviewButton.Text = alt.ToString
-                    PreviewButton.Enabled = True
-                    ExportMenuItem.Text = alt.ToString
-                    ExportMenuItem.Enabled = True
+                    _portScannerMenuItem.Text = alt.ToString
+                    _portScannerMenuItem.Enabled = True
+                    _portScannerToolButton.Text = alt.ToString
+                    _portScannerToolButton.Enabled = True
+                    _portScanMenuItem.Text = alt.ToString
+                    _portScanMenuItem.Enabled = True
 
                     alt = New StringBuilder
                     alt.Append(ResourceStrings.Texts(143).Replace(StringLookup.GetString2(-118242308), MockCaption))
 
-                    QueriesMenu.Text = alt.ToString
-                    QueriesMenu.Enabled = True
-                    QueryButton.Text = alt.ToString
-                    QueryButton.Enabled = True
-                    QueriesMenuItem.Text = alt.ToString
-                    QueriesMenuItem.Enabled = True
+                    _queriesMenu.Text = alt.ToString
+                    _queriesMenu.Enabled = True
+                    _queryButton.Text = alt.ToString
+                    _queryButton.Enabled = True
+                    _queriesMenuItem.Text = alt.ToString
+                    _queriesMenuItem.Enabled = True
 
                     alt = New StringBuilder
                     alt.Append(ResourceStrings.Texts(144).Replace(StringLookup.GetString2(-118242308), MockCaption))
 
-                    SelectAllMenuItem.Text = alt.ToString
-                    SelectAllMenuItem.Enabled = True
-                    ZoomInButton.Text = alt.ToString
-                    ZoomInButton.Enabled = True
-                    ToolsMenuItem.Text = alt.ToString
-                    ToolsMenuItem.Enabled = True
+                    _navigateMenuItem.Text = alt.ToString
+                    _navigateMenuItem.Enabled = True
+                    _browseToolButton.Text = alt.ToString
+                    _browseToolButton.Enabled = True
+                    _browserMenuItem.Text = alt.ToString
+                    _browserMenuItem.Enabled = True
 
                     alt = New StringBuilder
                     alt.Append(ResourceStrings.Texts(145).Replace(StringLookup.GetString2(-118242308), MockCaption))
 
-                    FindMenuItem.Text = alt.ToString
-                    FindMenuItem.Enabled = True
-                    ZoomOutButton.Text = alt.ToString
-                    ZoomOutButton.Enabled = True
-                    ScriptMenuItem.Text = alt.ToString
-                    ScriptMenuItem.Enabled = True
+                    _remoteDesktopTopMenuItem.Text = alt.ToString
+                    _remoteDesktopTopMenuItem.Enabled = True
+                    _remoteDesktopToolButton.Text = alt.ToString
+                    _remoteDesktopToolButton.Enabled = True
+                    _remoteDesktopMenuItem.Text = alt.ToString
+                    _remoteDesktopMenuItem.Enabled = True
 
                     alt = New StringBuilder
                     alt.Append(ResourceStrings.Texts(146).Replace(StringLookup.GetString2(-118242308), MockCaption))
 
-                    RedoMenuItem.Text = alt.ToString
-                    RedoMenuItem.Enabled = True
-                    FitButton.Text = alt.ToString
-                    FitButton.Enabled = True
-                    MacroMenuItem.Text = alt.ToString
-                    MacroMenuItem.Enabled = True
+                    _sshTopMenuItem.Text = alt.ToString
+                    _sshTopMenuItem.Enabled = True
+                    _sshToolButton.Text = alt.ToString
+                    _sshToolButton.Enabled = True
+                    _sshMenuItem.Text = alt.ToString
+                    _sshMenuItem.Enabled = True
 
                     alt = New StringBuilder
                     alt.Append(ResourceStrings.Texts(147).Replace(StringLookup.GetString2(-118242308), MockCaption))
 
-                    CopyMenuItem.Text = alt.ToString
-                    CopyMenuItem.Enabled = True
-                    ActualSizeButton.Text = alt.ToString
-                    ActualSizeButton.Enabled = True
-                    PluginMenuItem.Text = alt.ToString
-                    PluginMenuItem.Enabled = True
+                    _telnetTopMenuItem.Text = alt.ToString
+                    _telnetTopMenuItem.Enabled = True
+                    _telnetToolButton.Text = alt.ToString
+                    _telnetToolButton.Enabled = True
+                    _telnetMenuItem.Text = alt.ToString
+                    _telnetMenuItem.Enabled = True
 
                     alt = New StringBuilder
                     alt.Append(ResourceStrings.Texts(148).Replace(StringLookup.GetString2(-118242308), MockCaption))
 
-                    PasteMenuItem.Text = alt.ToString
-                    PasteMenuItem.Enabled = True
-                    RotateLeftButton.Text = alt.ToString
-                    RotateLeftButton.Enabled = True
-                    ThemeMenuItem.Text = alt.ToString
-                    ThemeMenuItem.Enabled = True
+                    _rloginTopMenuItem.Text = alt.ToString
+                    _rloginTopMenuItem.Enabled = True
+                    _rloginToolButton.Text = alt.ToString
+                    _rloginToolButton.Enabled = True
+                    _rloginMenuItem.Text = alt.ToString
+                    _rloginMenuItem.Enabled = True
 
                     alt = New StringBuilder
                     alt.Append(ResourceStrings.Texts(149).Replace(StringLookup.GetString2(-118242308), MockCaption))
 
-                    DeleteMenuItem.Text = alt.ToString
-                    DeleteMenuItem.Enabled = True
-                    RotateRightButton.Text = alt.ToString
-                    RotateRightButton.Enabled = True
-                    LanguageMenuItem.Text = alt.ToString
-                    LanguageMenuItem.Enabled = True
+                    _rawTopMenuItem.Text = alt.ToString
+                    _rawTopMenuItem.Enabled = True
+                    _rawToolButton.Text = alt.ToString
+                    _rawToolButton.Enabled = True
+                    _rawMenuItem.Text = alt.ToString
+                    _rawMenuItem.Enabled = True
 
                     alt = New StringBuilder
                     ' Texts 155-157 are used only here. These three groups are enabled only when
                     ' the text is a host name and not an IP match.
                     alt.Append(ResourceStrings.Texts(155).Replace(StringLookup.GetString2(-118242308), MockCaption))
 
-                    RecentMenuItem.Text = alt.ToString
-                    RecentMenuItem.Enabled = True
-                    FlipButton.Text = alt.ToString
-                    FlipButton.Enabled = True
-                    BackupMenuItem.Text = alt.ToString
-                    BackupMenuItem.Enabled = True
+                    _alexaTopMenuItem.Text = alt.ToString
+                    _alexaTopMenuItem.Enabled = True
+                    _alexaToolButton.Text = alt.ToString
+                    _alexaToolButton.Enabled = True
+                    _alexaMenuItem.Text = alt.ToString
+                    _alexaMenuItem.Enabled = True
 
                     alt = New StringBuilder
                     alt.Append(ResourceStrings.Texts(156).Replace(StringLookup.GetString2(-118242308), MockCaption))
 
-                    SettingsMenuItem.Text = alt.ToString
-                    SettingsMenuItem.Enabled = True
-                    CropButton.Text = alt.ToString
-                    CropButton.Enabled = True
-                    RestoreMenuItem.Text = alt.ToString
-                    RestoreMenuItem.Enabled = True
+                    _internetArchiveTopMenuItem.Text = alt.ToString
+                    _internetArchiveTopMenuItem.Enabled = True
+                    _internetArchiveToolButton.Text = alt.ToString
+                    _internetArchiveToolButton.Enabled = True
+                    _internetArchiveMenuItem.Text = alt.ToString
+                    _internetArchiveMenuItem.Enabled = True
 
                     alt = New StringBuilder
                     alt.Append(ResourceStrings.Texts(157).Replace(StringLookup.GetString2(-118242308), MockCaption))
 
-                    LogMenuItem.Text = alt.ToString
-                    LogMenuItem.Enabled = True
-                    ClearButton.Text = alt.ToString
-                    ClearButton.Enabled = True
-                    DebugMenuItem.Text = alt.ToString
-                    DebugMenuItem.Enabled = True
+                    _searchEngineTopMenuItem.Text = alt.ToString
+                    _searchEngineTopMenuItem.Enabled = True
+                    _searchEngineToolButton.Text = alt.ToString
+                    _searchEngineToolButton.Enabled = True
+                    _searchEngineMenuItem.Text = alt.ToString
+                    _searchEngineMenuItem.Enabled = True
 
                 Else
 
@@ -378,152 +378,152 @@ Partial Friend NotInheritable Class MainForm6
                     Dim alt As StringBuilder = New StringBuilder
                     alt.Append(ResourceStrings.Texts(158).Replace(StringLookup.GetString2(-118242308), MockCaption))
 
-                    NewMenuItem.Text = alt.ToString
-                    NewMenuItem.Enabled = False
-                    NewButton.Text = alt.ToString
-                    NewButton.Enabled = False
-                    AboutMenuItem.Text = alt.ToString
-                    AboutMenuItem.Enabled = False
+                    _pingHostMenuItem.Text = alt.ToString
+                    _pingHostMenuItem.Enabled = False
+                    _pingHostToolButton.Text = alt.ToString
+                    _pingHostToolButton.Enabled = False
+                    _pingMenuItem.Text = alt.ToString
+                    _pingMenuItem.Enabled = False
 
                     alt = New StringBuilder
                     alt.Append(ResourceStrings.Texts(159).Replace(StringLookup.GetString2(-118242308), MockCaption))
 
-                    OpenMenuItem.Text = alt.ToString
-                    OpenMenuItem.Enabled = False
-                    OpenButton.Text = alt.ToString
-                    OpenButton.Enabled = False
-                    ImportMenuItem.Text = alt.ToString
-                    ImportMenuItem.Enabled = False
+                    _traceRouteEntryMenuItem.Text = alt.ToString
+                    _traceRouteEntryMenuItem.Enabled = False
+                    _traceRouteToolButton.Text = alt.ToString
+                    _traceRouteToolButton.Enabled = False
+                    _tracerouteMenuItem.Text = alt.ToString
+                    _tracerouteMenuItem.Enabled = False
 
                     alt = New StringBuilder
                     alt.Append(ResourceStrings.Texts(160).Replace(StringLookup.GetString2(-118242308), MockCaption))
 
-                    FileMenuItem.Text = alt.ToString
-                    FileMenuItem.Enabled = False
-                    SaveButton.Text = alt.ToString
-                    SaveButton.Enabled = False
-                    ReportMenuItem.Text = alt.ToString
-                    ReportMenuItem.Enabled = False
+                    _resolveDnsEntryMenuItem.Text = alt.ToString
+                    _resolveDnsEntryMenuItem.Enabled = False
+                    _resolveDnsToolButton.Text = alt.ToString
+                    _resolveDnsToolButton.Enabled = False
+                    _resolveDnsMenuItem.Text = alt.ToString
+                    _resolveDnsMenuItem.Enabled = False
 
                     alt = New StringBuilder
                     alt.Append(ResourceStrings.Texts(161).Replace(StringLookup.GetString2(-118242308), MockCaption))
 
-                    EditMenuItem.Text = alt.ToString
-                    EditMenuItem.Enabled = False
-                    PrintButton.Text = alt.ToString
-                    PrintButton.Enabled = False
-                    HelpMenuItem.Text = alt.ToString
-                    HelpMenuItem.Enabled = False
+                    _whoisEntryMenuItem.Text = alt.ToString
+                    _whoisEntryMenuItem.Enabled = False
+                    _whoisToolButton.Text = alt.ToString
+                    _whoisToolButton.Enabled = False
+                    _whoisMenuItem.Text = alt.ToString
+                    _whoisMenuItem.Enabled = False
 
                     alt = New StringBuilder
                     alt.Append(ResourceStrings.Texts(162).Replace(StringLookup.GetString2(-118242308), MockCaption))
 
-                    ViewMenuItem.Text = alt.ToString
-                    ViewMenuItem.Enabled = False
-                    PreviewButton.Text = alt.ToString
-                    PreviewButton.Enabled = False
-                    ExportMenuItem.Text = alt.ToString
-                    ExportMenuItem.Enabled = False
+                    _portScannerMenuItem.Text = alt.ToString
+                    _portScannerMenuItem.Enabled = False
+                    _portScannerToolButton.Text = alt.ToString
+                    _portScannerToolButton.Enabled = False
+                    _portScanMenuItem.Text = alt.ToString
+                    _portScanMenuItem.Enabled = False
 
                     alt = New StringBuilder
                     alt.Append(ResourceStrings.Texts(163).Replace(StringLookup.GetString2(-118242308), MockCaption))
 
-                    QueriesMenu.Text = alt.ToString
-                    QueriesMenu.Enabled = False
-                    QueryButton.Text = alt.ToString
-                    QueryButton.Enabled = False
-                    QueriesMenuItem.Text = alt.ToString
-                    QueriesMenuItem.Enabled = False
+                    _queriesMenu.Text = alt.ToString
+                    _queriesMenu.Enabled = False
+                    _queryButton.Text = alt.ToString
+                    _queryButton.Enabled = False
+                    _queriesMenuItem.Text = alt.ToString
+                    _queriesMenuItem.Enabled = False
 
                     alt = New StringBuilder
                     alt.Append(ResourceStrings.Texts(164).Replace(StringLookup.GetString2(-118242308), MockCaption))
 
-                    SelectAllMenuItem.Text = alt.ToString
-                    SelectAllMenuItem.Enabled = False
-                    ZoomInButton.Text = alt.ToString
-                    ZoomInButton.Enabled = False
-                    ToolsMenuItem.Text = alt.ToString
-                    ToolsMenuItem.Enabled = False
+                    _navigateMenuItem.Text = alt.ToString
+                    _navigateMenuItem.Enabled = False
+                    _browseToolButton.Text = alt.ToString
+                    _browseToolButton.Enabled = False
+                    _browserMenuItem.Text = alt.ToString
+                    _browserMenuItem.Enabled = False
 
                     alt = New StringBuilder
                     alt.Append(ResourceStrings.Texts(165).Replace(StringLookup.GetString2(-118242308), MockCaption))
 
-                    FindMenuItem.Text = alt.ToString
-                    FindMenuItem.Enabled = False
-                    ZoomOutButton.Text = alt.ToString
-                    ZoomOutButton.Enabled = False
-                    ScriptMenuItem.Text = alt.ToString
-                    ScriptMenuItem.Enabled = False
+                    _remoteDesktopTopMenuItem.Text = alt.ToString
+                    _remoteDesktopTopMenuItem.Enabled = False
+                    _remoteDesktopToolButton.Text = alt.ToString
+                    _remoteDesktopToolButton.Enabled = False
+                    _remoteDesktopMenuItem.Text = alt.ToString
+                    _remoteDesktopMenuItem.Enabled = False
 
                     alt = New StringBuilder
                     alt.Append(ResourceStrings.Texts(166).Replace(StringLookup.GetString2(-118242308), MockCaption))
 
-                    RedoMenuItem.Text = alt.ToString
-                    RedoMenuItem.Enabled = False
-                    FitButton.Text = alt.ToString
-                    FitButton.Enabled = False
-                    MacroMenuItem.Text = alt.ToString
-                    MacroMenuItem.Enabled = False
+                    _sshTopMenuItem.Text = alt.ToString
+                    _sshTopMenuItem.Enabled = False
+                    _sshToolButton.Text = alt.ToString
+                    _sshToolButton.Enabled = False
+                    _sshMenuItem.Text = alt.ToString
+                    _sshMenuItem.Enabled = False
 
                     alt = New StringBuilder
                     alt.Append(ResourceStrings.Texts(167).Replace(StringLookup.GetString2(-118242308), MockCaption))
 
-                    CopyMenuItem.Text = alt.ToString
-                    CopyMenuItem.Enabled = False
-                    ActualSizeButton.Text = alt.ToString
-                    ActualSizeButton.Enabled = False
-                    PluginMenuItem.Text = alt.ToString
-                    PluginMenuItem.Enabled = False
+                    _telnetTopMenuItem.Text = alt.ToString
+                    _telnetTopMenuItem.Enabled = False
+                    _telnetToolButton.Text = alt.ToString
+                    _telnetToolButton.Enabled = False
+                    _telnetMenuItem.Text = alt.ToString
+                    _telnetMenuItem.Enabled = False
 
                     alt = New StringBuilder
                     alt.Append(ResourceStrings.Texts(168).Replace(StringLookup.GetString2(-118242308), MockCaption))
 
-                    PasteMenuItem.Text = alt.ToString
-                    PasteMenuItem.Enabled = False
-                    RotateLeftButton.Text = alt.ToString
-                    RotateLeftButton.Enabled = False
-                    ThemeMenuItem.Text = alt.ToString
-                    ThemeMenuItem.Enabled = False
+                    _rloginTopMenuItem.Text = alt.ToString
+                    _rloginTopMenuItem.Enabled = False
+                    _rloginToolButton.Text = alt.ToString
+                    _rloginToolButton.Enabled = False
+                    _rloginMenuItem.Text = alt.ToString
+                    _rloginMenuItem.Enabled = False
 
                     alt = New StringBuilder
                     alt.Append(ResourceStrings.Texts(169).Replace(StringLookup.GetString2(-118242308), MockCaption))
 
-                    DeleteMenuItem.Text = alt.ToString
-                    DeleteMenuItem.Enabled = False
-                    RotateRightButton.Text = alt.ToString
-                    RotateRightButton.Enabled = False
-                    LanguageMenuItem.Text = alt.ToString
-                    LanguageMenuItem.Enabled = False
+                    _rawTopMenuItem.Text = alt.ToString
+                    _rawTopMenuItem.Enabled = False
+                    _rawToolButton.Text = alt.ToString
+                    _rawToolButton.Enabled = False
+                    _rawMenuItem.Text = alt.ToString
+                    _rawMenuItem.Enabled = False
 
                     alt = New StringBuilder
                     alt.Append(ResourceStrings.Texts(150).Replace(StringLookup.GetString2(-118242308), MockCaption))
 
-                    RecentMenuItem.Text = alt.ToString
-                    RecentMenuItem.Enabled = False
-                    FlipButton.Text = alt.ToString
-                    FlipButton.Enabled = False
-                    BackupMenuItem.Text = alt.ToString
-                    BackupMenuItem.Enabled = False
+                    _alexaTopMenuItem.Text = alt.ToString
+                    _alexaTopMenuItem.Enabled = False
+                    _alexaToolButton.Text = alt.ToString
+                    _alexaToolButton.Enabled = False
+                    _alexaMenuItem.Text = alt.ToString
+                    _alexaMenuItem.Enabled = False
 
                     alt = New StringBuilder
                     alt.Append(ResourceStrings.Texts(151).Replace(StringLookup.GetString2(-118242308), MockCaption))
 
-                    SettingsMenuItem.Text = alt.ToString
-                    SettingsMenuItem.Enabled = False
-                    CropButton.Text = alt.ToString
-                    CropButton.Enabled = False
-                    RestoreMenuItem.Text = alt.ToString
-                    RestoreMenuItem.Enabled = False
+                    _internetArchiveTopMenuItem.Text = alt.ToString
+                    _internetArchiveTopMenuItem.Enabled = False
+                    _internetArchiveToolButton.Text = alt.ToString
+                    _internetArchiveToolButton.Enabled = False
+                    _internetArchiveMenuItem.Text = alt.ToString
+                    _internetArchiveMenuItem.Enabled = False
 
                     alt = New StringBuilder
                     alt.Append(ResourceStrings.Texts(152).Replace(StringLookup.GetString2(-118242308), MockCaption))
 
-                    LogMenuItem.Text = alt.ToString
-                    LogMenuItem.Enabled = False
-                    ClearButton.Text = alt.ToString
-                    ClearButton.Enabled = False
-                    DebugMenuItem.Text = alt.ToString
-                    DebugMenuItem.Enabled = False
+                    _searchEngineTopMenuItem.Text = alt.ToString
+                    _searchEngineTopMenuItem.Enabled = False
+                    _searchEngineToolButton.Text = alt.ToString
+                    _searchEngineToolButton.Enabled = False
+                    _searchEngineMenuItem.Text = alt.ToString
+                    _searchEngineMenuItem.Enabled = False
 
                 End If
 
@@ -533,112 +533,112 @@ Partial Friend NotInheritable Class MainForm6
 
             ' With nothing selected, the fixed texts 170-184 are used with no caption
             ' substitution, and every group is disabled.
-            With ResultContextMenu.Items
+            With _editorContextMenu.Items
 
-                NewMenuItem.Text = ResourceStrings.Texts(170)
-                NewMenuItem.Enabled = False
-                NewButton.Text = ResourceStrings.Texts(170)
-                NewButton.Enabled = False
-                AboutMenuItem.Text = ResourceStrings.Texts(170)
-                AboutMenuItem.Enabled = False
+                _pingHostMenuItem.Text = ResourceStrings.Texts(170)
+                _pingHostMenuItem.Enabled = False
+                _pingHostToolButton.Text = ResourceStrings.Texts(170)
+                _pingHostToolButton.Enabled = False
+                _pingMenuItem.Text = ResourceStrings.Texts(170)
+                _pingMenuItem.Enabled = False
 
-                OpenMenuItem.Text = ResourceStrings.Texts(171)
-                OpenMenuItem.Enabled = False
-                OpenButton.Text = ResourceStrings.Texts(171)
-                OpenButton.Enabled = False
-                ImportMenuItem.Text = ResourceStrings.Texts(171)
-                ImportMenuItem.Enabled = False
+                _traceRouteEntryMenuItem.Text = ResourceStrings.Texts(171)
+                _traceRouteEntryMenuItem.Enabled = False
+                _traceRouteToolButton.Text = ResourceStrings.Texts(171)
+                _traceRouteToolButton.Enabled = False
+                _tracerouteMenuItem.Text = ResourceStrings.Texts(171)
+                _tracerouteMenuItem.Enabled = False
 
-                FileMenuItem.Text = ResourceStrings.Texts(172)
-                FileMenuItem.Enabled = False
-                SaveButton.Text = ResourceStrings.Texts(172)
-                SaveButton.Enabled = False
-                ReportMenuItem.Text = ResourceStrings.Texts(172)
-                ReportMenuItem.Enabled = False
+                _resolveDnsEntryMenuItem.Text = ResourceStrings.Texts(172)
+                _resolveDnsEntryMenuItem.Enabled = False
+                _resolveDnsToolButton.Text = ResourceStrings.Texts(172)
+                _resolveDnsToolButton.Enabled = False
+                _resolveDnsMenuItem.Text = ResourceStrings.Texts(172)
+                _resolveDnsMenuItem.Enabled = False
 
-                EditMenuItem.Text = ResourceStrings.Texts(173)
-                EditMenuItem.Enabled = False
-                PrintButton.Text = ResourceStrings.Texts(173)
-                PrintButton.Enabled = False
-                HelpMenuItem.Text = ResourceStrings.Texts(173)
-                HelpMenuItem.Enabled = False
+                _whoisEntryMenuItem.Text = ResourceStrings.Texts(173)
+                _whoisEntryMenuItem.Enabled = False
+                _whoisToolButton.Text = ResourceStrings.Texts(173)
+                _whoisToolButton.Enabled = False
+                _whoisMenuItem.Text = ResourceStrings.Texts(173)
+                _whoisMenuItem.Enabled = False
 
-                ViewMenuItem.Text = ResourceStrings.Texts(174)
-                ViewMenuItem.Enabled = False
-                PreviewButton.Text = ResourceStrings.Texts(174)
-                PreviewButton.Enabled = False
-                ExportMenuItem.Text = ResourceStrings.Texts(174)
-                ExportMenuItem.Enabled = False
+                _portScannerMenuItem.Text = ResourceStrings.Texts(174)
+                _portScannerMenuItem.Enabled = False
+                _portScannerToolButton.Text = ResourceStrings.Texts(174)
+                _portScannerToolButton.Enabled = False
+                _portScanMenuItem.Text = ResourceStrings.Texts(174)
+                _portScanMenuItem.Enabled = False
 
-                QueriesMenu.Text = ResourceStrings.Texts(175)
-                QueriesMenu.Enabled = False
-                QueryButton.Text = ResourceStrings.Texts(175)
-                QueryButton.Enabled = False
-                QueriesMenuItem.Text = ResourceStrings.Texts(175)
-                QueriesMenuItem.Enabled = False
+                _queriesMenu.Text = ResourceStrings.Texts(175)
+                _queriesMenu.Enabled = False
+                _queryButton.Text = ResourceStrings.Texts(175)
+                _queryButton.Enabled = False
+                _queriesMenuItem.Text = ResourceStrings.Texts(175)
+                _queriesMenuItem.Enabled = False
 
-                SelectAllMenuItem.Text = ResourceStrings.Texts(176)
-                SelectAllMenuItem.Enabled = False
-                ZoomInButton.Text = ResourceStrings.Texts(176)
-                ZoomInButton.Enabled = False
-                ToolsMenuItem.Text = ResourceStrings.Texts(176)
-                ToolsMenuItem.Enabled = False
+                _navigateMenuItem.Text = ResourceStrings.Texts(176)
+                _navigateMenuItem.Enabled = False
+                _browseToolButton.Text = ResourceStrings.Texts(176)
+                _browseToolButton.Enabled = False
+                _browserMenuItem.Text = ResourceStrings.Texts(176)
+                _browserMenuItem.Enabled = False
 
-                FindMenuItem.Text = ResourceStrings.Texts(177)
-                FindMenuItem.Enabled = False
-                ZoomOutButton.Text = ResourceStrings.Texts(177)
-                ZoomOutButton.Enabled = False
-                ScriptMenuItem.Text = ResourceStrings.Texts(177)
-                ScriptMenuItem.Enabled = False
+                _remoteDesktopTopMenuItem.Text = ResourceStrings.Texts(177)
+                _remoteDesktopTopMenuItem.Enabled = False
+                _remoteDesktopToolButton.Text = ResourceStrings.Texts(177)
+                _remoteDesktopToolButton.Enabled = False
+                _remoteDesktopMenuItem.Text = ResourceStrings.Texts(177)
+                _remoteDesktopMenuItem.Enabled = False
 
-                RedoMenuItem.Text = ResourceStrings.Texts(178)
-                RedoMenuItem.Enabled = False
-                FitButton.Text = ResourceStrings.Texts(178)
-                FitButton.Enabled = False
-                MacroMenuItem.Text = ResourceStrings.Texts(178)
-                MacroMenuItem.Enabled = False
+                _sshTopMenuItem.Text = ResourceStrings.Texts(178)
+                _sshTopMenuItem.Enabled = False
+                _sshToolButton.Text = ResourceStrings.Texts(178)
+                _sshToolButton.Enabled = False
+                _sshMenuItem.Text = ResourceStrings.Texts(178)
+                _sshMenuItem.Enabled = False
 
-                CopyMenuItem.Text = ResourceStrings.Texts(179)
-                CopyMenuItem.Enabled = False
-                ActualSizeButton.Text = ResourceStrings.Texts(179)
-                ActualSizeButton.Enabled = False
-                PluginMenuItem.Text = ResourceStrings.Texts(179)
-                PluginMenuItem.Enabled = False
+                _telnetTopMenuItem.Text = ResourceStrings.Texts(179)
+                _telnetTopMenuItem.Enabled = False
+                _telnetToolButton.Text = ResourceStrings.Texts(179)
+                _telnetToolButton.Enabled = False
+                _telnetMenuItem.Text = ResourceStrings.Texts(179)
+                _telnetMenuItem.Enabled = False
 
-                PasteMenuItem.Text = ResourceStrings.Texts(180)
-                PasteMenuItem.Enabled = False
-                RotateLeftButton.Text = ResourceStrings.Texts(180)
-                RotateLeftButton.Enabled = False
-                ThemeMenuItem.Text = ResourceStrings.Texts(180)
-                ThemeMenuItem.Enabled = False
+                _rloginTopMenuItem.Text = ResourceStrings.Texts(180)
+                _rloginTopMenuItem.Enabled = False
+                _rloginToolButton.Text = ResourceStrings.Texts(180)
+                _rloginToolButton.Enabled = False
+                _rloginMenuItem.Text = ResourceStrings.Texts(180)
+                _rloginMenuItem.Enabled = False
 
-                DeleteMenuItem.Text = ResourceStrings.Texts(181)
-                DeleteMenuItem.Enabled = False
-                RotateRightButton.Text = ResourceStrings.Texts(181)
-                RotateRightButton.Enabled = False
-                LanguageMenuItem.Text = ResourceStrings.Texts(181)
-                LanguageMenuItem.Enabled = False
+                _rawTopMenuItem.Text = ResourceStrings.Texts(181)
+                _rawTopMenuItem.Enabled = False
+                _rawToolButton.Text = ResourceStrings.Texts(181)
+                _rawToolButton.Enabled = False
+                _rawMenuItem.Text = ResourceStrings.Texts(181)
+                _rawMenuItem.Enabled = False
 
-                RecentMenuItem.Text = ResourceStrings.Texts(182)
-                RecentMenuItem.Enabled = False
-                FlipButton.Text = ResourceStrings.Texts(182)
-                FlipButton.Enabled = False
-                BackupMenuItem.Text = ResourceStrings.Texts(182)
-                BackupMenuItem.Enabled = False
+                _alexaTopMenuItem.Text = ResourceStrings.Texts(182)
+                _alexaTopMenuItem.Enabled = False
+                _alexaToolButton.Text = ResourceStrings.Texts(182)
+                _alexaToolButton.Enabled = False
+                _alexaMenuItem.Text = ResourceStrings.Texts(182)
+                _alexaMenuItem.Enabled = False
 
-                SettingsMenuItem.Text = ResourceStrings.Texts(183)
-                SettingsMenuItem.Enabled = False
-                CropButton.Text = ResourceStrings.Texts(183)
-                CropButton.Enabled = False
-                RestoreMenuItem.Text = ResourceStrings.Texts(183)
-                RestoreMenuItem.Enabled = False
+                _internetArchiveTopMenuItem.Text = ResourceStrings.Texts(183)
+                _internetArchiveTopMenuItem.Enabled = False
+                _internetArchiveToolButton.Text = ResourceStrings.Texts(183)
+                _internetArchiveToolButton.Enabled = False
+                _internetArchiveMenuItem.Text = ResourceStrings.Texts(183)
+                _internetArchiveMenuItem.Enabled = False
 
-                LogMenuItem.Text = ResourceStrings.Texts(184)
-                LogMenuItem.Enabled = False
-                ClearButton.Text = ResourceStrings.Texts(184)
-                ClearButton.Enabled = False
-                DebugMenuItem.Text = ResourceStrings.Texts(184)
-                DebugMenuItem.Enabled = False
+                _searchEngineTopMenuItem.Text = ResourceStrings.Texts(184)
+                _searchEngineTopMenuItem.Enabled = False
+                _searchEngineToolButton.Text = ResourceStrings.Texts(184)
+                _searchEngineToolButton.Enabled = False
+                _searchEngineMenuItem.Text = ResourceStrings.Texts(184)
+                _searchEngineMenuItem.Enabled = False
 
             End With
         End If
@@ -646,22 +646,22 @@ Partial Friend NotInheritable Class MainForm6
         ' This has to run after the branches above, because it reads the Enabled flags they have
         ' just set. Undo and Tip follow five groups that are always set together. They end up
         ' enabled for IP and host-name text and disabled otherwise.
-        If FindMenuItem.Enabled = True Or RedoMenuItem.Enabled = True Or CopyMenuItem.Enabled = True Or PasteMenuItem.Enabled = True Or DeleteMenuItem.Enabled = True Then
-            UndoMenuItem.Enabled = True
-            TipMenuItem.Enabled = True
+        If _remoteDesktopTopMenuItem.Enabled = True Or _sshTopMenuItem.Enabled = True Or _telnetTopMenuItem.Enabled = True Or _rloginTopMenuItem.Enabled = True Or _rawTopMenuItem.Enabled = True Then
+            _connectTopMenuItem.Enabled = True
+            _connectMenuItem.Enabled = True
         Else
-            UndoMenuItem.Enabled = False
-            TipMenuItem.Enabled = False
+            _connectTopMenuItem.Enabled = False
+            _connectMenuItem.Enabled = False
         End If
 
         ' Recent, Settings and Log are enabled only in the host-name branch, so Close and Update
         ' are enabled only for host names.
-        If RecentMenuItem.Enabled = True Or SettingsMenuItem.Enabled = True Or LogMenuItem.Enabled = True Then
-            CloseMenuItem.Enabled = True
-            UpdateMenuItem.Enabled = True
+        If _alexaTopMenuItem.Enabled = True Or _internetArchiveTopMenuItem.Enabled = True Or _searchEngineTopMenuItem.Enabled = True Then
+            _webUtilitiesTopMenuItem.Enabled = True
+            _webUtilitiesMenuItem.Enabled = True
         Else
-            CloseMenuItem.Enabled = False
-            UpdateMenuItem.Enabled = False
+            _webUtilitiesTopMenuItem.Enabled = False
+            _webUtilitiesMenuItem.Enabled = False
         End If
 
         ' Runs after every caption and Enabled flag has been set, so it sees the final state of
@@ -832,8 +832,8 @@ Partial Friend NotInheritable Class MainForm6
 
         ' Steps down by 1 only while the factor is above 1. A factor of 3 becomes 2, and 1 stays
         ' 1.
-        If ResultTextBox.ZoomFactor > 1 Then
-            ResultTextBox.ZoomFactor -= 1
+        If _textEditorBox.ZoomFactor > 1 Then
+            _textEditorBox.ZoomFactor -= 1
         End If
 
     End Sub
@@ -844,8 +844,8 @@ Partial Friend NotInheritable Class MainForm6
 
         ' Steps up by 1 only while the factor is below 10. A factor of 9 becomes 10, and 10 stays
         ' 10. Starting from whole numbers, the zoom stays between 1 and 10.
-        If ResultTextBox.ZoomFactor < 10 Then
-            ResultTextBox.ZoomFactor += 1
+        If _textEditorBox.ZoomFactor < 10 Then
+            _textEditorBox.ZoomFactor += 1
         End If
 
     End Sub
@@ -856,10 +856,10 @@ Partial Friend NotInheritable Class MainForm6
 
         ' Focus comes first so the new selection stays visible even if the box hides its selection
         ' while unfocused.
-        ResultTextBox.Focus()
-        ResultTextBox.SelectionStart = 0
+        _textEditorBox.Focus()
+        _textEditorBox.SelectionStart = 0
         ' TextLength covers the whole text, so the selection runs from 0 to the end.
-        ResultTextBox.SelectionLength = ResultTextBox.TextLength
+        _textEditorBox.SelectionLength = _textEditorBox.TextLength
 
     End Sub
 
@@ -867,7 +867,7 @@ Partial Friend NotInheritable Class MainForm6
 
         On Error Resume Next
 
-        ResultTextBox.Copy()
+        _textEditorBox.Copy()
 
     End Sub
 
@@ -875,24 +875,24 @@ Partial Friend NotInheritable Class MainForm6
 
         On Error Resume Next
 
-        ResultTextBox.Focus()
+        _textEditorBox.Focus()
         ' The search box always gets a new value: the current selection, or empty. A term from an
         ' earlier search never carries over.
-        If ResultTextBox.SelectedText <> String.Empty Then
-            MyInstances.GetForms.FindDialog.SearchTextBox.Text = ResultTextBox.SelectedText
+        If _textEditorBox.SelectedText <> String.Empty Then
+            My.Forms.FichasWMI.TextBoxDescripcion.Text = _textEditorBox.SelectedText
         Else
-            MyInstances.GetForms.FindDialog.SearchTextBox.Text = String.Empty
+            My.Forms.FichasWMI.TextBoxDescripcion.Text = String.Empty
         End If
         ' The dialog is attached both to the text box it searches and to this form.
-        MyInstances.GetForms.FindDialog.Attach(ResultTextBox)
-        MyInstances.GetForms.FindDialog.Attach(Me)
-        ResultTextBox.Focus()
+        My.Forms.FichasWMI.AsignaRichtextBox(_textEditorBox)
+        My.Forms.FichasWMI.AsignaForm(Me)
+        _textEditorBox.Focus()
 
         ' TopMost keeps the shared dialog above this window. The search box gets focus last so
         ' that typing goes straight into it.
-        MyInstances.GetForms.FindDialog.TopMost = True
-        MyInstances.GetForms.FindDialog.Show()
-        MyInstances.GetForms.FindDialog.SearchTextBox.Focus()
+        My.Forms.FichasWMI.TopMost = True
+        My.Forms.FichasWMI.Show()
+        My.Forms.FichasWMI.TextBoxDescripcion.Focus()
 
     End Sub
 
@@ -914,13 +914,13 @@ Partial Friend NotInheritable Class MainForm6
         Dim MyPrinter As MainForm = New MainForm
         _options = New PrintableRichTextBox
         Dim printThread As Threading.Thread
-        Dim launcher As DialogLauncher = Nothing
+        Dim launcher As PublishWorker = Nothing
 
         ' Only Font and plain Text are copied, so the printed copy keeps the box's font but none
-        ' of the per-character formatting in ResultTextBox.
+        ' of the per-character formatting in _textEditorBox.
         With _options
-            .Font = ResultTextBox.Font
-            .Text = ResultTextBox.Text
+            .Font = _textEditorBox.Font
+            .Text = _textEditorBox.Text
         End With
 
         ' MyPrinter has to take the content before the temporary box below is flushed, cleared and
@@ -938,8 +938,8 @@ Partial Friend NotInheritable Class MainForm6
         ' String.Replace removes the placeholder and leaves the rest of the title.
         MyPrinter._fileName = ResourceStrings.Texts(481).Replace(StringLookup.GetString2(-118242308), AppName)
 
-        launcher = New DialogLauncher(launcher)
-        launcher.Dialog = MyPrinter
+        launcher = New PublishWorker(launcher)
+        launcher._dialog = MyPrinter
         ' The dialog runs on its own thread, so this handler returns at once and the results
         ' window stays responsive while the print dialog is open.
         printThread = New Threading.Thread(AddressOf launcher.OpenDialog)

@@ -208,7 +208,7 @@ Partial Friend NotInheritable Class MainForm6
     Private Sub ExportDocument()
 
         Try
-            Dim dialog As SaveFileDialog = SaveFileDialog1
+            Dim dialog As SaveFileDialog = _saveFileDialog
             Dim dayText As String = DatePart(StringLookup.GetString2(-118228572), Now).ToString(StringLookup.GetString2(-118228547))
             Dim monthText As String = Month(Now).ToString(StringLookup.GetString2(-118228547))
             Dim yearText As String = Year(Now).ToString(StringLookup.GetString2(-118228547))
@@ -248,7 +248,7 @@ Partial Friend NotInheritable Class MainForm6
             builder.Append(ResourceStrings.Texts(391))
             builder.Append(minuteText)
             Dim baseName As String = builder.ToString.Replace(StringLookup.GetString2(-118228972), ResourceStrings.Texts(189))
-            SaveFileDialog1.FileName = baseName
+            _saveFileDialog.FileName = baseName
             Dim txtfile As String = builder.ToString.Replace(StringLookup.GetString2(-118228972), ResourceStrings.Texts(190)) & StringLookup.GetString2(-118228748)
             Dim rtffile As String = builder.ToString.Replace(StringLookup.GetString2(-118228972), ResourceStrings.Texts(191)) & StringLookup.GetString2(-118228748)
             dialog.InitialDirectory = dialog.FileName
@@ -265,14 +265,14 @@ Partial Friend NotInheritable Class MainForm6
                 If dialog.FilterIndex = 3 Then
                     ' Filter 3 saves plain text, with any embedded OLE objects written as their
                     ' text form.
-                    TextBoxRichTextBox.SaveFile(dialog.FileName, RichTextBoxStreamType.TextTextOleObjs)
+                    _textEditorBox.SaveFile(dialog.FileName, RichTextBoxStreamType.TextTextOleObjs)
 
                 ElseIf dialog.FilterIndex = 2 Then
                     Dim sbc As StringBuilder = New StringBuilder
                     With sbc
                         ' RichTextBox text separates lines with LF alone, so this gives one entry
                         ' per line. An empty editor gives a single empty entry.
-                        Dim txt() As String = TextBoxRichTextBox.Text.Split(ChrW(10))
+                        Dim txt() As String = _textEditorBox.Text.Split(ChrW(10))
                         .Append(StringLookup.GetString2(-118228767))
                         .Append(StringLookup.GetString2(-118243313))
                         .Append(StringLookup.GetString2(-118228828))
@@ -376,11 +376,11 @@ Partial Friend NotInheritable Class MainForm6
                     Dim box As New RichTextBox
                     With box
 
-                        .Font = TextBoxRichTextBox.Font
+                        .Font = _textEditorBox.Font
 
                         .Clear()
-                        .AppendText(TextBoxRichTextBox.Text)
-                        .SaveFile(SaveFileDialog1.FileName, RichTextBoxStreamType.RichText)
+                        .AppendText(_textEditorBox.Text)
+                        .SaveFile(_saveFileDialog.FileName, RichTextBoxStreamType.RichText)
 
                     End With
                     box.Dispose()
@@ -425,11 +425,11 @@ Partial Friend NotInheritable Class MainForm6
             preview = New PrintPreviewDialog
             With preview
 
-                ' The preview always uses PrintDocument1, so it runs the same BeginPrint,
+                ' The preview always uses _printDocument, so it runs the same BeginPrint,
                 ' PrintPage and EndPrint handlers as real printing.
                 .Width = 900
                 .Height = 700
-                .Document = PrintDocument1
+                .Document = _printDocument
                 .Text = ResourceStrings.Texts(196)
                 ' A zoom of 1 shows the page at 100 percent.
                 .PrintPreviewControl.Zoom = 1
@@ -453,17 +453,17 @@ Partial Friend NotInheritable Class MainForm6
         _options = New PrintableRichTextBox
         With _options
 
-            .Font = TextBoxRichTextBox.Font
+            .Font = _textEditorBox.Font
             ' With URL detection off, link-like text prints as ordinary text.
             .DetectUrls = False
-            .AppendText(TextBoxRichTextBox.Text)
+            .AppendText(_textEditorBox.Text)
             Application.DoEvents()
         End With
         ' A logo is loaded only when the option is on and the loader reports a valid source.
         If Preferences.OptionEnabledD Then
             _imageLoader = New ImageSource(Preferences.SecondaryHost)
-            If _imageLoader.IsValid Then
-                _logoImage = New Bitmap(_imageLoader.GetSource)
+            If _imageLoader.HasImage Then
+                _logoImage = New Bitmap(_imageLoader.GetImagePath)
             End If
         End If
     End Sub
@@ -500,7 +500,7 @@ Partial Friend NotInheritable Class MainForm6
                 _headerStamp = Date.Now.ToString
             End With
         End If
-        PrintDocument1.DefaultPageSettings.Landscape = False
+        _printDocument.DefaultPageSettings.Landscape = False
         Dim titleBuilder As StringBuilder
         Dim title As String
         titleBuilder = New StringBuilder
@@ -511,14 +511,14 @@ Partial Friend NotInheritable Class MainForm6
         titleBuilder.Append(_headerStamp)
         title = titleBuilder.ToString
 
-        PrintDocument1.DocumentName = title
+        _printDocument.DocumentName = title
         Dim textSize As SizeF
 
         printFont = New Font(StringLookup.GetString2(-118237614), CType(8.25, Single), FontStyle.Regular, GraphicsUnit.Point, CType(0, Byte))
         textSize = e.Graphics.MeasureString(title, printFont, New SizeF(CType(areaWidth, Single), CType(areaHeight, Single)), lineFormat, title.Length, 1)
         ' Centre the header across the paper width. For Letter paper (850 hundredths of an inch
         ' wide) and text 200 wide, x = 425 - 100 = 325. It is drawn 10 from the top edge.
-        e.Graphics.DrawString(title, printFont, Brushes.Black, CInt(PrintDocument1.DefaultPageSettings.PaperSize.Width * 0.5) - CInt(textSize.Width * 0.5), 10, New StringFormat(StringFormatFlags.LineLimit))
+        e.Graphics.DrawString(title, printFont, Brushes.Black, CInt(_printDocument.DefaultPageSettings.PaperSize.Width * 0.5) - CInt(textSize.Width * 0.5), 10, New StringFormat(StringFormatFlags.LineLimit))
         titleBuilder = New StringBuilder
         titleBuilder.Append(ResourceStrings.Texts(193))
         titleBuilder.Append(StringLookup.GetString2(-118237091))
@@ -526,7 +526,7 @@ Partial Friend NotInheritable Class MainForm6
         textSize = e.Graphics.MeasureString(title, printFont, New SizeF(CType(areaWidth, Single), CType(areaHeight, Single)), lineFormat, title.Length, 1)
         ' The footer is centred the same way and sits 55 above the bottom edge. With Letter height
         ' 1100 and text 13 high, y = 1100 - 13 - 55 = 1032.
-        e.Graphics.DrawString(title, printFont, Brushes.Black, CInt(PrintDocument1.DefaultPageSettings.PaperSize.Width * 0.5) - CInt(textSize.Width * 0.5), PrintDocument1.DefaultPageSettings.PaperSize.Height - textSize.Height - 55, New StringFormat(StringFormatFlags.LineLimit))
+        e.Graphics.DrawString(title, printFont, Brushes.Black, CInt(_printDocument.DefaultPageSettings.PaperSize.Width * 0.5) - CInt(textSize.Width * 0.5), _printDocument.DefaultPageSettings.PaperSize.Height - textSize.Height - 55, New StringFormat(StringFormatFlags.LineLimit))
         titleBuilder = New StringBuilder
         titleBuilder.Append(ResourceStrings.Texts(199))
         titleBuilder.Append(ChrW(32))
@@ -535,7 +535,7 @@ Partial Friend NotInheritable Class MainForm6
         printFont = New Font(StringLookup.GetString2(-118237614), CType(8.25, Single), FontStyle.Regular, GraphicsUnit.Point, CType(0, Byte))
         textSize = e.Graphics.MeasureString(title, printFont, New SizeF(CType(areaWidth, Single), CType(areaHeight, Single)), lineFormat, title.Length, 1)
         ' The page number is right-aligned 65 from the right edge, on the same line as the footer.
-        e.Graphics.DrawString(title, printFont, Brushes.Black, PrintDocument1.DefaultPageSettings.PaperSize.Width - textSize.Width - 65, PrintDocument1.DefaultPageSettings.PaperSize.Height - textSize.Height - 55, New StringFormat(StringFormatFlags.LineLimit))
+        e.Graphics.DrawString(title, printFont, Brushes.Black, _printDocument.DefaultPageSettings.PaperSize.Width - textSize.Width - 65, _printDocument.DefaultPageSettings.PaperSize.Height - textSize.Height - 55, New StringFormat(StringFormatFlags.LineLimit))
         ' The returned offset is where the next page starts. Pages keep being requested until it
         ' reaches TextLength.
         _charOffset = _options.PrintPage(False, e, _charOffset, _options.TextLength)
@@ -553,7 +553,7 @@ Partial Friend NotInheritable Class MainForm6
         End If
 
         ' The logo is drawn after the text, at 70,10, and overlaps the header area.
-        If Preferences.OptionEnabledD And _imageLoader.IsValid Then
+        If Preferences.OptionEnabledD And _imageLoader.HasImage Then
 
             Dim logoHeight As Integer
             Dim logoWidth As Integer
@@ -591,13 +591,13 @@ Partial Friend NotInheritable Class MainForm6
     Private Sub OnCopySelectionClick(ByVal sender As Object, ByVal e As EventArgs)
         On Error Resume Next
         ' With nothing selected the clipboard is left unchanged.
-        If TextBoxRichTextBox.SelectionLength > 0 Then TextBoxRichTextBox.Copy()
+        If _textEditorBox.SelectionLength > 0 Then _textEditorBox.Copy()
 
     End Sub
 
     Private Sub OnSelectAllClick(ByVal sender As Object, ByVal e As EventArgs)
         On Error Resume Next
-        TextBoxRichTextBox.SelectAll()
+        _textEditorBox.SelectAll()
 
     End Sub
 
@@ -612,33 +612,33 @@ Partial Friend NotInheritable Class MainForm6
     ''' </summary>
     Private Sub OnSendSelectedTextClick(ByVal sender As Object, ByVal e As EventArgs)
         On Error Resume Next
-        ProcessLauncher.OpenWindow(StringLookup.GetString2(-118236858), TextBoxRichTextBox.SelectedText)
+        ProcessLauncher.OpenWindow(StringLookup.GetString2(-118236858), _textEditorBox.SelectedText)
 
     End Sub
 
     Private Sub OnSendSelectedTextAltClick(ByVal sender As Object, ByVal e As EventArgs)
         On Error Resume Next
-        ProcessLauncher.OpenWindow(StringLookup.GetString2(-118236895), TextBoxRichTextBox.SelectedText)
+        ProcessLauncher.OpenWindow(StringLookup.GetString2(-118236895), _textEditorBox.SelectedText)
     End Sub
 
     Private Sub OnSendSelectedTextBClick(ByVal sender As Object, ByVal e As EventArgs)
         On Error Resume Next
-        ProcessLauncher.OpenWindow(StringLookup.GetString2(-118236904), TextBoxRichTextBox.SelectedText)
+        ProcessLauncher.OpenWindow(StringLookup.GetString2(-118236904), _textEditorBox.SelectedText)
     End Sub
 
     Private Sub OnSendSelectedTextCClick(ByVal sender As Object, ByVal e As EventArgs)
         On Error Resume Next
-        ProcessLauncher.OpenWindow(StringLookup.GetString2(-118236688), TextBoxRichTextBox.SelectedText)
+        ProcessLauncher.OpenWindow(StringLookup.GetString2(-118236688), _textEditorBox.SelectedText)
     End Sub
 
     Private Sub OnSendSelectedTextDClick(ByVal sender As Object, ByVal e As EventArgs)
         On Error Resume Next
-        ProcessLauncher.OpenWindow(StringLookup.GetString2(-118236700), TextBoxRichTextBox.SelectedText)
+        ProcessLauncher.OpenWindow(StringLookup.GetString2(-118236700), _textEditorBox.SelectedText)
     End Sub
 
     Private Sub OnSendSelectedTextEClick(ByVal sender As Object, ByVal e As EventArgs)
         On Error Resume Next
-        ProcessLauncher.OpenWindow(StringLookup.GetString2(-118236707), TextBoxRichTextBox.SelectedText)
+        ProcessLauncher.OpenWindow(StringLookup.GetString2(-118236707), _textEditorBox.SelectedText)
     End Sub
 
     ''' <summary>
@@ -646,9 +646,9 @@ Partial Friend NotInheritable Class MainForm6
     ''' </summary>
     Private Sub OnCutOrPasteClick(ByVal sender As Object, ByVal e As EventArgs)
         On Error Resume Next
-        With TextBoxRichTextBox
+        With _textEditorBox
             If .SelectedText <> String.Empty Then
-                ProcessLauncher.OpenWindow(StringLookup.GetString2(-118237660), TextBoxRichTextBox.SelectedText)
+                ProcessLauncher.OpenWindow(StringLookup.GetString2(-118237660), _textEditorBox.SelectedText)
             Else
                 PrintDocumentAsync(sender, e)
 
@@ -663,49 +663,49 @@ Partial Friend NotInheritable Class MainForm6
 
     Private Sub OnSendSelectedTextFClick(ByVal sender As Object, ByVal e As EventArgs)
         On Error Resume Next
-        ProcessLauncher.OpenWindow(StringLookup.GetString2(-118242681), TextBoxRichTextBox.SelectedText)
+        ProcessLauncher.OpenWindow(StringLookup.GetString2(-118242681), _textEditorBox.SelectedText)
     End Sub
 
     Private Sub OnSendSelectedTextGClick(ByVal sender As Object, ByVal e As EventArgs)
         On Error Resume Next
         ' This group uses LaunchTool rather than OpenWindow, again passing the selected text
         ' unchanged.
-        ProcessLauncher.LaunchTool(StringLookup.GetString2(-118236724), TextBoxRichTextBox.SelectedText)
+        ProcessLauncher.LaunchTool(StringLookup.GetString2(-118236724), _textEditorBox.SelectedText)
     End Sub
 
     Private Sub OnSendSelectedTextHClick(ByVal sender As Object, ByVal e As EventArgs)
         On Error Resume Next
-        ProcessLauncher.LaunchTool(StringLookup.GetString2(-118241806), TextBoxRichTextBox.SelectedText)
+        ProcessLauncher.LaunchTool(StringLookup.GetString2(-118241806), _textEditorBox.SelectedText)
     End Sub
 
     Private Sub OnSendSelectedTextIClick(ByVal sender As Object, ByVal e As EventArgs)
         On Error Resume Next
-        ProcessLauncher.LaunchTool(StringLookup.GetString2(-118241809), TextBoxRichTextBox.SelectedText)
+        ProcessLauncher.LaunchTool(StringLookup.GetString2(-118241809), _textEditorBox.SelectedText)
     End Sub
 
     Private Sub OnSendSelectedTextJClick(ByVal sender As Object, ByVal e As EventArgs)
         On Error Resume Next
-        ProcessLauncher.LaunchTool(StringLookup.GetString2(-118241843), TextBoxRichTextBox.SelectedText)
+        ProcessLauncher.LaunchTool(StringLookup.GetString2(-118241843), _textEditorBox.SelectedText)
     End Sub
 
     Private Sub OnSendSelectedTextKClick(ByVal sender As Object, ByVal e As EventArgs)
         On Error Resume Next
-        ProcessLauncher.LaunchTool(StringLookup.GetString2(-118241882), TextBoxRichTextBox.SelectedText)
+        ProcessLauncher.LaunchTool(StringLookup.GetString2(-118241882), _textEditorBox.SelectedText)
     End Sub
 
     Private Sub OnSendSelectedTextLClick(ByVal sender As Object, ByVal e As EventArgs)
         On Error Resume Next
-        ProcessLauncher.OpenWindow(StringLookup.GetString2(-118236768), TextBoxRichTextBox.SelectedText)
+        ProcessLauncher.OpenWindow(StringLookup.GetString2(-118236768), _textEditorBox.SelectedText)
     End Sub
 
     Private Sub OnSendSelectedTextMClick(ByVal sender As Object, ByVal e As EventArgs)
         On Error Resume Next
-        ProcessLauncher.OpenWindow(StringLookup.GetString2(-118236777), TextBoxRichTextBox.SelectedText)
+        ProcessLauncher.OpenWindow(StringLookup.GetString2(-118236777), _textEditorBox.SelectedText)
     End Sub
 
     Private Sub OnSendSelectedTextNClick(ByVal sender As Object, ByVal e As EventArgs)
         On Error Resume Next
-        ProcessLauncher.OpenWindow(StringLookup.GetString2(-118237068), TextBoxRichTextBox.SelectedText)
+        ProcessLauncher.OpenWindow(StringLookup.GetString2(-118237068), _textEditorBox.SelectedText)
     End Sub
 
     Private Sub OnSaveImageClick(ByVal sender As Object, ByVal e As EventArgs)

@@ -14,13 +14,13 @@ Partial Friend NotInheritable Class MainForm6
         ' Captured once per run; OnResultMouseDown rebuilds search patterns from it, so it must
         ' match the layout the report was written with. The checkbox is disabled next, so the
         ' Checked reads inside the loop cannot change mid-run.
-        If DescriptionsCheck.Checked = True Then
+        If _describeCheckBox.Checked = True Then
             _showDescriptions = True
         Else
             _showDescriptions = False
         End If
 
-        DescriptionsCheck.Enabled = False
+        _describeCheckBox.Enabled = False
 
         _stopRequested = False
 
@@ -29,27 +29,27 @@ Partial Friend NotInheritable Class MainForm6
             Exit Sub
         End If
 
-        ApplyButton.Enabled = False
-        ApplyButton.BackColor = Color.LightGray
-        NextButton.Enabled = False
-        OptionsMenuItem.Enabled = False
-        ClearButton.Enabled = False
-        ClearButton.BackColor = Color.LightGray
-        StartMenuItem.Enabled = False
-        StartToolButton.Enabled = False
-        ClearToolButton.Enabled = False
-        PauseButton.BackColor = Color.Cyan
-        PauseButton.Enabled = True
-        PauseMenuItem.Enabled = True
-        PauseToolButton.Enabled = True
-        StopButton.BackColor = Color.OrangeRed
-        StopButton.Enabled = True
-        StopMenuItem.Enabled = True
-        StopToolButton.Enabled = True
+        _makeQueriesButton.Enabled = False
+        _makeQueriesButton.BackColor = Color.LightGray
+        _portScanToolButton.Enabled = False
+        _startQueriesMenuItem.Enabled = False
+        _listButton.Enabled = False
+        _listButton.BackColor = Color.LightGray
+        _listPortsMenuItem.Enabled = False
+        _listPortsToolButton.Enabled = False
+        _newMenuItem.Enabled = False
+        _pauseButton.BackColor = Color.Cyan
+        _pauseButton.Enabled = True
+        _pauseMenuItem.Enabled = True
+        _pauseToolButton.Enabled = True
+        _stopButton.BackColor = Color.OrangeRed
+        _stopButton.Enabled = True
+        _stopQueriesMenuItem.Enabled = True
+        _stopToolButton.Enabled = True
         _running = True
 
-        ResultView.SuspendLayout()
-        ResultView.Items.Clear()
+        _resultTable.SuspendLayout()
+        _resultTable.Items.Clear()
 
 
         'Report time and prepare variables for display
@@ -72,8 +72,8 @@ Partial Friend NotInheritable Class MainForm6
         With tempsegtsp
             .Append(StringLookup.GetString2(-118243313))
             .Append(StringLookup.GetString2(-118243313))
-            OutputTextBox.Text = .ToString
-            ' From here the report text is only buffered; it reaches OutputTextBox at a pause and
+            _textEditorBox.Text = .ToString
+            ' From here the report text is only buffered; it reaches _textEditorBox at a pause and
             ' at the end.
             tempsegtsp = New StringBuilder
         End With
@@ -104,7 +104,7 @@ Partial Friend NotInheritable Class MainForm6
                 ' them from host rows by these traits.
                 tempListViewItem_Hosts.Add(New ListViewItem(GroupNames(p), StringLookup.GetString2(-118297710)))
                 tempListViewItem_Hosts(tempListViewItem_Hosts.Count - 1).BackColor = Color.LightCyan
-                .Append(PlaceholderA.RightFixedLen(p.ToString, StringLookup.GetString2(-118236826), 2, 1, 0))
+                .Append(PlaceholderA.PadText(p.ToString, StringLookup.GetString2(-118236826), 2, 1, 0))
                 .Append("."c)
                 .Append(StringLookup.GetString2(-118258848))
                 .Append(GroupNames(p))
@@ -112,7 +112,7 @@ Partial Friend NotInheritable Class MainForm6
                 .Append(StringLookup.GetString2(-118243313))
 
                 'Group description, wrapped, if that option is checked
-                If DescriptionsCheck.Checked = True Then
+                If _describeCheckBox.Checked = True Then
                     templines = New List(Of String)
                     ' templines(0) is read without a check, so Cwrapline must return at least one
                     ' line, even for an empty description.
@@ -152,7 +152,7 @@ Partial Friend NotInheritable Class MainForm6
                     .Append("]"c)
                     .Append(StringLookup.GetString2(-118243313))
 
-                    If DescriptionsCheck.Checked = True Then
+                    If _describeCheckBox.Checked = True Then
                         templines = New List(Of String)
                         ' Details is keyed by the lowercased address; index 1 of GetTerms() is the
                         ' text shown as the host's description.
@@ -187,20 +187,20 @@ Partial Friend NotInheritable Class MainForm6
                     ' so far is visible, then waits in a DoEvents loop that Stop can also end.
                     If _paused = True Then
                         delta_ticks = Now.Ticks - ticks
-                        With ResultView
+                        With _resultTable
                             ' Assumes 17 px per pending row plus 27 px for header and borders;
                             ' when the rows would not fit, the last column is narrowed by the
                             ' scroll bar width. E.g. 10 rows need 197 px, so a 190 px tall view
                             ' loses the scroll bar width.
-                            If ResultView.Height <= tempListViewItem_Hosts.Count * 17 + 27 Then
-                                .Columns(2).Width = ResultView.Width - 4 - (.Columns(0).Width + .Columns(1).Width) - SystemInformation.VerticalScrollBarWidth
+                            If _resultTable.Height <= tempListViewItem_Hosts.Count * 17 + 27 Then
+                                .Columns(2).Width = _resultTable.Width - 4 - (.Columns(0).Width + .Columns(1).Width) - SystemInformation.VerticalScrollBarWidth
                             Else
-                                .Columns(2).Width = ResultView.Width - 4 - (.Columns(0).Width + .Columns(1).Width)
+                                .Columns(2).Width = _resultTable.Width - 4 - (.Columns(0).Width + .Columns(1).Width)
                             End If
                         End With
 
-                        OutputTextBox.AppendText(tempsegtsp.ToString)
-                        ResultView.Items.AddRange(tempListViewItem_Hosts.ToArray)
+                        _textEditorBox.AppendText(tempsegtsp.ToString)
+                        _resultTable.Items.AddRange(tempListViewItem_Hosts.ToArray)
                         tempsegtsp.Clear()
                         tempListViewItem_Hosts.Clear()
 
@@ -237,11 +237,11 @@ Partial Friend NotInheritable Class MainForm6
         ' 25,000,000 ticks give 2.5, rounded to two decimals.
         TempPingTime = Math.Round((Now.Ticks - ticks) * 0.0001 * 0.001, 2)
 
-        With ResultView
-            If ResultView.Height <= tempListViewItem_Hosts.Count * 17 + 27 Then
-                .Columns(2).Width = ResultView.Width - 4 - (.Columns(0).Width + .Columns(1).Width) - SystemInformation.VerticalScrollBarWidth
+        With _resultTable
+            If _resultTable.Height <= tempListViewItem_Hosts.Count * 17 + 27 Then
+                .Columns(2).Width = _resultTable.Width - 4 - (.Columns(0).Width + .Columns(1).Width) - SystemInformation.VerticalScrollBarWidth
             Else
-                .Columns(2).Width = ResultView.Width - 4 - (.Columns(0).Width + .Columns(1).Width)
+                .Columns(2).Width = _resultTable.Width - 4 - (.Columns(0).Width + .Columns(1).Width)
             End If
         End With
 
@@ -277,36 +277,36 @@ Partial Friend NotInheritable Class MainForm6
             .Append(StringLookup.GetString2(-118243313))
             .Append(StringLookup.GetString2(-118228699))
 
-            OutputTextBox.AppendText(tempsegtsp.ToString)
+            _textEditorBox.AppendText(tempsegtsp.ToString)
 
-            ResultView.Items.AddRange(tempListViewItem_Hosts.ToArray)
+            _resultTable.Items.AddRange(tempListViewItem_Hosts.ToArray)
             tempListViewItem_Hosts.Clear()
 
-            ResultView.ResumeLayout()
+            _resultTable.ResumeLayout()
 
-            With OutputTextBox
-                .SelectionStart = OutputTextBox.TextLength
+            With _textEditorBox
+                .SelectionStart = _textEditorBox.TextLength
                 .SelectionLength = 0
                 .Focus()
             End With
 
-            ApplyButton.Enabled = True
-            ApplyButton.BackColor = Color.GreenYellow
-            NextButton.Enabled = True
-            OptionsMenuItem.Enabled = True
-            ClearButton.Enabled = True
-            ClearButton.BackColor = Color.GreenYellow
-            StartMenuItem.Enabled = True
-            StartToolButton.Enabled = True
-            ClearToolButton.Enabled = True
-            PauseMenuItem.Enabled = False
-            StopMenuItem.Enabled = False
-            StopButton.BackColor = Color.LightGray
-            PauseButton.BackColor = Color.LightGray
-            StopToolButton.Enabled = False
-            PauseToolButton.Enabled = False
-            PauseButton.Enabled = False
-            StopButton.Enabled = False
+            _makeQueriesButton.Enabled = True
+            _makeQueriesButton.BackColor = Color.GreenYellow
+            _portScanToolButton.Enabled = True
+            _startQueriesMenuItem.Enabled = True
+            _listButton.Enabled = True
+            _listButton.BackColor = Color.GreenYellow
+            _listPortsMenuItem.Enabled = True
+            _listPortsToolButton.Enabled = True
+            _newMenuItem.Enabled = True
+            _pauseMenuItem.Enabled = False
+            _stopQueriesMenuItem.Enabled = False
+            _stopButton.BackColor = Color.LightGray
+            _pauseButton.BackColor = Color.LightGray
+            _stopToolButton.Enabled = False
+            _pauseToolButton.Enabled = False
+            _pauseButton.Enabled = False
+            _stopButton.Enabled = False
             _running = False
         End With
 
@@ -317,7 +317,7 @@ Partial Friend NotInheritable Class MainForm6
             Me.Close()
         End If
 
-        DescriptionsCheck.Enabled = True
+        _describeCheckBox.Enabled = True
 
     End Sub
 
@@ -340,19 +340,19 @@ Partial Friend NotInheritable Class MainForm6
         Dim tS2 As SearchContext
         Dim tSPattern As String
         Dim p As Integer
-        Dim tS1 As String = OutputTextBox.Text
+        Dim tS1 As String = _textEditorBox.Text
         Dim tSbSeg As New StringBuilder
         Dim Delims As Char() = {ControlChars.Quote, ControlChars.Lf, ControlChars.Cr, " "c, "="c, ControlChars.Quote}
 
         ' A single subitem marks a group row; the pattern matches the group header RunSearch
         ' wrote, ending in its colon.
-        If ResultView.SelectedItems(0).SubItems.Count = 1 Then
+        If _resultTable.SelectedItems(0).SubItems.Count = 1 Then
             tSbSeg = New StringBuilder
 
             With tSbSeg
-                If ResultView.SelectedItems(0).SubItems(0).Text <> String.Empty Then
+                If _resultTable.SelectedItems(0).SubItems(0).Text <> String.Empty Then
                     .Append(StringLookup.GetString2(-118298043))
-                    .Append(ResultView.SelectedItems(0).SubItems(0).Text)
+                    .Append(_resultTable.SelectedItems(0).SubItems(0).Text)
                     .Append(":"c)
                 End If
             End With
@@ -376,15 +376,15 @@ Partial Friend NotInheritable Class MainForm6
 
                     p = 0
                     If _showDescriptions = True Then
-                        If (ResultView.SelectedItems(0).BackColor = Color.Cyan) Or ((ResultView.SelectedItems(0).SubItems.Count = 1) And (ResultView.SelectedItems(0).BackColor = Color.LightCyan)) Then
+                        If (_resultTable.SelectedItems(0).BackColor = Color.Cyan) Or ((_resultTable.SelectedItems(0).SubItems.Count = 1) And (_resultTable.SelectedItems(0).BackColor = Color.LightCyan)) Then
                             ' With descriptions shown, counts characters after the group header up
                             ' to the first place where that lookup string occurs twice in a row,
                             ' so the selection also covers the wrapped description. The count is
                             ' then reduced by one, so 40 counted characters give a selection of
                             ' header length plus 40.
-                            For iScan As Integer = .iFindPosition + .iFindLength To OutputTextBox.Text.Length - 1
-                                If iScan + 1 <= OutputTextBox.TextLength - 1 Then
-                                    If String.CompareOrdinal(OutputTextBox.Text.Substring(iScan, 1), StringLookup.GetString2(-118237532)) = 0 And String.CompareOrdinal(OutputTextBox.Text.Substring(iScan + 1, 1), StringLookup.GetString2(-118237532)) = 0 Then
+                            For iScan As Integer = .iFindPosition + .iFindLength To _textEditorBox.Text.Length - 1
+                                If iScan + 1 <= _textEditorBox.TextLength - 1 Then
+                                    If String.CompareOrdinal(_textEditorBox.Text.Substring(iScan, 1), StringLookup.GetString2(-118237532)) = 0 And String.CompareOrdinal(_textEditorBox.Text.Substring(iScan + 1, 1), StringLookup.GetString2(-118237532)) = 0 Then
                                         Exit For
                                     End If
                                     p += 1
@@ -406,20 +406,20 @@ Partial Friend NotInheritable Class MainForm6
 
         tSbSeg = New StringBuilder
         With tSbSeg
-            If ResultView.SelectedItems(0).SubItems(1).Text <> String.Empty Then
+            If _resultTable.SelectedItems(0).SubItems(1).Text <> String.Empty Then
                 .Append("["c)
-                .Append(ResultView.SelectedItems(0).SubItems(1).Text)
+                .Append(_resultTable.SelectedItems(0).SubItems(1).Text)
                 .Append("]"c)
                 If _showDescriptions = True Then
                     .Append(StringLookup.GetString2(-118243313))
-                    .Append(ResultView.SelectedItems(0).SubItems(2).Text)
+                    .Append(_resultTable.SelectedItems(0).SubItems(2).Text)
                 End If
             End If
         End With
 
         tSPattern = tSbSeg.ToString
         ' A host row without a description ends here, before any search.
-        If ResultView.SelectedItems(0).SubItems(2).Text = String.Empty Then
+        If _resultTable.SelectedItems(0).SubItems(2).Text = String.Empty Then
             Exit Sub
         End If
 
@@ -432,19 +432,19 @@ Partial Friend NotInheritable Class MainForm6
             Exit Sub
         End If
 
-        iPos = ResultView.SelectedIndices(0)
-        tBgColor = ResultView.SelectedItems(0).BackColor
+        iPos = _resultTable.SelectedIndices(0)
+        tBgColor = _resultTable.SelectedItems(0).BackColor
 
         ' For LightCyan rows, steps up to the first row of the contiguous LightCyan run and builds
         ' the pattern from it plus, with descriptions, the descriptions of the following rows in
         ' that run.
         If tBgColor = Color.LightCyan Then
 
-            If iPos < ResultView.Items.Count Then
+            If iPos < _resultTable.Items.Count Then
                 'Find the first entry of the group
                 If iPos > 0 Then
                     For m As Integer = iPos To 0 Step -1
-                        If ResultView.Items(m).BackColor = tBgColor Then
+                        If _resultTable.Items(m).BackColor = tBgColor Then
                             iPos = m
                         Else
                             Exit For
@@ -456,9 +456,9 @@ Partial Friend NotInheritable Class MainForm6
 
                 tSbSeg = New StringBuilder
                 With tSbSeg
-                    If ResultView.Items(iPos).SubItems(0).Text <> String.Empty Then
+                    If _resultTable.Items(iPos).SubItems(0).Text <> String.Empty Then
                         .Append("["c)
-                        .Append(ResultView.Items(iPos).SubItems(0).Text)
+                        .Append(_resultTable.Items(iPos).SubItems(0).Text)
                         .Append("]"c)
                         If _showDescriptions = True Then
                             .Append(StringLookup.GetString2(-118243313))
@@ -467,13 +467,13 @@ Partial Friend NotInheritable Class MainForm6
                 End With
 
                 If _showDescriptions = True Then
-                    For m As Integer = iPos To ResultView.Items.Count - 1
-                        If ResultView.Items(m).BackColor = tBgColor Then
-                            If ResultView.Items(m).SubItems(0).Text <> String.Empty And ResultView.Items(m).SubItems(1).Text <> String.Empty Then
+                    For m As Integer = iPos To _resultTable.Items.Count - 1
+                        If _resultTable.Items(m).BackColor = tBgColor Then
+                            If _resultTable.Items(m).SubItems(0).Text <> String.Empty And _resultTable.Items(m).SubItems(1).Text <> String.Empty Then
                                 Exit For
                             End If
                             tSbSeg.Append(" "c)
-                            tSbSeg.Append(ResultView.Items(m).SubItems(2).Text)
+                            tSbSeg.Append(_resultTable.Items(m).SubItems(2).Text)
                         Else
                             Exit For
                         End If
@@ -494,12 +494,12 @@ Partial Friend NotInheritable Class MainForm6
 
         ' Finds the nearest LightCyan row above that has text, and searches from its header so the
         ' match lands inside that group; without one the search starts at 0.
-        If ResultView.SelectedItems(0).Index = 0 Then
-            tSPattern = ResultView.SelectedItems(0).Text
-        ElseIf ResultView.Items.Count > 1 Then
-            For n As Integer = ResultView.SelectedItems(0).Index To 0 Step -1
-                If ResultView.Items(n).BackColor = Color.LightCyan And ResultView.Items(n).SubItems(0).Text <> String.Empty Then
-                    tSPattern = ResultView.Items(n).SubItems(0).Text
+        If _resultTable.SelectedItems(0).Index = 0 Then
+            tSPattern = _resultTable.SelectedItems(0).Text
+        ElseIf _resultTable.Items.Count > 1 Then
+            For n As Integer = _resultTable.SelectedItems(0).Index To 0 Step -1
+                If _resultTable.Items(n).BackColor = Color.LightCyan And _resultTable.Items(n).SubItems(0).Text <> String.Empty Then
+                    tSPattern = _resultTable.Items(n).SubItems(0).Text
                     Exit For
                 End If
             Next n
@@ -508,7 +508,7 @@ Partial Friend NotInheritable Class MainForm6
         If tSPattern <> String.Empty Then
             tSbSeg = New StringBuilder
             With tSbSeg
-                If ResultView.SelectedItems(0).SubItems(0).Text <> String.Empty Then
+                If _resultTable.SelectedItems(0).SubItems(0).Text <> String.Empty Then
                     .Append(StringLookup.GetString2(-118298043))
                     .Append(tSPattern)
                     .Append(":"c)
@@ -526,10 +526,10 @@ Partial Friend NotInheritable Class MainForm6
 
         tSbSeg = New StringBuilder
         With tSbSeg
-            If ResultView.SelectedItems(0).SubItems(1).Text <> String.Empty And ResultView.SelectedItems(0).SubItems(2).Text <> String.Empty Then
-                .Append(ResultView.SelectedItems(0).SubItems(1).Text)
+            If _resultTable.SelectedItems(0).SubItems(1).Text <> String.Empty And _resultTable.SelectedItems(0).SubItems(2).Text <> String.Empty Then
+                .Append(_resultTable.SelectedItems(0).SubItems(1).Text)
                 .Append(StringLookup.GetString2(-118371484))
-                .Append(ResultView.SelectedItems(0).SubItems(2).Text)
+                .Append(_resultTable.SelectedItems(0).SubItems(2).Text)
                 .Append(""""c)
             End If
         End With
@@ -541,10 +541,10 @@ Partial Friend NotInheritable Class MainForm6
         If tS2.boolMatched = False Then
             tSbSeg = New StringBuilder
             With tSbSeg
-                If ResultView.SelectedItems(0).SubItems(1).Text <> String.Empty And ResultView.SelectedItems(0).SubItems(2).Text <> String.Empty Then
-                    .Append(ResultView.SelectedItems(0).SubItems(1).Text)
+                If _resultTable.SelectedItems(0).SubItems(1).Text <> String.Empty And _resultTable.SelectedItems(0).SubItems(2).Text <> String.Empty Then
+                    .Append(_resultTable.SelectedItems(0).SubItems(1).Text)
                     .Append("="c)
-                    .Append(ResultView.SelectedItems(0).SubItems(2).Text)
+                    .Append(_resultTable.SelectedItems(0).SubItems(2).Text)
                 End If
             End With
             tSPattern = tSbSeg.ToString
@@ -569,19 +569,19 @@ Partial Friend NotInheritable Class MainForm6
     Private Function SelectRange(ByVal LocStart As Integer, ByVal Length As Integer, ByVal FullLine As String) As Boolean
         On Error Resume Next
 
-        OutputTextBox.SelectionStart = LocStart + Length
-        OutputTextBox.ScrollToCaret()
-        OutputTextBox.SelectionStart = LocStart
-        OutputTextBox.ScrollToCaret()
-        OutputTextBox.SelectionLength = Length
-        OutputTextBox.Focus()
+        _textEditorBox.SelectionStart = LocStart + Length
+        _textEditorBox.ScrollToCaret()
+        _textEditorBox.SelectionStart = LocStart
+        _textEditorBox.ScrollToCaret()
+        _textEditorBox.SelectionLength = Length
+        _textEditorBox.Focus()
         System.Windows.Forms.Application.DoEvents()
 
     End Function
 
     Private Sub OnTrayIconClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs)
         On Error Resume Next
-        TrayIcon.Visible = False
+        _notifyIcon.Visible = False
         _isClosing = False
         Me.Show()
     End Sub
@@ -589,8 +589,8 @@ Partial Friend NotInheritable Class MainForm6
     Private Sub HideToTray(ByVal sender As System.Object, ByVal e As System.EventArgs)
         On Error Resume Next
         _isClosing = True
-        TrayIcon.Text = Me.Text
-        TrayIcon.Visible = True
+        _notifyIcon.Text = Me.Text
+        _notifyIcon.Visible = True
         Me.Hide()
         ' This call does not return while hidden: the loop pumps messages until OnTrayIconClick
         ' clears _isClosing, so the caller waits until the window is restored.
@@ -617,15 +617,15 @@ Partial Friend NotInheritable Class MainForm6
 
         ' Clearing the key forces a rebuild when the selection is empty or no longer equals
         ' _lastHost.
-        If OutputTextBox.SelectionLength = 0 Or OutputTextBox.SelectedText <> _lastHost Then
+        If _textEditorBox.SelectionLength = 0 Or _textEditorBox.SelectedText <> _lastHost Then
             _lastMenuKey = String.Empty
         End If
 
         If _isBusy = True Then
-            If (_lastMenuKey <> SharedState2._currentKey) Or (SharedState2._itemsByName.Count <> CustomMenu.DropDownItems.Count) Then
+            If (_lastMenuKey <> SharedState2._currentKey) Or (SharedState2._itemsByName.Count <> _customMenu.DropDownItems.Count) Then
                 _isBusy = False
-                CustomMenu.DropDownItems.Clear()
-                CustomItem.DropDownItems.Clear()
+                _customMenu.DropDownItems.Clear()
+                _customItem.DropDownItems.Clear()
 
                 _lastMenuKey = SharedState2._currentKey
             End If
@@ -646,8 +646,8 @@ Partial Friend NotInheritable Class MainForm6
             Dim sKey As String
 
             'Classify the selected word: address, host name or other text
-            If OutputTextBox.SelectedText.Length > 0 Then
-                s1 = New CurrentWordInfo(OutputTextBox)
+            If _textEditorBox.SelectedText.Length > 0 Then
+                s1 = New CurrentWordInfo(_textEditorBox)
                 tLoc = s1.GetWordStart()
                 tFnsh = s1.GetWordStart() + s1.GetWordLength()
                 tLen = s1.GetWordLength()
@@ -655,11 +655,11 @@ Partial Friend NotInheritable Class MainForm6
                 InputStr = s1.GetWord()
                 ' The whole word at the caret is used unless it contains the selection, ignoring
                 ' case, in which case the selection itself is used.
-                If LCase(InputStr).Contains(LCase(OutputTextBox.SelectedText)) Then
-                    InputStr = OutputTextBox.SelectedText
+                If LCase(InputStr).Contains(LCase(_textEditorBox.SelectedText)) Then
+                    InputStr = _textEditorBox.SelectedText
                 End If
 
-                With OutputContextMenu.Items
+                With _editorContextMenu.Items
                     ' Category 1 is an address or one fixed lookup word, 2 a host name, 3 other
                     ' text, 0 no selection.
                     If TextPatterns.IpAddressPattern.IsMatch(InputStr) = True Or LCase(InputStr) = StringLookup.GetString2(-118236842) Then
@@ -683,35 +683,35 @@ Partial Friend NotInheritable Class MainForm6
                 ' menus must start empty so DropDownItems(i) below is the entry just added. The
                 ' placeholder is replaced by the word ignoring case, then two lookup strings are
                 ' removed.
-                CustomMenu.DropDownItems.Add(New ToolStripMenuItem(TextReplacer.ReplaceIgnoreCase(ifloop.Arguments, StringLookup.GetString2(-118242994), InputStr).Replace(StringLookup.GetString2(-118236818), String.Empty).Replace(StringLookup.GetString2(-118237532), String.Empty), ImageResources.GetBitmap47(), AddressOf OnContextMenuItemClick, i.ToString))
-                CustomItem.DropDownItems.Add(New ToolStripMenuItem(TextReplacer.ReplaceIgnoreCase(ifloop.Arguments, StringLookup.GetString2(-118242994), InputStr).Replace(StringLookup.GetString2(-118236818), String.Empty).Replace(StringLookup.GetString2(-118237532), String.Empty), ImageResources.GetBitmap47(), AddressOf OnContextMenuItemClick, i.ToString))
+                _customMenu.DropDownItems.Add(New ToolStripMenuItem(TextReplacer.ReplaceIgnoreCase(ifloop.Arguments, StringLookup.GetString2(-118242994), InputStr).Replace(StringLookup.GetString2(-118236818), String.Empty).Replace(StringLookup.GetString2(-118237532), String.Empty), ImageResources.GetBitmap47(), AddressOf OnContextMenuItemClick, i.ToString))
+                _customItem.DropDownItems.Add(New ToolStripMenuItem(TextReplacer.ReplaceIgnoreCase(ifloop.Arguments, StringLookup.GetString2(-118242994), InputStr).Replace(StringLookup.GetString2(-118236818), String.Empty).Replace(StringLookup.GetString2(-118237532), String.Empty), ImageResources.GetBitmap47(), AddressOf OnContextMenuItemClick, i.ToString))
 
                 ' Always and Never ignore the selection; AnyText needs any selected word; Address
                 ' fits categories 1 and 2, IpAddress only 1, HostName only 2; category 3 enables
                 ' nothing else.
-                If ifloop.Kind = ItemKind.Always Then
+                If ifloop.Kind = SavedItem.ItemKind.Always Then
                     addrule = True
-                ElseIf ifloop.Kind = ItemKind.Never Then
+                ElseIf ifloop.Kind = SavedItem.ItemKind.Disabled Then
                     addrule = False
                 ElseIf InputStr <> String.Empty Then
-                    If ifloop.Kind = ItemKind.AnyText Then
+                    If ifloop.Kind = SavedItem.ItemKind.AnyText Then
                         addrule = True
                     Else
                         Select Case SearchCategory
                             Case 1
-                                If ifloop.Kind = ItemKind.Address Or ifloop.Kind = ItemKind.IpAddress Then
+                                If ifloop.Kind = SavedItem.ItemKind.IpOrHost Or ifloop.Kind = SavedItem.ItemKind.IpAddress Then
                                     addrule = True
                                 End If
                             Case 2
-                                If ifloop.Kind = ItemKind.Address Or ifloop.Kind = ItemKind.HostName Then
+                                If ifloop.Kind = SavedItem.ItemKind.IpOrHost Or ifloop.Kind = SavedItem.ItemKind.HostName Then
                                     addrule = True
                                 End If
                         End Select
                     End If
                 End If
 
-                CustomMenu.DropDownItems(i).Enabled = addrule
-                CustomItem.DropDownItems(i).Enabled = addrule
+                _customMenu.DropDownItems(i).Enabled = addrule
+                _customItem.DropDownItems(i).Enabled = addrule
 
                 If addrule = True Then
                     rtv += 1
@@ -722,11 +722,11 @@ Partial Friend NotInheritable Class MainForm6
 
             ' Both parent menus are disabled when no entry is enabled.
             If rtv > 0 Then
-                CustomMenu.Enabled = True
-                CustomItem.Enabled = True
+                _customMenu.Enabled = True
+                _customItem.Enabled = True
             Else
-                CustomMenu.Enabled = False
-                CustomItem.Enabled = False
+                _customMenu.Enabled = False
+                _customItem.Enabled = False
             End If
         End If
     End Sub

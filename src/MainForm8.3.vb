@@ -643,6 +643,11 @@ Partial Friend NotInheritable Class MainForm8
         With _automationPanel
             .Height = _statusBar.Top - .Top - 10
             _wordListBox.Height = .Height - 190 - 3
+            ' Mono draws no caption on a button less than 22 pixels high.
+            _pingSelectedButton.Height = 22
+            _showHtmlButton.Height = 22
+            _openInBrowserButton.Height = 22
+            _openInBrowserButton.Top = _showHtmlButton.Bottom + 6
             _pingSelectedButton.Top = _wordListBox.Bottom + 10
             _autoPingCheck.Top = _pingSelectedButton.Bottom + 10 + 1
             _showHtmlPanel.Top = _autoPingCheck.Bottom + 10

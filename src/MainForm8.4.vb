@@ -486,12 +486,12 @@ Partial Friend NotInheritable Class MainForm8
     End Function
 
     ''' <summary>
-    ''' Only updates in mode two; otherwise _bandPercents keeps its earlier values. Each value adds
+    ''' Only updates in mode two with values; otherwise _bandPercents keeps its earlier values. Each value adds
     ''' 100 / count percent to its band. With 10 values, 3 below ModeTwoMin gives 30.
     ''' </summary>
     Private Sub ComputeBandPercents()
         On Error Resume Next
-        If _pieTimesRadio.Checked = False Then Exit Sub
+        If _pieTimesRadio.Checked = False Or _allValues.Count = 0 Then Exit Sub
         Dim tf As Int64
         Dim nt As Int64
         Dim use As Int64

@@ -169,6 +169,7 @@ Partial Friend NotInheritable Class MainForm9
                     SharedState2._handlersByName.Remove(ListBoxSitesConfig.SelectedItem.ToString)
                     ExportEntries()
                     RefreshEntryList()
+                    LoadSelectedEntry(sender, e)
                 End If
             End If
         End If

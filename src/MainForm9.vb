@@ -2219,10 +2219,8 @@ Partial Friend NotInheritable Class MainForm9
         'BoxEditorDeTexto
         '
         Me.BoxEditorDeTexto.Name = "BoxEditorDeTexto"
-        Me.BoxEditorDeTexto.Location = New System.Drawing.Point(8, 206)
-        Me.BoxEditorDeTexto.Size = New System.Drawing.Size(800, 200)
-        Me.BoxEditorDeTexto.Location = New System.Drawing.Point(8, 110)
-        Me.BoxEditorDeTexto.Size = New System.Drawing.Size(800, 300)
+        Me.BoxEditorDeTexto.Location = New System.Drawing.Point(8, 205)
+        Me.BoxEditorDeTexto.Size = New System.Drawing.Size(800, 380)
         Me.BoxEditorDeTexto.Anchor = CType(System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right, System.Windows.Forms.AnchorStyles)
         Me.BoxEditorDeTexto.ContextMenuStrip = Me.MenuDoEditor
         Me.BoxEditorDeTexto.HideSelection = False

@@ -11,6 +11,8 @@ Namespace My
 		End Sub
 		
 		Protected Overrides Sub OnCreateMainForm()
+			' The settings window does the start-up work in its Load (configuration, update check, tray).
+			Global.MainForm9.Show()
 			Me.MainForm = Global.MainForm8
 		End Sub
 	End Class

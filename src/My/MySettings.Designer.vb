@@ -53,5 +53,13 @@ Namespace My
                 Return CType(Me("WhoisPort"), Integer)
             End Get
         End Property
+
+        ''' <summary>The address the update check asks in place of the one the code names; empty keeps the code's own.</summary>
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(), Global.System.Configuration.DefaultSettingValueAttribute("")>
+        Public ReadOnly Property UpdateServerUrl() As String
+            Get
+                Return CType(Me("UpdateServerUrl"), String)
+            End Get
+        End Property
     End Class
 End Namespace
