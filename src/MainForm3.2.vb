@@ -18,12 +18,12 @@ Partial Friend NotInheritable Class MainForm3
         Dim ProbeStart As Double
 
         ' And evaluates both operands, so MatchesIpAddress also runs on an empty name. An address
-        ' is used as the target directly. ResolveTargetHostName runs on its own thread and is not
+        ' is used as the target directly. ConfirmarIdentidade runs on its own thread and is not
         ' waited for.
         If TextPatterns.MatchesIpAddress(DocumentName) = True And DocumentName <> String.Empty Then
 
             OriginalTarget = DocumentName
-            Dim WorkerThread As New Threading.Thread(AddressOf ResolveTargetHostName)
+            Dim WorkerThread As New Threading.Thread(AddressOf ConfirmarIdentidade)
             WorkerThread.Start()
 
             ResolvedTarget = DocumentName
@@ -144,7 +144,7 @@ Partial Friend NotInheritable Class MainForm3
                 End With
             End If
             Application.DoEvents()
-            ReportProgress()
+            MetodoEstatistica()
             BuildReport()
             Application.DoEvents()
             MainRichTextBox.SelectionStart = MainRichTextBox.TextLength
@@ -156,7 +156,7 @@ Partial Friend NotInheritable Class MainForm3
             ' repeat at every pause point below.
             If IsPaused = True Then
                 PausedTicks += Now.Ticks - LastTickMark
-                ReportProgress()
+                MetodoEstatistica()
                 BuildReport()
                 ' Stopping also ends the wait, so a stop works while paused. Sleep(1) with
                 ' DoEvents keeps the UI thread handling messages, so flag changes made from the UI
@@ -222,7 +222,7 @@ Partial Friend NotInheritable Class MainForm3
                             Application.DoEvents()
                             If IsPaused = True Then
                                 PausedTicks += Now.Ticks - LastTickMark
-                                ReportProgress()
+                                MetodoEstatistica()
                                 BuildReport()
                                 Do While IsPaused = True And IsRunning = True
                                     Threading.Thread.Sleep(1)
@@ -264,7 +264,7 @@ Partial Friend NotInheritable Class MainForm3
                                     End If
                                     If DuplicatesFound = True Then
                                         Application.DoEvents()
-                                        ReportProgress()
+                                        MetodoEstatistica()
                                         Application.DoEvents()
                                         BuildReport()
                                         Application.DoEvents()
@@ -326,7 +326,7 @@ Partial Friend NotInheritable Class MainForm3
                                 Application.DoEvents()
                                 If IsPaused = True Then
                                     PausedTicks += Now.Ticks - LastTickMark
-                                    ReportProgress()
+                                    MetodoEstatistica()
                                     BuildReport()
                                     Do While IsPaused = True And IsRunning = True
                                         Threading.Thread.Sleep(1)
@@ -365,7 +365,7 @@ Partial Friend NotInheritable Class MainForm3
                                     End If
                                     If DuplicatesFound = True Then
                                         Application.DoEvents()
-                                        ReportProgress()
+                                        MetodoEstatistica()
                                         Application.DoEvents()
                                         BuildReport()
                                         Application.DoEvents()
@@ -385,7 +385,7 @@ Partial Friend NotInheritable Class MainForm3
                 ' Progress and report refresh after every hop, including hops that needed no
                 ' retry.
                 Application.DoEvents()
-                ReportProgress()
+                MetodoEstatistica()
                 Application.DoEvents()
                 BuildReport()
                 Application.DoEvents()
@@ -394,7 +394,7 @@ Partial Friend NotInheritable Class MainForm3
                 MainRichTextBox.Focus()
                 If IsPaused = True Then
                     PausedTicks += Now.Ticks - LastTickMark
-                    ReportProgress()
+                    MetodoEstatistica()
                     BuildReport()
                     Do While IsPaused = True And IsRunning = True
                         Threading.Thread.Sleep(1)
@@ -409,7 +409,7 @@ Partial Friend NotInheritable Class MainForm3
         ' The run may be paused between the passes, so it is checked once more here.
         If IsPaused = True Then
             PausedTicks += Now.Ticks - LastTickMark
-            ReportProgress()
+            MetodoEstatistica()
             BuildReport()
             Do While IsPaused = True And IsRunning = True
                 Threading.Thread.Sleep(1)
@@ -419,9 +419,9 @@ Partial Friend NotInheritable Class MainForm3
         End If
 
         If IsRunning = True Then
-            ' The description pass runs only while ShowResultsColumn is checked. It goes from the
+            ' The description pass runs only while OptionsLastControl is checked. It goes from the
             ' last row back to the first, for entries with an address.
-            If ShowResultsColumn.Checked = True Then
+            If OptionsLastControl.Checked = True Then
                 For DescriptionIteration As Integer = ResultsView.Items.Count To 1 Step -1
                     If Entries.ContainsKey(DescriptionIteration) Then
                         With Entries(DescriptionIteration)
@@ -439,7 +439,7 @@ Partial Friend NotInheritable Class MainForm3
                                 Loop
                                 If IsPaused = True Then
                                     PausedTicks += Now.Ticks - LastTickMark
-                                    ReportProgress()
+                                    MetodoEstatistica()
                                     BuildReport()
                                     Do While IsPaused = True And IsRunning = True
                                         Threading.Thread.Sleep(1)
@@ -461,7 +461,7 @@ Partial Friend NotInheritable Class MainForm3
                         End With
                     End If
                     Application.DoEvents()
-                    ReportProgress()
+                    MetodoEstatistica()
                     Application.DoEvents()
                     BuildReport()
                     Application.DoEvents()
@@ -470,7 +470,7 @@ Partial Friend NotInheritable Class MainForm3
                     MainRichTextBox.Focus()
                     If IsPaused = True Then
                         PausedTicks += Now.Ticks - LastTickMark
-                        ReportProgress()
+                        MetodoEstatistica()
                         BuildReport()
                         Do While IsPaused = True And IsRunning = True
                             Threading.Thread.Sleep(1)
@@ -518,7 +518,7 @@ Partial Friend NotInheritable Class MainForm3
                                 End With
                             End If
                             Application.DoEvents()
-                            ReportProgress()
+                            MetodoEstatistica()
                             Application.DoEvents()
                             BuildReport()
                             Application.DoEvents()
@@ -527,7 +527,7 @@ Partial Friend NotInheritable Class MainForm3
                             MainRichTextBox.Focus()
                             If IsPaused = True Then
                                 PausedTicks += Now.Ticks - LastTickMark
-                                ReportProgress()
+                                MetodoEstatistica()
                                 BuildReport()
                                 Do While IsPaused = True And IsRunning = True
                                     Threading.Thread.Sleep(1)
@@ -563,7 +563,7 @@ Partial Friend NotInheritable Class MainForm3
                                             BuildReport()
                                             If IsPaused = True Then
                                                 PausedTicks += Now.Ticks - LastTickMark
-                                                ReportProgress()
+                                                MetodoEstatistica()
                                                 BuildReport()
                                                 Do While IsPaused = True And IsRunning = True
                                                     Threading.Thread.Sleep(1)
@@ -589,7 +589,7 @@ Partial Friend NotInheritable Class MainForm3
                                                 End If
                                                 If IsPaused = True Then
                                                     PausedTicks += Now.Ticks - LastTickMark
-                                                    ReportProgress()
+                                                    MetodoEstatistica()
                                                     BuildReport()
                                                     Do While IsPaused = True And IsRunning = True
                                                         Threading.Thread.Sleep(1)
@@ -603,7 +603,7 @@ Partial Friend NotInheritable Class MainForm3
                                     End With
                                 End If
                                 Application.DoEvents()
-                                ReportProgress()
+                                MetodoEstatistica()
                                 Application.DoEvents()
                                 BuildReport()
                                 Application.DoEvents()
@@ -612,7 +612,7 @@ Partial Friend NotInheritable Class MainForm3
                                 MainRichTextBox.Focus()
                                 If IsPaused = True Then
                                     PausedTicks += Now.Ticks - LastTickMark
-                                    ReportProgress()
+                                    MetodoEstatistica()
                                     BuildReport()
                                     Do While IsPaused = True And IsRunning = True
                                         Threading.Thread.Sleep(1)
@@ -624,7 +624,7 @@ Partial Friend NotInheritable Class MainForm3
                             Next
 
                             If IsRunning = True Then
-                                If ShowResultsColumn.Checked = True Then
+                                If OptionsLastControl.Checked = True Then
                                     ' Descriptions for the new hops are stored in Entries only,
                                     ' from the last hop back to LastIteration + 1.
                                     For DescriptionIteration As Integer = Entries.Count To LastIteration + 1 Step -1
@@ -645,7 +645,7 @@ Partial Friend NotInheritable Class MainForm3
                                                     Loop
                                                     If IsPaused = True Then
                                                         PausedTicks += Now.Ticks - LastTickMark
-                                                        ReportProgress()
+                                                        MetodoEstatistica()
                                                         BuildReport()
                                                         Do While IsPaused = True And IsRunning = True
                                                             Threading.Thread.Sleep(1)
@@ -659,7 +659,7 @@ Partial Friend NotInheritable Class MainForm3
                                             End With
                                         End If
                                         Application.DoEvents()
-                                        ReportProgress()
+                                        MetodoEstatistica()
                                         Application.DoEvents()
                                         BuildReport()
                                         Application.DoEvents()
@@ -668,7 +668,7 @@ Partial Friend NotInheritable Class MainForm3
                                         MainRichTextBox.Focus()
                                         If IsPaused = True Then
                                             PausedTicks += Now.Ticks - LastTickMark
-                                            ReportProgress()
+                                            MetodoEstatistica()
                                             BuildReport()
                                             Do While IsPaused = True And IsRunning = True
                                                 Threading.Thread.Sleep(1)
@@ -692,7 +692,7 @@ Partial Friend NotInheritable Class MainForm3
         PausedTicks += Now.Ticks - LastTickMark
         IsComplete = True
         EntryKeys = Entries.Keys.ToList()
-        ReportProgress()
+        MetodoEstatistica()
         BuildReport()
 
     End Sub

@@ -61,7 +61,7 @@ Partial Friend NotInheritable Class MainForm3
             Dim wrapWidth As Integer = 38
             ' Entries is keyed from 1 to match list item positions. Positions with no entry are
             ' left out.
-            For i = 1 To Me.ResultsListView.Items.Count
+            For i = 1 To Me.ResultsView.Items.Count
                 If Entries.ContainsKey(i) Then
                     .Append(PlaceholderA.PadText(Entries(i).GetId().ToString, "#", 3, 1, 0))
                     With Entries(i)
@@ -204,8 +204,8 @@ Partial Friend NotInheritable Class MainForm3
             Me.OnResetClick(e, s)
         End If
 
-        If Me.OverlayPanel.Visible Then
-            Me.OverlayPanel.Visible = False
+        If Me.TrayIcon.Visible Then
+            Me.TrayIcon.Visible = False
         End If
 
     End Sub

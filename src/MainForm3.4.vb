@@ -27,10 +27,10 @@ Partial Friend NotInheritable Class MainForm3
         'variables
         Dim formHeight, offset As Integer
         Dim builder As System.Text.StringBuilder
-        Dim resultsList As ListView = ipListview
+        Dim resultsList As ListView = ResultsView
         Dim counter As Integer
 
-        With ipListview
+        With ResultsView
             .BeginUpdate()
             .View = View.Details
             .LabelEdit = False
@@ -221,7 +221,7 @@ Partial Friend NotInheritable Class MainForm3
             .ResumeLayout()
         End With
 
-        With pnlExtendedFileMenuOptions
+        With FifthPanel
             .SuspendLayout()
             .BorderStyle = BorderStyle.FixedSingle
             .Left = 10
@@ -300,16 +300,16 @@ Partial Friend NotInheritable Class MainForm3
 #Region "[LEFT PANEL 2]"
 
 
-        With ipListview
+        With ResultsView
             .SuspendLayout()
             .Left = 10
-            .Top = pnlExtendedFileMenuOptions.Bottom + 10
+            .Top = FifthPanel.Bottom + 10
 
             'set height
             .Height = CInt((Me.Height - _
                             (30 + SystemInformation.FrameBorderSize.Height + _
                              ThirdPanel.Height + _
-                             pnlExtendedFileMenuOptions.Height + _
+                             FifthPanel.Height + _
                              MainToolStrip.Height + _
                              pnlApplicationMenuContainer.Height + _
                              SystemInformation.CaptionHeight + _
@@ -319,7 +319,7 @@ Partial Friend NotInheritable Class MainForm3
             .Width = ThirdPanel.Width
 
             If .Columns.Count >= 5 Then _
-                .Columns(5).Width = ipListview.Width - 4 - _
+                .Columns(5).Width = ResultsView.Width - 4 - _
                                     (.Columns(0).Width + _
                                     .Columns(1).Width + _
                                     .Columns(2).Width + _
@@ -334,8 +334,8 @@ Partial Friend NotInheritable Class MainForm3
             .SuspendLayout()
 
             .Left = 10
-            .Top = ipListview.Bottom + 10
-            .Height = ipListview.Height
+            .Top = ResultsView.Bottom + 10
+            .Height = ResultsView.Height
             .Width = ThirdPanel.Width + 1
 
             .ResumeLayout()
@@ -681,7 +681,7 @@ Partial Friend NotInheritable Class MainForm3
         ThirdTextBox.TabStop = True
         FirstTextBox.TabStop = True
         OptionsLastControl.TabStop = True
-        ipListview.TabStop = True
+        ResultsView.TabStop = True
 
         MainRichTextBox.TabStop = True
 
@@ -712,7 +712,7 @@ Partial Friend NotInheritable Class MainForm3
         ThirdTextBox.TabIndex = 21
         FirstTextBox.TabIndex = 24
         OptionsLastControl.TabIndex = 27
-        ipListview.TabIndex = 30
+        ResultsView.TabIndex = 30
         MainRichTextBox.TabIndex = 33
 
         FourthPanel.TabIndex = 36
@@ -768,7 +768,7 @@ Partial Friend NotInheritable Class MainForm3
                 HorizontalAlignment.Center)
 
             .Columns.Add(ResourceStrings.Texts(451), _
-                        ipListview.Width - _
+                        ResultsView.Width - _
                         (.Columns(0).Width + _
                          .Columns(1).Width + _
                          .Columns(2).Width + _
@@ -864,7 +864,7 @@ Partial Friend NotInheritable Class MainForm3
             ' changes the labels and flag.
             If (IsPaused) Then
 
-                StopScan()
+                MetodoEstatistica()
                 BuildReport()
                 RenderChart()
                 RefreshChartImage()

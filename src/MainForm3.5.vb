@@ -54,20 +54,20 @@ Partial Friend NotInheritable Class MainForm3
         MainRichTextBox.Clear()
         Entries.Clear()
 
-        ResultsListView.Items.Clear()
+        ResultsView.Items.Clear()
 
         Me.Focus()
 
         SecondButton.Text = ResourceStrings.Texts(317)
         SecondButton.Enabled = True
         SecondButton.BackColor = Color.Cyan
-        btnStopHideGraph.Enabled = True
-        btnCancelHideTraceroute.Enabled = True
-        btnCancelHideTraceroute.Text = ResourceStrings.Texts(431)
+        SecondButtonMenuItem.Enabled = True
+        SecondButtonToolStripItem.Enabled = True
+        SecondButtonToolStripItem.Text = ResourceStrings.Texts(431)
         FirstButton.Enabled = True
         FirstButton.BackColor = Color.OrangeRed
-        btnStopHideTraceroute.Enabled = True
-        btnCancelHideGraph.Enabled = True
+        FirstButtonMenuItem.Enabled = True
+        FirstButtonToolStripItem.Enabled = True
 
         IsPaused = False
 
@@ -129,16 +129,16 @@ Partial Friend NotInheritable Class MainForm3
         SecondButton.Enabled = False
         SecondButton.BackColor = Color.LightGray
 
-        btnCancelHideGraph.Enabled = False
-        btnCancelHideTraceroute.Enabled = False
-        btnStopHideGraph.Enabled = False
-        btnStopHideTraceroute.Enabled = False
+        FirstButtonToolStripItem.Enabled = False
+        SecondButtonToolStripItem.Enabled = False
+        SecondButtonMenuItem.Enabled = False
+        FirstButtonMenuItem.Enabled = False
 
         ' IsRunning is cleared only after the buttons are restored; RenderIfReady relies on this
         ' flag.
         IsRunning = False
 
-        ResetChart()
+        MetodoEstatistica()
 
     End Sub
 
@@ -175,15 +175,15 @@ Partial Friend NotInheritable Class MainForm3
             .ResumeLayout()
         End With
 
-        With StatsPanel
+        With FifthPanel
 
             .SuspendLayout()
             .Top = ThirdPanel.Bottom + 10
             .Width = ThirdPanel.Width
 
             ' The 40 covers the four 10-pixel label-to-box gaps. The rest is split into six parts,
-            ' of which five are used as spacing before each label and before TrailingControl.
-            _width = CInt((.Width - (TenthLabel.Width + NinthLabel.Width + SeventhLabel.Width + EighthLabel.Width + (FourthTextBox.Width + ThirdTextBox.Width + FirstTextBox.Width + SecondTextBox.Width + TrailingControl.Width)) - 40) / 6)
+            ' of which five are used as spacing before each label and before OptionsLastControl.
+            _width = CInt((.Width - (TenthLabel.Width + NinthLabel.Width + SeventhLabel.Width + EighthLabel.Width + (FourthTextBox.Width + ThirdTextBox.Width + FirstTextBox.Width + SecondTextBox.Width + OptionsLastControl.Width)) - 40) / 6)
 
             ' A negative gap on a narrow form would stack controls to the left of the panel edge,
             ' so it is floored at 0.
@@ -197,19 +197,19 @@ Partial Friend NotInheritable Class MainForm3
             ThirdTextBox.Left = NinthLabel.Right + 10
             SeventhLabel.Left = ThirdTextBox.Right + _width
             FirstTextBox.Left = SeventhLabel.Right + 10
-            TrailingControl.Left = FirstTextBox.Right + _width
+            OptionsLastControl.Left = FirstTextBox.Right + _width
 
             .ResumeLayout()
         End With
 
-        With ResultsListView
+        With ResultsView
 
             .SuspendLayout()
             ' The list view takes half the height left after the fixed panels, toolbar, status
             ' strip, caption and borders, minus 5. The log below is given the same height.
             .Height = CInt((Me.Height - (30 + SystemInformation.FrameBorderSize.Height _
-                              + ThirdPanel.Height + StatsPanel.Height + MainToolStrip.Height _
-                              + StatusStrip1.Height + SystemInformation.CaptionHeight _
+                              + ThirdPanel.Height + FifthPanel.Height + MainToolStrip.Height _
+                              + pnlApplicationMenuContainer.Height + SystemInformation.CaptionHeight _
                               + SystemInformation.VerticalResizeBorderThickness * 2)) _
                               * 0.5) - 5
             .Width = ThirdPanel.Width
@@ -217,7 +217,7 @@ Partial Friend NotInheritable Class MainForm3
             If .Columns.Count >= 5 Then
                 ' The last column absorbs the remaining width, less 4 pixels and room for the
                 ' vertical scroll bar.
-                .Columns(5).Width = ResultsListView.Width _
+                .Columns(5).Width = ResultsView.Width _
                                     - 4 _
                                     - (.Columns(0).Width + .Columns(1).Width + .Columns(2).Width + .Columns(3).Width + .Columns(4).Width) _
                                     - SystemInformation.VerticalScrollBarWidth
@@ -228,8 +228,8 @@ Partial Friend NotInheritable Class MainForm3
 
         With MainRichTextBox
             .SuspendLayout()
-            .Top = ResultsListView.Bottom + 10
-            .Height = ResultsListView.Height
+            .Top = ResultsView.Bottom + 10
+            .Height = ResultsView.Height
             .Width = ThirdPanel.Width + 1
             .ResumeLayout()
         End With
@@ -309,50 +309,50 @@ Partial Friend NotInheritable Class MainForm3
 
         With New HistogramChart(FirstPictureBox.Width, FirstPictureBox.Height)
 
-            .Values = Values.ToArray
-            .Labels = Labels.ToArray
-            .LeftMargin = 40
-            .RightMargin = 20
-            .TopMargin = 45
-            .BottomMargin = 50
-            .ShowMajorGridLines = CheckBox1.Checked
-            .NumTickMarks = 7
-            .ShowMinorGridLines = False
-            .MajorTickMarksFont = New Font(StringLookup.GetString2(-118235433), 7, FontStyle.Regular)
-            .NumDecimalDigits = 7
-            .ColorScheme = ColorScheme
-            .HorizontalAxisLabelText = ResourceStrings.Texts(357)
-            .HorizontalAxisLabelFont = New Font(StringLookup.GetString2(-118235433), 10, FontStyle.Bold)
-            .AxisLineWidth = 1
-            .SpaceBeforeAbscissa = 3
-            .DrawingPen = New Pen(Color.Black, 1)
-            .PlottingAreaBrush = Brushes.White
-            .SpaceAfterOrdinate = 3
-            .SpaceAfterAbscissa = 2
-            .SpaceBeforeOrdinate = 2
-            .MajorGridLinesPen = New Pen(Color.Gray, 1)
-            .GraphCaption = ResourceStrings.Texts(358)
-            .GraphSubCaption = ResourceStrings.Texts(359)
-            .FirstLegendText = ResourceStrings.Texts(360)
-            .SecondLegendText = ResourceStrings.Texts(361)
-            .MinorTickMarksFont = New Font(StringLookup.GetString2(-118235433), 7, FontStyle.Regular)
+            .sn(Values.ToArray)
+            .so(Labels.ToArray)
+            .sn(40)
+            .so(20)
+            .sp(45)
+            .sq(50)
+            .sn(FourthCheckBox.Checked)
+            .ss(7)
+            .sq(False)
+            .sn(New Font(StringLookup.GetString2(-118235433), 7, FontStyle.Regular))
+            .ta(7)
+            .tc(ColorScheme)
+            .sn(ResourceStrings.Texts(357))
+            .so(New Font(StringLookup.GetString2(-118235433), 10, FontStyle.Bold))
+            .td(1)
+            .te(3)
+            .sv(New Pen(Color.Black, 1))
+            .st(Brushes.White)
+            .tf(3)
+            .tg(2)
+            .th(2)
+            .sw(New Pen(Color.Gray, 1))
+            .sp(ResourceStrings.Texts(358))
+            .so(ResourceStrings.Texts(359))
+            .sq(ResourceStrings.Texts(360))
+            .sr(ResourceStrings.Texts(361))
+            .sp(New Font(StringLookup.GetString2(-118235433), 7, FontStyle.Regular))
             ' Exactly one line count is always chosen. If none of the other three buttons is
             ' checked, FirstRadioButton is forced on and 4 lines are drawn.
             If FourthRadioButton.Checked Then
-                .LinesToDraw = 1
+                .sz(1)
             ElseIf ThirdRadioButton.Checked Then
-                .LinesToDraw = 2
+                .sz(2)
             ElseIf SecondRadioButton.Checked Then
-                .LinesToDraw = 3
+                .sz(3)
             Else
                 If Not (FirstRadioButton.Checked) Then FirstRadioButton.Checked = True
-                .LinesToDraw = 4
+                .sz(4)
             End If
-            .ShowValueAbove = False
-            .Draw()
-            PeakIndex = .FindPeakIndex()
+            .sv(False)
+            .ggt()
+            PeakIndex = .ggs()
 
-            FirstPictureBox.Image = .Graph
+            FirstPictureBox.Image = .sn()
 
             ' When Values is empty, Count - 1 is -1, so the line-count buttons stay enabled only
             ' if the peak index is below zero.
@@ -386,34 +386,34 @@ Partial Friend NotInheritable Class MainForm3
 
         With _chartRenderer
 
-            .AreaWidth = 214
-            .AreaHeight = 174
-            .TickSpacing = 22
-            .PlottingAreaBrush = Brushes.LightCyan
+            .ws(214)
+            .wt(174)
+            .wx(22)
+            .wt(Brushes.LightCyan)
 
-            .DrawPlottingArea(New Rectangle(234, 66, 100, 135))
+            .ws(New Rectangle(234, 66, 100, 135))
 
-            .CurrentValue = 250
+            .wy(250)
 
-            .MaxValue = 81
+            .wz(81)
 
-            .Title = ResourceStrings.Texts(318)
+            .ws(ResourceStrings.Texts(318))
 
             ' The captions take LowLimit and EndIndex as they are at this moment.
             ' RefreshChartImage does not rebuild them.
             Dim back() As String = New String() {StringLookup.GetString2(-118228585) & LowLimit & StringLookup.GetString2(-118236826) & ResourceStrings.Texts(363), StringLookup.GetString2(-118228585) & EndIndex & StringLookup.GetString2(-118236826) & ResourceStrings.Texts(363), StringLookup.GetString2(-118228578) & EndIndex & StringLookup.GetString2(-118236826) & ResourceStrings.Texts(363), ResourceStrings.Texts(364)}
 
-            .BackLabels = back
+            .ws(back)
 
-            .FrontValues = Weights
+            .ws(Weights)
 
-            .BarColors = SharedState2.StatusColors
+            .ws(SharedState2.StatusColors)
 
-            .Draw()
+            .ggv()
 
         End With
 
-        SecondPictureBox.Image = _chartRenderer.Bitmap
+        SecondPictureBox.Image = _chartRenderer.ws()
 
     End Function
 
@@ -424,11 +424,11 @@ Partial Friend NotInheritable Class MainForm3
 
         On Error Resume Next
 
-        _chartRenderer.FrontValues = Weights
+        _chartRenderer.ws(Weights)
 
-        _chartRenderer.Shift()
+        _chartRenderer.ggv()
 
-        SecondPictureBox.Image = _chartRenderer.Bitmap
+        SecondPictureBox.Image = _chartRenderer.ws()
 
     End Function
 
@@ -635,7 +635,7 @@ Partial Friend NotInheritable Class MainForm3
 
         On Error Resume Next
 
-        ResetChart()
+        MetodoEstatistica()
         RenderChart()
 
     End Sub
@@ -643,7 +643,7 @@ Partial Friend NotInheritable Class MainForm3
 
         On Error Resume Next
 
-        ResetChart()
+        MetodoEstatistica()
 
         ' Start is re-normalised against end only when a threshold actually changed; StepStartDown
         ' then also applies the change if auto-apply is checked.
@@ -822,7 +822,7 @@ Partial Friend NotInheritable Class MainForm3
         ' The flag is cleared first, so each batch of threshold changes triggers one reset.
         If IsDirty Then
             IsDirty = False
-            ResetChart()
+            MetodoEstatistica()
         End If
 
     End Function

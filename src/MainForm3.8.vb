@@ -347,9 +347,9 @@ Partial Class MainForm3
 
         IsSorting = True
 
-        lvHops.ListViewItemSorter = _listSorter
+        ResultsView.ListViewItemSorter = _listSorter
 
-        With lvHops
+        With ResultsView
             .BeginUpdate()
 
             'Check if the specific column was clicked
@@ -369,7 +369,7 @@ Partial Class MainForm3
 
             ' Perform the sort with these new sort options.
             .Sort()
-            ListViewHelper.UpdateColumnWidths(lvHops)
+            ListViewHelper.UpdateColumnWidths(ResultsView)
 
             .EndUpdate()
         End With
@@ -381,7 +381,7 @@ Partial Class MainForm3
 
     Private Sub OnFontSizeChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
         On Error Resume Next
-        ColorScheme = ColorTrackBar.Value
+        ColorScheme = MainTrackBar.Value
         ' Redraws when SecondCheckBox is checked, or when nothing is running, or when the run is
         ' paused.
         If SecondCheckBox.Checked Or (Not IsRunning Or IsPaused) Then RenderChart()
@@ -401,9 +401,9 @@ Partial Class MainForm3
 
         ' Rows with fewer than six subitems or an empty first subitem have no address to search
         ' for.
-        If lvHops.SelectedItems(0).SubItems.Count < 6 Then Return      ' If have no IP return
+        If ResultsView.SelectedItems(0).SubItems.Count < 6 Then Return      ' If have no IP return
         strHowCleanString = New StringBuilder
-        If lvHops.SelectedItems(0).SubItems(0).Text = String.Empty Then Return      ' If have no IP return
+        If ResultsView.SelectedItems(0).SubItems(0).Text = String.Empty Then Return      ' If have no IP return
 
         Dim strIPtoFind As String
         Dim FindMe As SearchContext
@@ -411,7 +411,7 @@ Partial Class MainForm3
             .Append(vbLf)
             ' The key is wrapped in a line feed and a trailing space, so it only matches at the
             ' start of a line and as a whole token.
-            .Append(PlaceholderA.BuildSearchKey(lvHops.SelectedItems(0).SubItems(0).Text, StringLookup.GetString2(-118236826), 3, 1, 0))
+            .Append(PlaceholderA.BuildSearchKey(ResultsView.SelectedItems(0).SubItems(0).Text, StringLookup.GetString2(-118236826), 3, 1, 0))
             .Append(" "c)
             strIPtoFind = strHowCleanString.ToString
             FindMe = New SearchContext(TextInTextBox, strIPtoFind, 3, chrFoundChars, 0, True)
@@ -429,7 +429,7 @@ Partial Class MainForm3
                     If i + 6 <= TextInTextBox.Length Then
                         If TextInTextBox.Substring(i + 1, 5) <> StringLookup.GetString2(-118299546) Then
                             Length = i - 2
-                            If NetworkHelper.IsIpAddress(lvHops.SelectedItems(0).SubItems(4).Text) Then
+                            If NetworkHelper.IsIpAddress(ResultsView.SelectedItems(0).SubItems(4).Text) Then
                                 SelectRange(myHostMes + 1, Length - myHostMes + 1)
                             Else
                                 SelectRange(myHostMes + 1, Length - myHostMes)

@@ -55,8 +55,8 @@ Partial Friend NotInheritable Class MainForm3
     Friend WithEvents SixthToolStripButton As System.Windows.Forms.ToolStripButton
     Friend WithEvents SeventhToolStripButton As System.Windows.Forms.ToolStripButton
     Friend WithEvents EighthToolStripButton As System.Windows.Forms.ToolStripButton
-    Friend WithEvents NinthToolStripButton As System.Windows.Forms.ToolStripButton
-    Friend WithEvents TenthToolStripButton As System.Windows.Forms.ToolStripButton
+    Friend WithEvents FirstButtonToolStripItem As System.Windows.Forms.ToolStripButton
+    Friend WithEvents SecondButtonToolStripItem As System.Windows.Forms.ToolStripButton
     Friend WithEvents EleventhToolStripButton As System.Windows.Forms.ToolStripButton
     Friend WithEvents TwelfthToolStripButton As System.Windows.Forms.ToolStripButton
     Friend WithEvents FirstToolStripSeparator As System.Windows.Forms.ToolStripSeparator

@@ -11,80 +11,10 @@ Partial Friend NotInheritable Class MainForm3
     ''' handlers from the old object to the new one, and while the field is Nothing none of its
     ''' handlers fire.
     ''' </summary>
-    Friend WithEvents ButParar As System.Windows.Forms.Button
-    Friend WithEvents ButPausa As System.Windows.Forms.Button
-    Friend WithEvents ButTraceroute As System.Windows.Forms.Button
-    Friend WithEvents LabMinimo As System.Windows.Forms.Label
-    Friend WithEvents LabMedia As System.Windows.Forms.Label
-    Friend WithEvents BoxPerdidos As System.Windows.Forms.Label
-    Friend WithEvents BoxMinimo As System.Windows.Forms.Label
-    Friend WithEvents BoxMaximo As System.Windows.Forms.Label
-    Friend WithEvents BoxMedia As System.Windows.Forms.Label
-    Friend WithEvents CheckAutoActEstatisticas As System.Windows.Forms.CheckBox
-    Friend WithEvents CheckTipoValUlt As System.Windows.Forms.RadioButton
-    Friend WithEvents CheckTipoValMed As System.Windows.Forms.RadioButton
-    Friend WithEvents CheckTipoValMin As System.Windows.Forms.RadioButton
-    Friend WithEvents CheckTipoValMax As System.Windows.Forms.RadioButton
-    Friend WithEvents BoxGraficoLinhas As System.Windows.Forms.PictureBox
-    Friend WithEvents CheckAutoActGraficoLinhas As System.Windows.Forms.CheckBox
-    Friend WithEvents CheckAutoActGraficoQueijo As System.Windows.Forms.CheckBox
-    Friend WithEvents BoxGraficoQueijo As System.Windows.Forms.PictureBox
-    Friend WithEvents PainelLateral As System.Windows.Forms.Panel
-    Friend WithEvents LabPTimeoutPings As System.Windows.Forms.Label
-    Friend WithEvents LabMaxHopsTotal As System.Windows.Forms.Label
-    Friend WithEvents LabPTamPings As System.Windows.Forms.Label
-    Friend WithEvents LabFalhasSeguidas As System.Windows.Forms.Label
-    Friend WithEvents BoxPTimeoutPings As System.Windows.Forms.TextBox
-    Friend WithEvents BoxMaxHopsTotal As System.Windows.Forms.TextBox
-    Friend WithEvents BoxPTamPings As System.Windows.Forms.TextBox
-    Friend WithEvents BoxFalhasSeguidas As System.Windows.Forms.TextBox
-    Friend WithEvents LabPerdidos As System.Windows.Forms.Label
-    Friend WithEvents BoxEnviados As System.Windows.Forms.Label
-    Friend WithEvents LabEnviados As System.Windows.Forms.Label
-    Friend WithEvents BoxRecebidos As System.Windows.Forms.Label
-    Friend WithEvents LabMaximo As System.Windows.Forms.Label
-    Friend WithEvents LabRecebidos As System.Windows.Forms.Label
-    Friend WithEvents PainelEstatisticas As System.Windows.Forms.Panel
-    Friend WithEvents PainelEstatisticasInterior3 As System.Windows.Forms.FlowLayoutPanel
-    Friend WithEvents PainelEstatisticasInterior2 As System.Windows.Forms.FlowLayoutPanel
-    Friend WithEvents ButSair As System.Windows.Forms.Button
-    Friend WithEvents PainelBotoesPrincipais As System.Windows.Forms.Panel
-    Friend WithEvents PainelParametrosGraficos As System.Windows.Forms.Panel
-    Friend WithEvents PainelParametros As System.Windows.Forms.Panel
-    Friend WithEvents BoxLimVermelho As System.Windows.Forms.TextBox
-    Friend WithEvents BoxLimLaranja As System.Windows.Forms.TextBox
-    Friend WithEvents LabLimVermelho As System.Windows.Forms.Label
-    Friend WithEvents LabLimLaranja As System.Windows.Forms.Label
-    Friend WithEvents PainelEstatisticasInterior1 As System.Windows.Forms.FlowLayoutPanel
-    Friend WithEvents BarraDeFerramentas As System.Windows.Forms.ToolStrip
-    Friend WithEvents BFBotAjuda As System.Windows.Forms.ToolStripButton
-    Friend WithEvents BFBotAmpliar As System.Windows.Forms.ToolStripButton
-    Friend WithEvents BFBotCopiar As System.Windows.Forms.ToolStripButton
-    Friend WithEvents BFBotGuardar As System.Windows.Forms.ToolStripButton
-    Friend WithEvents BFBotLocalizar As System.Windows.Forms.ToolStripButton
-    Friend WithEvents BFBotImprimir As System.Windows.Forms.ToolStripButton
-    Friend WithEvents BFBotSeleccionarTudo As System.Windows.Forms.ToolStripButton
-    Friend WithEvents BFBotComecarTraceroute As System.Windows.Forms.ToolStripButton
-    Friend WithEvents BFBotParar As System.Windows.Forms.ToolStripButton
-    Friend WithEvents BFBotPausa As System.Windows.Forms.ToolStripButton
-    Friend WithEvents BFBotSair As System.Windows.Forms.ToolStripButton
-    Friend WithEvents BFBotReduzir As System.Windows.Forms.ToolStripButton
-    Friend WithEvents BFSeparador5 As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents BFSeparador6 As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents BFSeparador7 As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents BFSeparador10 As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents BFBotEditarTexto As System.Windows.Forms.ToolStripButton
-    Friend WithEvents BoxEditorDeTexto As System.Windows.Forms.RichTextBox
-    Friend WithEvents SaveFileDialog As System.Windows.Forms.SaveFileDialog
-    Friend WithEvents MenuDoEditor As System.Windows.Forms.ContextMenuStrip
-    Friend WithEvents MenuPingar As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents MenuTraceroute As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents MenuSeparador2 As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents MenuCopiar As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents MenuSeparador3 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents MenuSeleccionarTudo As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents PrintDocument As System.Drawing.Printing.PrintDocument
-    Friend WithEvents Menu As System.Windows.Forms.MenuStrip
+    Friend WithEvents PrintDocument1 As System.Drawing.Printing.PrintDocument
+    Friend WithEvents pnlApplicationMenuContainer As System.Windows.Forms.MenuStrip
     Friend WithEvents FicheiroToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents GravarToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ToolStripSeparator9 As System.Windows.Forms.ToolStripSeparator
@@ -104,93 +34,93 @@ Partial Friend NotInheritable Class MainForm3
     Friend WithEvents AjudaSubToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents PrintPreviewDialog As System.Windows.Forms.PrintPreviewDialog
     Friend WithEvents FerramentasToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents ComecarPingToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents PausarToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents PararPingToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents BotGravarGraficoQueijo As System.Windows.Forms.PictureBox
+    Friend WithEvents btnPlayStartHideTraceroute As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SecondButtonMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents FirstButtonMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents FourthPictureBox As System.Windows.Forms.PictureBox
     Friend WithEvents GravarGrafLinhasToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents GravarGrafQueijoToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ToolStripSeparator5 As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents ImagemSaveFileDialog As System.Windows.Forms.SaveFileDialog
-    Friend WithEvents BotGravarGraficoLinhas As System.Windows.Forms.PictureBox
-    Friend WithEvents NovoToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ImageSaveDialog As System.Windows.Forms.SaveFileDialog
+    Friend WithEvents ThirdPictureBox As System.Windows.Forms.PictureBox
+    Friend WithEvents btnHideTraceroutePlayStart As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents PreverToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents BFSeparador8 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents BFSeparador9 As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents MenuResolverNomeDns As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents MenuWhoisDominio As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents MenuPortScan As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuItem3 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuItem4 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuItem5 As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents BFSeparador1 As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents BFBotTraceRoute As System.Windows.Forms.ToolStripButton
-    Friend WithEvents BFBotResolverDominio As System.Windows.Forms.ToolStripButton
-    Friend WithEvents BFBotWhoisDominio As System.Windows.Forms.ToolStripButton
-    Friend WithEvents BFBotPortScanner As System.Windows.Forms.ToolStripButton
+    Friend WithEvents PopupMenuItem2 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents PopupMenuItem3 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents PopupMenuItem4 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents PopupMenuItem5 As System.Windows.Forms.ToolStripButton
     Friend WithEvents ToolStripSeparator13 As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents PortScannerToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents TraceRouteToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents ResolverDNSToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents WhoisDominioToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents PingarHostToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents BFBotPingarHost As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolMenuItem5 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolMenuItem2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolMenuItem3 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolMenuItem4 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PopupMenuItem1 As System.Windows.Forms.ToolStripButton
     Friend WithEvents MenuGravar As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents CheckPontosGraficoLinhas As System.Windows.Forms.CheckBox
-    Friend WithEvents CheckReverseDNS As System.Windows.Forms.CheckBox
-    Friend WithEvents Tabela As BufferedListView
+    Friend WithEvents FourthCheckBox As System.Windows.Forms.CheckBox
+    Friend WithEvents OptionsLastControl As System.Windows.Forms.CheckBox
+    Friend WithEvents ResultsView As BufferedListView
     Friend WithEvents MenuSeparador1 As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents MenuNavegador As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents MenuConectar As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents MenuSSH As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents MenuTelnet As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents MenuRlogin As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents MenuRaw As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents MenuUtilidadesWeb As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents MenuAlexa As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents MenuInternetArchive As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents MenuMotorDeBusca As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents MenuRemoteDesktop As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuItem7 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuItemGroup1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuItem9 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuItem10 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuItem11 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuItem12 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuItemGroup2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuItem13 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuItem14 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuItem15 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuItem8 As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents BFSeparador2 As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents BFBotNavegar As System.Windows.Forms.ToolStripButton
+    Friend WithEvents PopupMenuItem7 As System.Windows.Forms.ToolStripButton
     Friend WithEvents BFSeparador3 As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents BFBotRemoteDesktop As System.Windows.Forms.ToolStripButton
-    Friend WithEvents BFBotSSH As System.Windows.Forms.ToolStripButton
-    Friend WithEvents BFBotTelnet As System.Windows.Forms.ToolStripButton
-    Friend WithEvents BFBotRlogin As System.Windows.Forms.ToolStripButton
-    Friend WithEvents BFBotRaw As System.Windows.Forms.ToolStripButton
+    Friend WithEvents PopupMenuItem8 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents PopupMenuItem9 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents PopupMenuItem10 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents PopupMenuItem11 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents PopupMenuItem12 As System.Windows.Forms.ToolStripButton
     Friend WithEvents BFSeparador4 As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents BFBotAlexa As System.Windows.Forms.ToolStripButton
-    Friend WithEvents BFBotInternetArchive As System.Windows.Forms.ToolStripButton
-    Friend WithEvents BFBotMotorDeBusca As System.Windows.Forms.ToolStripButton
+    Friend WithEvents PopupMenuItem13 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents PopupMenuItem14 As System.Windows.Forms.ToolStripButton
+    Friend WithEvents PopupMenuItem15 As System.Windows.Forms.ToolStripButton
     Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents NavegarToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents ConectarToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents RemoteDesktopToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents SSHToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents TelnetToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents RloginToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents RawToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents UtilidadesWebToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents AlexaToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents InternetArchiveToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents MotorDeBuscaToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolMenuItem7 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolMenuItemGroup1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolMenuItem8 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolMenuItem9 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolMenuItem10 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolMenuItem11 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolMenuItem12 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolMenuItemGroup2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolMenuItem13 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolMenuItem14 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolMenuItem15 As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ToolStripSeparator2 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents EditorDeTextoToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents MenuEditorDeTexto As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SelectionMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents MenuImprimir As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents MenuCustomizados As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents CustomizadosToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents BFBotWMIQuery As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolsContextItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolsMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PopupMenuItem6 As System.Windows.Forms.ToolStripButton
     Friend WithEvents ToolStripSeparator3 As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents QueriesWMIToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents MenuQueriesWMI As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolMenuItem6 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuItem6 As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents MenuSeparador4 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents ToolStripSeparator17 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents AcercaToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents PainelTrackBar As System.Windows.Forms.Panel
-    Friend WithEvents TrackBar As System.Windows.Forms.TrackBar
+    Friend WithEvents TrackBarPanel As System.Windows.Forms.Panel
+    Friend WithEvents MainTrackBar As System.Windows.Forms.TrackBar
     Friend WithEvents SystemTrayToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ToolStripSeparator4 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents BFBotSystemTray As System.Windows.Forms.ToolStripButton
-    Friend WithEvents NotifyIcon As System.Windows.Forms.NotifyIcon
+    Friend WithEvents TrayIcon As System.Windows.Forms.NotifyIcon
 
     'O painel das estatisticas é actualizado com a seguinte frequência (em milisegundos) 
     Dim FirstCounter As Integer = 10

@@ -1,50 +1,6 @@
 Partial Friend NotInheritable Class MainForm3
     Inherits System.Windows.Forms.Form
 
-    Friend WithEvents _remoteDesktopMenu As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents _toolSeparator2 As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents _browseToolButton As System.Windows.Forms.ToolStripButton
-    Friend WithEvents _toolSeparator3 As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents _remoteDesktopButton As System.Windows.Forms.ToolStripButton
-    Friend WithEvents _sshButton As System.Windows.Forms.ToolStripButton
-    Friend WithEvents _telnetButton As System.Windows.Forms.ToolStripButton
-    Friend WithEvents _rloginButton As System.Windows.Forms.ToolStripButton
-    Friend WithEvents _rawButton As System.Windows.Forms.ToolStripButton
-    Friend WithEvents _toolSeparator4 As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents _alexaButton As System.Windows.Forms.ToolStripButton
-    Friend WithEvents _internetArchiveButton As System.Windows.Forms.ToolStripButton
-    Friend WithEvents _searchEngineButton As System.Windows.Forms.ToolStripButton
-    Friend WithEvents _separator1 As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents _browseTopMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents _connectMenu As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents _remoteDesktopSubMenu As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents _sshMenu As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents _telnetMenu As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents _rloginMenu As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents _rawMenu As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents _webUtilitiesMenu As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents _alexaMenu As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents _internetArchiveMenu As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents _searchEngineMenu As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents _editorSeparator As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents _textEditorMenu As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents _textEditorMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents _printContextMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents _customMenu As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents _customTopMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents _wmiQueryButton As System.Windows.Forms.ToolStripButton
-    Friend WithEvents _separator3 As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents _wmiQueriesMenu As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents _queriesMenu As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents _menuSeparator4 As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents _aboutSeparator As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents _aboutMenu As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents _trackBarPanel As System.Windows.Forms.Panel
-    Friend WithEvents _trackBar As System.Windows.Forms.TrackBar
-    Friend WithEvents _systemTrayMenu As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents _separator4 As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents _systemTrayButton As System.Windows.Forms.ToolStripButton
-    Friend WithEvents _notifyIcon As System.Windows.Forms.NotifyIcon
 
     ''' <summary>
     ''' Rebuilds every counter, chart series and summary label by rescanning the whole history list,
@@ -78,20 +34,20 @@ Partial Friend NotInheritable Class MainForm3
         Labels.Clear()
         _totalCount = 0
 
-        For LinhasTabela As Integer = 1 To MenuHistorico.Items.Count
+        For LinhasTabela As Integer = 1 To ResultsView.Items.Count
             For j = 1 To 3
                 ' An empty cell counts in ProcessedCount and plots as 0, but it is not added to
                 ' _totalCount.
-                If (MenuHistorico.Items(LinhasTabela - 1).SubItems(j).Text) = String.Empty Then
+                If (ResultsView.Items(LinhasTabela - 1).SubItems(j).Text) = String.Empty Then
                     TmpMedia = 0
                     ProcessedCount += 1
-                ElseIf (MenuHistorico.Items(LinhasTabela - 1).SubItems(j).Text = StringLookup.GetString2(-118300009)) Then
+                ElseIf (ResultsView.Items(LinhasTabela - 1).SubItems(j).Text = StringLookup.GetString2(-118300009)) Then
                     _totalCount += 1
                     TmpMedia = 0
                     ErrorCount += 1
                 Else
 
-                    TmpMedia = CInt(MenuHistorico.Items(LinhasTabela - 1).SubItems(j).Text)
+                    TmpMedia = CInt(ResultsView.Items(LinhasTabela - 1).SubItems(j).Text)
 
                     _totalCount += 1
 

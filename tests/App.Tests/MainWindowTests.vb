@@ -5,8 +5,11 @@ Public Class MainWindowTests
         Using window As MainForm8 = Global.My.MyProject.Forms.MainForm8
             window.Show()
             Application.DoEvents()
-            Assert.True(window.Controls.Count > 0)
-            Assert.True(window.Width >= 1200)
+            ' InitializeLayout sizes the window and puts the tables, menus and charts in place.
+            Assert.Equal(1200, window.Width)
+            Assert.True(window._menuStrip.Items.Count > 0 AndAlso window._toolBar.Items.Count > 0)
+            Assert.Equal(14, window._mainTable.Columns.Count)
+            Assert.NotNull(window._pieChartBox.Image)
         End Using
     End Sub
 
