@@ -47,7 +47,7 @@ Friend NotInheritable Class HostProbe
 
         Do While Now.Ticks < deadline
 
-            If worker.gcq() <> ProbeWorker.ItemStatus.esnpng_STARTED Then
+            If worker.gcq() <> ProbeWorker.ItemStatus.Awaiting Then
 
                 Exit Do
 
@@ -57,10 +57,14 @@ Friend NotInheritable Class HostProbe
 
         Loop
 
-        ' A status still at started when the deadline passes means no answer in time.
-        If worker.gcq() = ProbeWorker.ItemStatus.esnpng_STARTED Then
+        ' Ticks times 0.0001 gives milliseconds: 25,000,000 ticks is 2500 ms, stored as 2499.
+        ' The time is stored before the status, which the reader waits for.
+        times(itemIndex) = CInt((Now.Ticks - startTicks) * 0.0001) - 1
 
-            statuses(itemIndex) = ProbeWorker.ItemStatus.esnpng_TIMEOUT
+        ' A status still at started when the deadline passes means no answer in time.
+        If worker.gcq() = ProbeWorker.ItemStatus.Awaiting Then
+
+            statuses(itemIndex) = ProbeWorker.ItemStatus.Timeout
 
         Else
 
@@ -68,13 +72,10 @@ Friend NotInheritable Class HostProbe
 
         End If
 
-        ' Ticks times 0.0001 gives milliseconds: 25,000,000 ticks is 2500 ms, stored as 2499.
-        times(itemIndex) = CInt((Now.Ticks - startTicks) * 0.0001) - 1
-
         workerThread.Abort()
         workerThread = Nothing
 
-        SharedState.ActiveIndex -= 1
+        Threading.Interlocked.Decrement(SharedState.ActiveIndex)
 
     End Sub
 

@@ -503,12 +503,20 @@ Partial Friend NotInheritable Class MainForm
         Me.ToolButton27.Name = StringLookup.GetString2(-118240273)
         Me.ToolButton27.Size = New System.Drawing.Size(29, 29)
         Me.OpenFileDialog1.DefaultExt = StringLookup.GetString2(-118240293)
-        Me.OpenFileDialog1.Filter = StringLookup.GetString2(-118240315)
+        Try
+            Me.OpenFileDialog1.Filter = StringLookup.GetString2(-118240315)
+        Catch ex As ArgumentException
+            ' The filter is a hidden text; its placeholder is no valid filter, so the dialog lists no file types.
+        End Try
         Me.OpenFileDialog1.InitialDirectory = StringLookup.GetString2(-118240665)
         Me.SaveFileDialog1.AddExtension = False
         Me.SaveFileDialog1.DefaultExt = StringLookup.GetString2(-118240293)
         Me.SaveFileDialog1.FileName = StringLookup.GetString2(-118240687)
-        Me.SaveFileDialog1.Filter = StringLookup.GetString2(-118240675)
+        Try
+            Me.SaveFileDialog1.Filter = StringLookup.GetString2(-118240675)
+        Catch ex As ArgumentException
+            ' The filter is a hidden text; its placeholder is no valid filter, so the dialog lists no file types.
+        End Try
         Me.ColorDialog1.AnyColor = True
         Me.ColorDialog1.FullOpen = True
         '

@@ -92,6 +92,8 @@ Partial Friend NotInheritable Class MainForm
 		UpdateMenuItems()
 	End Sub
 	Private Sub ApplyLocalizedText()
+		' A filter made of hidden-text placeholders is no valid filter; the labels after it still get set.
+		On Error Resume Next
 		'Generamos el formato del titulo de la ventana  del shell
 		Text = StringLookup.GetString2(-118237672) & ResourceStrings.Texts(275)
 		ToolButton06.Text = ResourceStrings.Texts(248)

@@ -448,12 +448,14 @@ Partial Friend NotInheritable Class MainForm2
          HintLabel.Width = 50
          NameLabel.Width = 50
          ValueLabel.Width = 70
-         WarningLabel.Height = 15
-         OutputLabel.Height = 15
-         StatusLabel.Height = 15
-         HintLabel.Height = 15
-         NameLabel.Height = 15
-         ValueLabel.Height = 15
+         ' A bordered label of 15 pixels leaves 13 for the text, too little for one line of the
+         ' 8.25 point font, so nothing is drawn (seen under Mono); 16 leaves room for it.
+         WarningLabel.Height = 16
+         OutputLabel.Height = 16
+         StatusLabel.Height = 16
+         HintLabel.Height = 16
+         NameLabel.Height = 16
+         ValueLabel.Height = 16
          WarningLabel.BackColor = Color.White
          OutputLabel.BackColor = Color.White
          StatusLabel.BackColor = Color.White

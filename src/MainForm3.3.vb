@@ -117,7 +117,7 @@ Partial Friend NotInheritable Class MainForm3
                                 End With
                                 ' Notes wrap at 38 characters, and continuation lines are indented
                                 ' by eight spaces.
-                                Dim wrappedLines As String() = TextWrapper.Wrap(noteBuilder.ToString(), wrapWidth).ToArray()
+                                Dim wrappedLines As String() = TextWrapper.Cwrapline(noteBuilder.ToString(), wrapWidth).ToArray()
                                 report.Append(wrappedLines(0))
                                 If wrappedLines.Count() > 1 Then
                                     For lineIndex = 1 To wrappedLines.Count() - 1

@@ -667,7 +667,7 @@ Partial Friend NotInheritable Class MainForm3
 
 #Region "[TAB ORDER]"
 
-        WindowHelper.ApplyWindowStyle(Me)
+        WindowHelper.ResizeForm(Me)
 
         MainRichTextBox.AcceptsTab = False
 
@@ -785,7 +785,7 @@ Partial Friend NotInheritable Class MainForm3
 
 
     'reset start button
-    Private Sub OnResetClick(sender As Object, e As EventArgs)
+    Private Sub OnResetClick(sender As Object, e As EventArgs) Handles FirstButton.Click
 
         ' Stops the run and returns both mirrored controls to the disabled grey state used at
         ' load, then refreshes the chart. A failing step is skipped.
@@ -825,7 +825,7 @@ Partial Friend NotInheritable Class MainForm3
 
 
     'PAUSE START TOGGLE ROUTINE:
-    Private Sub OnToggleClick(sender As Object, e As EventArgs)
+    Private Sub OnToggleClick(sender As Object, e As EventArgs) Handles SecondButton.Click
 
         ' Does nothing unless a run is active. Each click flips IsPaused and swaps the label pair:
         ' 317/431 while running, 368/452 while paused.

@@ -9,7 +9,7 @@ Partial Friend NotInheritable Class MainForm3
 
 #Region " -  Functions  - "
 
-    Private Sub StartSimulation(ByVal e As Object, ByVal [as] As System.EventArgs)
+    Private Sub StartSimulation(ByVal e As Object, ByVal [as] As System.EventArgs) Handles ThirdButton.Click
         On Error Resume Next
 
         ' DoEvents in the wait loop below can deliver another start click while a run is in
@@ -28,8 +28,8 @@ Partial Friend NotInheritable Class MainForm3
         IsPaused = False
 
         ' Sorting is switched off so new results appear in arrival order.
-        _listSorter.CurrentSortColumn = 0
-        _listSorter.SortOrder = SortOrder.None
+        _listSorter.Column = 0
+        _listSorter.Order = SortOrder.None
 
         ' This stops a later save from defaulting to the previous run's file.
         SaveDialog.FileName = String.Empty
@@ -98,11 +98,10 @@ Partial Friend NotInheritable Class MainForm3
 
         CheckForIllegalCrossThreadCalls = False
         Dim Worker As New System.Threading.Thread(AddressOf StartScan)
-        Worker.Start()
-
-        ' The handler waits here for StartScan to finish while still pumping messages, so the form
-        ' keeps repainting and the stop and pause buttons stay clickable. Sleep(1) stops the loop
-        ' from spinning at full speed.
+        ' StartScan runs on this (the window's) thread: Mono's controls must not be touched from
+        ' another thread. It pumps messages itself, so the form keeps repainting and the stop and
+        ' pause buttons stay clickable; the never-started Worker leaves the wait below at once.
+        StartScan()
         While Worker.IsAlive
             Thread.Sleep(1)
             Application.DoEvents()
@@ -261,7 +260,7 @@ Partial Friend NotInheritable Class MainForm3
 
     End Sub
 
-    Private Sub OnWeightChanged(ByVal e As Object, ByVal [as] As System.EventArgs)
+    Private Sub OnWeightChanged(ByVal e As Object, ByVal [as] As System.EventArgs) Handles FourthRadioButton.CheckedChanged
 
         On Error Resume Next
 
@@ -273,7 +272,7 @@ Partial Friend NotInheritable Class MainForm3
 
     End Sub
 
-    Private Sub OnCountChanged(ByVal e As Object, ByVal [as] As System.EventArgs)
+    Private Sub OnCountChanged(ByVal e As Object, ByVal [as] As System.EventArgs) Handles ThirdRadioButton.CheckedChanged
 
         On Error Resume Next
 
@@ -283,7 +282,7 @@ Partial Friend NotInheritable Class MainForm3
 
     End Sub
 
-    Private Sub OnRangeChanged(ByVal e As Object, ByVal [as] As System.EventArgs)
+    Private Sub OnRangeChanged(ByVal e As Object, ByVal [as] As System.EventArgs) Handles SecondRadioButton.CheckedChanged
 
         On Error Resume Next
 
@@ -293,7 +292,7 @@ Partial Friend NotInheritable Class MainForm3
 
     End Sub
 
-    Private Sub OnStepChanged(ByVal e As Object, ByVal [as] As System.EventArgs)
+    Private Sub OnStepChanged(ByVal e As Object, ByVal [as] As System.EventArgs) Handles FirstRadioButton.CheckedChanged
 
         On Error Resume Next
 
@@ -439,7 +438,7 @@ Partial Friend NotInheritable Class MainForm3
     ''' so nothing is typed. Pasted text and text set by code bypass this, so the Clamp and Read
     ''' handlers still check ranges.
     ''' </summary>
-    Private Sub FilterDigitKeys(ByVal e As Object, ByVal [as] As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub FilterDigitKeys(ByVal e As Object, ByVal [as] As System.Windows.Forms.KeyPressEventArgs) Handles FourthTextBox.KeyPress
 
         On Error Resume Next
 
@@ -451,7 +450,7 @@ Partial Friend NotInheritable Class MainForm3
 
     End Sub
 
-    Private Sub FilterDigitKeysForRange(ByVal e As Object, ByVal [as] As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub FilterDigitKeysForRange(ByVal e As Object, ByVal [as] As System.Windows.Forms.KeyPressEventArgs) Handles SecondTextBox.KeyPress
 
         On Error Resume Next
 
@@ -463,7 +462,7 @@ Partial Friend NotInheritable Class MainForm3
 
     End Sub
 
-    Private Sub FilterDigitKeysForCount(ByVal e As Object, ByVal [as] As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub FilterDigitKeysForCount(ByVal e As Object, ByVal [as] As System.Windows.Forms.KeyPressEventArgs) Handles FirstTextBox.KeyPress
 
         On Error Resume Next
 
@@ -475,7 +474,7 @@ Partial Friend NotInheritable Class MainForm3
 
     End Sub
 
-    Private Sub FilterDigitKeysForStart(ByVal e As Object, ByVal [as] As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub FilterDigitKeysForStart(ByVal e As Object, ByVal [as] As System.Windows.Forms.KeyPressEventArgs) Handles ThirdTextBox.KeyPress
 
         On Error Resume Next
 
@@ -493,7 +492,7 @@ Partial Friend NotInheritable Class MainForm3
     ''' FourthTextBox is held between 1 and 255. Empty text is replaced with a default and the range
     ''' checks are skipped.
     ''' </summary>
-    Private Sub ClampFirstLimitText(ByVal e As Object, ByVal [as] As System.EventArgs)
+    Private Sub ClampFirstLimitText(ByVal e As Object, ByVal [as] As System.EventArgs) Handles FourthTextBox.Leave
 
         On Error Resume Next
 
@@ -514,7 +513,7 @@ Partial Friend NotInheritable Class MainForm3
     ''' <summary>
     ''' ThirdTextBox is held between 1 and 65535.
     ''' </summary>
-    Private Sub ClampMaxValueText(ByVal e As Object, ByVal [as] As System.EventArgs)
+    Private Sub ClampMaxValueText(ByVal e As Object, ByVal [as] As System.EventArgs) Handles ThirdTextBox.Leave
 
         On Error Resume Next
 
@@ -533,7 +532,7 @@ Partial Friend NotInheritable Class MainForm3
 
     End Sub
 
-    Private Sub ClampSecondLimitText(ByVal e As Object, ByVal [as] As System.EventArgs)
+    Private Sub ClampSecondLimitText(ByVal e As Object, ByVal [as] As System.EventArgs) Handles SecondTextBox.Leave
 
         On Error Resume Next
 
@@ -555,7 +554,7 @@ Partial Friend NotInheritable Class MainForm3
     ''' <summary>
     ''' FirstTextBox is held between 100 and 10000.
     ''' </summary>
-    Private Sub ClampRangeCountText(ByVal e As Object, ByVal [as] As System.EventArgs)
+    Private Sub ClampRangeCountText(ByVal e As Object, ByVal [as] As System.EventArgs) Handles FirstTextBox.Leave
 
         On Error Resume Next
 
@@ -578,7 +577,7 @@ Partial Friend NotInheritable Class MainForm3
     ''' The field is updated only for 1 to 255. Out-of-range text leaves the previous FirstCounter
     ''' in place.
     ''' </summary>
-    Private Sub ReadFirstLimit(ByVal e As Object, ByVal [as] As System.EventArgs)
+    Private Sub ReadFirstLimit(ByVal e As Object, ByVal [as] As System.EventArgs) Handles FourthTextBox.TextChanged
 
         On Error Resume Next
 
@@ -590,7 +589,7 @@ Partial Friend NotInheritable Class MainForm3
 
     End Sub
 
-    Private Sub ReadMaxValue(ByVal e As Object, ByVal [as] As System.EventArgs)
+    Private Sub ReadMaxValue(ByVal e As Object, ByVal [as] As System.EventArgs) Handles ThirdTextBox.TextChanged
 
         On Error Resume Next
 
@@ -606,7 +605,7 @@ Partial Friend NotInheritable Class MainForm3
 
     End Sub
 
-    Private Sub ReadSecondLimit(ByVal e As Object, ByVal [as] As System.EventArgs)
+    Private Sub ReadSecondLimit(ByVal e As Object, ByVal [as] As System.EventArgs) Handles SecondTextBox.TextChanged
 
         On Error Resume Next
 
@@ -618,7 +617,7 @@ Partial Friend NotInheritable Class MainForm3
 
     End Sub
 
-    Private Sub ReadRangeCount(ByVal e As Object, ByVal [as] As System.EventArgs)
+    Private Sub ReadRangeCount(ByVal e As Object, ByVal [as] As System.EventArgs) Handles FirstTextBox.TextChanged
 
         On Error Resume Next
 
@@ -631,7 +630,7 @@ Partial Friend NotInheritable Class MainForm3
 
     End Sub
 
-    Private Sub ResetAndRender(ByVal e As Object, ByVal [as] As System.EventArgs)
+    Private Sub ResetAndRender(ByVal e As Object, ByVal [as] As System.EventArgs) Handles SecondCheckBox.CheckedChanged
 
         On Error Resume Next
 
@@ -639,7 +638,7 @@ Partial Friend NotInheritable Class MainForm3
         RenderChart()
 
     End Sub
-    Private Sub ResetOnCommit(ByVal e As Object, ByVal [as] As System.EventArgs)
+    Private Sub ResetOnCommit(ByVal e As Object, ByVal [as] As System.EventArgs) Handles ThirdCheckBox.CheckedChanged
 
         On Error Resume Next
 
@@ -655,7 +654,7 @@ Partial Friend NotInheritable Class MainForm3
 
     End Sub
 
-    Private Sub RenderIfReady(ByVal e As Object, ByVal [as] As System.EventArgs)
+    Private Sub RenderIfReady(ByVal e As Object, ByVal [as] As System.EventArgs) Handles FourthCheckBox.CheckedChanged
 
         On Error Resume Next
 
@@ -667,7 +666,7 @@ Partial Friend NotInheritable Class MainForm3
 
     End Sub
 
-    Private Sub OnFormClose(ByVal e As Object, ByVal [as] As System.EventArgs)
+    Private Sub OnFormClose(ByVal e As Object, ByVal [as] As System.EventArgs) Handles FourthButton.Click
 
         On Error Resume Next
 
@@ -679,7 +678,7 @@ Partial Friend NotInheritable Class MainForm3
 
     End Sub
 
-    Private Sub SelectAllStartText(ByVal e As Object, ByVal [as] As System.EventArgs)
+    Private Sub SelectAllStartText(ByVal e As Object, ByVal [as] As System.EventArgs) Handles SixthTextBox.Click
 
         On Error Resume Next
 
@@ -694,7 +693,7 @@ Partial Friend NotInheritable Class MainForm3
 
     End Sub
 
-    Private Sub SelectAllEndText(ByVal e As Object, ByVal [as] As System.EventArgs)
+    Private Sub SelectAllEndText(ByVal e As Object, ByVal [as] As System.EventArgs) Handles FifthTextBox.Click
 
         On Error Resume Next
 
@@ -707,7 +706,7 @@ Partial Friend NotInheritable Class MainForm3
 
     End Sub
 
-    Private Sub FilterDigitKeysForEnd(ByVal e As Object, ByVal [as] As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub FilterDigitKeysForEnd(ByVal e As Object, ByVal [as] As System.Windows.Forms.KeyPressEventArgs) Handles SixthTextBox.KeyPress
 
         On Error Resume Next
 
@@ -719,7 +718,7 @@ Partial Friend NotInheritable Class MainForm3
 
     End Sub
 
-    Private Sub FilterDigitKeysForStep(ByVal e As Object, ByVal [as] As System.Windows.Forms.KeyPressEventArgs)
+    Private Sub FilterDigitKeysForStep(ByVal e As Object, ByVal [as] As System.Windows.Forms.KeyPressEventArgs) Handles FifthTextBox.KeyPress
 
         On Error Resume Next
 
@@ -731,7 +730,7 @@ Partial Friend NotInheritable Class MainForm3
 
     End Sub
 
-    Private Sub StepStartDown(ByVal e As Object, ByVal [as] As System.EventArgs)
+    Private Sub StepStartDown(ByVal e As Object, ByVal [as] As System.EventArgs) Handles SixthTextBox.Leave
 
         On Error Resume Next
 
@@ -758,7 +757,7 @@ Partial Friend NotInheritable Class MainForm3
 
     End Sub
 
-    Private Sub StepStartUp(ByVal e As Object, ByVal [as] As System.EventArgs)
+    Private Sub StepStartUp(ByVal e As Object, ByVal [as] As System.EventArgs) Handles FifthTextBox.Leave
 
         On Error Resume Next
 
@@ -783,7 +782,7 @@ Partial Friend NotInheritable Class MainForm3
     End Sub
 
 
-    Private Sub ApplyEndIndex(ByVal e As Object, ByVal [as] As System.EventArgs)
+    Private Sub ApplyEndIndex(ByVal e As Object, ByVal [as] As System.EventArgs) Handles FifthTextBox.TextChanged
 
         On Error Resume Next
 
@@ -800,7 +799,7 @@ Partial Friend NotInheritable Class MainForm3
 
     End Sub
 
-    Private Sub ApplyStartIndex(ByVal e As Object, ByVal [as] As System.EventArgs)
+    Private Sub ApplyStartIndex(ByVal e As Object, ByVal [as] As System.EventArgs) Handles SixthTextBox.TextChanged
 
         On Error Resume Next
 

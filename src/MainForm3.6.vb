@@ -20,7 +20,7 @@ Partial Friend NotInheritable Class MainForm3
     End Sub
 
     'Adjust the selection after a left click
-    Private Sub HandleLeftClickSelection(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub HandleLeftClickSelection(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles MainRichTextBox.MouseUp
 
         ' Each statement that fails is skipped and the handler carries on with the next one, so
         ' the position restore below still runs after an error.
@@ -36,7 +36,7 @@ Partial Friend NotInheritable Class MainForm3
         ' for every button.
         If e.Button = Windows.Forms.MouseButtons.Left Then
             If Not ((sText.Contains("CopyOn") = True) Or (sText.Contains("CopyOn") = True)) Then
-                TextWrapper2.ReplaceText(MainRichTextBox, "CopyOn", "CopyOn")
+                TextWrapper2.alr(MainRichTextBox, "CopyOn", "CopyOn")
             End If
         End If
 
@@ -61,7 +61,7 @@ Partial Friend NotInheritable Class MainForm3
     End Sub
 
     'On right click, trim the selection and show the context menu
-    Private Sub ShowContextMenu(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub ShowContextMenu(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles MainRichTextBox.MouseUp
 
         ' A failing statement, such as a Substring past the end, is skipped, so UpdateMenuItems
         ' and the menu display below still run.
@@ -145,7 +145,7 @@ Partial Friend NotInheritable Class MainForm3
     End Sub
 
     'Normalize an empty selection and set the menu items
-    Private Sub HandleLeftClickRelease(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub HandleLeftClickRelease(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles MainRichTextBox.MouseUp
 
         ' A failing statement is skipped, so UpdateMenuItems still runs after an error in
         ' normalization.
@@ -781,77 +781,77 @@ Partial Friend NotInheritable Class MainForm3
     ''' The forwarders below pass sender and e on unchanged. An error in the target handler stops
     ''' that handler and is swallowed by this On Error Resume Next, so nothing is reported.
     ''' </summary>
-    Private Sub ForwardToBqy(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ForwardToBqy(ByVal sender As Object, ByVal e As System.EventArgs) Handles EighthToolStripButton.Click
         On Error Resume Next
         StartSimulation(sender, e)
     End Sub
 
-    Private Sub ForwardToLeftClickRelease(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ForwardToLeftClickRelease(ByVal sender As Object, ByVal e As System.EventArgs) Handles SecondButtonToolStripItem.Click
         On Error Resume Next
         OnToggleClick(sender, e)
     End Sub
 
-    Private Sub ForwardToContextMenu(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ForwardToContextMenu(ByVal sender As Object, ByVal e As System.EventArgs) Handles FirstButtonToolStripItem.Click
         On Error Resume Next
         OnResetClick(sender, e)
     End Sub
 
-    Private Sub ForwardToBuk(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ForwardToBuk(ByVal sender As Object, ByVal e As System.EventArgs) Handles PopupMenuItem1.Click
         On Error Resume Next
         InsertLinkTag(sender, e)
     End Sub
 
-    Private Sub ForwardToBul(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ForwardToBul(ByVal sender As Object, ByVal e As System.EventArgs) Handles PopupMenuItem2.Click
         On Error Resume Next
         InsertBoldTag(sender, e)
     End Sub
 
-    Private Sub ForwardToBum(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ForwardToBum(ByVal sender As Object, ByVal e As System.EventArgs) Handles PopupMenuItem3.Click
         On Error Resume Next
         InsertItalicTag(sender, e)
     End Sub
 
-    Private Sub ForwardToBun(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ForwardToBun(ByVal sender As Object, ByVal e As System.EventArgs) Handles PopupMenuItem4.Click
         On Error Resume Next
         InsertUnderlineTag(sender, e)
     End Sub
 
-    Private Sub ForwardToBuo(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ForwardToBuo(ByVal sender As Object, ByVal e As System.EventArgs) Handles PopupMenuItem5.Click
         On Error Resume Next
         InsertHeadingTag(sender, e)
     End Sub
 
-    Private Sub ForwardToBup(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ForwardToBup(ByVal sender As Object, ByVal e As System.EventArgs) Handles PopupMenuItem6.Click
         On Error Resume Next
         InsertQuoteTag(sender, e)
     End Sub
 
-    Private Sub ForwardToBus(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ForwardToBus(ByVal sender As Object, ByVal e As System.EventArgs) Handles PopupMenuItem7.Click
         On Error Resume Next
         InsertCodeTag(sender, e)
     End Sub
 
-    Private Sub ForwardToBut(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ForwardToBut(ByVal sender As Object, ByVal e As System.EventArgs) Handles PopupMenuItem8.Click
         On Error Resume Next
         InsertImageTag(sender, e)
     End Sub
 
-    Private Sub ForwardToBuu(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ForwardToBuu(ByVal sender As Object, ByVal e As System.EventArgs) Handles PopupMenuItem9.Click
         On Error Resume Next
         InsertTableTag(sender, e)
     End Sub
 
-    Private Sub ForwardToBuv(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ForwardToBuv(ByVal sender As Object, ByVal e As System.EventArgs) Handles PopupMenuItem10.Click
         On Error Resume Next
         InsertListTag(sender, e)
     End Sub
 
-    Private Sub ForwardToBuw(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ForwardToBuw(ByVal sender As Object, ByVal e As System.EventArgs) Handles PopupMenuItem11.Click
         On Error Resume Next
         InsertQuoteBlock(sender, e)
     End Sub
 
-    Private Sub ForwardToBux(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ForwardToBux(ByVal sender As Object, ByVal e As System.EventArgs) Handles PopupMenuItem12.Click
         On Error Resume Next
         InsertRule(sender, e)
     End Sub

@@ -8,22 +8,22 @@ Partial Friend NotInheritable Class MainForm3
     ''' Every relay handler uses On Error Resume Next, so an error in the handler it forwards to
     ''' never reaches the event source.
     ''' </summary>
-    Private Sub RelayCommandA(ByVal e As Object, ByVal as1 As EventArgs)
+    Private Sub RelayCommandA(ByVal e As Object, ByVal as1 As EventArgs) Handles PopupMenuItem13.Click
         On Error Resume Next
         InsertNoteTag(e, as1)
     End Sub
 
-    Private Sub RelayCommandB(ByVal e As Object, ByVal as1 As EventArgs)
+    Private Sub RelayCommandB(ByVal e As Object, ByVal as1 As EventArgs) Handles PopupMenuItem14.Click
         On Error Resume Next
         InsertWarningTag(e, as1)
     End Sub
 
-    Private Sub RelayCommandC(ByVal e As Object, ByVal as1 As EventArgs)
+    Private Sub RelayCommandC(ByVal e As Object, ByVal as1 As EventArgs) Handles PopupMenuItem15.Click
         On Error Resume Next
         InsertInfoTag(e, as1)
     End Sub
 
-    Private Sub ZoomOut(ByVal e As Object, ByVal as1 As EventArgs)
+    Private Sub ZoomOut(ByVal e As Object, ByVal as1 As EventArgs) Handles TwelfthToolStripButton.Click
         On Error Resume Next
         ' Zoom moves in whole steps between 1 and 10. Starting from a whole number, it never
         ' leaves that range.
@@ -32,14 +32,14 @@ Partial Friend NotInheritable Class MainForm3
         End If
     End Sub
 
-    Private Sub ZoomIn(ByVal e As Object, ByVal as1 As EventArgs)
+    Private Sub ZoomIn(ByVal e As Object, ByVal as1 As EventArgs) Handles SecondToolStripButton.Click
         On Error Resume Next
         If MainRichTextBox.ZoomFactor < 10 Then
             MainRichTextBox.ZoomFactor += 1
         End If
     End Sub
 
-    Private Sub SelectAllText(ByVal e As Object, ByVal as1 As EventArgs)
+    Private Sub SelectAllText(ByVal e As Object, ByVal as1 As EventArgs) Handles SeventhToolStripButton.Click
         On Error Resume Next
         ' Focus is set first so the selection is shown highlighted.
         MainRichTextBox.Focus()
@@ -48,32 +48,32 @@ Partial Friend NotInheritable Class MainForm3
 
     End Sub
 
-    Private Sub CopyText(ByVal e As Object, ByVal as1 As EventArgs)
+    Private Sub CopyText(ByVal e As Object, ByVal as1 As EventArgs) Handles ThirdToolStripButton.Click
         On Error Resume Next
         MainRichTextBox.Copy()
 
     End Sub
 
-    Private Sub ShowSelectionInSidePanel(ByVal e As Object, ByVal as1 As EventArgs)
+    Private Sub ShowSelectionInSidePanel(ByVal e As Object, ByVal as1 As EventArgs) Handles FifthToolStripButton.Click
         On Error Resume Next
         MainRichTextBox.Focus()
         ' An empty selection clears the search box instead of leaving the previous term in it.
         If String.CompareOrdinal(MainRichTextBox.SelectedText, String.Empty) <> 0 Then
-            MyInstances.GetForms().Search.TextBoxSearch.Text = MainRichTextBox.SelectedText
+            My.Forms.FichasWMI.TextBoxDescripcion.Text = MainRichTextBox.SelectedText
         Else
-            MyInstances.GetForms().Search.TextBoxSearch.Text = String.Empty
+            My.Forms.FichasWMI.TextBoxDescripcion.Text = String.Empty
         End If
         ' The search window is pointed at this text box and form before it is shown, so the first
         ' search runs against this window's results.
-        MyInstances.GetForms().Search.SetTextBox(MainRichTextBox)
-        MyInstances.GetForms().Search.SetChildForm(Me)
+        My.Forms.FichasWMI.AsignaRichtextBox(MainRichTextBox)
+        My.Forms.FichasWMI.AsignaForm(Me)
         MainRichTextBox.Focus()
-        MyInstances.GetForms().Search.TopMost = True
-        MyInstances.GetForms().Search.Show()
-        MyInstances.GetForms().Search.TextBoxSearch.Focus()
+        My.Forms.FichasWMI.TopMost = True
+        My.Forms.FichasWMI.Show()
+        My.Forms.FichasWMI.TextBoxDescripcion.Focus()
     End Sub
 
-    Private Sub SaveClick(ByVal e As Object, ByVal as1 As EventArgs)
+    Private Sub SaveClick(ByVal e As Object, ByVal as1 As EventArgs) Handles FourthToolStripButton.Click
         On Error Resume Next
         ' SaveDocument catches its own exceptions and reports them. Errors from it never reach
         ' this handler.
@@ -87,7 +87,7 @@ Partial Friend NotInheritable Class MainForm3
         Dim worker As System.Threading.Thread
         Dim clippy As Object
         Dim clip As Integer
-        Dim launcher As DialogLauncher = Nothing
+        Dim launcher As PublishWorker = Nothing
 
         With _dataStore
             .Font = MainRichTextBox.Font
@@ -158,91 +158,91 @@ Partial Friend NotInheritable Class MainForm3
         End With
 
         captureForm._fileName = ResourceStrings.Texts(455).Replace(StringLookup.GetString2(-118242308), DocumentName)
-        launcher = New DialogLauncher(launcher)
-        launcher.Dialog = captureForm
-        worker = New System.Threading.Thread(AddressOf launcher.Launch)
+        launcher = New PublishWorker(launcher)
+        launcher._dialog = captureForm
+        worker = New System.Threading.Thread(AddressOf launcher.OpenDialog)
         ' The capture window runs on its own thread, and Windows Forms windows need a
         ' single-threaded apartment. Without STA the launch fails on that thread.
         worker.SetApartmentState(System.Threading.ApartmentState.STA)
         worker.Start()
     End Sub
 
-    Private Sub ExitClick(ByVal e As Object, ByVal as1 As EventArgs)
+    Private Sub ExitClick(ByVal e As Object, ByVal as1 As EventArgs) Handles EleventhToolStripButton.Click
         On Error Resume Next
         Close()
     End Sub
 
-    Private Sub ShowHelpClick(ByVal e As Object, ByVal as1 As EventArgs)
+    Private Sub ShowHelpClick(ByVal e As Object, ByVal as1 As EventArgs) Handles FirstToolStripButton.Click
         On Error Resume Next
         ProcessLauncher.OpenWindow(StringLookup.GetString2(-118236806), String.Empty)
     End Sub
 
-    Private Sub RelayCommandD(ByVal e As Object, ByVal as1 As EventArgs)
+    Private Sub RelayCommandD(ByVal e As Object, ByVal as1 As EventArgs) Handles btnPlayStartHideTraceroute.Click, btnHideTraceroutePlayStart.Click
         On Error Resume Next
         StartSimulation(e, as1)
     End Sub
 
-    Private Sub RelayCommandE(ByVal e As Object, ByVal as1 As EventArgs)
+    Private Sub RelayCommandE(ByVal e As Object, ByVal as1 As EventArgs) Handles SecondButtonMenuItem.Click
         On Error Resume Next
         OnToggleClick(e, as1)
     End Sub
 
-    Private Sub RelayCommandF(ByVal e As Object, ByVal as1 As EventArgs)
+    Private Sub RelayCommandF(ByVal e As Object, ByVal as1 As EventArgs) Handles FirstButtonMenuItem.Click
         On Error Resume Next
         OnResetClick(e, as1)
     End Sub
 
-    Private Sub RelayCommandG(ByVal e As Object, ByVal as1 As EventArgs)
+    Private Sub RelayCommandG(ByVal e As Object, ByVal as1 As EventArgs) Handles ToolMenuItem1.Click
         On Error Resume Next
         InsertLinkTag(e, as1)
     End Sub
 
-    Private Sub RelayCommandH(ByVal e As Object, ByVal as1 As EventArgs)
+    Private Sub RelayCommandH(ByVal e As Object, ByVal as1 As EventArgs) Handles ToolMenuItem2.Click
         On Error Resume Next
         ForwardToBul(e, as1)
     End Sub
 
-    Private Sub RelayCommandI(ByVal e As Object, ByVal as1 As EventArgs)
+    Private Sub RelayCommandI(ByVal e As Object, ByVal as1 As EventArgs) Handles ToolMenuItem3.Click
         On Error Resume Next
         ForwardToBum(e, as1)
     End Sub
 
-    Private Sub RelayCommandJ(ByVal e As Object, ByVal as1 As EventArgs)
+    Private Sub RelayCommandJ(ByVal e As Object, ByVal as1 As EventArgs) Handles ToolMenuItem4.Click
         On Error Resume Next
         ForwardToBun(e, as1)
     End Sub
 
-    Private Sub RelayCommandK(ByVal e As Object, ByVal as1 As EventArgs)
+    Private Sub RelayCommandK(ByVal e As Object, ByVal as1 As EventArgs) Handles ToolMenuItem5.Click
         On Error Resume Next
         ForwardToBuo(e, as1)
     End Sub
 
-    Private Sub RelayExportPageImage(ByVal e As Object, ByVal as1 As EventArgs)
+    Private Sub RelayExportPageImage(ByVal e As Object, ByVal as1 As EventArgs) Handles EditorDeTextoToolStripMenuItem.Click
         On Error Resume Next
         ExportPageImage(e, as1)
     End Sub
 
-    Private Sub RelayCommandL(ByVal e As Object, ByVal as1 As EventArgs)
+    Private Sub RelayCommandL(ByVal e As Object, ByVal as1 As EventArgs) Handles ToolMenuItem6.Click
         On Error Resume Next
         InsertQuoteTag(e, as1)
     End Sub
 
-    Private Sub RelaySaveClick(ByVal e As Object, ByVal as1 As EventArgs)
+    Private Sub RelaySaveClick(ByVal e As Object, ByVal as1 As EventArgs) Handles GravarToolStripMenuItem.Click
         On Error Resume Next
         SaveClick(e, as1)
     End Sub
 
-    Private Sub RelayCommandM(ByVal e As Object, ByVal as1 As EventArgs)
+    Private Sub RelayCommandM(ByVal e As Object, ByVal as1 As EventArgs) Handles GravarGrafLinhasToolStripMenuItem.Click
         On Error Resume Next
         SaveSecondaryImageClick(e, as1)
     End Sub
 
-    Private Sub RelayCommandN(ByVal e As Object, ByVal as1 As EventArgs)
+    Private Sub RelayCommandN(ByVal e As Object, ByVal as1 As EventArgs) Handles GravarGrafQueijoToolStripMenuItem.Click
         On Error Resume Next
         SavePrimaryImageClick(e, as1)
     End Sub
 
-    Private Sub RelayCommandO(ByVal e As Object, ByVal as1 As EventArgs)
+    Private Sub RelayCommandO(ByVal e As Object, ByVal as1 As EventArgs) Handles ImprimirToolStripMenuItem.Click
         On Error Resume Next
         PrintPreviewClick(e, as1)
     End Sub
@@ -251,98 +251,98 @@ Partial Friend NotInheritable Class MainForm3
     ''' Two menu entries lead to the same preview, one through this handler and one through
     ''' RelayCommandO.
     ''' </summary>
-    Private Sub RelayCommandP(ByVal e As Object, ByVal as1 As EventArgs)
+    Private Sub RelayCommandP(ByVal e As Object, ByVal as1 As EventArgs) Handles MenuImprimir.Click
         On Error Resume Next
         PrintPreviewClick(e, as1)
     End Sub
 
-    Private Sub RelayExitClick(ByVal e As Object, ByVal as1 As EventArgs)
+    Private Sub RelayExitClick(ByVal e As Object, ByVal as1 As EventArgs) Handles SairToolStripMenuItem.Click
         On Error Resume Next
         ExitClick(e, as1)
     End Sub
 
-    Private Sub RelayCopyText(ByVal e As Object, ByVal as1 As EventArgs)
+    Private Sub RelayCopyText(ByVal e As Object, ByVal as1 As EventArgs) Handles CopiarToolStripMenuItem.Click
         On Error Resume Next
         CopyText(e, as1)
     End Sub
 
-    Private Sub RelaySelectAllText(ByVal e As Object, ByVal as1 As EventArgs)
+    Private Sub RelaySelectAllText(ByVal e As Object, ByVal as1 As EventArgs) Handles SeleccionarTudoToolStripMenuItem.Click
         On Error Resume Next
         SelectAllText(e, as1)
     End Sub
 
-    Private Sub RelayShowSelectionInSidePanel(ByVal e As Object, ByVal as1 As EventArgs)
+    Private Sub RelayShowSelectionInSidePanel(ByVal e As Object, ByVal as1 As EventArgs) Handles LocalizarToolStripMenuItem.Click
         On Error Resume Next
         ShowSelectionInSidePanel(e, as1)
     End Sub
 
-    Private Sub RelayZoomIn(ByVal e As Object, ByVal as1 As EventArgs)
+    Private Sub RelayZoomIn(ByVal e As Object, ByVal as1 As EventArgs) Handles AmpliarToolStripMenuItem.Click
         On Error Resume Next
         ZoomIn(e, as1)
     End Sub
 
-    Private Sub RelayZoomOut(ByVal e As Object, ByVal as1 As EventArgs)
+    Private Sub RelayZoomOut(ByVal e As Object, ByVal as1 As EventArgs) Handles ReduzirToolStripMenuItem.Click
         On Error Resume Next
         ZoomOut(e, as1)
     End Sub
 
-    Private Sub RelayShowHelpClick(ByVal e As Object, ByVal as1 As EventArgs)
+    Private Sub RelayShowHelpClick(ByVal e As Object, ByVal as1 As EventArgs) Handles AjudaSubToolStripMenuItem.Click
         On Error Resume Next
         ShowHelpClick(e, as1)
     End Sub
 
-    Private Sub ShowAboutClick(ByVal e As Object, ByVal as1 As EventArgs)
+    Private Sub ShowAboutClick(ByVal e As Object, ByVal as1 As EventArgs) Handles AcercaToolStripMenuItem.Click
         On Error Resume Next
         ProcessLauncher.OpenWindow(StringLookup.GetString2(-118237074), String.Empty)
     End Sub
 
-    Private Sub RelayCommandQ(ByVal e As Object, ByVal as1 As EventArgs)
+    Private Sub RelayCommandQ(ByVal e As Object, ByVal as1 As EventArgs) Handles ToolMenuItem7.Click
         On Error Resume Next
         InsertCodeTag(e, as1)
     End Sub
 
-    Private Sub RelayCommandR(ByVal e As Object, ByVal as1 As EventArgs)
+    Private Sub RelayCommandR(ByVal e As Object, ByVal as1 As EventArgs) Handles ToolMenuItem8.Click
         On Error Resume Next
         InsertImageTag(e, as1)
     End Sub
 
-    Private Sub RelayCommandS(ByVal e As Object, ByVal as1 As EventArgs)
+    Private Sub RelayCommandS(ByVal e As Object, ByVal as1 As EventArgs) Handles ToolMenuItem9.Click
         On Error Resume Next
         InsertTableTag(e, as1)
     End Sub
 
-    Private Sub RelayCommandT(ByVal e As Object, ByVal as1 As EventArgs)
+    Private Sub RelayCommandT(ByVal e As Object, ByVal as1 As EventArgs) Handles ToolMenuItem10.Click
         On Error Resume Next
         InsertListTag(e, as1)
     End Sub
 
-    Private Sub RelayCommandU(ByVal e As Object, ByVal as1 As EventArgs)
+    Private Sub RelayCommandU(ByVal e As Object, ByVal as1 As EventArgs) Handles ToolMenuItem11.Click
         On Error Resume Next
         InsertQuoteBlock(e, as1)
     End Sub
 
-    Private Sub RelayCommandV(ByVal e As Object, ByVal as1 As EventArgs)
+    Private Sub RelayCommandV(ByVal e As Object, ByVal as1 As EventArgs) Handles ToolMenuItem12.Click
         On Error Resume Next
         InsertRule(e, as1)
     End Sub
 
-    Private Sub RelayCommandW(ByVal e As Object, ByVal as1 As EventArgs)
+    Private Sub RelayCommandW(ByVal e As Object, ByVal as1 As EventArgs) Handles ToolMenuItem13.Click
         On Error Resume Next
         InsertNoteTag(e, as1)
     End Sub
 
-    Private Sub RelayCommandX(ByVal e As Object, ByVal as1 As EventArgs)
+    Private Sub RelayCommandX(ByVal e As Object, ByVal as1 As EventArgs) Handles ToolMenuItem14.Click
         On Error Resume Next
         InsertWarningTag(e, as1)
     End Sub
 
-    Private Sub RelayCommandY(ByVal e As Object, ByVal as1 As EventArgs)
+    Private Sub RelayCommandY(ByVal e As Object, ByVal as1 As EventArgs) Handles ToolMenuItem15.Click
         On Error Resume Next
         InsertInfoTag(e, as1)
     End Sub
 
     '   Save Picture #1
-    Private Sub SavePrimaryImageClick(ByVal e As Object, ByVal as1 As EventArgs)
+    Private Sub SavePrimaryImageClick(ByVal e As Object, ByVal as1 As EventArgs) Handles FourthPictureBox.Click
         On Error Resume Next
         ' The file name is emptied so SaveImage takes its dialog path and builds a fresh default
         ' name.
@@ -351,7 +351,7 @@ Partial Friend NotInheritable Class MainForm3
     End Sub
 
     '   Save Picture #2
-    Private Sub SaveSecondaryImageClick(ByVal e As Object, ByVal as1 As EventArgs)
+    Private Sub SaveSecondaryImageClick(ByVal e As Object, ByVal as1 As EventArgs) Handles ThirdPictureBox.Click
         On Error Resume Next
         ImageSaveDialog.FileName = String.Empty
         Me.SaveImage(FirstPictureBox, ResourceStrings.Texts(388), String.Empty)
@@ -582,7 +582,7 @@ Partial Friend NotInheritable Class MainForm3
                         strReport.Append("</html>")
 
                         Dim strReportToSave As String = strReport.ToString()
-                        FileWriter.SaveNow(.FileName, strReportToSave)
+                        FileWriter.WriteText(.FileName, strReportToSave)
                         ' The images are written after the report, each with an explicit path.
                         ' That makes SaveImage write directly and never open its dialog.
                         Me.SaveImage(FirstPictureBox, strFileNamePic2, strFileNamePic2)
@@ -673,7 +673,7 @@ Partial Friend NotInheritable Class MainForm3
         End Try
     End Sub
 
-    Private Sub PrintPreviewClick(ByVal e As Object, ByVal as1 As EventArgs)
+    Private Sub PrintPreviewClick(ByVal e As Object, ByVal as1 As EventArgs) Handles SixthToolStripButton.Click
 
         Try
             Dim kk As New PrintPreviewDialog()

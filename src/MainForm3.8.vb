@@ -14,7 +14,7 @@ Partial Class MainForm3
     Private PageNumber As Integer
     Private LastSelection As String
 
-    Private Sub OnBeginPrint(ByVal sender As Object, ByVal e As PrintEventArgs)
+    Private Sub OnBeginPrint(ByVal sender As Object, ByVal e As PrintEventArgs) Handles PrintDocument1.BeginPrint
         On Error Resume Next
         PrintOffset = 0
         _dataStore = New PrintableRichTextBox
@@ -105,13 +105,13 @@ Partial Class MainForm3
         ' value stays.
         If Preferences.OptionEnabledD Then
             _chartDrawer = New ImageSource(Preferences.SecondaryHost)
-            If _chartDrawer.Test() Then
-                PreviewImage = New Bitmap(_chartDrawer.GetImage())
+            If _chartDrawer.HasImage() Then
+                PreviewImage = New Bitmap(_chartDrawer.GetImagePath())
             End If
         End If
     End Sub
 
-    Private Sub OnPrintPage(ByVal sender As Object, ByVal e As PrintPageEventArgs)
+    Private Sub OnPrintPage(ByVal sender As Object, ByVal e As PrintPageEventArgs) Handles PrintDocument1.PrintPage
         On Error Resume Next
         Dim layoutHeight As Integer
         Dim fntView2 As System.Drawing.Font
@@ -201,7 +201,7 @@ Partial Class MainForm3
             e.HasMorePages = False
         End If
 
-        If Preferences.OptionEnabledD And _chartDrawer.Test() Then
+        If Preferences.OptionEnabledD And _chartDrawer.HasImage() Then
             'we Print in FULL size
             If PreviewImage.Width <= SharedState2.MaxLength Then
                 intwidth = PreviewImage.Width
@@ -224,7 +224,7 @@ Partial Class MainForm3
     ''' <summary>
     ''' _dataStore lives for one print run. It is disposed here and OnBeginPrint creates a new one.
     ''' </summary>
-    Private Sub ClearPrintBox(ByVal sender As Object, ByVal e As PrintEventArgs)
+    Private Sub ClearPrintBox(ByVal sender As Object, ByVal e As PrintEventArgs) Handles PrintDocument1.EndPrint
         On Error Resume Next
         With _dataStore
             .FlushPrintCache()
@@ -233,52 +233,52 @@ Partial Class MainForm3
         End With
     End Sub
 
-    Private Sub CopySelection(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CopySelection(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ThirdMenuItem.Click
         On Error Resume Next
         If MainRichTextBox.SelectionLength > 0 Then MainRichTextBox.Copy()
     End Sub
 
-    Private Sub SelectAllText2(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub SelectAllText2(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuSeleccionarTudo.Click
         On Error Resume Next
         MainRichTextBox.SelectAll()
     End Sub
 
-    Private Sub RunSharedAction(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub RunSharedAction(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuGravar.Click
         On Error Resume Next
         SaveClick(sender, e)
     End Sub
 
-    Private Sub InsertLinkTag(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub InsertLinkTag(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FirstMenuItem.Click
         On Error Resume Next
         ProcessLauncher.OpenWindow(StringLookup.GetString2(-118236858), MainRichTextBox.SelectedText)
     End Sub
 
-    Private Sub InsertBoldTag(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub InsertBoldTag(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SecondMenuItem.Click
         On Error Resume Next
         ProcessLauncher.OpenWindow(StringLookup.GetString2(-118236895), MainRichTextBox.SelectedText)
     End Sub
 
-    Private Sub InsertItalicTag(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub InsertItalicTag(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem3.Click
         On Error Resume Next
         ProcessLauncher.OpenWindow(StringLookup.GetString2(-118236904), MainRichTextBox.SelectedText)
     End Sub
 
-    Private Sub InsertUnderlineTag(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub InsertUnderlineTag(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem4.Click
         On Error Resume Next
         ProcessLauncher.OpenWindow(StringLookup.GetString2(-118236688), MainRichTextBox.SelectedText)
     End Sub
 
-    Private Sub InsertHeadingTag(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub InsertHeadingTag(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem5.Click
         On Error Resume Next
         ProcessLauncher.OpenWindow(StringLookup.GetString2(-118236700), MainRichTextBox.SelectedText)
     End Sub
 
-    Private Sub InsertQuoteTag(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub InsertQuoteTag(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem6.Click
         On Error Resume Next
         ProcessLauncher.OpenWindow(StringLookup.GetString2(-118236707), MainRichTextBox.SelectedText)
     End Sub
 
-    Private Sub CopyWithFallback(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CopyWithFallback(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SelectionMenuItem.Click, ThirteenthToolStripButton.Click
         On Error Resume Next
         If MainRichTextBox.SelectedText = String.Empty Then
             ' With nothing selected this exports the page image instead of opening a window.
@@ -288,58 +288,58 @@ Partial Class MainForm3
         End If
     End Sub
 
-    Private Sub PasteFromClipboard(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub PasteFromClipboard(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PreverToolStripMenuItem.Click
         On Error Resume Next
         ' Delegates to PrintPreviewClick and does not read the clipboard.
         PrintPreviewClick(sender, e)
     End Sub
 
-    Private Sub InsertCodeTag(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub InsertCodeTag(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem7.Click
         On Error Resume Next
         ProcessLauncher.OpenWindow(StringLookup.GetString2(-118242681), MainRichTextBox.SelectedText)
     End Sub
 
-    Private Sub InsertImageTag(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub InsertImageTag(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem8.Click
         On Error Resume Next
         ProcessLauncher.LaunchTool(StringLookup.GetString2(-118236724), MainRichTextBox.SelectedText)
     End Sub
 
-    Private Sub InsertTableTag(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub InsertTableTag(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem9.Click
         On Error Resume Next
         ProcessLauncher.LaunchTool(StringLookup.GetString2(-118241806), MainRichTextBox.SelectedText)
     End Sub
 
-    Private Sub InsertListTag(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub InsertListTag(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem10.Click
         On Error Resume Next
         ProcessLauncher.LaunchTool(StringLookup.GetString2(-118241809), MainRichTextBox.SelectedText)
     End Sub
 
-    Private Sub InsertQuoteBlock(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub InsertQuoteBlock(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem11.Click
         On Error Resume Next
         ProcessLauncher.LaunchTool(StringLookup.GetString2(-118241843), MainRichTextBox.SelectedText)
     End Sub
 
-    Private Sub InsertRule(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub InsertRule(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem12.Click
         On Error Resume Next
         ProcessLauncher.LaunchTool(StringLookup.GetString2(-118241882), MainRichTextBox.SelectedText)
     End Sub
 
-    Private Sub InsertNoteTag(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub InsertNoteTag(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem13.Click
         On Error Resume Next
         ProcessLauncher.OpenWindow(StringLookup.GetString2(-118236768), MainRichTextBox.SelectedText)
     End Sub
 
-    Private Sub InsertWarningTag(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub InsertWarningTag(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem14.Click
         On Error Resume Next
         ProcessLauncher.OpenWindow(StringLookup.GetString2(-118236777), MainRichTextBox.SelectedText)
     End Sub
 
-    Private Sub InsertInfoTag(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub InsertInfoTag(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem15.Click
         On Error Resume Next
         ProcessLauncher.OpenWindow(StringLookup.GetString2(-118237068), MainRichTextBox.SelectedText)
     End Sub
 
-    Private Sub OnColumnClick(ByVal sender As Object, ByVal e As System.Windows.Forms.ColumnClickEventArgs)
+    Private Sub OnColumnClick(ByVal sender As Object, ByVal e As System.Windows.Forms.ColumnClickEventArgs) Handles ResultsView.ColumnClick
         On Error Resume Next
         ' Sorting is refused while a run is active or another sort is still in progress.
         If IsRunning = True Then Return
@@ -379,7 +379,7 @@ Partial Class MainForm3
         IsSorting = False
     End Sub
 
-    Private Sub OnFontSizeChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OnFontSizeChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MainTrackBar.ValueChanged
         On Error Resume Next
         ColorScheme = MainTrackBar.Value
         ' Redraws when SecondCheckBox is checked, or when nothing is running, or when the run is
@@ -387,7 +387,7 @@ Partial Class MainForm3
         If SecondCheckBox.Checked Or (Not IsRunning Or IsPaused) Then RenderChart()
     End Sub
 
-    Private Sub OnListMouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub OnListMouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles ResultsView.MouseDown
         On Error Resume Next
         If IsRunning = True Then Return
 
@@ -411,15 +411,15 @@ Partial Class MainForm3
             .Append(vbLf)
             ' The key is wrapped in a line feed and a trailing space, so it only matches at the
             ' start of a line and as a whole token.
-            .Append(PlaceholderA.BuildSearchKey(ResultsView.SelectedItems(0).SubItems(0).Text, StringLookup.GetString2(-118236826), 3, 1, 0))
+            .Append(PlaceholderA.PadText(ResultsView.SelectedItems(0).SubItems(0).Text, StringLookup.GetString2(-118236826), 3, 1, 0))
             .Append(" "c)
             strIPtoFind = strHowCleanString.ToString
             FindMe = New SearchContext(TextInTextBox, strIPtoFind, 3, chrFoundChars, 0, True)
         End With
 
-        If FindMe.FindAllowed = True Then
+        If FindMe.boolMatched = True Then
 
-            Dim myHostMes As Integer = FindMe.IPstart
+            Dim myHostMes As Integer = FindMe.iFindPosition
             ' Scans forward from the match for the first marker whose next five characters differ
             ' from the second marker. The i + 6 check keeps Substring(i + 1, 5) inside the text.
             ' Example: match at 100, marker at 140, so Length = 138 and the selection is 101 with
@@ -464,14 +464,14 @@ Partial Class MainForm3
         End If
     End Function
 
-    Private Sub RestoreFromTray(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub RestoreFromTray(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles TrayIcon.MouseClick
         On Error Resume Next
         TrayIcon.Visible = False
         IsWaitingForTray = False
         Me.Show()
     End Sub
 
-    Private Sub MinimizeToTray(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub MinimizeToTray(ByVal sender As Object, ByVal e As System.EventArgs) Handles BFBotSystemTray.Click
         On Error Resume Next
         IsWaitingForTray = True
         TrayIcon.Text = Me.Text
@@ -486,7 +486,7 @@ Partial Class MainForm3
         Loop
     End Sub
 
-    Private Sub OnMinimizeClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnMinimizeClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles SystemTrayToolStripMenuItem.Click
         On Error Resume Next
         MinimizeToTray(sender, e)
     End Sub
@@ -560,19 +560,19 @@ Partial Class MainForm3
                 ' HostName only 2. A kind-3 word therefore enables only Any items.
                 If item.Kind = SavedItem.ItemKind.Always Then
                     enableItem = True
-                ElseIf item.Kind = SavedItem.ItemKind.Never Then
+                ElseIf item.Kind = SavedItem.ItemKind.Disabled Then
                     enableItem = False
                 ElseIf word <> String.Empty Then
-                    If item.Kind = SavedItem.ItemKind.Any Then
+                    If item.Kind = SavedItem.ItemKind.AnyText Then
                         enableItem = True
                     Else
                         Select Case wordKind
                             Case 1
-                                If item.Kind = SavedItem.ItemKind.Address Or item.Kind = SavedItem.ItemKind.IpAddress Then
+                                If item.Kind = SavedItem.ItemKind.IpOrHost Or item.Kind = SavedItem.ItemKind.IpAddress Then
                                     enableItem = True
                                 End If
                             Case 2
-                                If item.Kind = SavedItem.ItemKind.Address Or item.Kind = SavedItem.ItemKind.HostName Then
+                                If item.Kind = SavedItem.ItemKind.IpOrHost Or item.Kind = SavedItem.ItemKind.HostName Then
                                     enableItem = True
                                 End If
                         End Select
@@ -597,12 +597,12 @@ Partial Class MainForm3
         End If
     End Sub
 
-    Private Sub OnMenuOpening(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnMenuOpening(ByVal sender As Object, ByVal e As System.EventArgs) Handles ContextMenu.Opening, FerramentasToolStripMenuItem.DropDownOpening
         On Error Resume Next
         UpdateMenuState()
     End Sub
 
-    Private Sub HandlePaint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs)
+    Private Sub HandlePaint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Me.Paint
         On Error Resume Next
         UpdateMenuState()
     End Sub

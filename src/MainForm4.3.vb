@@ -12,7 +12,7 @@ Partial Friend NotInheritable Class MainForm4
   Private _logoImage As Image
   Private _reportTextBox As PrintableRichTextBox
   Private _isArmed As Boolean
-  Private _columnSorter As ColumnSortState
+  Private _columnSorter As New ColumnSorter2(New String() {"int", "bytes", "", ""})
   Private _isSorting As Boolean
   Private _reportStamp As String
   Private _lastPrintOffset As Integer
@@ -123,7 +123,7 @@ Partial Friend NotInheritable Class MainForm4
     End If
     'Image
 
-    If Preferences.OptionEnabledD And _printImageSettings.gil() Then
+    If Preferences.OptionEnabledD And _printImageSettings.HasImage() Then
       ' Width and height are clamped independently, so an oversized logo can change aspect ratio.
       ' For example, 400x100 with limits 200 and 150 is drawn as 200x100.
       If _logoImage.Width <= SharedState2.MaxLength Then imgWid = _logoImage.Width Else imgWid = SharedState2.MaxLength
@@ -300,8 +300,8 @@ Partial Friend NotInheritable Class MainForm4
 
     _isArmed = True
     'Reset the column sorter
-    _columnSorter.gdh(0)
-    _columnSorter.gdh(SortOrder.None)
+    _columnSorter.gdd(0)
+    _columnSorter.gdd(SortOrder.None)
     'Suspend list updating
     ItemList.SuspendLayout()
     'Remove listed items
@@ -387,7 +387,7 @@ Partial Friend NotInheritable Class MainForm4
           'Building textbox text
           With MyStrBuilder
             'Add the number, then the machine and IP
-            .Append(PlaceholderA.fb(IPindex.ToString, StringLookup.GetString2(-118236826), ResourceStrings.Texts(560).Length, 1, 0))
+            .Append(PlaceholderA.PadText(IPindex.ToString, StringLookup.GetString2(-118236826), ResourceStrings.Texts(560).Length, 1, 0))
             .Append(StringLookup.GetString2(-118258848))
             'Calculate the width required
             MyPingColumnWidth = 75 - ResourceStrings.Texts(560).Length
@@ -411,7 +411,7 @@ Partial Friend NotInheritable Class MainForm4
             End With
 
             my_Out_Line = New List(Of String)
-            my_Out_Line = TextWrapper.alk(p.ToString, MyPingColumnWidth)
+            my_Out_Line = TextWrapper.Cwrapline(p.ToString, MyPingColumnWidth)
             .Append(my_Out_Line.Item(0))
 
             For indice As Integer = 1 To my_Out_Line.Count - 1
@@ -438,7 +438,7 @@ Partial Friend NotInheritable Class MainForm4
         MyStrBuilder = New StringBuilder
         With MyStrBuilder
           'Add the number, then the machine and IP
-          .Append(PlaceholderA.fb(IPindex.ToString, StringLookup.GetString2(-118236826), ResourceStrings.Texts(560).Length, 1, 0))
+          .Append(PlaceholderA.PadText(IPindex.ToString, StringLookup.GetString2(-118236826), ResourceStrings.Texts(560).Length, 1, 0))
           .Append(StringLookup.GetString2(-118258848))
           'Add the ping time and port, padded
           .Append(SharedState.Entries(IPindex).euv()(1))
@@ -557,7 +557,7 @@ Partial Friend NotInheritable Class MainForm4
     End With
 
     'Resize code to fill listview
-    ListViewHelper.fl(ItemList)
+    ListViewHelper.UpdateColumnWidths(ItemList)
 
     'Resume layout
     ItemList.ResumeLayout()
@@ -616,23 +616,23 @@ Partial Friend NotInheritable Class MainForm4
       .BeginUpdate()
 
       'Reverse the sort order if the same column is clicked again
-      If e.Column = _columnSorter.gdh() Then
-        If _columnSorter.gkc() = SortOrder.Ascending Then
-          _columnSorter.gdh(SortOrder.Descending)
+      If e.Column = _columnSorter.gdd() Then
+        If _columnSorter.gkb() = SortOrder.Ascending Then
+          _columnSorter.gdd(SortOrder.Descending)
         Else
-          _columnSorter.gdh(SortOrder.Ascending)
+          _columnSorter.gdd(SortOrder.Ascending)
         End If
       Else
         ' Set the column number that is to be sorted; default to ascending.
-        _columnSorter.gdh(e.Column)
-        _columnSorter.gdh(SortOrder.Ascending)
+        _columnSorter.gdd(e.Column)
+        _columnSorter.gdd(SortOrder.Ascending)
       End If
 
       'Perform the sort with these new sort options.
       .Sort()
 
       'Resize code to fill listview
-      ListViewHelper.fl(ItemList)
+      ListViewHelper.UpdateColumnWidths(ItemList)
 
       'Turn the ListView's layout updating back on
       .EndUpdate()
@@ -694,7 +694,7 @@ Partial Friend NotInheritable Class MainForm4
     With sb
       ' This must match how RunSearch writes a report line: padded index, separator, then host. If
       ' either format changes, matching stops working.
-      .Append(PlaceholderA.fb(ItemList.SelectedItems(0).SubItems(0).Text, StringLookup.GetString2(-118236826), ResourceStrings.Texts(560).Length, 1, 0))
+      .Append(PlaceholderA.PadText(ItemList.SelectedItems(0).SubItems(0).Text, StringLookup.GetString2(-118236826), ResourceStrings.Texts(560).Length, 1, 0))
       .Append(StringLookup.GetString2(-118258848))
       .Append(ItemList.SelectedItems(0).SubItems(1).Text)
       searchText = sb.ToString
@@ -703,10 +703,10 @@ Partial Friend NotInheritable Class MainForm4
 
     ' If the full line is not found, the search is retried with the index followed by a different
     ' suffix.
-    If Not search.gjw() Then
+    If Not search.boolMatched Then
       sb = New StringBuilder
       With sb
-        .Append(PlaceholderA.fb(ItemList.SelectedItems(0).SubItems(0).Text, StringLookup.GetString2(-118236826), ResourceStrings.Texts(560).Length, 1, 0))
+        .Append(PlaceholderA.PadText(ItemList.SelectedItems(0).SubItems(0).Text, StringLookup.GetString2(-118236826), ResourceStrings.Texts(560).Length, 1, 0))
         .Append(StringLookup.GetString2(-118299827))
         searchText = sb.ToString
         search = New SearchContext(allText, searchText, 10, separators, 0, True)
@@ -715,18 +715,18 @@ Partial Friend NotInheritable Class MainForm4
 
     ' From the line that was found, the search continues to the closing bracket of that entry's
     ' details.
-    If search.gjw() Then
+    If search.boolMatched Then
       sb = New StringBuilder
       With sb
         .Append(")"c)
         searchText = .ToString
       End With
-      position = search.gas()
+      position = search.iFindPosition
       search = New SearchContext(allText, searchText, 10, separators, position, True)
 
       ' Which prefix length is used depends on eight characters at offset 14 of the report text.
       ' That text starts with the header written by RunSearch.
-      If search.gjw() And LCase(allText).Substring(14, 8) = StringLookup.GetString2(-118299845) Then
+      If search.boolMatched And LCase(allText).Substring(14, 8) = StringLookup.GetString2(-118299845) Then
         sb = New StringBuilder
         With sb
           ' The prefix length is 13 plus the lengths of three label texts. For example, lengths 8,

@@ -208,15 +208,15 @@ Partial Friend NotInheritable Class MainForm4
                                 ' Each report cell takes the length of its header text as its
                                 ' width, so changing those header resources changes the report
                                 ' columns.
-                                MACLineTT.Append(PlaceholderA.StringFill(co.ToString, CChar(" "), ResourceStrings.Texts(560).Length, 1, 0))
+                                MACLineTT.Append(PlaceholderA.PadText(co.ToString, CChar(" "), ResourceStrings.Texts(560).Length, 1, 0))
                                 MACLineTT.Append(" | ")
                                 MACLineTT.Append(StringLookup.GetString2(-118258912))
-                                MACLineTT.Append(PlaceholderA.StringFill(ResourceStrings.Texts(566), CChar(" "), ResourceStrings.Texts(561).Length, 1, 0))
+                                MACLineTT.Append(PlaceholderA.PadText(ResourceStrings.Texts(566), CChar(" "), ResourceStrings.Texts(561).Length, 1, 0))
                                 MACLineTT.Append(" | ")
                                 If ItemValues(co) < 0 Then
-                                    MACLineTT.Append(PlaceholderA.StringFill(StringLookup.GetString2(-118234831), CChar(" "), ResourceStrings.Texts(562).Length, 1, 0))
+                                    MACLineTT.Append(PlaceholderA.PadText(StringLookup.GetString2(-118234831), CChar(" "), ResourceStrings.Texts(562).Length, 1, 0))
                                 Else
-                                    MACLineTT.Append(PlaceholderA.StringFill(ItemValues(co).ToString, CChar(" "), ResourceStrings.Texts(562).Length, 1, 0))
+                                    MACLineTT.Append(PlaceholderA.PadText(ItemValues(co).ToString, CChar(" "), ResourceStrings.Texts(562).Length, 1, 0))
                                 End If
                                 MACLineTT.Append(ResourceStrings.Texts(363))
                                 MACLineTT.Append(" | ")
@@ -242,7 +242,7 @@ Partial Friend NotInheritable Class MainForm4
                                     End If
                                 End With
                                 Dim NextTexts As New List(Of String)
-                                NextTexts = TextWrapper.StringSplitIfNotFit(Dump4sh.ToString, FirstText)
+                                NextTexts = TextWrapper.Cwrapline(Dump4sh.ToString, FirstText)
                                 ' The first piece goes on the row itself, so the split must return
                                 ' at least one piece.
                                 MACLineTT.Append(NextTexts.Item(0))
@@ -276,12 +276,12 @@ Partial Friend NotInheritable Class MainForm4
                             ItemList.Items.Add(DumpListViewItem)
                             ' Dodanie do raportu
                             Dim MACLineTT As New System.Text.StringBuilder("")
-                            MACLineTT.Append(PlaceholderA.StringFill(co.ToString, CChar(" "), ResourceStrings.Texts(560).Length, 1, 0))
+                            MACLineTT.Append(PlaceholderA.PadText(co.ToString, CChar(" "), ResourceStrings.Texts(560).Length, 1, 0))
                             MACLineTT.Append(" | ")
                             MACLineTT.Append(" | ")
-                            MACLineTT.Append(PlaceholderA.StringFill(ResourceStrings.Texts(566), CChar(" "), ResourceStrings.Texts(561).Length, 1, 0))
+                            MACLineTT.Append(PlaceholderA.PadText(ResourceStrings.Texts(566), CChar(" "), ResourceStrings.Texts(561).Length, 1, 0))
                             MACLineTT.Append(" | ")
-                            MACLineTT.Append(PlaceholderA.StringFill(ItemValues(co).ToString, CChar(" "), ResourceStrings.Texts(562).Length, 1, 0))
+                            MACLineTT.Append(PlaceholderA.PadText(ItemValues(co).ToString, CChar(" "), ResourceStrings.Texts(562).Length, 1, 0))
                             MACLineTT.Append(ResourceStrings.Texts(363))
                             MACLineTT.Append(" | ")
                             MACLineTT.Append(SharedState.Entries(co).MACSplited()(1))
@@ -298,7 +298,7 @@ Partial Friend NotInheritable Class MainForm4
                         End With
 
                     End If
-                    ListViewHelper.ResizeListView(ItemList)
+                    ListViewHelper.UpdateColumnWidths(ItemList)
                     ItemList.ResumeLayout()
 
                     If SignalQualityOption.Checked Then UpdateHistogramChart()
@@ -320,19 +320,19 @@ Partial Friend NotInheritable Class MainForm4
                     ' Dodanie do raportu
                     Dump = New System.Text.StringBuilder("")
                     With Dump
-                        .Append(PlaceholderA.StringFill(co.ToString, CChar(" "), ResourceStrings.Texts(560).Length, 1, 0))
+                        .Append(PlaceholderA.PadText(co.ToString, CChar(" "), ResourceStrings.Texts(560).Length, 1, 0))
                         .Append(" | ")
                         .Append(" | ")
-                        .Append(PlaceholderA.StringFill(ResourceStrings.Texts(566), CChar(" "), ResourceStrings.Texts(561).Length, 1, 0))
+                        .Append(PlaceholderA.PadText(ResourceStrings.Texts(566), CChar(" "), ResourceStrings.Texts(561).Length, 1, 0))
                         .Append(" | ")
-                        .Append(PlaceholderA.StringFill(ItemValues(co).ToString, CChar(" "), ResourceStrings.Texts(562).Length, 1, 0))
+                        .Append(PlaceholderA.PadText(ItemValues(co).ToString, CChar(" "), ResourceStrings.Texts(562).Length, 1, 0))
                         .Append(ResourceStrings.Texts(363))
                         .Append(" | ")
                         .Append(ResourceStrings.Texts(567))
                         .Append(Environment.NewLine)
                         ReportTextBox.AppendText(Dump.ToString)
                     End With
-                    ListViewHelper.ResizeListView(ItemList)
+                    ListViewHelper.UpdateColumnWidths(ItemList)
                     ItemList.ResumeLayout()
 
                     If SignalQualityOption.Checked = True Then UpdateHistogramChart()

@@ -459,7 +459,7 @@ Partial Friend NotInheritable Class MainForm6
 
     End Sub
 
-    Private Sub OnItemCheck(e As Object, [as] As ItemCheckEventArgs)
+    Private Sub OnItemCheck(e As Object, [as] As ItemCheckEventArgs) Handles _wmiTitlesCheckedList.ItemCheck
 
         On Error Resume Next
 
@@ -495,7 +495,7 @@ Partial Friend NotInheritable Class MainForm6
 
     End Sub
 
-    Private Sub ClearGroupSelection(e As Object, [as] As EventArgs)
+    Private Sub ClearGroupSelection(e As Object, [as] As EventArgs) Handles _sideTopLabel.Click
 
         On Error Resume Next
 
@@ -503,7 +503,7 @@ Partial Friend NotInheritable Class MainForm6
 
     End Sub
 
-    Private Sub OnGroupSelected(e As Object, [as] As EventArgs)
+    Private Sub OnGroupSelected(e As Object, [as] As EventArgs) Handles _wmiTitlesCheckedList.SelectedIndexChanged
 
         On Error Resume Next
 
@@ -566,7 +566,7 @@ Partial Friend NotInheritable Class MainForm6
 
     End Sub
 
-    Private Sub OnItemSelected(e As Object, [as] As EventArgs)
+    Private Sub OnItemSelected(e As Object, [as] As EventArgs) Handles _wmiClassesCheckedList.MouseUp, _wmiClassesCheckedList.KeyUp
 
         On Error Resume Next
 

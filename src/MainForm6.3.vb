@@ -678,7 +678,7 @@ Partial Friend NotInheritable Class MainForm6
     ''' These wrappers forward the event to the real handler. Under On Error Resume Next, an
     ''' exception from the handler stops here and does not reach the caller.
     ''' </summary>
-    Private Sub OnEditRequested(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnEditRequested(ByVal sender As Object, ByVal e As System.EventArgs) Handles _makeQueriesButton.Click
 
         On Error Resume Next
 
@@ -686,7 +686,7 @@ Partial Friend NotInheritable Class MainForm6
 
     End Sub
 
-    Private Sub OnViewRefresh(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnViewRefresh(ByVal sender As Object, ByVal e As System.EventArgs) Handles _pauseButton.Click, _pauseToolButton.Click
 
         On Error Resume Next
 
@@ -694,7 +694,7 @@ Partial Friend NotInheritable Class MainForm6
 
     End Sub
 
-    Private Sub OnPageChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnPageChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles _stopButton.Click, _stopToolButton.Click
 
         On Error Resume Next
 
@@ -706,7 +706,7 @@ Partial Friend NotInheritable Class MainForm6
     ''' Each handler from here to OnImageRequested forwards to its own OnSendSelectedText variant,
     ''' unchanged.
     ''' </summary>
-    Private Sub OnSearchRequested(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnSearchRequested(ByVal sender As Object, ByVal e As System.EventArgs) Handles _pingHostMenuItem.Click
 
         On Error Resume Next
 
@@ -714,7 +714,7 @@ Partial Friend NotInheritable Class MainForm6
 
     End Sub
 
-    Private Sub OnSaveRequested(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnSaveRequested(ByVal sender As Object, ByVal e As System.EventArgs) Handles _traceRouteEntryMenuItem.Click
 
         On Error Resume Next
 
@@ -722,7 +722,7 @@ Partial Friend NotInheritable Class MainForm6
 
     End Sub
 
-    Private Sub OnExportRequested(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnExportRequested(ByVal sender As Object, ByVal e As System.EventArgs) Handles _resolveDnsEntryMenuItem.Click
 
         On Error Resume Next
 
@@ -730,7 +730,7 @@ Partial Friend NotInheritable Class MainForm6
 
     End Sub
 
-    Private Sub OnPrintRequested(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnPrintRequested(ByVal sender As Object, ByVal e As System.EventArgs) Handles _whoisEntryMenuItem.Click
 
         On Error Resume Next
 
@@ -738,7 +738,7 @@ Partial Friend NotInheritable Class MainForm6
 
     End Sub
 
-    Private Sub OnPreviewRequested(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnPreviewRequested(ByVal sender As Object, ByVal e As System.EventArgs) Handles _portScannerMenuItem.Click
 
         On Error Resume Next
 
@@ -746,7 +746,7 @@ Partial Friend NotInheritable Class MainForm6
 
     End Sub
 
-    Private Sub OnSettingsRequested(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnSettingsRequested(ByVal sender As Object, ByVal e As System.EventArgs) Handles _queriesMenu.Click
 
         On Error Resume Next
 
@@ -754,7 +754,7 @@ Partial Friend NotInheritable Class MainForm6
 
     End Sub
 
-    Private Sub OnHighlightRequested(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnHighlightRequested(ByVal sender As Object, ByVal e As System.EventArgs) Handles _navigateMenuItem.Click
 
         On Error Resume Next
 
@@ -762,7 +762,7 @@ Partial Friend NotInheritable Class MainForm6
 
     End Sub
 
-    Private Sub OnFilterRequested(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnFilterRequested(ByVal sender As Object, ByVal e As System.EventArgs) Handles _remoteDesktopTopMenuItem.Click
 
         On Error Resume Next
 
@@ -770,7 +770,7 @@ Partial Friend NotInheritable Class MainForm6
 
     End Sub
 
-    Private Sub OnSortRequested(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnSortRequested(ByVal sender As Object, ByVal e As System.EventArgs) Handles _sshTopMenuItem.Click
 
         On Error Resume Next
 
@@ -778,7 +778,7 @@ Partial Friend NotInheritable Class MainForm6
 
     End Sub
 
-    Private Sub OnRenameRequested(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnRenameRequested(ByVal sender As Object, ByVal e As System.EventArgs) Handles _telnetTopMenuItem.Click
 
         On Error Resume Next
 
@@ -786,7 +786,7 @@ Partial Friend NotInheritable Class MainForm6
 
     End Sub
 
-    Private Sub OnTabChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnTabChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles _rloginTopMenuItem.Click
 
         On Error Resume Next
 
@@ -794,7 +794,7 @@ Partial Friend NotInheritable Class MainForm6
 
     End Sub
 
-    Private Sub OnBookmarkRequested(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnBookmarkRequested(ByVal sender As Object, ByVal e As System.EventArgs) Handles _rawTopMenuItem.Click
 
         On Error Resume Next
 
@@ -802,7 +802,7 @@ Partial Friend NotInheritable Class MainForm6
 
     End Sub
 
-    Private Sub OnNoteRequested(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnNoteRequested(ByVal sender As Object, ByVal e As System.EventArgs) Handles _alexaTopMenuItem.Click
 
         On Error Resume Next
 
@@ -810,7 +810,7 @@ Partial Friend NotInheritable Class MainForm6
 
     End Sub
 
-    Private Sub OnLinkRequested(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnLinkRequested(ByVal sender As Object, ByVal e As System.EventArgs) Handles _internetArchiveTopMenuItem.Click
 
         On Error Resume Next
 
@@ -818,7 +818,7 @@ Partial Friend NotInheritable Class MainForm6
 
     End Sub
 
-    Private Sub OnImageRequested(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnImageRequested(ByVal sender As Object, ByVal e As System.EventArgs) Handles _searchEngineTopMenuItem.Click
 
         On Error Resume Next
 
@@ -826,7 +826,7 @@ Partial Friend NotInheritable Class MainForm6
 
     End Sub
 
-    Private Sub ZoomOut(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ZoomOut(ByVal sender As Object, ByVal e As System.EventArgs) Handles _minimizeMenuItem.Click
 
         On Error Resume Next
 
@@ -838,7 +838,7 @@ Partial Friend NotInheritable Class MainForm6
 
     End Sub
 
-    Private Sub ZoomIn(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ZoomIn(ByVal sender As Object, ByVal e As System.EventArgs) Handles _maximizeMenuItem.Click
 
         On Error Resume Next
 
@@ -850,7 +850,7 @@ Partial Friend NotInheritable Class MainForm6
 
     End Sub
 
-    Private Sub SelectAll2(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub SelectAll2(ByVal sender As Object, ByVal e As System.EventArgs) Handles _selectAllTopMenuItem.Click
 
         On Error Resume Next
 
@@ -863,7 +863,7 @@ Partial Friend NotInheritable Class MainForm6
 
     End Sub
 
-    Private Sub CopyText(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub CopyText(ByVal sender As Object, ByVal e As System.EventArgs) Handles _copyTopMenuItem.Click
 
         On Error Resume Next
 
@@ -871,7 +871,7 @@ Partial Friend NotInheritable Class MainForm6
 
     End Sub
 
-    Private Sub ShowFindDialog(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ShowFindDialog(ByVal sender As Object, ByVal e As System.EventArgs) Handles _findMenuItem.Click
 
         On Error Resume Next
 
@@ -896,7 +896,7 @@ Partial Friend NotInheritable Class MainForm6
 
     End Sub
 
-    Private Sub ReloadDocument(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ReloadDocument(ByVal sender As Object, ByVal e As System.EventArgs) Handles _saveMenuItem.Click
 
         On Error Resume Next
 
@@ -905,7 +905,7 @@ Partial Friend NotInheritable Class MainForm6
 
     End Sub
 
-    Private Sub PrintDocumentAsync(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub PrintDocumentAsync(ByVal sender As Object, ByVal e As System.EventArgs) Handles _textEditorItem.Click
 
         On Error Resume Next
 
@@ -951,7 +951,7 @@ Partial Friend NotInheritable Class MainForm6
 
     End Sub
 
-    Private Sub CloseForm(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub CloseForm(ByVal sender As Object, ByVal e As System.EventArgs) Handles _exitButton.Click, _exitMenuItem.Click
 
         On Error Resume Next
 
@@ -959,7 +959,7 @@ Partial Friend NotInheritable Class MainForm6
 
     End Sub
 
-    Private Sub OpenHelp(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OpenHelp(ByVal sender As Object, ByVal e As System.EventArgs) Handles _helpSubMenuItem.Click
 
         On Error Resume Next
 
@@ -972,7 +972,7 @@ Partial Friend NotInheritable Class MainForm6
     ''' Same target as OnEditRequested. Both handlers call ToggleScan with the event's own sender
     ''' and arguments.
     ''' </summary>
-    Private Sub OnKeyRequested(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnKeyRequested(ByVal sender As Object, ByVal e As System.EventArgs) Handles _startQueriesMenuItem.Click
 
         On Error Resume Next
 
@@ -983,7 +983,7 @@ Partial Friend NotInheritable Class MainForm6
     ''' <summary>
     ''' Same target as OnViewRefresh.
     ''' </summary>
-    Private Sub OnRefreshRequested(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnRefreshRequested(ByVal sender As Object, ByVal e As System.EventArgs) Handles _pauseMenuItem.Click
 
         On Error Resume Next
 
@@ -994,7 +994,7 @@ Partial Friend NotInheritable Class MainForm6
     ''' <summary>
     ''' Same target as OnPageChanged.
     ''' </summary>
-    Private Sub OnReloadRequested(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnReloadRequested(ByVal sender As Object, ByVal e As System.EventArgs) Handles _stopQueriesMenuItem.Click
 
         On Error Resume Next
 

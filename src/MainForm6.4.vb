@@ -17,142 +17,142 @@ Partial Friend NotInheritable Class MainForm6
     ''' The menu handlers from here on only forward to another action. On Error Resume Next makes
     ''' any failure in them silent, and execution carries on.
     ''' </summary>
-    Private Sub OnCopyClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnCopyClick(ByVal sender As Object, ByVal e As EventArgs) Handles _pingMenuItem.Click
         On Error Resume Next
         Call OnSendSelectedTextClick(sender, e)
     End Sub
 
-    Private Sub OnPasteClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnPasteClick(ByVal sender As Object, ByVal e As EventArgs) Handles _tracerouteMenuItem.Click
         On Error Resume Next
         Call OnSaveRequested(sender, e)
     End Sub
 
-    Private Sub OnCutClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnCutClick(ByVal sender As Object, ByVal e As EventArgs) Handles _resolveDnsMenuItem.Click
         On Error Resume Next
         Call OnExportRequested(sender, e)
     End Sub
 
-    Private Sub OnUndoClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnUndoClick(ByVal sender As Object, ByVal e As EventArgs) Handles _whoisMenuItem.Click
         On Error Resume Next
         Call OnPrintRequested(sender, e)
     End Sub
 
-    Private Sub OnRedoClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnRedoClick(ByVal sender As Object, ByVal e As EventArgs) Handles _portScanMenuItem.Click
         On Error Resume Next
         Call OnPreviewRequested(sender, e)
     End Sub
 
-    Private Sub OnFindClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnFindClick(ByVal sender As Object, ByVal e As EventArgs) Handles _editTextToolButton.Click
         On Error Resume Next
         Call PrintDocumentAsync(sender, e)
     End Sub
 
-    Private Sub OnReplaceClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnReplaceClick(ByVal sender As Object, ByVal e As EventArgs) Handles _queriesMenuItem.Click
         On Error Resume Next
         Call OnSendSelectedTextEClick(sender, e)
     End Sub
 
-    Private Sub OnBoldClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnBoldClick(ByVal sender As Object, ByVal e As EventArgs) Handles _browserMenuItem.Click
         On Error Resume Next
         Call OnSendSelectedTextFClick(sender, e)
     End Sub
 
-    Private Sub OnItalicClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnItalicClick(ByVal sender As Object, ByVal e As EventArgs) Handles _remoteDesktopMenuItem.Click
         On Error Resume Next
         Call OnSendSelectedTextGClick(sender, e)
     End Sub
 
-    Private Sub OnUnderlineClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnUnderlineClick(ByVal sender As Object, ByVal e As EventArgs) Handles _sshMenuItem.Click
         On Error Resume Next
         Call OnSendSelectedTextHClick(sender, e)
     End Sub
 
-    Private Sub OnAlignLeftClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnAlignLeftClick(ByVal sender As Object, ByVal e As EventArgs) Handles _telnetMenuItem.Click
         On Error Resume Next
         Call OnSendSelectedTextIClick(sender, e)
     End Sub
 
-    Private Sub OnAlignCenterClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnAlignCenterClick(ByVal sender As Object, ByVal e As EventArgs) Handles _rloginMenuItem.Click
         On Error Resume Next
         Call OnSendSelectedTextJClick(sender, e)
     End Sub
 
-    Private Sub OnAlignRightClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnAlignRightClick(ByVal sender As Object, ByVal e As EventArgs) Handles _rawMenuItem.Click
         On Error Resume Next
         Call OnSendSelectedTextKClick(sender, e)
     End Sub
 
-    Private Sub OnBulletClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnBulletClick(ByVal sender As Object, ByVal e As EventArgs) Handles _alexaMenuItem.Click
         On Error Resume Next
         Call OnSendSelectedTextLClick(sender, e)
     End Sub
 
-    Private Sub OnFontClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnFontClick(ByVal sender As Object, ByVal e As EventArgs) Handles _internetArchiveMenuItem.Click
         On Error Resume Next
         Call OnSendSelectedTextMClick(sender, e)
     End Sub
 
-    Private Sub OnColorClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnColorClick(ByVal sender As Object, ByVal e As EventArgs) Handles _searchEngineMenuItem.Click
         On Error Resume Next
         Call OnSendSelectedTextNClick(sender, e)
     End Sub
 
-    Private Sub OnTimeDateClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnTimeDateClick(ByVal sender As Object, ByVal e As EventArgs) Handles _saveToolButton.Click
         On Error Resume Next
         Call ReloadDocument(sender, e)
     End Sub
 
-    Private Sub OnPrintPreviewClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnPrintPreviewClick(ByVal sender As Object, ByVal e As EventArgs) Handles _printMenuItem.Click
         On Error Resume Next
         Call OnPrintPreviewShow(sender, e)
     End Sub
 
-    Private Sub OnPrintPreviewMenuClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnPrintPreviewMenuClick(ByVal sender As Object, ByVal e As EventArgs) Handles _previewMenuItem.Click
         On Error Resume Next
         Call OnPrintPreviewShow(sender, e)
     End Sub
 
-    Private Sub OnPrintPreviewToolClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnPrintPreviewToolClick(ByVal sender As Object, ByVal e As EventArgs) Handles _printToolButton.Click
         On Error Resume Next
         Call OnPrintPreviewShow(sender, e)
     End Sub
 
-    Private Sub OnSaveAsClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnSaveAsClick(ByVal sender As Object, ByVal e As EventArgs) Handles _exitToolButton.Click
         On Error Resume Next
         Call CloseForm(sender, e)
     End Sub
 
-    Private Sub OnOpenClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnOpenClick(ByVal sender As Object, ByVal e As EventArgs) Handles _copyMenuItem.Click
         On Error Resume Next
         Call CopyText(sender, e)
     End Sub
 
-    Private Sub OnNewClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnNewClick(ByVal sender As Object, ByVal e As EventArgs) Handles _selectAllMenuItem.Click
         On Error Resume Next
         Call SelectAll2(sender, e)
     End Sub
 
-    Private Sub OnCloseClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnCloseClick(ByVal sender As Object, ByVal e As EventArgs) Handles _findToolButton.Click
         On Error Resume Next
         Call ShowFindDialog(sender, e)
     End Sub
 
-    Private Sub OnExitClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnExitClick(ByVal sender As Object, ByVal e As EventArgs) Handles _maximizeToolButton.Click
         On Error Resume Next
         Call ZoomIn(sender, e)
     End Sub
 
-    Private Sub OnSaveClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnSaveClick(ByVal sender As Object, ByVal e As EventArgs) Handles _minimizeToolButton.Click
         On Error Resume Next
         Call ZoomOut(sender, e)
     End Sub
 
-    Private Sub OnPrintClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnPrintClick(ByVal sender As Object, ByVal e As EventArgs) Handles _helpToolButton.Click
         On Error Resume Next
         Call OpenHelp(sender, e)
     End Sub
 
-    Private Sub OnHelpClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnHelpClick(ByVal sender As Object, ByVal e As EventArgs) Handles _aboutMenuItem.Click
         On Error Resume Next
         ' Opens the help window with an empty argument.
         ProcessLauncher.OpenWindow(StringLookup.GetString2(-118237074), String.Empty)
@@ -447,7 +447,7 @@ Partial Friend NotInheritable Class MainForm6
     ''' character 0 and works on a fresh copy of the editor text. EndPrint disposes that copy, so
     ''' the two must stay paired.
     ''' </summary>
-    Private Sub BeginPrint(ByVal sender As Object, ByVal e As Printing.PrintEventArgs)
+    Private Sub BeginPrint(ByVal sender As Object, ByVal e As Printing.PrintEventArgs) Handles _printDocument.BeginPrint
         On Error Resume Next
         _charOffset = 0
         _options = New PrintableRichTextBox
@@ -468,7 +468,7 @@ Partial Friend NotInheritable Class MainForm6
         End If
     End Sub
 
-    Private Sub PrintPage(ByVal sender As Object, ByVal e As Printing.PrintPageEventArgs)
+    Private Sub PrintPage(ByVal sender As Object, ByVal e As Printing.PrintPageEventArgs) Handles _printDocument.PrintPage
         On Error Resume Next
         Dim areaHeight As Integer
         Dim printFont As Font
@@ -578,7 +578,7 @@ Partial Friend NotInheritable Class MainForm6
     ''' <summary>
     ''' Releases the per-job copy created in BeginPrint. The next job gets a new one there.
     ''' </summary>
-    Private Sub EndPrint(ByVal sender As Object, ByVal e As Printing.PrintEventArgs)
+    Private Sub EndPrint(ByVal sender As Object, ByVal e As Printing.PrintEventArgs) Handles _printDocument.EndPrint
         On Error Resume Next
         With _options
             .FlushPrintCache()
@@ -588,20 +588,20 @@ Partial Friend NotInheritable Class MainForm6
 
     End Sub
 
-    Private Sub OnCopySelectionClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnCopySelectionClick(ByVal sender As Object, ByVal e As EventArgs) Handles _copyToolButton.Click
         On Error Resume Next
         ' With nothing selected the clipboard is left unchanged.
         If _textEditorBox.SelectionLength > 0 Then _textEditorBox.Copy()
 
     End Sub
 
-    Private Sub OnSelectAllClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnSelectAllClick(ByVal sender As Object, ByVal e As EventArgs) Handles _selectAllToolButton.Click
         On Error Resume Next
         _textEditorBox.SelectAll()
 
     End Sub
 
-    Private Sub OnPasteSelectionClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnPasteSelectionClick(ByVal sender As Object, ByVal e As EventArgs) Handles _saveContextMenuItem.Click
         On Error Resume Next
         Call ReloadDocument(sender, e)
 
@@ -610,33 +610,33 @@ Partial Friend NotInheritable Class MainForm6
     ''' <summary>
     ''' The selected text is passed as it is, and may be empty when nothing is selected.
     ''' </summary>
-    Private Sub OnSendSelectedTextClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnSendSelectedTextClick(ByVal sender As Object, ByVal e As EventArgs) Handles _pingHostToolButton.Click
         On Error Resume Next
         ProcessLauncher.OpenWindow(StringLookup.GetString2(-118236858), _textEditorBox.SelectedText)
 
     End Sub
 
-    Private Sub OnSendSelectedTextAltClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnSendSelectedTextAltClick(ByVal sender As Object, ByVal e As EventArgs) Handles _traceRouteToolButton.Click
         On Error Resume Next
         ProcessLauncher.OpenWindow(StringLookup.GetString2(-118236895), _textEditorBox.SelectedText)
     End Sub
 
-    Private Sub OnSendSelectedTextBClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnSendSelectedTextBClick(ByVal sender As Object, ByVal e As EventArgs) Handles _resolveDnsToolButton.Click
         On Error Resume Next
         ProcessLauncher.OpenWindow(StringLookup.GetString2(-118236904), _textEditorBox.SelectedText)
     End Sub
 
-    Private Sub OnSendSelectedTextCClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnSendSelectedTextCClick(ByVal sender As Object, ByVal e As EventArgs) Handles _whoisToolButton.Click
         On Error Resume Next
         ProcessLauncher.OpenWindow(StringLookup.GetString2(-118236688), _textEditorBox.SelectedText)
     End Sub
 
-    Private Sub OnSendSelectedTextDClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnSendSelectedTextDClick(ByVal sender As Object, ByVal e As EventArgs) Handles _portScannerToolButton.Click
         On Error Resume Next
         ProcessLauncher.OpenWindow(StringLookup.GetString2(-118236700), _textEditorBox.SelectedText)
     End Sub
 
-    Private Sub OnSendSelectedTextEClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnSendSelectedTextEClick(ByVal sender As Object, ByVal e As EventArgs) Handles _queryButton.Click
         On Error Resume Next
         ProcessLauncher.OpenWindow(StringLookup.GetString2(-118236707), _textEditorBox.SelectedText)
     End Sub
@@ -644,7 +644,7 @@ Partial Friend NotInheritable Class MainForm6
     ''' <summary>
     ''' With a selection, it goes to a tool window. Without one, this command prints instead.
     ''' </summary>
-    Private Sub OnCutOrPasteClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnCutOrPasteClick(ByVal sender As Object, ByVal e As EventArgs) Handles _textEditorMenu.Click
         On Error Resume Next
         With _textEditorBox
             If .SelectedText <> String.Empty Then
@@ -656,59 +656,59 @@ Partial Friend NotInheritable Class MainForm6
         End With
     End Sub
 
-    Private Sub OnPrintPreviewAltClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnPrintPreviewAltClick(ByVal sender As Object, ByVal e As EventArgs) Handles _printEditorMenuItem.Click
         On Error Resume Next
         Me.OnPrintPreviewShow(sender, e)
     End Sub
 
-    Private Sub OnSendSelectedTextFClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnSendSelectedTextFClick(ByVal sender As Object, ByVal e As EventArgs) Handles _browseToolButton.Click
         On Error Resume Next
         ProcessLauncher.OpenWindow(StringLookup.GetString2(-118242681), _textEditorBox.SelectedText)
     End Sub
 
-    Private Sub OnSendSelectedTextGClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnSendSelectedTextGClick(ByVal sender As Object, ByVal e As EventArgs) Handles _remoteDesktopToolButton.Click
         On Error Resume Next
         ' This group uses LaunchTool rather than OpenWindow, again passing the selected text
         ' unchanged.
         ProcessLauncher.LaunchTool(StringLookup.GetString2(-118236724), _textEditorBox.SelectedText)
     End Sub
 
-    Private Sub OnSendSelectedTextHClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnSendSelectedTextHClick(ByVal sender As Object, ByVal e As EventArgs) Handles _sshToolButton.Click
         On Error Resume Next
         ProcessLauncher.LaunchTool(StringLookup.GetString2(-118241806), _textEditorBox.SelectedText)
     End Sub
 
-    Private Sub OnSendSelectedTextIClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnSendSelectedTextIClick(ByVal sender As Object, ByVal e As EventArgs) Handles _telnetToolButton.Click
         On Error Resume Next
         ProcessLauncher.LaunchTool(StringLookup.GetString2(-118241809), _textEditorBox.SelectedText)
     End Sub
 
-    Private Sub OnSendSelectedTextJClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnSendSelectedTextJClick(ByVal sender As Object, ByVal e As EventArgs) Handles _rloginToolButton.Click
         On Error Resume Next
         ProcessLauncher.LaunchTool(StringLookup.GetString2(-118241843), _textEditorBox.SelectedText)
     End Sub
 
-    Private Sub OnSendSelectedTextKClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnSendSelectedTextKClick(ByVal sender As Object, ByVal e As EventArgs) Handles _rawToolButton.Click
         On Error Resume Next
         ProcessLauncher.LaunchTool(StringLookup.GetString2(-118241882), _textEditorBox.SelectedText)
     End Sub
 
-    Private Sub OnSendSelectedTextLClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnSendSelectedTextLClick(ByVal sender As Object, ByVal e As EventArgs) Handles _alexaToolButton.Click
         On Error Resume Next
         ProcessLauncher.OpenWindow(StringLookup.GetString2(-118236768), _textEditorBox.SelectedText)
     End Sub
 
-    Private Sub OnSendSelectedTextMClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnSendSelectedTextMClick(ByVal sender As Object, ByVal e As EventArgs) Handles _internetArchiveToolButton.Click
         On Error Resume Next
         ProcessLauncher.OpenWindow(StringLookup.GetString2(-118236777), _textEditorBox.SelectedText)
     End Sub
 
-    Private Sub OnSendSelectedTextNClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnSendSelectedTextNClick(ByVal sender As Object, ByVal e As EventArgs) Handles _searchEngineToolButton.Click
         On Error Resume Next
         ProcessLauncher.OpenWindow(StringLookup.GetString2(-118237068), _textEditorBox.SelectedText)
     End Sub
 
-    Private Sub OnSaveImageClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnSaveImageClick(ByVal sender As Object, ByVal e As EventArgs) Handles _portScanToolButton.Click
         On Error Resume Next
         Call ToggleScan(sender, e)
     End Sub

@@ -321,18 +321,18 @@ Partial Friend NotInheritable Class MainForm6
 
     End Sub
 
-    Private Sub OnRunClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnRunClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles _listButton.Click, _listPortsToolButton.Click
         On Error Resume Next
         RunSearch(sender, e)
     End Sub
 
-    Private Sub OnRunMenuClick(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnRunMenuClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles _listPortsMenuItem.Click, _newMenuItem.Click
         On Error Resume Next
         RunSearch(sender, e)
     End Sub
 
     'Highlight the text of the clicked list entry in the report
-    Private Sub OnResultMouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub OnResultMouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles _resultTable.MouseDown
         On Error Resume Next
         Dim iFrom As Integer
         Dim tBgColor As Color
@@ -579,14 +579,14 @@ Partial Friend NotInheritable Class MainForm6
 
     End Function
 
-    Private Sub OnTrayIconClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub OnTrayIconClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles _notifyIcon.MouseClick
         On Error Resume Next
         _notifyIcon.Visible = False
         _isClosing = False
         Me.Show()
     End Sub
 
-    Private Sub HideToTray(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub HideToTray(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles _systemTrayMenuItem.Click
         On Error Resume Next
         _isClosing = True
         _notifyIcon.Text = Me.Text
@@ -601,7 +601,7 @@ Partial Friend NotInheritable Class MainForm6
 
     End Sub
 
-    Private Sub OnMinimizeRequested(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub OnMinimizeRequested(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles _systemTrayButton.Click
         On Error Resume Next
         HideToTray(sender, e)
     End Sub
@@ -731,12 +731,12 @@ Partial Friend NotInheritable Class MainForm6
         End If
     End Sub
 
-    Private Sub OnMenuOpening(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub OnMenuOpening(ByVal sender As Object, ByVal e As System.EventArgs) Handles _editorContextMenu.Opening, _toolsMenuItem.DropDownOpening
         On Error Resume Next
         RebuildMenus()
     End Sub
 
-    Private Sub OnEditorPaint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs)
+    Private Sub OnEditorPaint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles _textEditorBox.Paint
         On Error Resume Next
         RebuildMenus()
     End Sub

@@ -74,7 +74,11 @@ Partial Friend NotInheritable Class MainForm6
         ' SaveFileDialog.Filter needs alternating description and pattern parts separated by
         ' vertical bars. The joining pieces must keep that pairing, or the assignment throws
         ' ArgumentException.
-        _imageSaveFileDialog.Filter = Texts(328) & GetString2(-118237456) & Texts(329) & GetString2(-118228517) & Texts(330) & GetString2(-118237466) & Texts(266) & GetString2(-118237476)
+        Try
+            _imageSaveFileDialog.Filter = Texts(328) & GetString2(-118237456) & Texts(329) & GetString2(-118228517) & Texts(330) & GetString2(-118237466) & Texts(266) & GetString2(-118237476)
+        Catch ex As ArgumentException
+            ' The filter is a hidden text; its placeholder is no valid filter, so the dialog lists no file types.
+        End Try
         _alexaTopMenuItem.Text = Texts(216)
         _connectTopMenuItem.Text = Texts(210)
         _copyTopMenuItem.Text = Texts(220)
@@ -94,7 +98,7 @@ Partial Friend NotInheritable Class MainForm6
         _selectAllMenuItem.Text = Texts(219)
         _sshTopMenuItem.Text = Texts(211)
         _telnetTopMenuItem.Text = Texts(212)
-        ExtraItem4.Text = Texts(230)
+        _traceRouteEntryMenuItem.Text = Texts(230)
         _webUtilitiesTopMenuItem.Text = Texts(215)
         _whoisEntryMenuItem.Text = Texts(232)
         _searchEngineMenuItem.Text = Texts(218)

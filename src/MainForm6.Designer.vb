@@ -254,6 +254,10 @@ Partial Friend NotInheritable Class MainForm6
         Me._sidePanel.Controls.Add(Me._infoLabel)
         Me._sidePanel.Controls.Add(Me._moreQueriesPanel)
         '
+        '_resultTable
+        '
+        Me._resultTable.Size = New System.Drawing.Size(791, 232)
+        '
         '_textEditorBox
         '
         Me._textEditorBox.ContextMenuStrip = Me._editorContextMenu

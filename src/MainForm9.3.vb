@@ -193,17 +193,17 @@ Partial Friend NotInheritable Class MainForm9
             LabSessoesColocarMascara.Text = ResourceStrings.Texts(53)
             LabSessoesNumeroDeHosts.Text = ResourceStrings.Texts(54)
 
-            LabSessoesBarra.Text = StringLookup.GetString2(-118334599)
+            ComboSessoesMascaraMascara.Text = StringLookup.GetString2(-118334599)
             LabSessoesTitDadosComuns.Text = ResourceStrings.Texts(55)
             LabSessoesDadosComunsNomeSessao.Text = ResourceStrings.Texts(56)
             LabSessoesDadosComunsHora.Text = ResourceStrings.Texts(57)
-            LabSessoesDadosComunsNumeroPings.Text = ResourceStrings.Texts(58)
-            LabSessoesProxy.Text = ResourceStrings.Texts(59)
+            LabSessoesDadosComunsMinutos.Text = ResourceStrings.Texts(58)
+            LabSessoesDadosComunsSegundos.Text = ResourceStrings.Texts(59)
             LabSessoesDadosComunsMs.Text = ResourceStrings.Texts(60)
             ' Here "|" is replaced with the same lookup string that the delay combo boxes use, not
             ' with a line break.
             LabSessoesDadosComunsMsDefinidos.Text = ResourceStrings.Texts(61).Replace("|", StringLookup.GetString2(-118234831))
-            LabSessoesEndereco.Text = ResourceStrings.Texts(62)
+            LabSessoesDadosComunsNumeroPings.Text = ResourceStrings.Texts(62)
             CheckSessoesActivoNoArranque.Text = ResourceStrings.Texts(63)
 
             LabDefHostIPInicial.Text = ResourceStrings.Texts(64)
@@ -233,8 +233,8 @@ Partial Friend NotInheritable Class MainForm9
             LabTempoVermelhoQueijo.Text = ResourceStrings.Texts(85)
             CheckImprimirLogo.Text = ResourceStrings.Texts(86)
 
-            LabSessoesDadosComunsMinutos.Text = ResourceStrings.Texts(87)
-            LabSessoesDadosComunsSegundos.Text = ResourceStrings.Texts(88)
+            LabComboPingsVermelhos.Text = ResourceStrings.Texts(87)
+            LabComboPingsLaranja.Text = ResourceStrings.Texts(88)
             LabTimeoutAberturaPaginas.Text = ResourceStrings.Texts(89)
             LabNumMaxThreads.Text = ResourceStrings.Texts(90)
 

@@ -781,7 +781,7 @@ Partial Friend NotInheritable Class MainForm9
         Dim exporter As New MainForm
         _renderBuffer = New PrintableRichTextBox
         Dim exportThread As Thread
-        Dim worker As ReportExportWorker
+        Dim worker As PublishWorker
 
         ' Only the font and the plain text are copied. The export therefore uses one font
         ' throughout and carries no colour or per-run formatting from the notes box.
@@ -805,11 +805,11 @@ Partial Friend NotInheritable Class MainForm9
         ' through PlaceholderA.PadText.
         exporter._fileName = ResourceStrings.Texts(187).Replace(StringLookup.GetString2(-118242308), BoxEnderecoIPCalc.Text & StringLookup.GetString2(-118242823) & PlaceholderA.PadText(IntegerParser.ParseInteger(ComboMasks.Text).ToString(), StringLookup.GetString2(-118234831), 2, 1, 0))
 
-        worker = New ReportExportWorker()
-        ' Target is assigned before Start, so it is already in place when Run begins on the new
-        ' thread.
-        worker.Target = exporter
-        exportThread = New Thread(AddressOf worker.Run)
+        worker = New PublishWorker(worker)
+        ' _dialog is assigned before Start, so it is already in place when OpenDialog begins on
+        ' the new thread.
+        worker._dialog = exporter
+        exportThread = New Thread(AddressOf worker.OpenDialog)
         ' New threads start in the multithreaded apartment, but Windows Forms objects and common
         ' dialogs need a single-threaded one. The apartment can only be set before Start, so this
         ' line must stay ahead of it.

@@ -7,16 +7,16 @@ before the first separator, the changes after it). The separator is a hidden tex
 its default here is the text the hidden-string stand-in gives for that id (the id's digits).
 
 Point the program at it with the UpdateServerUrl setting (App.exe.config), e.g.
-http://127.0.0.1:8765/
+http://127.0.0.1:18765/
 
-    python3 server.py --version 99.0.0.0 --changes "new tools"   # answers "newer"
-    python3 server.py --version 0.0.0.1 --changes "old build"    # answers "not newer"
+    python3 server.py --port 18765 --version 99.0.0.0 --changes "new tools"   # answers "newer"
+    python3 server.py --port 18765 --version 0.0.0.1 --changes "old build"    # answers "not newer"
 """
 import argparse
 from http.server import BaseHTTPRequestHandler, HTTPServer
 
 parser = argparse.ArgumentParser(description=__doc__, formatter_class=argparse.RawDescriptionHelpFormatter)
-parser.add_argument("--port", type=int, default=8765)
+parser.add_argument("--port", type=int, default=18765)
 parser.add_argument("--version", required=True, help="version the server announces, e.g. 2.0.0.0")
 parser.add_argument("--changes", default="", help="text of the changes shown with the version")
 parser.add_argument("--separator", default="-118243303", help="text between version and changes")
