@@ -665,7 +665,7 @@ Partial Friend NotInheritable Class MainForm2
                      hostBuilder.Append(thishost.ErrorCodes(X).ToString)
                      hostBuilder.Append(ResourceStrings.Texts(363))
                      hostBuilder.Append(" "c)
-                     hostBuilder.Append("IP")
+                     hostBuilder.Append(StringLookup.GetString2(-118228484))
                      hostBuilder.Append("="c)
                      hostBuilder.Append(thishost.Warnings(X))
                   Else
@@ -677,11 +677,11 @@ Partial Friend NotInheritable Class MainForm2
                   Scores.Add(CDbl(thishost.ErrorCodes(X)))
                   Timestamps.Add(thishost.Messages(X))
 
-                  ' Each bucket gets 100/(TotalCount+1) percent per count. For example, TotalCount
-                  ' = 3 gives 25 per count. With no total, one count fills 100.
+                  ' Each bucket gets 100/(X+1) percent per count, X samples coming before this
+                  ' one. For example, X = 3 gives 25 per count. For the first, one count fills 100.
                   Dim perc As Double
-                  If TotalCount > 0 Then
-                     perc = 100 / (TotalCount + 1)
+                  If X > 0 Then
+                     perc = 100 / (X + 1)
                   Else
                      perc = 100
                   End If
@@ -689,17 +689,14 @@ Partial Friend NotInheritable Class MainForm2
                   LowerPercent = 0
                   MidPercent = 0
                   UpperPercent = 0
-                  LowerCount = 0
-                  MidCount = 0
-                  UpperCount = 0
 
-                  If thishost.GetReference() <> String.Empty Then
+                  If thishost.Errors(X) <> String.Empty And thishost.Warnings(X) <> String.Empty Then
                      ' Below LowerBound goes to the lower bucket, below UpperBound to the middle
-                     ' one, and anything else to the upper one. A host with no reference counts as
+                     ' one, and anything else to the upper one. A sample without a reply counts as
                      ' failed.
-                     If thishost.GetRowCount() < LowerBound Then
+                     If thishost.ErrorCodes(X) < LowerBound Then
                         LowerCount += 1
-                     ElseIf thishost.GetRowCount() < UpperBound Then
+                     ElseIf thishost.ErrorCodes(X) < UpperBound Then
                         MidCount += 1
                      Else : UpperCount += 1
                      End If

@@ -411,12 +411,12 @@ Partial Friend NotInheritable Class MainForm2
         My.Forms.FichasWMI.TextBoxDescripcion.Focus()
     End Sub
 
-    Private Sub OnHelpRequested(ByVal e As System.Object, ByVal i As System.EventArgs) Handles NewToolButton.Click, Menu5Item1.Click
+    Private Sub OnHelpClick(ByVal e As System.Object, ByVal i As System.EventArgs) Handles NewToolButton.Click, Menu5Item1.Click
         On Error Resume Next
         ProcessLauncher.OpenWindow(StringLookup.GetString2(-118236806), String.Empty)
     End Sub
 
-    Private Sub OnInfoRequested(ByVal e As System.Object, ByVal i As System.EventArgs) Handles Menu5Item2.Click
+    Private Sub OnAboutClick(ByVal e As System.Object, ByVal i As System.EventArgs) Handles Menu5Item2.Click
         On Error Resume Next
         ProcessLauncher.OpenWindow(StringLookup.GetString2(-118237074), String.Empty)
     End Sub

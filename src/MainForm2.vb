@@ -85,7 +85,7 @@ Partial Friend NotInheritable Class MainForm2
     Friend WithEvents ThemeToolButton As System.Windows.Forms.ToolStripButton
     Friend WithEvents ContentRichTextBox As System.Windows.Forms.RichTextBox
     Friend WithEvents SaveDialog As System.Windows.Forms.SaveFileDialog
-    Friend WithEvents ContextMenu As System.Windows.Forms.ContextMenuStrip
+    Friend Shadows WithEvents ContextMenu As System.Windows.Forms.ContextMenuStrip
     Friend WithEvents ExitMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents SettingsMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ContextSeparator2 As System.Windows.Forms.ToolStripSeparator

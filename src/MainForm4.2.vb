@@ -7,18 +7,18 @@ Partial Friend NotInheritable Class MainForm4
 
     ''' <summary>
     ''' Relabels and enables the lookup and filter commands from the current selection in
-    ''' hostAddress. Each command exists as three controls that always receive the same text and
+    ''' RichTextBoxResultados. Each command exists as three controls that always receive the same text and
     ''' Enabled value. A change to one control of a triple therefore belongs in all three, and in
     ''' every branch below. There are four outcomes: an address, a host name, other text, or no
     ''' selection.
     ''' </summary>
-    Private Sub RefreshSearchResults()
+    Private Sub RefreshSearchResults() Handles RichTextBoxResultados.SelectionChanged
         ' Any statement that fails is skipped and the next one runs. One failing control keeps its
         ' old text and state while the rest are still updated, and the caller never sees an
         ' exception.
         On Error Resume Next
         Dim d As StringBuilder
-        Dim sx = hostAddress.SelectedText
+        Dim sx = RichTextBoxResultados.SelectedText
         ' An empty selection takes text 137 here and the fixed, disabled labels in the last
         ' branch. The same length test is repeated below.
         If sx.Length > 0 Then
@@ -28,9 +28,9 @@ Partial Friend NotInheritable Class MainForm4
         End If
         If sx.Length > 0 Then
 
-            ' The word is taken from the caret position in hostAddress, not from the selection, so
+            ' The word is taken from the caret position in RichTextBoxResultados, not from the selection, so
             ' it may be wider or narrower than what is selected.
-            Dim y2 As New CurrentWordInfo(hostAddress)
+            Dim y2 As New CurrentWordInfo(RichTextBoxResultados)
             Dim sp = y2.GetWordStart()
             ' sl is the offset just past the word: a word starting at 10 with length 5 gives 15.
             Dim sl = y2.GetWordStart() + y2.GetWordLength()
@@ -41,8 +41,8 @@ Partial Friend NotInheritable Class MainForm4
             ' part. When the selection reaches past the word, the whole word is kept. Example:
             ' word "ab.cd" with selection "CD" gives eln = "CD", keeping the selection's own
             ' casing.
-            If LCase(eln).Contains(LCase(hostAddress.SelectedText)) Then eln = hostAddress.SelectedText
-            Dim cms = IPFilter_Options.Items
+            If LCase(eln).Contains(LCase(RichTextBoxResultados.SelectedText)) Then eln = RichTextBoxResultados.SelectedText
+            Dim cms = EditorContextMenu.Items
             ' The address test runs first, so text that matches both the address pattern and the
             ' host-name pattern gets the address labels. The second test compares the lowered word
             ' with one fixed string, so that value counts as an address in any letter case. Or
@@ -470,7 +470,7 @@ Partial Friend NotInheritable Class MainForm4
         Else
             ' With nothing selected, the labels are fixed texts 170 to 184 with no placeholder,
             ' and every command is disabled.
-            Dim cms = IPFilter_Options.Items
+            Dim cms = EditorContextMenu.Items
             LocalIPAddressHostCmd.Text = ResourceStrings.Texts(170)
             LocalIPAddressHostCmd.Enabled = False
             FirstPageButton.Text = ResourceStrings.Texts(170)
@@ -606,92 +606,92 @@ Partial Friend NotInheritable Class MainForm4
     ''' Each ForwardTo handler only passes its sender and arguments on. The error guard stops a
     ''' failure in the target handler from leaving the event.
     ''' </summary>
-    Private Sub ForwardToCel(sender As Object, e As EventArgs)
+    Private Sub ForwardToCel(sender As Object, e As EventArgs) Handles HelpToolButton.Click
         On Error Resume Next
         StartSampling(sender, e)
     End Sub
 
-    Private Sub ForwardToChc(sender As Object, e As EventArgs)
+    Private Sub ForwardToChc(sender As Object, e As EventArgs) Handles ToolStripButtonAbrir.Click
         On Error Resume Next
         TogglePause(sender, e)
     End Sub
 
-    Private Sub ForwardToChb(sender As Object, e As EventArgs)
+    Private Sub ForwardToChb(sender As Object, e As EventArgs) Handles ToolStripButtonParar.Click
         On Error Resume Next
         StopSampling(sender, e)
     End Sub
 
-    Private Sub ForwardToCkf(sender As Object, e As EventArgs)
+    Private Sub ForwardToCkf(sender As Object, e As EventArgs) Handles FirstPageButton.Click
         On Error Resume Next
         LookUpSelectedWord(sender, e)
     End Sub
 
-    Private Sub ForwardToCkg(sender As Object, e As EventArgs)
+    Private Sub ForwardToCkg(sender As Object, e As EventArgs) Handles NewToolButton.Click
         On Error Resume Next
         LookUpSelectedPhrase(sender, e)
     End Sub
 
-    Private Sub ForwardToCkh(sender As Object, e As EventArgs)
+    Private Sub ForwardToCkh(sender As Object, e As EventArgs) Handles LocalTCP_IPToolStripMenuItem.Click
         On Error Resume Next
         LookUpSelectedCode(sender, e)
     End Sub
 
-    Private Sub ForwardToCki(sender As Object, e As EventArgs)
+    Private Sub ForwardToCki(sender As Object, e As EventArgs) Handles SaveToolButton.Click
         On Error Resume Next
         LookUpSelectedAddress(sender, e)
     End Sub
 
-    Private Sub ForwardToCkj(sender As Object, e As EventArgs)
+    Private Sub ForwardToCkj(sender As Object, e As EventArgs) Handles PrintToolButton.Click
         On Error Resume Next
         LookUpSelectedUser(sender, e)
     End Sub
 
-    Private Sub ForwardToCkk(sender As Object, e As EventArgs)
+    Private Sub ForwardToCkk(sender As Object, e As EventArgs) Handles RemoteTCP_UDPToolStripMenuItem.Click
         On Error Resume Next
         LookUpSelectedHost(sender, e)
     End Sub
 
-    Private Sub ForwardToCkp(sender As Object, e As EventArgs)
+    Private Sub ForwardToCkp(sender As Object, e As EventArgs) Handles FullScreenButton.Click
         On Error Resume Next
         LookUpSelectedDate(sender, e)
     End Sub
 
-    Private Sub ForwardToCkq(sender As Object, e As EventArgs)
+    Private Sub ForwardToCkq(sender As Object, e As EventArgs) Handles IP_DeterminationToolStripMenuItem.Click
         On Error Resume Next
         FilterSelectedValue(sender, e)
     End Sub
 
-    Private Sub ForwardToCkr(sender As Object, e As EventArgs)
+    Private Sub ForwardToCkr(sender As Object, e As EventArgs) Handles FTP_26_ToolStripMenuItem.Click
         On Error Resume Next
         FilterSelectedName(sender, e)
     End Sub
 
-    Private Sub ForwardToCks(sender As Object, e As EventArgs)
+    Private Sub ForwardToCks(sender As Object, e As EventArgs) Handles EMail_25_ToolStripMenuItem.Click
         On Error Resume Next
         FilterSelectedKind(sender, e)
     End Sub
 
-    Private Sub ForwardToCkt(sender As Object, e As EventArgs)
+    Private Sub ForwardToCkt(sender As Object, e As EventArgs) Handles HTTP_80_ToolStripMenuItem.Click
         On Error Resume Next
         FilterSelectedSource(sender, e)
     End Sub
 
-    Private Sub ForwardToCku(sender As Object, e As EventArgs)
+    Private Sub ForwardToCku(sender As Object, e As EventArgs) Handles IMAP_SSL_993_ToolStripMenuItem.Click
         On Error Resume Next
         FilterSelectedTarget(sender, e)
     End Sub
 
-    Private Sub ForwardToCkv(sender As Object, e As EventArgs)
+    Private Sub ForwardToCkv(sender As Object, e As EventArgs) Handles SMTP_SSL_465_ToolStripMenuItem.Click
         On Error Resume Next
         LookUpSelectedIp(sender, e)
     End Sub
 
-    Private Sub ForwardToCkw(sender As Object, e As EventArgs)
+    Private Sub ForwardToCkw(sender As Object, e As EventArgs) Handles LocalUDP_68_ToolStripMenuItem.Click
         On Error Resume Next
         LookUpSelectedSession(sender, e)
     End Sub
 
-    Private Sub ForwardToCkx(sender As Object, e As EventArgs)
+    Private Sub ForwardToCkx(sender As Object, e As EventArgs) Handles RemoteUDP_123_ToolStripMenuItem.Click
         On Error Resume Next
         LookUpSelectedUrl(sender, e)
     End Sub
@@ -700,10 +700,10 @@ Partial Friend NotInheritable Class MainForm4
     ''' The factor steps down by whole units while it is above 1: 3 goes to 2, then to 1, and stops.
     ''' A fractional factor such as 1.5 still takes one more step, to 0.5.
     ''' </summary>
-    Private Sub ZoomOut(sender As Object, e As EventArgs)
+    Private Sub ZoomOut(sender As Object, e As EventArgs) Handles Item239.Click, EditMenuItem.Click
         On Error Resume Next
-        If hostAddress.ZoomFactor > 1.0F Then
-            hostAddress.ZoomFactor = hostAddress.ZoomFactor - 1.0F
+        If RichTextBoxResultados.ZoomFactor > 1.0F Then
+            RichTextBoxResultados.ZoomFactor = RichTextBoxResultados.ZoomFactor - 1.0F
         End If
     End Sub
 
@@ -711,10 +711,10 @@ Partial Friend NotInheritable Class MainForm4
     ''' The factor steps up by whole units while it is below 10: 9 goes to 10 and stops. A factor of
     ''' 9.5 still takes one more step, to 10.5.
     ''' </summary>
-    Private Sub ZoomIn(sender As Object, e As EventArgs)
+    Private Sub ZoomIn(sender As Object, e As EventArgs) Handles Item238A.Click, Item238B.Click
         On Error Resume Next
-        If hostAddress.ZoomFactor < 10.0F Then
-            hostAddress.ZoomFactor = hostAddress.ZoomFactor + 1.0F
+        If RichTextBoxResultados.ZoomFactor < 10.0F Then
+            RichTextBoxResultados.ZoomFactor = RichTextBoxResultados.ZoomFactor + 1.0F
         End If
     End Sub
 
@@ -722,50 +722,49 @@ Partial Friend NotInheritable Class MainForm4
     ''' Focus comes first so the selection is made in the active box. The selection runs from 0 to
     ''' TextLength, so empty text gives an empty selection.
     ''' </summary>
-    Private Sub SelectAllText(sender As Object, e As EventArgs)
+    Private Sub SelectAllText(sender As Object, e As EventArgs) Handles Item219B.Click
         On Error Resume Next
-        hostAddress.Focus()
-        hostAddress.SelectionStart = 0
-        hostAddress.SelectionLength = hostAddress.TextLength
+        RichTextBoxResultados.Focus()
+        RichTextBoxResultados.SelectionStart = 0
+        RichTextBoxResultados.SelectionLength = RichTextBoxResultados.TextLength
     End Sub
 
     ''' <summary>
-    ''' Copies only what is currently selected in hostAddress.
+    ''' Copies only what is currently selected in RichTextBoxResultados.
     ''' </summary>
-    Private Sub CopyText(sender As Object, e As EventArgs)
+    Private Sub CopyText(sender As Object, e As EventArgs) Handles Item220C.Click
         On Error Resume Next
-        hostAddress.Copy()
+        RichTextBoxResultados.Copy()
     End Sub
 
     ''' <summary>
     ''' Fills the search panel's box with the selection, or clears it when nothing is selected so an
     ''' earlier term is not carried over. It then shows the panel.
     ''' </summary>
-    Private Sub SendSelectionToPanel(sender As Object, e As EventArgs)
+    Private Sub SendSelectionToPanel(sender As Object, e As EventArgs) Handles PrintMenuItem.Click, Item236.Click
         On Error Resume Next
-        hostAddress.Focus()
-        If hostAddress.SelectedText <> String.Empty Then
-            MyInstances.GetForms().FindDialog.SearchTextBox.Text = hostAddress.SelectedText
+        RichTextBoxResultados.Focus()
+        If RichTextBoxResultados.SelectedText <> String.Empty Then
+            My.Forms.FichasWMI.TextBoxDescripcion.Text = RichTextBoxResultados.SelectedText
         Else
-            MyInstances.GetForms().FindDialog.SearchTextBox.Text = String.Empty
+            My.Forms.FichasWMI.TextBoxDescripcion.Text = String.Empty
         End If
-        ' SetTarget is called with the text box and then with this form, so the form is the last
-        ' target passed.
-        MyInstances.GetForms().FindDialog.SetTarget(hostAddress)
-        MyInstances.GetForms().FindDialog.SetTarget(Me)
-        hostAddress.Focus()
+        ' The Find dialog is given the text box to search and this form as its owner.
+        My.Forms.FichasWMI.AsignaRichtextBox(RichTextBoxResultados)
+        My.Forms.FichasWMI.AsignaForm(Me)
+        RichTextBoxResultados.Focus()
         ' TopMost keeps the panel above this form once focus returns to it.
-        MyInstances.GetForms().FindDialog.TopMost = True
-        MyInstances.GetForms().FindDialog.Show()
+        My.Forms.FichasWMI.TopMost = True
+        My.Forms.FichasWMI.Show()
         ' The search box takes focus only after Show, because a control on a hidden form cannot
-        ' receive focus. Focus therefore ends in the panel, not in hostAddress.
-        MyInstances.GetForms().FindDialog.SearchTextBox.Focus()
+        ' receive focus. Focus therefore ends in the panel, not in RichTextBoxResultados.
+        My.Forms.FichasWMI.TextBoxDescripcion.Focus()
     End Sub
 
     ''' <summary>
     ''' Calls RefreshView without passing on sender or e.
     ''' </summary>
-    Private Sub ForwardToChg(sender As Object, e As EventArgs)
+    Private Sub ForwardToChg(sender As Object, e As EventArgs) Handles Item221B.Click
         On Error Resume Next
         RefreshView()
     End Sub

@@ -6,7 +6,7 @@ Partial Friend NotInheritable Class MainForm4
   Inherits Form
 
   Private _isLocked As Boolean
-  Private _chartStyle As Integer
+  Private _chartStyle As Integer = 10
   Private _printOffset As Integer
   Private _printImageSettings As ImageSource
   Private _logoImage As Image
@@ -24,7 +24,7 @@ Partial Friend NotInheritable Class MainForm4
   ''' last page, so the next print job starts again at page 1. On Error Resume Next lets a failing
   ''' draw step be skipped without losing the rest of the page.
   ''' </summary>
-  Private Sub OnPrintPage(ByVal sender As Object, ByVal e As PrintPageEventArgs)
+  Private Sub OnPrintPage(ByVal sender As Object, ByVal e As PrintPageEventArgs) Handles pd.PrintPage
 
     On Error Resume Next
 
@@ -137,7 +137,7 @@ Partial Friend NotInheritable Class MainForm4
   ''' Runs once after the last page. The report text box is cleared and disposed here, so it must
   ''' not be used after a print job ends.
   ''' </summary>
-  Private Sub OnEndPrint(ByVal sender As Object, ByVal e As PrintEventArgs)
+  Private Sub OnEndPrint(ByVal sender As Object, ByVal e As PrintEventArgs) Handles pd.EndPrint
     On Error Resume Next
     With _reportTextBox
       .FlushPrintCache()
@@ -148,55 +148,55 @@ Partial Friend NotInheritable Class MainForm4
 #End Region
 
 #Region "Event Handling: Mouse"
-  Private Sub CopySelection(ByVal sender As Object, ByVal e As System.EventArgs)
+  Private Sub CopySelection(ByVal sender As Object, ByVal e As System.EventArgs) Handles Item220A.Click, Item220B.Click
     'Copy selected text to clipboard
     On Error Resume Next
     ' Copying only when something is selected leaves the clipboard unchanged on an empty
     ' selection.
     If RichTextBoxResultados.SelectionLength > 0 Then RichTextBoxResultados.Copy()
   End Sub
-  Private Sub SelectAllText2(ByVal sender As Object, ByVal e As System.EventArgs)
+  Private Sub SelectAllText2(ByVal sender As Object, ByVal e As System.EventArgs) Handles SaveFileMenuItem.Click, Item219A.Click
     'Select all the text
     On Error Resume Next
     RichTextBoxResultados.SelectAll()
   End Sub
 
-  Private Sub SaveReport(ByVal sender As Object, ByVal e As System.EventArgs)
+  Private Sub SaveReport(ByVal sender As Object, ByVal e As System.EventArgs) Handles Item221A.Click, LastPageButton.Click
     On Error Resume Next
     ForwardToChg(sender, e)
   End Sub
 
-  Private Sub LookUpSelectedWord(ByVal sender As Object, ByVal e As System.EventArgs)
+  Private Sub LookUpSelectedWord(ByVal sender As Object, ByVal e As System.EventArgs) Handles LocalIPAddressHostCmd.Click, ActualSizeMenuItem.Click
     On Error Resume Next
     ProcessLauncher.OpenWindow(StringLookup.GetString2(-118236858), RichTextBoxResultados.SelectedText)
   End Sub
 
-  Private Sub LookUpSelectedPhrase(ByVal sender As Object, ByVal e As System.EventArgs)
+  Private Sub LookUpSelectedPhrase(ByVal sender As Object, ByVal e As System.EventArgs) Handles RemoteIPAddressHostCmd.Click, ZoomOutButton.Click
     On Error Resume Next
     ProcessLauncher.OpenWindow(StringLookup.GetString2(-118236895), RichTextBoxResultados.SelectedText)
   End Sub
 
-  Private Sub LookUpSelectedCode(ByVal sender As Object, ByVal e As System.EventArgs)
+  Private Sub LookUpSelectedCode(ByVal sender As Object, ByVal e As System.EventArgs) Handles WindowMenuItem.Click, RotateMenuItem.Click
     On Error Resume Next
     ProcessLauncher.OpenWindow(StringLookup.GetString2(-118236904), RichTextBoxResultados.SelectedText)
   End Sub
 
-  Private Sub LookUpSelectedAddress(ByVal sender As Object, ByVal e As System.EventArgs)
+  Private Sub LookUpSelectedAddress(ByVal sender As Object, ByVal e As System.EventArgs) Handles NewWindowMenuItem.Click, FitMenuItem.Click
     On Error Resume Next
     ProcessLauncher.OpenWindow(StringLookup.GetString2(-118236688), RichTextBoxResultados.SelectedText)
   End Sub
 
-  Private Sub LookUpSelectedUser(ByVal sender As Object, ByVal e As System.EventArgs)
+  Private Sub LookUpSelectedUser(ByVal sender As Object, ByVal e As System.EventArgs) Handles CloseWindowMenuItem.Click, ZoomInButton.Click
     On Error Resume Next
     ProcessLauncher.OpenWindow(StringLookup.GetString2(-118236700), RichTextBoxResultados.SelectedText)
   End Sub
 
-  Private Sub LookUpSelectedHost(ByVal sender As Object, ByVal e As System.EventArgs)
+  Private Sub LookUpSelectedHost(ByVal sender As Object, ByVal e As System.EventArgs) Handles RemoteTCP_UDPCmd.Click
     On Error Resume Next
     ProcessLauncher.OpenWindow(StringLookup.GetString2(-118236707), RichTextBoxResultados.SelectedText)
   End Sub
 
-  Private Sub CopyOrSearchSelection(ByVal sender As Object, ByVal e As System.EventArgs)
+  Private Sub CopyOrSearchSelection(ByVal sender As Object, ByVal e As System.EventArgs) Handles LocalizeHostAddress.Click
     On Error Resume Next
     With RichTextBoxResultados
       ' With a selection this opens a lookup. Otherwise it behaves the same as FindNextMatch.
@@ -208,69 +208,69 @@ Partial Friend NotInheritable Class MainForm4
     End With
   End Sub
 
-  Private Sub OpenFindDialog(ByVal sender As Object, ByVal e As System.EventArgs)
+  Private Sub OpenFindDialog(ByVal sender As Object, ByVal e As System.EventArgs) Handles Item225A.Click, Item225B.Click, Item225C.Click, PreviewPicture.Click, LogoPicture.Click
     On Error Resume Next
     ckb(sender, e)
   End Sub
 
-  Private Sub FindNextMatch(ByVal sender As Object, ByVal e As System.EventArgs)
+  Private Sub FindNextMatch(ByVal sender As Object, ByVal e As System.EventArgs) Handles NewFileMenuItem.Click, Item235.Click
     On Error Resume Next
     cir(sender, e)
   End Sub
 
-  Private Sub RepeatHostLookup(ByVal sender As Object, ByVal e As System.EventArgs)
+  Private Sub RepeatHostLookup(ByVal sender As Object, ByVal e As System.EventArgs) Handles OpenRemoteTCP_UDPToolStripMenuItem.Click
     On Error Resume Next
     LookUpSelectedHost(sender, e)
   End Sub
 
-  Private Sub LookUpSelectedDate(ByVal sender As Object, ByVal e As System.EventArgs)
+  Private Sub LookUpSelectedDate(ByVal sender As Object, ByVal e As System.EventArgs) Handles SortDescendingMenuItem.Click, OpenTCP_36_ToolStripMenuItem.Click
     On Error Resume Next
     ProcessLauncher.OpenWindow(StringLookup.GetString2(-118242681), RichTextBoxResultados.SelectedText)
   End Sub
 
-  Private Sub FilterSelectedValue(ByVal sender As Object, ByVal e As System.EventArgs)
+  Private Sub FilterSelectedValue(ByVal sender As Object, ByVal e As System.EventArgs) Handles SelectAllMenuItem.Click, OpenIP_DeterminationToolStripMenuItem.Click
     On Error Resume Next
     ProcessLauncher.LaunchTool(StringLookup.GetString2(-118236724), RichTextBoxResultados.SelectedText)
   End Sub
 
-  Private Sub FilterSelectedName(ByVal sender As Object, ByVal e As System.EventArgs)
+  Private Sub FilterSelectedName(ByVal sender As Object, ByVal e As System.EventArgs) Handles SortByNameMenuItem.Click, OpenFTP_26_ToolStripMenuItem.Click
     On Error Resume Next
     ProcessLauncher.LaunchTool(StringLookup.GetString2(-118241806), RichTextBoxResultados.SelectedText)
   End Sub
 
-  Private Sub FilterSelectedKind(ByVal sender As Object, ByVal e As System.EventArgs)
+  Private Sub FilterSelectedKind(ByVal sender As Object, ByVal e As System.EventArgs) Handles SortByDateMenuItem.Click, OpenEMail_25_ToolStripMenuItem.Click
     On Error Resume Next
     ProcessLauncher.LaunchTool(StringLookup.GetString2(-118241809), RichTextBoxResultados.SelectedText)
   End Sub
 
-  Private Sub FilterSelectedSource(ByVal sender As Object, ByVal e As System.EventArgs)
+  Private Sub FilterSelectedSource(ByVal sender As Object, ByVal e As System.EventArgs) Handles SortBySizeMenuItem.Click, OpenHTTP_80_ToolStripMenuItem.Click
     On Error Resume Next
     ProcessLauncher.LaunchTool(StringLookup.GetString2(-118241843), RichTextBoxResultados.SelectedText)
   End Sub
 
-  Private Sub FilterSelectedTarget(ByVal sender As Object, ByVal e As System.EventArgs)
+  Private Sub FilterSelectedTarget(ByVal sender As Object, ByVal e As System.EventArgs) Handles SortByTypeMenuItem.Click, OpenIMAP_SSL_993_ToolStripMenuItem.Click
     On Error Resume Next
     ProcessLauncher.LaunchTool(StringLookup.GetString2(-118241882), RichTextBoxResultados.SelectedText)
   End Sub
 
-  Private Sub LookUpSelectedIp(ByVal sender As Object, ByVal e As System.EventArgs)
+  Private Sub LookUpSelectedIp(ByVal sender As Object, ByVal e As System.EventArgs) Handles ListViewMenuItem.Click, OpenSMTP_SSL_465_ToolStripMenuItem.Click
     On Error Resume Next
     ProcessLauncher.OpenWindow(StringLookup.GetString2(-118236768), RichTextBoxResultados.SelectedText)
   End Sub
 
-  Private Sub LookUpSelectedSession(ByVal sender As Object, ByVal e As System.EventArgs)
+  Private Sub LookUpSelectedSession(ByVal sender As Object, ByVal e As System.EventArgs) Handles ThumbViewMenuItem.Click, OpenLocalUDP_68_ToolStripMenuItem.Click
     On Error Resume Next
     ProcessLauncher.OpenWindow(StringLookup.GetString2(-118236777), RichTextBoxResultados.SelectedText)
   End Sub
 
-  Private Sub LookUpSelectedUrl(ByVal sender As Object, ByVal e As System.EventArgs)
+  Private Sub LookUpSelectedUrl(ByVal sender As Object, ByVal e As System.EventArgs) Handles DetailViewMenuItem.Click, OpenRemoteUDP_123_ToolStripMenuItem.Click
     On Error Resume Next
     ProcessLauncher.OpenWindow(StringLookup.GetString2(-118237068), RichTextBoxResultados.SelectedText)
   End Sub
 
-  Private Sub OnPrintClick(ByVal sender As Object, ByVal e As System.EventArgs)
+  Private Sub OnPrintClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles SettingsMenuItem.Click
     On Error Resume Next
-    cel(sender, e)
+    StartSampling(sender, e)
   End Sub
 #End Region
 
@@ -351,7 +351,7 @@ Partial Friend NotInheritable Class MainForm4
     ' IPindex is declared outside the loop, so it keeps the last processed index for the status
     ' label after the loop. If SelectedIds is empty it stays 0.
     For Each IPindex In SharedState.SelectedIds
-      If CancelRequested Then Exit Sub
+      If CancelRequested Then Exit For
 
       ItemsProcessed += 1
 
@@ -473,7 +473,7 @@ Partial Friend NotInheritable Class MainForm4
         MyStrBuilder = New StringBuilder
         listViewItems.Clear()
 
-        If BtnPausePing.Checked Then
+        If CountersOption.Checked Then
           UpdateCounters()
         End If
         ' DoEvents lets the resume and stop clicks be processed. Sleep(1) keeps the wait from
@@ -497,7 +497,7 @@ Partial Friend NotInheritable Class MainForm4
     Next
 
     StatusLabel.Text = IPindex.ToString(StringLookup.GetString2(-118300518))
-    If BtnPausePing.Checked Then
+    If CountersOption.Checked Then
       UpdateCounters()
     End If
 
@@ -583,12 +583,12 @@ Partial Friend NotInheritable Class MainForm4
 
   End Sub
 
-  Private Sub OnRefreshClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
+  Private Sub OnRefreshClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnReset.Click, HelpMenuItem.Click
     On Error Resume Next
     RunSearch(sender, e)
   End Sub
 
-  Private Sub OnSearchMenuClick(ByVal sender As Object, ByVal e As System.EventArgs)
+  Private Sub OnSearchMenuClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles CopyMenuItem.Click, Item595B.Click
     On Error Resume Next
     RunSearch(sender, e)
   End Sub
@@ -596,7 +596,7 @@ Partial Friend NotInheritable Class MainForm4
 #End Region
 
 #Region "ListView events"
-  Private Sub OnColumnClick(ByVal sender As Object, ByVal e As System.Windows.Forms.ColumnClickEventArgs)
+  Private Sub OnColumnClick(ByVal sender As Object, ByVal e As System.Windows.Forms.ColumnClickEventArgs) Handles ItemList.ColumnClick
     On Error Resume Next
     'Sort by column
     'Called if a column is clicked, to sort the listview.
@@ -647,18 +647,18 @@ Partial Friend NotInheritable Class MainForm4
 #End Region
 
 #Region "Chart and search"
-  Private Sub OnMaxResultsChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+  Private Sub OnMaxResultsChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TrackBarMaxResults.ValueChanged
     On Error Resume Next
     _chartStyle = TrackBarMaxResults.Value
 
     ' The chart is redrawn when auto-chart is on, when the form is not locked, or when paused.
-    If CheckBoxAutoChart.Checked Or (Not _isLocked Or _isPaused) Then
+    If SignalQualityOption.Checked Or (Not _isLocked Or _isPaused) Then
       UpdateHistogramChart()
     End If
 
   End Sub
 
-  Private Sub LocateSelectedItem(ByVal sender As Object, ByVal e As MouseEventArgs)
+  Private Sub LocateSelectedItem(ByVal sender As Object, ByVal e As MouseEventArgs) Handles ItemList.MouseClick
     On Error Resume Next
     If _isLocked Then
       Exit Sub
@@ -787,6 +787,69 @@ Partial Friend NotInheritable Class MainForm4
 
     ' This is reached only when neither form of the line was found in the report.
     MsgBox(ResourceStrings.Texts(405).Replace(StringLookup.GetString2(-118242308), searchText), MsgBoxStyle.Information, ResourceStrings.Texts(488))
+  End Sub
+#End Region
+
+#Region "Print, save and editor"
+  ''' <summary>
+  ''' Each print job (and each preview) starts from the first character of its own copy of the
+  ''' report, in the report's font; the logo is loaded when the option is on and its file exists.
+  ''' </summary>
+  Private Sub BeginPrint(ByVal sender As Object, ByVal e As PrintEventArgs) Handles pd.BeginPrint
+    On Error Resume Next
+    _printOffset = 0
+    _reportTextBox = New PrintableRichTextBox()
+    With _reportTextBox
+      .Font = RichTextBoxResultados.Font
+      .DetectUrls = False
+      .AppendText(RichTextBoxResultados.Text)
+    End With
+    If Preferences.OptionEnabledD Then
+      _printImageSettings = New ImageSource(Preferences.SecondaryHost)
+      If _printImageSettings.HasImage() Then
+        _logoImage = New Bitmap(_printImageSettings.GetImagePath())
+      End If
+    End If
+  End Sub
+
+  ''' <summary>
+  ''' Shows the report's pages in a preview window, from which they can be printed.
+  ''' </summary>
+  Private Sub ckb(ByVal sender As Object, ByVal e As System.EventArgs)
+    Try
+      Dim preview As New PrintPreviewDialog
+      With preview
+        .Width = 900
+        .Height = 700
+        .Document = pd
+        .Text = ResourceStrings.Texts(196)
+        .PrintPreviewControl.Zoom = 1.0
+        .ShowDialog()
+      End With
+    Catch ex As Exception
+      MsgBox(ResourceStrings.Texts(197), MsgBoxStyle.Critical, ResourceStrings.Texts(198))
+    End Try
+  End Sub
+
+  ''' <summary>
+  ''' Opens the whole report in a new editor window.
+  ''' </summary>
+  Private Sub cir(ByVal sender As Object, ByVal e As System.EventArgs)
+    On Error Resume Next
+    Dim editor As New MainForm
+    editor.CaptureRtf(RichTextBoxResultados)
+    editor._fileName = Me.Text
+    editor.Show()
+  End Sub
+
+  ''' <summary>
+  ''' Writes the report as plain text to the file chosen in SaveDialog.
+  ''' </summary>
+  Private Sub RefreshView()
+    On Error Resume Next
+    If SaveDialog.ShowDialog() = DialogResult.OK Then
+      FileWriter.WriteText(SaveDialog.FileName, RichTextBoxResultados.Text)
+    End If
   End Sub
 #End Region
 

@@ -15,18 +15,18 @@ Partial Friend NotInheritable Class MainForm4
         On Error Resume Next
         ' Selecting the end first and then the start scrolls the far end into view before the near
         ' one, so the start stays visible with as much of the range after it as fits.
-        OutputBox.SelectionStart = start + length
-        OutputBox.ScrollToCaret()
-        OutputBox.SelectionStart = start
-        OutputBox.ScrollToCaret()
-        OutputBox.SelectionLength = length
-        OutputBox.Focus()
+        RichTextBoxResultados.SelectionStart = start + length
+        RichTextBoxResultados.ScrollToCaret()
+        RichTextBoxResultados.SelectionStart = start
+        RichTextBoxResultados.ScrollToCaret()
+        RichTextBoxResultados.SelectionLength = length
+        RichTextBoxResultados.Focus()
         ' Pumps pending messages so the scroll and selection are painted before the caller
         ' continues.
         Application.DoEvents()
     End Function
 
-    Private Sub RestoreWindow(sender As Object, e As MouseEventArgs)
+    Private Sub RestoreWindow(sender As Object, e As MouseEventArgs) Handles TrayIcon.MouseClick
         On Error Resume Next
         TrayIcon.Visible = False
         ' Clearing the flag ends the wait loop in RunModalLoop once this handler returns.
@@ -34,7 +34,7 @@ Partial Friend NotInheritable Class MainForm4
         Me.Show()
     End Sub
 
-    Private Sub RunModalLoop(sender As Object, e As EventArgs)
+    Private Sub RunModalLoop(sender As Object, e As EventArgs) Handles Item244B.Click
         On Error Resume Next
         _modalActive = True
         TrayIcon.Text = Me.Text
@@ -52,7 +52,7 @@ Partial Friend NotInheritable Class MainForm4
     ''' <summary>
     ''' Does not return until the window is restored from the tray.
     ''' </summary>
-    Private Sub HandleModalEvent(sender As Object, e As EventArgs)
+    Private Sub HandleModalEvent(sender As Object, e As EventArgs) Handles Item244A.Click
         On Error Resume Next
         RunModalLoop(sender, e)
     End Sub
@@ -62,7 +62,7 @@ Partial Friend NotInheritable Class MainForm4
         On Error Resume Next
         ' An empty or changed selection clears the stored key, so the check below sees a change
         ' whenever the current key is not empty.
-        If OutputBox.SelectionLength = 0 Or OutputBox.SelectedText <> _searchText Then
+        If RichTextBoxResultados.SelectionLength = 0 Or RichTextBoxResultados.SelectedText <> _searchText Then
             _lastSearchText = String.Empty
         End If
         If _menusBuilt Then
@@ -89,16 +89,16 @@ Partial Friend NotInheritable Class MainForm4
             Dim wordInfo As CurrentWordInfo
             Dim wordLength As Integer
             Dim key As String
-            If OutputBox.SelectedText.Length > 0 Then
-                wordInfo = New CurrentWordInfo(OutputBox)
+            If RichTextBoxResultados.SelectedText.Length > 0 Then
+                wordInfo = New CurrentWordInfo(RichTextBoxResultados)
                 wordStart = wordInfo.GetWordStart()
                 wordEnd = wordInfo.GetWordStart() + wordInfo.GetWordLength()
                 wordLength = wordInfo.GetWordLength()
                 word = wordInfo.GetWord()
                 ' A selection inside the word under the caret is used as is. For example, a word
                 ' of "example.com" with "example" selected gives "example".
-                If LCase(word).Contains(LCase(OutputBox.SelectedText)) Then
-                    word = OutputBox.SelectedText
+                If LCase(word).Contains(LCase(RichTextBoxResultados.SelectedText)) Then
+                    word = RichTextBoxResultados.SelectedText
                 End If
                 With EditorContextMenu.Items
                     ' Type 1 is an address or one fixed name, 2 a host name, 3 any other text, 0
@@ -166,7 +166,7 @@ Partial Friend NotInheritable Class MainForm4
         End If
     End Sub
 
-    Private Sub OnMenuOpening(sender As Object, e As EventArgs)
+    Private Sub OnMenuOpening(sender As Object, e As EventArgs) Handles EditorContextMenu.Opening, Item237.DropDownOpening
         On Error Resume Next
         RebuildContextMenus()
     End Sub
@@ -174,7 +174,7 @@ Partial Friend NotInheritable Class MainForm4
     ''' <summary>
     ''' A paint runs only the cheap key and count check unless something changed.
     ''' </summary>
-    Private Sub RefreshMenusOnPaint(sender As Object, e As PaintEventArgs)
+    Private Sub RefreshMenusOnPaint(sender As Object, e As PaintEventArgs) Handles RichTextBoxResultados.Paint
         On Error Resume Next
         RebuildContextMenus()
     End Sub
@@ -186,62 +186,62 @@ Partial Friend NotInheritable Class MainForm4
         Item247.Text = ResourceStrings.Texts(247)
         RedoMenuItem.Text = ResourceStrings.Texts(241)
         UndoMenuItem.Text = ResourceStrings.Texts(240)
-        Item216A.Text = ResourceStrings.Texts(216)
+        SMTP_SSL_465_ToolStripMenuItem.Text = ResourceStrings.Texts(216)
         Item238A.Text = ResourceStrings.Texts(238)
         Item241.Text = ResourceStrings.Texts(241)
-        Item216B.Text = ResourceStrings.Texts(216)
+        OpenSMTP_SSL_465_ToolStripMenuItem.Text = ResourceStrings.Texts(216)
         Item238B.Text = ResourceStrings.Texts(238)
         Item220A.Text = ResourceStrings.Texts(220)
         Item235.Text = ResourceStrings.Texts(235)
         Item221A.Text = ResourceStrings.Texts(221)
         Item225A.Text = ResourceStrings.Texts(225)
-        Item217A.Text = ResourceStrings.Texts(217)
+        LocalUDP_68_ToolStripMenuItem.Text = ResourceStrings.Texts(217)
         HelpToolButton.Text = ResourceStrings.Texts(592)
         Item236.Text = ResourceStrings.Texts(236)
-        Item218A.Text = ResourceStrings.Texts(218)
+        RemoteUDP_123_ToolStripMenuItem.Text = ResourceStrings.Texts(218)
         FullScreenButton.Text = ResourceStrings.Texts(209)
-        Item593.Text = ResourceStrings.Texts(593)
-        Item578.Text = ResourceStrings.Texts(578)
+        btnSave.Text = ResourceStrings.Texts(593)
+        btnStop.Text = ResourceStrings.Texts(578)
         FirstPageButton.Text = ResourceStrings.Texts(594)
-        Item595A.Text = ResourceStrings.Texts(595)
+        btnReset.Text = ResourceStrings.Texts(595)
         PrintToolButton.Text = ResourceStrings.Texts(233)
-        Item214A.Text = ResourceStrings.Texts(214)
+        IMAP_SSL_993_ToolStripMenuItem.Text = ResourceStrings.Texts(214)
         Item239.Text = ResourceStrings.Texts(239)
-        Item234A.Text = ResourceStrings.Texts(234)
-        Item231.Text = ResourceStrings.Texts(231)
-        Item213A.Text = ResourceStrings.Texts(213)
+        IP_DeterminationToolStripMenuItem.Text = ResourceStrings.Texts(234)
+        LocalTCP_IPToolStripMenuItem.Text = ResourceStrings.Texts(231)
+        HTTP_80_ToolStripMenuItem.Text = ResourceStrings.Texts(213)
         Item226A.Text = ResourceStrings.Texts(226)
         Item219A.Text = ResourceStrings.Texts(219)
-        Item211A.Text = ResourceStrings.Texts(211)
+        FTP_26_ToolStripMenuItem.Text = ResourceStrings.Texts(211)
         Item244A.Text = ResourceStrings.Texts(244)
-        Item212A.Text = ResourceStrings.Texts(212)
+        EMail_25_ToolStripMenuItem.Text = ResourceStrings.Texts(212)
         NewToolButton.Text = ResourceStrings.Texts(230)
         SaveToolButton.Text = ResourceStrings.Texts(232)
-        Item280A.Text = ResourceStrings.Texts(280)
+        RemoteTCP_UDPCmd.Text = ResourceStrings.Texts(280)
         PreviewPicture.Text = ResourceStrings.Texts(435)
         LogoPicture.Text = ResourceStrings.Texts(435)
-        Item592.Text = ResourceStrings.Texts(592)
+        btnStart.Text = ResourceStrings.Texts(592)
         Item316.Text = ResourceStrings.Texts(316)
         Item317.Text = ResourceStrings.Texts(317)
         Item226B.Text = ResourceStrings.Texts(226)
         Item595B.Text = ResourceStrings.Texts(595)
         Item326.Text = ResourceStrings.Texts(326)
-        OptionItem325.Text = StringLookup.GetString2(-118236826) & ResourceStrings.Texts(325)
-        OptionItem326.Text = StringLookup.GetString2(-118236826) & ResourceStrings.Texts(326)
-        AutoFitCheckBox.Text = StringLookup.GetString2(-118236826) & ResourceStrings.Texts(327)
+        CountersOption.Text = StringLookup.GetString2(-118236826) & ResourceStrings.Texts(325)
+        SignalQualityOption.Text = StringLookup.GetString2(-118236826) & ResourceStrings.Texts(326)
+        HostCountOption.Text = StringLookup.GetString2(-118236826) & ResourceStrings.Texts(327)
         CopyMenuItem.Text = ResourceStrings.Texts(595)
-        Item210.Text = ResourceStrings.Texts(210)
+        OpenTCP_PromiscuousScServiceCmd.Text = ResourceStrings.Texts(210)
         Item220B.Text = ResourceStrings.Texts(220)
         CommandsMenuItem.Text = ResourceStrings.Texts(246)
         NewFileMenuItem.Text = ResourceStrings.Texts(235)
-        Item137A.Text = ResourceStrings.Texts(137)
+        LocalizeHostAddress.Text = ResourceStrings.Texts(137)
         CutMenuItem.Text = ResourceStrings.Texts(227)
         Item222.Text = ResourceStrings.Texts(222)
         ToolsMenuItem.Text = ResourceStrings.Texts(433)
         OptionsMenuItem.Text = ResourceStrings.Texts(434)
         Item221B.Text = ResourceStrings.Texts(221)
         Item225B.Text = ResourceStrings.Texts(225)
-        Item217B.Text = ResourceStrings.Texts(217)
+        OpenLocalUDP_68_ToolStripMenuItem.Text = ResourceStrings.Texts(217)
         ZoomLabel.Text = ResourceStrings.Texts(596) & StringLookup.GetString2(-118228933)
         Item582.Text = ResourceStrings.Texts(582)
         Item584.Text = ResourceStrings.Texts(584)
@@ -256,50 +256,54 @@ Partial Friend NotInheritable Class MainForm4
         PrintMenuItem.Text = ResourceStrings.Texts(236)
         ' Filter throws ArgumentException unless the joined text alternates descriptions and
         ' patterns separated by vertical bars, so the fixed pieces must keep that layout.
-        SaveDialog.Filter = ResourceStrings.Texts(328) & StringLookup.GetString2(-118237456) & ResourceStrings.Texts(329) & StringLookup.GetString2(-118228517) & ResourceStrings.Texts(330) & StringLookup.GetString2(-118237466) & ResourceStrings.Texts(266) & StringLookup.GetString2(-118237476)
+        Try
+            SaveDialog.Filter = ResourceStrings.Texts(328) & StringLookup.GetString2(-118237456) & ResourceStrings.Texts(329) & StringLookup.GetString2(-118228517) & ResourceStrings.Texts(330) & StringLookup.GetString2(-118237466) & ResourceStrings.Texts(266) & StringLookup.GetString2(-118237476)
+        Catch ex As ArgumentException
+            ' The filter is a hidden text; its placeholder is no valid filter, so the dialog lists no file types.
+        End Try
         ListViewMenuItem.Text = ResourceStrings.Texts(216)
         SortMenuItem.Text = ResourceStrings.Texts(210)
         Item220C.Text = ResourceStrings.Texts(220)
         CommandsContextMenuItem.Text = ResourceStrings.Texts(246)
-        Item137B.Text = ResourceStrings.Texts(137)
+        NewFileMenuItem.Text = ResourceStrings.Texts(137)
         LastPageButton.Text = ResourceStrings.Texts(221)
         Item225C.Text = ResourceStrings.Texts(225)
         ThumbViewMenuItem.Text = ResourceStrings.Texts(217)
         DetailViewMenuItem.Text = ResourceStrings.Texts(218)
         SortDescendingMenuItem.Text = ResourceStrings.Texts(209)
-        Item229.Text = ResourceStrings.Texts(229)
+        LocalIPAddressHostCmd.Text = ResourceStrings.Texts(229)
         CloseWindowMenuItem.Text = ResourceStrings.Texts(233)
-        Item280B.Text = ResourceStrings.Texts(280)
+        RemoteTCP_UDPToolStripMenuItem.Text = ResourceStrings.Texts(280)
         SortByTypeMenuItem.Text = ResourceStrings.Texts(214)
         WindowMenuItem.Text = ResourceStrings.Texts(231)
         SortBySizeMenuItem.Text = ResourceStrings.Texts(213)
         Item219B.Text = ResourceStrings.Texts(219)
         SortByNameMenuItem.Text = ResourceStrings.Texts(211)
         SortByDateMenuItem.Text = ResourceStrings.Texts(212)
-        Item230.Text = ResourceStrings.Texts(230)
+        RemoteIPAddressHostCmd.Text = ResourceStrings.Texts(230)
         ViewMenuItem.Text = ResourceStrings.Texts(215)
         NewWindowMenuItem.Text = ResourceStrings.Texts(232)
-        Item218B.Text = ResourceStrings.Texts(218)
-        Item209A.Text = ResourceStrings.Texts(209)
+        OpenRemoteUDP_123_ToolStripMenuItem.Text = ResourceStrings.Texts(218)
+        OpenTCP_36_ToolStripMenuItem.Text = ResourceStrings.Texts(209)
         HelpMenuItem.Text = ResourceStrings.Texts(595)
         DeleteMenuItem.Text = ResourceStrings.Texts(593)
         PasteMenuItem.Text = ResourceStrings.Texts(578)
         ActualSizeMenuItem.Text = ResourceStrings.Texts(229)
         ZoomInButton.Text = ResourceStrings.Texts(233)
         AboutMenuItem.Text = ResourceStrings.Texts(224)
-        Item280C.Text = ResourceStrings.Texts(280)
-        Item214B.Text = ResourceStrings.Texts(214)
+        OpenRemoteTCP_UDPToolStripMenuItem.Text = ResourceStrings.Texts(280)
+        OpenIMAP_SSL_993_ToolStripMenuItem.Text = ResourceStrings.Texts(214)
         EditMenuItem.Text = ResourceStrings.Texts(239)
-        Item234B.Text = ResourceStrings.Texts(234)
+        OpenIP_DeterminationToolStripMenuItem.Text = ResourceStrings.Texts(234)
         RotateMenuItem.Text = ResourceStrings.Texts(231)
-        Item213B.Text = ResourceStrings.Texts(213)
+        OpenHTTP_80_ToolStripMenuItem.Text = ResourceStrings.Texts(213)
         Item226C.Text = ResourceStrings.Texts(226)
         SaveFileMenuItem.Text = ResourceStrings.Texts(219)
-        Item211B.Text = ResourceStrings.Texts(211)
+        OpenFTP_26_ToolStripMenuItem.Text = ResourceStrings.Texts(211)
         Item244B.Text = ResourceStrings.Texts(244)
-        Item212B.Text = ResourceStrings.Texts(212)
+        OpenEMail_25_ToolStripMenuItem.Text = ResourceStrings.Texts(212)
         ZoomOutButton.Text = ResourceStrings.Texts(230)
-        Item215.Text = ResourceStrings.Texts(215)
+        OpenRemote_SC_ServiceCmd.Text = ResourceStrings.Texts(215)
         Item237.Text = ResourceStrings.Texts(237)
         FitMenuItem.Text = ResourceStrings.Texts(232)
         Item321.Text = ResourceStrings.Texts(321)
@@ -319,7 +323,7 @@ Partial Friend NotInheritable Class MainForm4
         End With
     End Sub
 
-    Private Sub OnFormLoad2(sender As Object, e As EventArgs)
+    Private Sub OnFormLoad2(sender As Object, e As EventArgs) Handles Me.Load
         ' After ApplyLocalizedText sets the new title, a later load skips this block unless that
         ' title equals text 627.
         If Text = ResourceStrings.Texts(627) Then
@@ -328,6 +332,38 @@ Partial Friend NotInheritable Class MainForm4
             UpdatePieChart()
             LayoutControls(sender, e)
         End If
+    End Sub
+
+    ''' <summary>
+    ''' Runs the saved custom command whose menu item was clicked (its Name is its position in
+    ''' SharedState2._itemsByName) on the selected text.
+    ''' </summary>
+    Private Sub HandleMenuItemClick(sender As Object, e As EventArgs)
+        On Error Resume Next
+        ProcessLauncher.LaunchSavedEntry(CInt(CType(sender, ToolStripMenuItem).Name), RichTextBoxResultados.SelectedText)
+    End Sub
+
+    ''' <summary>
+    ''' The list and the report follow the window by their anchors; the last list column takes the
+    ''' width the others leave.
+    ''' </summary>
+    Private Sub LayoutControls(sender As Object, e As EventArgs) Handles Me.Resize
+        On Error Resume Next
+        ListViewHelper.UpdateColumnWidths(ItemList)
+    End Sub
+
+    Private Sub CloseWindow(sender As Object, e As EventArgs) Handles Item226A.Click, Item226B.Click, Item226C.Click
+        On Error Resume Next
+        Close()
+    End Sub
+
+    ''' <summary>
+    ''' Closing cancels a running sweep or re-list and ends a tray wait, so their loops end with the
+    ''' window.
+    ''' </summary>
+    Private Sub CancelOnClose(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
+        CancelRequested = True
+        _modalActive = False
     End Sub
 
 End Class

@@ -25,9 +25,10 @@ Partial Friend NotInheritable Class MainForm4
     Private MaxResult As Integer
     Private CancelRequested As Boolean
     Private _isPaused As Boolean
-    Private ItemScores As List(Of Double)
-    Private ItemKeys As List(Of String)
-    Private ChartValues() As Double
+    Private ItemScores As New List(Of Double)
+    Private ItemKeys As New List(Of String)
+    Private ChartValues(2) As Double
+    Private _pieChart As ChartRenderer
 #End Region
 
     ''' <summary>
@@ -92,9 +93,9 @@ Partial Friend NotInheritable Class MainForm4
             NEHText.Append(vbCrLf)
             NEHText.Append(vbCrLf)
             NEHText.Append(StringLookup.GetString2(-118228699))
-            ReportTextBox.Text = NEHText.ToString
-            ReportTextBox.SelectionStart = ReportTextBox.TextLength
-            ReportTextBox.SelectionLength = 0
+            RichTextBoxResultados.Text = NEHText.ToString
+            RichTextBoxResultados.SelectionStart = RichTextBoxResultados.TextLength
+            RichTextBoxResultados.SelectionLength = 0
 
             ' Adds ten empty keys with zero scores before the charts are redrawn; the loop runs
             ' Counter from 1 to 10.
@@ -119,7 +120,7 @@ Partial Friend NotInheritable Class MainForm4
         NEHText.Append(":").Append(Environment.NewLine).Append(Environment.NewLine)
         NEHText.Append(StringLookup.GetString2(-118258825)).Append(ResourceStrings.Texts(560)).Append(" | ").Append(" "c).Append(ResourceStrings.Texts(561)).Append(" | ").Append(" | ").Append(ResourceStrings.Texts(562)).Append(" | ").Append(ResourceStrings.Texts(563)).Append(Environment.NewLine)
 
-        ReportTextBox.Text = NEHText.ToString
+        RichTextBoxResultados.Text = NEHText.ToString
         NEHText = Nothing
 
         ' Rozpocznij skanowanie/odświeżanie
@@ -255,7 +256,7 @@ Partial Friend NotInheritable Class MainForm4
                                     MACLineTT.Append(NextTexts.Item(Counter4))
                                 Next
                                 MACLineTT.Append(Environment.NewLine)
-                                ReportTextBox.AppendText(MACLineTT.ToString)
+                                RichTextBoxResultados.AppendText(MACLineTT.ToString)
                                 MACLineTT = Nothing
 
                             End With
@@ -293,7 +294,7 @@ Partial Friend NotInheritable Class MainForm4
                             If SharedState.Entries(co).MACSplited()(3) <> String.Empty Then MACLineTT.Append(SharedState.Entries(co).MACSplited()(3))
                             If SharedState.Entries(co).MACSplited()(2) <> String.Empty Or SharedState.Entries(co).MACSplited()(3) <> String.Empty Then MACLineTT.Append(")")
                             MACLineTT.Append(Environment.NewLine)
-                            ReportTextBox.AppendText(MACLineTT.ToString)
+                            RichTextBoxResultados.AppendText(MACLineTT.ToString)
                             MACLineTT = Nothing
                         End With
 
@@ -330,7 +331,7 @@ Partial Friend NotInheritable Class MainForm4
                         .Append(" | ")
                         .Append(ResourceStrings.Texts(567))
                         .Append(Environment.NewLine)
-                        ReportTextBox.AppendText(Dump.ToString)
+                        RichTextBoxResultados.AppendText(Dump.ToString)
                     End With
                     ListViewHelper.UpdateColumnWidths(ItemList)
                     ItemList.ResumeLayout()
@@ -342,7 +343,7 @@ Partial Friend NotInheritable Class MainForm4
                 End If
 
                 ' Keeps the newest report line in view after each passed address.
-                With ReportTextBox
+                With RichTextBoxResultados
                     .SelectionStart = .TextLength
                     .ScrollToCaret()
                     .Focus()
@@ -402,9 +403,9 @@ Partial Friend NotInheritable Class MainForm4
             ' ItemsProcessed counts every address visited, not only replies, and selects the
             ' singular or plural text.
             If ItemsProcessed <> 1 Then
-                ' After a full loop co is ProgressMaximum + 1, so co - 1 is the last address
-                ' scanned.
-                .Append(ResourceStrings.Texts(570).Replace("&(_i0)", ProgressMinimum.ToString).Replace("&(_i)", (co - 1).ToString).Replace("&(s)", LastSecond.ToString))
+                ' After a full loop co is ProgressMaximum + 1, after Stop it is the last address
+                ' scanned, so the lesser of co and ProgressMaximum is the last address scanned.
+                .Append(ResourceStrings.Texts(570).Replace("&(_i0)", ProgressMinimum.ToString).Replace("&(_i)", Math.Min(co, ProgressMaximum).ToString).Replace("&(s)", LastSecond.ToString))
             Else
                 .Append(ResourceStrings.Texts(571).Replace("&(IP)", ProgressMinimum.ToString).Replace("&(s)", LastSecond.ToString))
             End If
@@ -416,13 +417,13 @@ Partial Friend NotInheritable Class MainForm4
             .Append("."c)
             .Append(Environment.NewLine).Append(Environment.NewLine)
             .Append(StringLookup.GetString2(-118228699))
-            ReportTextBox.AppendText(Dump.ToString)
+            RichTextBoxResultados.AppendText(Dump.ToString)
 
         End With
 
-        Dim RichTextBox2 As RichTextBox = ReportTextBox
+        Dim RichTextBox2 As RichTextBox = RichTextBoxResultados
         'Przywróć kursor na dół
-        RichTextBox2.SelectionStart = ReportTextBox.TextLength
+        RichTextBox2.SelectionStart = RichTextBoxResultados.TextLength
         RichTextBox2.SelectionLength = 0
 
         RichTextBox2.ScrollToCaret()
@@ -449,10 +450,10 @@ Partial Friend NotInheritable Class MainForm4
 
         If ItemsProcessed > 1 Then
 
-            ' Each counted item weighs 100 / (ItemsProcessed + 1) percent. With 4 processed, 3
-            ' passed and 1 failed, that gives 60 and 20. With one item or none, each counted item
-            ' counts as 100.
-            Elem1 = (100 / (ItemsProcessed + 1))
+            ' Each counted item weighs 100 / ItemsProcessed percent. With 4 processed, 3 passed and
+            ' 1 failed, that gives 75 and 25. With one item or none, each counted item counts as
+            ' 100.
+            Elem1 = (100 / ItemsProcessed)
             Elem2 = (CDbl(BytesDone) / CDbl(BytesTotal)) * 100
 
         Else
@@ -488,6 +489,226 @@ Partial Friend NotInheritable Class MainForm4
         If MinResult < 999999 Then MinResultLabel.Text = MinResult.ToString
         If MaxResult > -1 Then MaxResultLabel.Text = MaxResult.ToString
 
+    End Sub
+
+    ''' <summary>
+    ''' Starts a sweep of the addresses from HostNameTextBox (an address or a host name) to
+    ''' HostStatusTextBox (an empty or lower end sweeps the first address alone): one HostProbe per
+    ''' address, started by a background thread with at most SharedState.MaxItems probes at once,
+    ''' while RunScan takes their results in address order. Index 1 is the first address. A first
+    ''' address that cannot be read leaves SourceAlias empty, so RunScan only writes its notice.
+    ''' Afterwards SharedState.SelectedIds holds the answering indices, for RunSearch to list again.
+    ''' </summary>
+    Private Sub StartSampling(ByVal sender As Object, ByVal e As EventArgs) Handles btnStart.Click
+        If _isArmed Or _isLocked Then Exit Sub
+
+        Dim first As Long = AddressValue(HostNameTextBox.Text)
+        Dim last As Long = AddressValue(HostStatusTextBox.Text)
+        If last < first Or first < 0 Then last = first
+        ' A session range holds at most 65535 addresses.
+        ProgressMinimum = 1
+        ProgressMaximum = CInt(Math.Min(last - first + 1, 65535))
+        SourceAlias = String.Empty
+        If first >= 0 Then SourceAlias = ToAddress(first).ToString
+        ReDim ItemStates(ProgressMaximum)
+        ReDim ItemValues(ProgressMaximum)
+        SyncLock SharedState.Entries
+            SharedState.Entries.Clear()
+        End SyncLock
+
+        StopRequested = False
+        CancelRequested = False
+        _isPaused = False
+        _isArmed = True
+        btnStart.Enabled = False
+        btnStart.BackColor = Color.LightGray
+        HelpToolButton.Enabled = False
+        SettingsMenuItem.Enabled = False
+        btnReset.Enabled = False
+        btnReset.BackColor = Color.LightGray
+        btnConfig.Enabled = False
+        CopyMenuItem.Enabled = False
+        HelpMenuItem.Enabled = False
+        btnStop.BackColor = Color.Cyan
+        btnStop.Enabled = True
+        ToolStripButtonParar.Enabled = True
+        PasteMenuItem.Enabled = True
+        btnSave.BackColor = Color.OrangeRed
+        btnSave.Enabled = True
+        ToolStripButtonAbrir.Enabled = True
+        DeleteMenuItem.Enabled = True
+
+        If SourceAlias <> String.Empty Then
+            Dim statuses As ProbeWorker.ItemStatus() = ItemStates
+            Dim times As Integer() = ItemValues
+            Dim launcher As New Threading.Thread(Sub() LaunchProbes(first, statuses, times))
+            launcher.IsBackground = True
+            launcher.Start()
+        End If
+
+        RunScan()
+
+        SyncLock SharedState.Entries
+            Dim answered As New List(Of Integer)(SharedState.Entries.Keys)
+            answered.Sort()
+            SharedState.SelectedIds = answered.ToArray
+        End SyncLock
+
+        btnStart.Enabled = True
+        btnStart.BackColor = Color.GreenYellow
+        HelpToolButton.Enabled = True
+        SettingsMenuItem.Enabled = True
+        btnReset.Enabled = True
+        btnReset.BackColor = Color.GreenYellow
+        btnConfig.Enabled = True
+        CopyMenuItem.Enabled = True
+        HelpMenuItem.Enabled = True
+        ToolStripButtonParar.Enabled = False
+        ToolStripButtonAbrir.Enabled = False
+        DeleteMenuItem.Enabled = False
+        PasteMenuItem.Enabled = False
+        btnStop.Enabled = False
+        btnSave.Enabled = False
+        _isArmed = False
+    End Sub
+
+    ''' <summary>
+    ''' Runs on its own thread: starts one HostProbe thread per index, the first address at
+    ''' ProgressMinimum, waiting while SharedState.MaxItems probes are active. Stop and Cancel end
+    ''' the launching.
+    ''' </summary>
+    Private Sub LaunchProbes(ByVal first As Long, ByVal statuses As ProbeWorker.ItemStatus(), ByVal times As Integer())
+        For index As Integer = ProgressMinimum To ProgressMaximum
+            Do While SharedState.ActiveIndex >= SharedState.MaxItems
+                Threading.Thread.Sleep(1)
+            Loop
+            If StopRequested Or CancelRequested Then Exit Sub
+            Dim probe As New HostProbe(statuses, times, ToAddress(first + index - ProgressMinimum), index)
+            Threading.Interlocked.Increment(SharedState.ActiveIndex)
+            Dim probeThread As New Threading.Thread(AddressOf probe.Run)
+            probeThread.IsBackground = True
+            probeThread.Start()
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' The IPv4 address that text gives (an address, or a host name resolved to its first IPv4
+    ''' address) as a number, or -1 when it gives none.
+    ''' </summary>
+    Private Function AddressValue(ByVal text As String) As Long
+        Try
+            If text.Trim = String.Empty Then Return -1
+            Dim address As Net.IPAddress = Nothing
+            If Not Net.IPAddress.TryParse(text.Trim, address) Then
+                address = Array.Find(Net.Dns.GetHostAddresses(text.Trim), Function(a) a.AddressFamily = Net.Sockets.AddressFamily.InterNetwork)
+            End If
+            Dim b() As Byte = address.GetAddressBytes()
+            If b.Length <> 4 Then Return -1
+            Return (CLng(b(0)) << 24) Or (CLng(b(1)) << 16) Or (CLng(b(2)) << 8) Or CLng(b(3))
+        Catch ex As Exception
+            Return -1
+        End Try
+    End Function
+
+    Private Function ToAddress(ByVal value As Long) As Net.IPAddress
+        Return New Net.IPAddress(New Byte() {CByte((value >> 24) And 255), CByte((value >> 16) And 255), CByte((value >> 8) And 255), CByte(value And 255)})
+    End Function
+
+    ''' <summary>
+    ''' Pauses the running sweep or re-list, or resumes it; their loops wait while _isPaused is set.
+    ''' </summary>
+    Private Sub TogglePause(ByVal sender As Object, ByVal e As EventArgs) Handles btnSave.Click, DeleteMenuItem.Click
+        On Error Resume Next
+        _isPaused = Not _isPaused
+    End Sub
+
+    ''' <summary>
+    ''' Ends the running sweep or re-list after the current address; its summary is still written.
+    ''' A paused run is released, so the next one does not start paused.
+    ''' </summary>
+    Private Sub StopSampling(ByVal sender As Object, ByVal e As EventArgs) Handles btnStop.Click, PasteMenuItem.Click
+        On Error Resume Next
+        StopRequested = True
+        _isPaused = False
+    End Sub
+
+    ''' <summary>
+    ''' Draws the reply times of the answering addresses (ItemScores, labelled by ItemKeys) in
+    ''' HistogramPicture, with the band width of TrackBarMaxResults (_chartStyle) and the mode of the
+    ''' four mode buttons (maximum, minimum, average or last value per bucket).
+    ''' </summary>
+    Private Sub UpdateHistogramChart()
+        On Error Resume Next
+
+        Dim objGraph As HistogramChart = New HistogramChart(HistogramPicture.Width, HistogramPicture.Height)
+        objGraph.sn(ItemScores.ToArray)
+        objGraph.so(ItemKeys.ToArray)
+        objGraph.sn(40)
+        objGraph.so(20)
+        objGraph.sp(45)
+        objGraph.sq(50)
+        objGraph.sn(True)
+        objGraph.ss(7)
+        objGraph.sq(False)
+        objGraph.sn(New Font(StringLookup.GetString2(-118235433), 7, FontStyle.Regular))
+        objGraph.ta(7)
+        objGraph.tc(_chartStyle)
+        objGraph.sn(ResourceStrings.Texts(357))
+        objGraph.so(New Font(StringLookup.GetString2(-118235433), 10, FontStyle.Bold))
+        objGraph.td(1)
+        objGraph.te(3)
+        objGraph.sv(New Pen(Color.Black, 1))
+        objGraph.st(System.Drawing.Brushes.White)
+        objGraph.tf(3)
+        objGraph.tg(2)
+        objGraph.th(2)
+        objGraph.sw(New Pen(Color.Gray, 1))
+        objGraph.sp(ResourceStrings.Texts(358))
+        objGraph.so(ResourceStrings.Texts(359))
+        objGraph.sq(ResourceStrings.Texts(360))
+        objGraph.sr(ResourceStrings.Texts(361))
+        objGraph.sp(New Font(StringLookup.GetString2(-118235433), 7, FontStyle.Regular))
+        If Item321.Checked Then
+            objGraph.sz(1)
+        ElseIf Item322.Checked Then
+            objGraph.sz(2)
+        ElseIf Item323.Checked Then
+            objGraph.sz(3)
+        Else
+            objGraph.sz(4)
+        End If
+        objGraph.sv(False)
+        objGraph.ggt()
+
+        HistogramPicture.Image = objGraph.sn()
+    End Sub
+
+    ''' <summary>
+    ''' Lays out the pie of passed, failed and skipped addresses (ChartValues, in percent) with its
+    ''' legend in ChartPicture and draws it; RenderPieSlices redraws it with new shares.
+    ''' </summary>
+    Private Sub UpdatePieChart()
+        On Error Resume Next
+
+        _pieChart = New ChartRenderer(ChartPicture.Width, ChartPicture.Height)
+        _pieChart.ws(214)
+        _pieChart.wt(174)
+        _pieChart.wx(11 * 2)
+        _pieChart.wt(Brushes.LightCyan)
+        _pieChart.ws(New Rectangle(234, 66, 100, 135))
+        _pieChart.wy(250)
+        _pieChart.wz(81)
+        _pieChart.ws(ResourceStrings.Texts(318))
+        _pieChart.ws(New String() {ResourceStrings.Texts(598), ResourceStrings.Texts(599), ResourceStrings.Texts(429)})
+        _pieChart.ws(New Color() {Color.LimeGreen, Color.Red, Color.Gray})
+        RenderPieSlices()
+    End Sub
+
+    Private Sub RenderPieSlices()
+        On Error Resume Next
+        _pieChart.ws(ChartValues)
+        _pieChart.ggv()
+        ChartPicture.Image = _pieChart.ws()
     End Sub
 
 End Class

@@ -332,7 +332,7 @@ Partial Friend NotInheritable Class MainForm6
     End Sub
 
     'Highlight the text of the clicked list entry in the report
-    Private Sub OnResultMouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles _resultTable.MouseDown
+    Private Sub OnResultMouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles _resultTable.MouseUp
         On Error Resume Next
         Dim iFrom As Integer
         Dim tBgColor As Color
@@ -508,7 +508,7 @@ Partial Friend NotInheritable Class MainForm6
         If tSPattern <> String.Empty Then
             tSbSeg = New StringBuilder
             With tSbSeg
-                If _resultTable.SelectedItems(0).SubItems(0).Text <> String.Empty Then
+                If tSPattern <> String.Empty Then
                     .Append(StringLookup.GetString2(-118298043))
                     .Append(tSPattern)
                     .Append(":"c)
