@@ -648,6 +648,9 @@ Partial Friend NotInheritable Class MainForm
 	''' </summary>
 	Private Sub ImprimirTexto(ByVal sender As Object, ByVal e As System.EventArgs)
 		Try
+			' Mono's preview leaves its preview controller on the document, so a print after a
+			' preview would only draw preview pages; the standard controller sends them to the printer.
+			PrintDocument1.PrintController = New System.Drawing.Printing.StandardPrintController
 			PrintDocument1.Print()
 		Catch ex As Exception
 			MsgBox(ResourceStrings.Texts(197), MsgBoxStyle.Critical, ResourceStrings.Texts(198))

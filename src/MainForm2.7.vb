@@ -757,7 +757,11 @@ Partial Friend NotInheritable Class MainForm2
         Menu3Item3.Text = ResourceStrings.Texts(236)
         ' The filter string alternates descriptions and patterns. The order of the four entries
         ' fixes the 1-based FilterIndex values.
-        SaveDialog.Filter = ResourceStrings.Texts(328) & StringLookup.GetString2(-118237456) & ResourceStrings.Texts(329) & StringLookup.GetString2(-118228517) & ResourceStrings.Texts(330) & StringLookup.GetString2(-118237466) & ResourceStrings.Texts(266) & StringLookup.GetString2(-118237476)
+        Try
+            SaveDialog.Filter = ResourceStrings.Texts(328) & StringLookup.GetString2(-118237456) & ResourceStrings.Texts(329) & StringLookup.GetString2(-118228517) & ResourceStrings.Texts(330) & StringLookup.GetString2(-118237466) & ResourceStrings.Texts(266) & StringLookup.GetString2(-118237476)
+        Catch ex As ArgumentException
+            ' The filter is a hidden text; its placeholder is no valid filter, so the dialog lists no file types.
+        End Try
         ContextGroup2Item1.Text = ResourceStrings.Texts(216)
         Menu2Group1.Text = ResourceStrings.Texts(210)
         Menu3Item1.Text = ResourceStrings.Texts(220)

@@ -1118,7 +1118,11 @@ Partial Class MainForm2
         Me.SaveDialog.AddExtension = False
         Me.SaveDialog.DefaultExt = StringLookup.GetString2(-118229948)
         Me.SaveDialog.FileName = StringLookup.GetString2(-118240687)
-        Me.SaveDialog.Filter = StringLookup.GetString2(-118229938)
+        Try
+            Me.SaveDialog.Filter = StringLookup.GetString2(-118229938)
+        Catch ex As ArgumentException
+            ' The filter is a hidden text; its placeholder is no valid filter, so the dialog lists no file types.
+        End Try
         '
         'ContextMenu
         '
@@ -1786,7 +1790,11 @@ Partial Class MainForm2
         '
         Me.ExportDialog.AddExtension = False
         Me.ExportDialog.DefaultExt = StringLookup.GetString2(-118229254)
-        Me.ExportDialog.Filter = StringLookup.GetString2(-118229276)
+        Try
+            Me.ExportDialog.Filter = StringLookup.GetString2(-118229276)
+        Catch ex As ArgumentException
+            ' The filter is a hidden text; its placeholder is no valid filter, so the dialog lists no file types.
+        End Try
         '
         'AutoLogCheckBox
         '

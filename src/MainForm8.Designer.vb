@@ -212,6 +212,7 @@ Partial Friend NotInheritable Class MainForm8
         Me._imageSaveDialog = New System.Windows.Forms.SaveFileDialog()
         Me._saveDialog = New System.Windows.Forms.SaveFileDialog()
         Me._notifyIcon = New System.Windows.Forms.NotifyIcon(Me._components)
+        Me._notifyIcon.Icon = System.Drawing.SystemIcons.Application
         Me._printDocument = New System.Drawing.Printing.PrintDocument()
         Me.SuspendLayout()
 

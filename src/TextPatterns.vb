@@ -3,7 +3,7 @@ Imports System.Text.RegularExpressions
 
 Friend Module TextPatterns
 
-    Friend HostNamePattern As New Regex("^((?=.*(::))(?!.*\3.+\3))\3?([\dA-F]{1,4}(\3|:land\D)){7}[\dA-F]{1,4}$")
+    Friend HostNamePattern As New Regex("^(([a-zA-Z0-9]|[a-zA-Z0-9][a-zA-Z0-9\-]*[a-zA-Z0-9])\.)*([A-Za-z0-9]|[A-Za-z0-9][A-Za-z0-9\-]*[A-Za-z0-9])$")
     Friend IpAddressPattern As New Regex("^((25[0-5]|2[0-4]\d|1\d\d|[1-9]\d|\d)\.){3}(25[0-5]|2[0-4]\d|1\d\d|[1-9]\d|\d)$")
     ''' <summary>
     ''' Same shape-only rule as NetworkHelper.IsIpAddress.
