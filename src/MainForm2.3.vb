@@ -34,10 +34,10 @@ Partial Friend NotInheritable Class MainForm2
 
         output = New StringBuilder
 
-        ContentRichTextBox.Clear()
-        ContentRichTextBox.AppendText(StringLookup.GetString2(-118228672))
-        ContentRichTextBox.AppendText(DocumentTitle)
-        ContentRichTextBox.AppendText(StringLookup.GetString2(-118243313))
+        BeginInvoke(New MethodInvoker(AddressOf ContentRichTextBox.Clear))
+        AppendLog(StringLookup.GetString2(-118228672))
+        AppendLog(DocumentTitle)
+        AppendLog(StringLookup.GetString2(-118243313))
 
         Dim resolved As String
         ' A literal IP is used as given; any other text goes through name resolution, and an empty
@@ -73,9 +73,7 @@ Partial Friend NotInheritable Class MainForm2
                 .Append(StringLookup.GetString2(-118243313))
                 .Append(StringLookup.GetString2(-118228699))
             End With
-            ContentRichTextBox.AppendText(output.ToString())
-            ContentRichTextBox.SelectionStart = ContentRichTextBox.TextLength
-            ContentRichTextBox.ScrollToCaret()
+            AppendLog(output.ToString(), True)
             Exit Sub
         End If
 
@@ -99,7 +97,7 @@ Partial Friend NotInheritable Class MainForm2
             .Append(":"c)
             .Append(StringLookup.GetString2(-118243313))
         End With
-        ContentRichTextBox.AppendText(output.ToString())
+        AppendLog(output.ToString())
 
         Dim iteration As Integer = 0
         PendingOutput = New StringBuilder
@@ -114,10 +112,10 @@ Partial Friend NotInheritable Class MainForm2
                 ' final elapsed time therefore leaves out time spent paused.
                 elapsedTicks = elapsedTicks + (Now.Ticks - lastTicks)
                 If PendingOutput.Length > 0 Then
-                    ContentRichTextBox.AppendText(PendingOutput.ToString())
+                    AppendLog(PendingOutput.ToString())
                     PendingOutput = New StringBuilder
                 End If
-                If SaveLogsCheckBox.Checked Then ContentRichTextBox.ScrollToCaret()
+                If SaveLogsCheckBox.Checked Then AppendLog(String.Empty, True)
                 OutputLabel.Text = successCount.ToString()
                 WarningLabel.Text = TotalCount.ToString()
 
@@ -283,9 +281,9 @@ Partial Friend NotInheritable Class MainForm2
             If Now.Ticks > NextRefreshTicks Then
                 NextRefreshTicks = Now.Ticks + RefreshInterval
                 If AutoLogCheckBox.Checked Then
-                    ContentRichTextBox.AppendText(PendingOutput.ToString())
+                    AppendLog(PendingOutput.ToString())
                     PendingOutput = New StringBuilder
-                    If SaveLogsCheckBox.Checked Then ContentRichTextBox.ScrollToCaret()
+                    If SaveLogsCheckBox.Checked Then AppendLog(String.Empty, True)
                 End If
 
                 If EnableCheckBox.Checked Then
@@ -341,7 +339,7 @@ Partial Friend NotInheritable Class MainForm2
         elapsedTicks = CInt((Now.Ticks - lastTicks + elapsedTicks) * 0.0001)
 
         If PendingOutput.Length > 0 Then
-            ContentRichTextBox.AppendText(PendingOutput.ToString())
+            AppendLog(PendingOutput.ToString())
             PendingOutput = New StringBuilder
         End If
 
@@ -431,12 +429,27 @@ Partial Friend NotInheritable Class MainForm2
 
         End With
 
-        ContentRichTextBox.Text &= output.ToString()
+        AppendLog(output.ToString(), True)
 
-        ContentRichTextBox.SelectionStart = ContentRichTextBox.TextLength
-        ContentRichTextBox.ScrollToCaret()
         IsRunning = False
 
+    End Sub
+
+    ''' <summary>
+    ''' Appends text to the log on the window's own thread, and with toEnd puts the caret at its
+    ''' end and scrolls there. The worker posts it: under Mono a scroll of the box from the worker
+    ''' waits on the X connection that the window's thread reads, and the program stops.
+    ''' </summary>
+    Private Sub AppendLog(ByVal text As String, Optional ByVal toEnd As Boolean = False)
+        If InvokeRequired Then
+            BeginInvoke(New Action(Of String, Boolean)(AddressOf AppendLog), text, toEnd)
+            Exit Sub
+        End If
+        ContentRichTextBox.AppendText(text)
+        If toEnd Then
+            ContentRichTextBox.SelectionStart = ContentRichTextBox.TextLength
+            ContentRichTextBox.ScrollToCaret()
+        End If
     End Sub
 
     Private Sub HandleFormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs) Handles Me.FormClosing

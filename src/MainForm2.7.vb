@@ -168,6 +168,9 @@ Partial Friend NotInheritable Class MainForm2
     ''' </summary>
     Private Sub PrintLog(ByVal e As System.Object, ByVal i As System.EventArgs) Handles UndoToolButton.Click, Menu1Item7.Click
         Try
+            ' Mono's preview leaves its own controller on the document, so a print after a preview
+            ' would only draw preview pages; the standard controller sends the job to the printer.
+            LogPrintDocument.PrintController = New System.Drawing.Printing.StandardPrintController
             LogPrintDocument.Print()
         Catch ex As Exception
             MsgBox(ResourceStrings.Texts(197), MsgBoxStyle.Critical, ResourceStrings.Texts(198))

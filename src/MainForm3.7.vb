@@ -385,7 +385,7 @@ Partial Friend NotInheritable Class MainForm3
                     strSaveName.Append("-"c)
                     strSaveName.Append(Month(Now).ToString("00"))
                     strSaveName.Append("-"c)
-                    strSaveName.Append(DatePart("ww", Now).ToString("00"))
+                    strSaveName.Append(DatePart("d", Now).ToString("00"))
                     strSaveName.Append("_"c)
                     strSaveName.Append(Hour(Now).ToString("00"))
                     strSaveName.Append(ResourceStrings.Texts(391))
@@ -416,9 +416,9 @@ Partial Friend NotInheritable Class MainForm3
     Private Sub SaveDocument()
         Try
             With Me.SaveDialog
-                ' strSecond holds the week-of-year number from DatePart("ww"). It fills the third
+                ' strSecond holds the day of the month from DatePart("d"). It fills the third
                 ' date slot in both the report timestamp and the default file name.
-                Dim strSecond As String = DatePart("ww", Now).ToString("00")
+                Dim strSecond As String = DatePart("d", Now).ToString("00")
                 Dim strMonth As String = Month(Now).ToString("00")
                 Dim strYear As String = Year(Now).ToString("00")
                 Dim strHours As String = Hour(Now).ToString("00")

@@ -12,7 +12,7 @@ Partial Friend NotInheritable Class MainForm4
     ''' every branch below. There are four outcomes: an address, a host name, other text, or no
     ''' selection.
     ''' </summary>
-    Private Sub RefreshSearchResults() Handles RichTextBoxResultados.SelectionChanged
+    Private Sub RefreshSearchResults() Handles RichTextBoxResultados.SelectionChanged, EditorContextMenu.Opening, Item237.DropDownOpening
         ' Any statement that fails is skipped and the next one runs. One failing control keeps its
         ' old text and state while the rest are still updated, and the caller never sees an
         ' exception.

@@ -83,6 +83,8 @@ Partial Friend NotInheritable Class MainForm4
         ' time.
         If Not _menusBuilt Then
             _menusBuilt = True
+            ' The selection the menus are built for, so a changed selection is seen above.
+            _searchText = RichTextBoxResultados.SelectedText
             Dim isEnabled As Boolean
             Dim word As String = String.Empty
             Dim wordType As Integer, wordEnd As Integer, wordStart As Integer
@@ -174,7 +176,7 @@ Partial Friend NotInheritable Class MainForm4
     ''' <summary>
     ''' A paint runs only the cheap key and count check unless something changed.
     ''' </summary>
-    Private Sub RefreshMenusOnPaint(sender As Object, e As PaintEventArgs) Handles RichTextBoxResultados.Paint
+    Private Sub RefreshMenusOnPaint(sender As Object, e As PaintEventArgs) Handles Me.Paint
         On Error Resume Next
         RebuildContextMenus()
     End Sub

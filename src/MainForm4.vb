@@ -550,6 +550,8 @@ Partial Friend NotInheritable Class MainForm4
 
         SyncLock SharedState.Entries
             Dim answered As New List(Of Integer)(SharedState.Entries.Keys)
+            ' Probes still running after a Stop may answer for addresses the sweep did not reach.
+            answered.RemoveAll(Function(index) index >= ProgressMinimum + ItemsProcessed)
             answered.Sort()
             SharedState.SelectedIds = answered.ToArray
         End SyncLock

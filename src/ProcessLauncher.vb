@@ -27,6 +27,19 @@ Friend Module ProcessLauncher
                 Dim lookupWindow As New MainForm7
                 lookupWindow.AddressBox.Text = text
                 lookupWindow.Show()
+            Case StringLookup.GetString2(-118236895)
+                Dim traceWindow As New MainForm3
+                traceWindow.DocumentName = text
+                traceWindow.Show()
+            Case StringLookup.GetString2(-118236700)
+                Dim sweepWindow As New MainForm4
+                sweepWindow.DocumentName = text
+                sweepWindow.HostNameTextBox.Text = text
+                sweepWindow.Show()
+            Case StringLookup.GetString2(-118236707)
+                Dim wmiWindow As New MainForm6
+                wmiWindow.AppName = text
+                wmiWindow.Show()
             Case Else
                 LaunchTool(key, text)
         End Select

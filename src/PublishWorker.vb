@@ -1,7 +1,7 @@
 ''' <summary>
-''' Shows a form modally as a thread's entry point: the forms create the window (the text editor
-''' with a report), put it in _dialog and start a new STA thread on OpenDialog, so their own
-''' window stays responsive.
+''' Shows a form as a thread's entry point: the forms create the window (the text editor with a
+''' report), put it in _dialog and start a new STA thread on OpenDialog, so their own window stays
+''' responsive.
 ''' </summary>
 Friend Class PublishWorker
 
@@ -14,8 +14,12 @@ Friend Class PublishWorker
         If source IsNot Nothing Then _dialog = source._dialog
     End Sub
 
+    ''' <summary>
+    ''' The dialog was created on the program's UI thread, so it is shown there: a window whose
+    ''' controls belong to one thread while its messages run on another crashes under Mono.
+    ''' </summary>
     Friend Sub OpenDialog()
-        _dialog.ShowDialog()
+        Application.OpenForms(0).BeginInvoke(New MethodInvoker(AddressOf _dialog.Show))
     End Sub
 
 End Class

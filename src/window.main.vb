@@ -36,11 +36,10 @@ Partial Friend NotInheritable Class MainForm3
 
         For LinhasTabela As Integer = 1 To ResultsView.Items.Count
             For j = 1 To 3
-                ' An empty cell counts in ProcessedCount and plots as 0, but it is not added to
-                ' _totalCount.
+                ' An empty cell (a probe not sent yet) is neither counted nor plotted.
                 If (ResultsView.Items(LinhasTabela - 1).SubItems(j).Text) = String.Empty Then
                     TmpMedia = 0
-                    ProcessedCount += 1
+                    Continue For
                 ElseIf (ResultsView.Items(LinhasTabela - 1).SubItems(j).Text = StringLookup.GetString2(-118300009)) Then
                     _totalCount += 1
                     TmpMedia = 0

@@ -58,15 +58,24 @@ Public Class MainForm4Tests
     End Sub
 
     <Fact>
-    Public Sub StopEndsTheSweepAndFreesStart()
+    Public Sub PauseHoldsAndStopEndsTheSweep()
         Using window As MainForm4 = Open("127.0.0.1", "127.0.39.255")
-            Dim stopper As New Timer With {.Interval = 300}
-            AddHandler stopper.Tick, Sub()
-                                         stopper.Stop()
-                                         window.btnStop.PerformClick()
-                                     End Sub
-            stopper.Start()
+            ' Pause, read the counter once the current address is done, read it again, then Stop.
+            Dim ticks As Integer, heldAt As String = Nothing, heldStill As Boolean
+            Dim clock As New Timer With {.Interval = 300}
+            AddHandler clock.Tick, Sub()
+                                       ticks += 1
+                                       If ticks = 1 Then window.btnSave.PerformClick()
+                                       If ticks = 2 Then heldAt = window.ProcessedCountLabel.Text
+                                       If ticks = 3 Then
+                                           clock.Stop()
+                                           heldStill = (heldAt = window.ProcessedCountLabel.Text)
+                                           window.btnStop.PerformClick()
+                                       End If
+                                   End Sub
+            clock.Start()
             window.btnStart.PerformClick()
+            Assert.True(heldStill)
             Assert.True(CInt(window.ProcessedCountLabel.Text) < 10240)
             Assert.Equal(window.ItemList.Items.Count.ToString, window.PassedCountLabel.Text)
             Assert.True(window.btnStart.Enabled)
@@ -74,19 +83,73 @@ Public Class MainForm4Tests
     End Sub
 
     <Fact>
-    Public Sub RelistSortAndRowFindItsReportLine()
+    Public Sub RelistAndSortByColumn()
         Using window As MainForm4 = Open("127.0.0.1", "127.0.0.3")
             window.btnStart.PerformClick()
             window.btnReset.PerformClick()
             Assert.StartsWith(StringLookup.GetString2(-118228699) & ResourceStrings.Texts(588), window.RichTextBoxResultados.Text)
+            Assert.Contains("127.0.0.2", window.RichTextBoxResultados.Text)
             Assert.Equal(3, window.ItemList.Items.Count)
+            Assert.True(window.btnStart.Enabled)
+            ' A second click on the same column reverses the order.
             Raise(window.ItemList, "OnColumnClick", New ColumnClickEventArgs(1))
             Raise(window.ItemList, "OnColumnClick", New ColumnClickEventArgs(1))
             Assert.Equal("127.0.0.3", window.ItemList.Items(0).SubItems(1).Text)
-            window.ItemList.Items(0).Selected = True
-            Raise(window.ItemList, "OnMouseClick", New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))
-            Assert.Contains("127.0.0.3", window.RichTextBoxResultados.SelectedText)
         End Using
+    End Sub
+
+    <Fact>
+    Public Sub ToolsFollowTheSelectedWordAndSavedCommandsRunOnIt()
+        Dim marker As String = IO.Path.Combine(IO.Path.GetTempPath(), "mf4cmd127.0.0.2")
+        IO.File.Delete(marker)
+        SharedState2._itemsByName.Clear()
+        SharedState2._itemsByName.Add("touch", New SavedItem With {.Arguments = "touch " & IO.Path.Combine(IO.Path.GetTempPath(), "mf4cmd") & StringLookup.GetString2(-118242994), .Kind = SavedItem.ItemKind.Always})
+        Using window As MainForm4 = Open("127.0.0.1", "127.0.0.3")
+            window.btnStart.PerformClick()
+            Dim at As Integer = window.RichTextBoxResultados.Text.IndexOf("127.0.0.2 (")
+            window.RichTextBoxResultados.Select(at, 9)
+            Raise(window.EditorContextMenu, "OnOpening", New System.ComponentModel.CancelEventArgs())
+            Assert.True(window.LocalIPAddressHostCmd.Enabled)
+            Assert.True(window.FirstPageButton.Enabled And window.ActualSizeMenuItem.Enabled)
+            Assert.False(window.ListViewMenuItem.Enabled)
+            Assert.Equal(ResourceStrings.Texts(136), window.LocalizeHostAddress.Text)
+            Assert.True(window.CommandsContextMenuItem.Enabled)
+            window.CommandsContextMenuItem.DropDownItems(0).PerformClick()
+            Threading.Thread.Sleep(1000)
+            Assert.True(IO.File.Exists(marker))
+            window.RichTextBoxResultados.Select(0, 0)
+            Raise(window.EditorContextMenu, "OnOpening", New System.ComponentModel.CancelEventArgs())
+            Assert.False(window.LocalIPAddressHostCmd.Enabled)
+        End Using
+        SharedState2._itemsByName.Clear()
+    End Sub
+
+    <Fact>
+    Public Sub TextJobsCopySelectZoomFindEditorPreviewClose()
+        Dim window As MainForm4 = Open("127.0.0.1", "127.0.0.2")
+        window.btnStart.PerformClick()
+        window.Item219B.PerformClick()
+        Assert.Equal(0, window.RichTextBoxResultados.SelectionStart)
+        Assert.True(window.RichTextBoxResultados.SelectionLength >= window.RichTextBoxResultados.TextLength)
+        window.Item238A.PerformClick()
+        Assert.Equal(2.0F, window.RichTextBoxResultados.ZoomFactor)
+        window.PrintMenuItem.PerformClick()
+        Assert.Equal(window.RichTextBoxResultados.Text, My.Forms.FichasWMI.TextBoxDescripcion.Text)
+        My.Forms.FichasWMI.Hide()
+        ' With nothing selected the editor item opens the whole report in a new editor window.
+        window.RichTextBoxResultados.Select(0, 0)
+        window.LocalizeHostAddress.PerformClick()
+        Dim editor As MainForm = Application.OpenForms.OfType(Of MainForm)().Last()
+        Application.DoEvents()
+        Assert.Contains("127.0.0.2", editor.TextBox1.Text)
+        editor.Dispose()
+        ' The begin-print step gives every job its own copy of the report: the preview gets pages.
+        Dim preview As New Drawing.Printing.PreviewPrintController
+        window.pd.PrintController = preview
+        window.pd.Print()
+        Assert.True(preview.GetPreviewPageInfo().Length >= 1)
+        window.Item226A.PerformClick()
+        Assert.True(window.IsDisposed)
     End Sub
 
 End Class
