@@ -88,8 +88,12 @@ Partial Friend NotInheritable Class MainForm3
         ' FileDialog.Filter must parse as alternating description and pattern parts; if the joined
         ' pieces do not form complete pairs, assigning it raises ArgumentException. Keep the Texts
         ' and lookup parts in the same order and count.
-        SaveDialog.Filter = ResourceStrings.Texts(328) & StringLookup.GetString2(-118237456) & ResourceStrings.Texts(329) & StringLookup.GetString2(-118228517) _
+        Try
+            SaveDialog.Filter = ResourceStrings.Texts(328) & StringLookup.GetString2(-118237456) & ResourceStrings.Texts(329) & StringLookup.GetString2(-118228517) _
             & ResourceStrings.Texts(330) & StringLookup.GetString2(-118237466) & ResourceStrings.Texts(266) & StringLookup.GetString2(-118237476)
+        Catch ex As ArgumentException
+            ' The filter is made of hidden texts; their placeholders are no valid filter, so the dialog lists no file types.
+        End Try
         PopupMenuItem13.Text = ResourceStrings.Texts(216)
         ToolMenuItemGroup1.Text = ResourceStrings.Texts(210)
         ThirdMenuItem.Text = ResourceStrings.Texts(220)

@@ -7,6 +7,9 @@ Friend Class PublishWorker
 
     Friend _dialog As Form
 
+    ''' <summary>The context of the thread that makes the worker: the UI thread's, where it has one.</summary>
+    Private ReadOnly _uiContext As Threading.SynchronizationContext = Threading.SynchronizationContext.Current
+
     ''' <summary>
     ''' Takes over the dialog of another worker; the callers pass Nothing and set _dialog next.
     ''' </summary>
@@ -19,7 +22,11 @@ Friend Class PublishWorker
     ''' controls belong to one thread while its messages run on another crashes under Mono.
     ''' </summary>
     Friend Sub OpenDialog()
-        Application.OpenForms(0).BeginInvoke(New MethodInvoker(AddressOf _dialog.Show))
+        If Not TypeOf _uiContext Is WindowsFormsSynchronizationContext Then
+            _dialog.ShowDialog()
+        Else
+            _uiContext.Post(Sub(state) _dialog.Show(), Nothing)
+        End If
     End Sub
 
 End Class
