@@ -242,9 +242,10 @@ Public Class PingWindowTests
         Using window As MainForm2 = OpenLive("127.0.0.1", "1")
             WaitFor(Ended(window), 15)
             window.ContentRichTextBox.Select(0, 0)
+            Dim others As MainForm() = Application.OpenForms.OfType(Of MainForm)().ToArray()
             window.Menu1Item2.PerformClick()
-            WaitFor(Function() Application.OpenForms.OfType(Of MainForm)().Any(), 5)
-            Using editor As MainForm = Application.OpenForms.OfType(Of MainForm)().Last()
+            WaitFor(Function() Application.OpenForms.OfType(Of MainForm)().Except(others).Any(), 5)
+            Using editor As MainForm = Application.OpenForms.OfType(Of MainForm)().Except(others).Single()
                 Assert.Equal(window.ContentRichTextBox.Text.TrimEnd(), editor.TextBox1.Text.TrimEnd())
             End Using
         End Using
