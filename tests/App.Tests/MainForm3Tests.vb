@@ -170,10 +170,7 @@ Public Class MainForm3Tests
             Using saved As System.Drawing.Image = System.Drawing.Image.FromFile(path)
                 Assert.Equal(window.FirstPictureBox.Width, saved.Width)
             End Using
-            Dim preview As New PreviewPrintController
-            window.PrintDocument1.PrintController = preview
-            window.PrintDocument1.Print()
-            Assert.NotEmpty(preview.GetPreviewPageInfo())
+            Assert.True(PreviewPageCount(window.PrintDocument1) > 0)
         End Using
     End Sub
 

@@ -144,10 +144,7 @@ Public Class MainForm4Tests
         Assert.Contains("127.0.0.2", editor.TextBox1.Text)
         editor.Dispose()
         ' The begin-print step gives every job its own copy of the report: the preview gets pages.
-        Dim preview As New Drawing.Printing.PreviewPrintController
-        window.pd.PrintController = preview
-        window.pd.Print()
-        Assert.True(preview.GetPreviewPageInfo().Length >= 1)
+        Assert.True(PreviewPageCount(window.pd) >= 1)
         window.Item226A.PerformClick()
         Assert.True(window.IsDisposed)
     End Sub

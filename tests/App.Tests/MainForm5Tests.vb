@@ -86,10 +86,7 @@ Public Class MainForm5Tests
                 Dim item As ToolStripItem = window.CustomItemsMenuItem.DropDownItems(SharedState2._itemsByName.Keys.ToList().IndexOf("t57"))
                 Assert.True(item.Enabled)
                 item.PerformClick()
-                Dim waited As Integer
-                Do Until File.Exists(mark & "127.0.0.1") OrElse waited > 5000
-                    Thread.Sleep(50) : waited += 50
-                Loop
+                WaitFor(Function() File.Exists(mark & "127.0.0.1"), 5)
                 Assert.True(File.Exists(mark & "127.0.0.1"))
             End Using
         Finally
@@ -112,10 +109,7 @@ Public Class MainForm5Tests
         window.ZoomInToolButton.PerformClick()
         Assert.Equal(zoom + 1, window.TextEditorBox.ZoomFactor)
         ' The preview's pages: 2000 words take more than one, and the run ends.
-        Dim preview As New PreviewPrintController
-        window.TextPrintDocument.PrintController = preview
-        window.TextPrintDocument.Print()
-        Assert.True(preview.GetPreviewPageInfo().Length > 1)
+        Assert.True(PreviewPageCount(window.TextPrintDocument) > 1)
         window.ExitToolButton.PerformClick()
         Assert.True(window.IsDisposed)
     End Sub

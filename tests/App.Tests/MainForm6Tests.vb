@@ -165,10 +165,7 @@ Public Class MainForm6Tests
                 End Using
                 Raise(window._editorContextMenu, "OnOpening", New System.ComponentModel.CancelEventArgs())
                 window._customMenu.DropDownItems(SharedState2._itemsByName.Keys.ToList().IndexOf("mf6")).PerformClick()
-                Dim waited As Integer
-                Do Until File.Exists(mark & "127.0.0.1") OrElse waited > 5000
-                    Thread.Sleep(50) : waited += 50
-                Loop
+                WaitFor(Function() File.Exists(mark & "127.0.0.1"), 5)
                 Assert.True(File.Exists(mark & "127.0.0.1"))
             End Using
         Finally
@@ -195,10 +192,7 @@ Public Class MainForm6Tests
         window._findToolButton.PerformClick()
         Assert.Equal("word1", My.Forms.FichasWMI.TextBoxDescripcion.Text)
         ' The preview's pages: 2000 words take more than one, and the run ends.
-        Dim preview As New PreviewPrintController
-        window._printDocument.PrintController = preview
-        window._printDocument.Print()
-        Assert.True(preview.GetPreviewPageInfo().Length > 1)
+        Assert.True(PreviewPageCount(window._printDocument) > 1)
         window._exitToolButton.PerformClick()
         Assert.True(window.IsDisposed)
     End Sub

@@ -67,10 +67,7 @@ Public Class MainForm7Tests
                 Dim item As ToolStripItem = window.CustomItem.DropDownItems(SharedState2._itemsByName.Keys.ToList().IndexOf("t57"))
                 Assert.True(item.Enabled)
                 item.PerformClick()
-                Dim waited As Integer
-                Do Until File.Exists(mark & "127.0.0.1") OrElse waited > 5000
-                    Thread.Sleep(50) : waited += 50
-                Loop
+                WaitFor(Function() File.Exists(mark & "127.0.0.1"), 5)
                 Assert.True(File.Exists(mark & "127.0.0.1"))
             End Using
         Finally
@@ -93,10 +90,7 @@ Public Class MainForm7Tests
         window.ExpandButton.PerformClick()
         Assert.Equal(zoom + 1, window.TextEditor.ZoomFactor)
         ' The preview's pages: 2000 words take more than one, and the run ends.
-        Dim preview As New PreviewPrintController
-        window.PrintDocument1.PrintController = preview
-        window.PrintDocument1.Print()
-        Assert.True(preview.GetPreviewPageInfo().Length > 1)
+        Assert.True(PreviewPageCount(window.PrintDocument1) > 1)
         window.ExitButton.PerformClick()
         Assert.True(window.IsDisposed)
     End Sub

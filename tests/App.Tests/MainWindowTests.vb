@@ -22,15 +22,6 @@ Public Class MainWindowTests
         Return GetType(MainForm8).GetField(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(window)
     End Function
 
-    ''' <summary>Pumps the window's messages until done returns True, at most seconds long.</summary>
-    Private Shared Sub WaitFor(ByVal done As Func(Of Boolean), ByVal seconds As Double)
-        Dim limit As Date = Now.AddSeconds(seconds)
-        Do Until done() OrElse Now > limit
-            Application.DoEvents()
-            Threading.Thread.Sleep(20)
-        Loop
-    End Sub
-
     ''' <summary>Two echoes to each host, 100 ms apart, started with the Start button.</summary>
     Private Shared Sub PingHosts(ByVal window As MainForm8, ParamArray hosts() As String)
         window._wordListBox.Items.AddRange(hosts)
@@ -181,10 +172,7 @@ Public Class MainWindowTests
     Public Sub ReportIsPrintedOnPages()
         Using window As MainForm8 = OpenWindow()
             PingHosts(window, "127.0.0.1")
-            Dim preview As New Drawing.Printing.PreviewPrintController
-            window._printDocument.PrintController = preview
-            window._printDocument.Print()
-            Assert.NotEmpty(preview.GetPreviewPageInfo())
+            Assert.True(PreviewPageCount(window._printDocument) > 0)
             ' The job's text is dropped at its end, so the next job starts empty.
             Assert.Equal(0, CType(Value(window, "_chartRenderer"), RichTextBox).TextLength)
         End Using

@@ -24,15 +24,6 @@ Public Class PingWindowTests
         Return window
     End Function
 
-    ''' <summary>Pumps messages (the run itself pumps while it lasts) until done, at most seconds long.</summary>
-    Private Shared Sub WaitFor(ByVal done As Func(Of Boolean), ByVal seconds As Double)
-        Dim limit As Date = Now.AddSeconds(seconds)
-        Do Until done() OrElse Now > limit
-            Application.DoEvents()
-            Threading.Thread.Sleep(20)
-        Loop
-    End Sub
-
     Private Shared Function Ended(ByVal window As MainForm2) As Func(Of Boolean)
         ' The box starts with the closing text, so the summary's caption is looked for too.
         Return Function() window.ContentRichTextBox.Text.Contains(ResourceStrings.Texts(539) & ":") AndAlso window.ContentRichTextBox.Text.EndsWith(SummaryEnd)
@@ -227,10 +218,7 @@ Public Class PingWindowTests
             window.ContentRichTextBox.AppendText(String.Join(vbLf, Enumerable.Range(1, 150)))
             Dim counts As New List(Of Integer)
             For Each job As Integer In {1, 2}
-                Dim pages As New PreviewPrintController
-                window.LogPrintDocument.PrintController = pages
-                window.LogPrintDocument.Print()
-                counts.Add(pages.GetPreviewPageInfo().Length)
+                counts.Add(PreviewPageCount(window.LogPrintDocument))
             Next
             Assert.True(counts(0) > 1)
             Assert.Equal(counts(0), counts(1))
