@@ -665,7 +665,7 @@ Partial Friend NotInheritable Class MainForm2
                      hostBuilder.Append(thishost.ErrorCodes(X).ToString)
                      hostBuilder.Append(ResourceStrings.Texts(363))
                      hostBuilder.Append(" "c)
-                     hostBuilder.Append(StringLookup.GetString2(-118228484))
+                     hostBuilder.Append("IP")
                      hostBuilder.Append("="c)
                      hostBuilder.Append(thishost.Warnings(X))
                   Else

@@ -51,46 +51,46 @@ Partial Friend NotInheritable Class MainForm3
         With report
             .Append("<html>")
             .Append(DocumentName)
-            .Append(vbLf)
-            .Append(vbLf)
+            .Append("<br>")
+            .Append("<br>")
             .Append(ResourceStrings.Texts(420).Replace("@computer", OriginalTarget).Replace("@user", ResolvedTarget).Replace("@port", RangeEnd.ToString))
             .Append(":")
-            .Append(vbLf)
-            .Append(vbLf)
+            .Append("<br>")
+            .Append("<br>")
 
             Dim wrapWidth As Integer = 38
             ' Entries is keyed from 1 to match list item positions. Positions with no entry are
             ' left out.
             For i = 1 To Me.ResultsView.Items.Count
                 If Entries.ContainsKey(i) Then
-                    .Append(PlaceholderA.PadText(Entries(i).GetId().ToString, StringLookup.GetString2(-118236826), 3, 1, 0))
+                    .Append(PlaceholderA.PadText(Entries(i).GetId().ToString, "#", 3, 1, 0))
                     With Entries(i)
                         ' In each of the three slots, Marks(k) means Counts(k) holds a reply time.
-                        ' Otherwise Flags(k) chooses between "FAILED" and the filler.
+                        ' Otherwise Flags(k) chooses between "FAILED" and the "#" filler.
                         If .GetMarks()(0) Then
-                            report.Append(PlaceholderA.PadText(.GetCounts()(0).ToString, StringLookup.GetString2(-118236826), 6, 1, 0))
+                            report.Append(PlaceholderA.PadText(.GetCounts()(0).ToString, "#", 6, 1, 0))
                             report.Append(" ")
                             report.Append(ResourceStrings.Texts(363))
                         Else
                             If .GetFlags()(0) Then
-                                report.Append(PlaceholderA.PadText("FAILED", StringLookup.GetString2(-118236826), 9, 1, 3))
+                                report.Append(PlaceholderA.PadText("FAILED", "#", 9, 1, 3))
                             Else
-                                report.Append(PlaceholderA.PadText("#", StringLookup.GetString2(-118236826), 9, 1, 3))
+                                report.Append(PlaceholderA.PadText("#", "#", 9, 1, 3))
                             End If
                         End If
                         If .GetMarks()(1) Then
-                            report.Append(PlaceholderA.PadText(.GetCounts()(1).ToString, StringLookup.GetString2(-118236826), 6, 1, 0))
+                            report.Append(PlaceholderA.PadText(.GetCounts()(1).ToString, "#", 6, 1, 0))
                             report.Append(" ")
                             report.Append(ResourceStrings.Texts(363))
                         Else
                             If .GetFlags()(1) Then
-                                report.Append(PlaceholderA.PadText("FAILED", StringLookup.GetString2(-118236826), 9, 1, 3))
+                                report.Append(PlaceholderA.PadText("FAILED", "#", 9, 1, 3))
                             Else
-                                report.Append(PlaceholderA.PadText("#", StringLookup.GetString2(-118236826), 9, 1, 3))
+                                report.Append(PlaceholderA.PadText("#", "#", 9, 1, 3))
                             End If
                         End If
                         If .GetMarks()(2) Then
-                            report.Append(PlaceholderA.PadText(.GetCounts()(2).ToString, StringLookup.GetString2(-118236826), 6, 1, 0))
+                            report.Append(PlaceholderA.PadText(.GetCounts()(2).ToString, "#", 6, 1, 0))
                             report.Append(" ")
                             report.Append(ResourceStrings.Texts(363))
                             report.Append("  ")
@@ -98,9 +98,9 @@ Partial Friend NotInheritable Class MainForm3
                             If .GetFlags()(2) Then
                                 ' This slot gets a width of 11 instead of 9 to match the two extra
                                 ' spaces added after a reply in this slot.
-                                report.Append(PlaceholderA.PadText("FAILED", StringLookup.GetString2(-118236826), 11, 1, 5))
+                                report.Append(PlaceholderA.PadText("FAILED", "#", 11, 1, 5))
                             Else
-                                report.Append(PlaceholderA.PadText("#", StringLookup.GetString2(-118236826), 11, 1, 5))
+                                report.Append(PlaceholderA.PadText("#", "#", 11, 1, 5))
                             End If
                         End If
 
@@ -121,7 +121,7 @@ Partial Friend NotInheritable Class MainForm3
                                 report.Append(wrappedLines(0))
                                 If wrappedLines.Count() > 1 Then
                                     For lineIndex = 1 To wrappedLines.Count() - 1
-                                        report.Append(vbLf)
+                                        report.Append("<br>")
                                         report.Append("        ")
                                         report.Append(wrappedLines(lineIndex))
                                     Next
@@ -133,17 +133,17 @@ Partial Friend NotInheritable Class MainForm3
                             report.Append(ResourceStrings.Texts(421))
                             report.Append("...")
                         End If
-                        report.Append(vbLf)
+                        report.Append("<br>")
                     End With
                 End If
             Next
 
-            .Append(vbLf)
+            .Append("<br>")
             .Append(statusLine)
-            .Append(vbLf)
-            .Append(vbLf)
+            .Append("<br>")
+            .Append("<br>")
             .Append(ResourceStrings.Texts(422).Replace("@computer", ResolvedTarget))
-            .Append(vbLf)
+            .Append("<br>")
             ' The sent total adds processed, skipped and retried attempts. ErrorCount is reported
             ' as the received count.
             Dim sentTotal As Long = ProcessedCount + SkippedCount + RetryCount
@@ -156,17 +156,17 @@ Partial Friend NotInheritable Class MainForm3
             End If
 
             .Append(ResourceStrings.Texts(423).Replace("@total", _totalCount.ToString).Replace("@sent", sentTotal.ToString).Replace("@recv", ErrorCount.ToString).Replace("@percent", FormatNumber(percent, 2, TriState.True, TriState.False, TriState.True)))
-            .Append(vbLf)
+            .Append("<br>")
 
             ' Statistics always appear once the run is paused or complete, and appear before that
             ' only if the checkbox is ticked.
             If Me.FirstCheckBox.Checked Or IsPaused Or IsComplete Then
                 .Append(ResourceStrings.Texts(378))
                 .Append(":")
-                .Append(vbLf)
+                .Append("<br>")
                 .Append(ResourceStrings.Texts(424).Replace("@up", Me.FourthLabel.Text).Replace("@down", Me.FifthLabel.Text).Replace("@ul", Me.SixthLabel.Text))
                 .Append(".")
-                .Append(vbLf)
+                .Append("<br>")
             End If
 
             Dim uptimeSeconds As Double
@@ -181,8 +181,8 @@ Partial Friend NotInheritable Class MainForm3
 
             .Append(ResourceStrings.Texts(425).Replace("@computer", FormatNumber(uptimeSeconds, 2, TriState.True, TriState.False, TriState.True)))
             .Append(".")
-            .Append(vbLf)
-            .Append(vbLf)
+            .Append("<br>")
+            .Append("<br>")
             .Append("</html>")
         End With
 

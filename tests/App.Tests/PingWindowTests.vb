@@ -60,7 +60,7 @@ Public Class PingWindowTests
         Using window As MainForm2 = OpenLive("nohost.invalid", "3")
             WaitFor(Function() window.ContentRichTextBox.Text.Contains(ResourceStrings.Texts(530) & "."), 15)
             Assert.Contains(ResourceStrings.Texts(530) & ".", window.ContentRichTextBox.Text)
-            Assert.DoesNotContain(StringLookup.GetString2(-118228484) & "=", window.ContentRichTextBox.Text)
+            Assert.DoesNotContain("IP=", window.ContentRichTextBox.Text)
         End Using
     End Sub
 
