@@ -90,9 +90,12 @@ Friend NotInheritable Class FichasWMI
                 Return
             End If
             If _form IsNot Nothing AndAlso Not _form.IsDisposed Then _form.Activate()
-            .Focus()
+            ' The focus goes back to this dialog, so a second Enter finds the next match instead of
+            ' typing over this one; the box keeps showing its selection without the focus.
+            .HideSelection = False
             .Select(pos, TextBoxDescripcion.Text.Length)
             .ScrollToCaret()
+            Me.Activate()
         End With
     End Sub
 

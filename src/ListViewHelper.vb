@@ -21,15 +21,18 @@ Friend Module ListViewHelper
     End Sub
 
     ''' <summary>
-    ''' Widens the last column to fill the list's client width left by the other columns.
+    ''' Widens the last column to fill the list's width left by the other columns. It measures as
+    ''' the windows' own sizing lines do (4 px of border, and the scroll bar once the rows at 20 px
+    ''' each overflow the height), so the column they size and this one do not drift apart.
     ''' </summary>
     Friend Sub UpdateColumnWidths(ByVal list As ListView)
         If list.Columns.Count = 0 Then Return
-        Dim used As Integer = 0
+        Dim used As Integer = 4
         For i As Integer = 0 To list.Columns.Count - 2
             used += list.Columns(i).Width
         Next
-        Dim rest As Integer = list.ClientSize.Width - used
+        If (list.Items.Count + 2) * 20 > list.Height Then used += SystemInformation.VerticalScrollBarWidth
+        Dim rest As Integer = list.Width - used
         If rest > 20 Then list.Columns(list.Columns.Count - 1).Width = rest
     End Sub
 

@@ -186,6 +186,7 @@ Partial Class MainForm8
 
         ThreadCount = _hostNames.Count
         StartWorkers()
+        ElapsedMilliseconds = 0
         StartTicks = Now.Ticks
         Scanning = True
         PausedFlag = False
@@ -213,6 +214,7 @@ Partial Class MainForm8
         On Error Resume Next
         If Not Scanning Then Exit Sub
         PausedFlag = Not PausedFlag
+        If PausedFlag Then StoreElapsedTime() Else StartTicks = Now.Ticks
         For Each worker As PingMonitor In Workers
             worker.Paused = PausedFlag
         Next
@@ -235,6 +237,7 @@ Partial Class MainForm8
         On Error Resume Next
         _scanTimer.Stop()
         CollectReplies()
+        StoreElapsedTime()
         Scanning = False
         PausedFlag = False
         ScanFinished = True
@@ -243,6 +246,15 @@ Partial Class MainForm8
         RefreshStatistics()
         RenderChart()
         RecalculatePercentages()
+    End Sub
+
+    ''' <summary>
+    ''' Adds the time since StartTicks to ElapsedMilliseconds and clears StartTicks, as BuildReport
+    ''' reads them: a run that is paused or ended counts no further time.
+    ''' </summary>
+    Private Sub StoreElapsedTime()
+        If StartTicks > 0 Then ElapsedMilliseconds += CLng((Now.Ticks - StartTicks) / 10000)
+        StartTicks = 0
     End Sub
 
     Private Sub SetScanButtons(ByVal running As Boolean)
@@ -288,7 +300,6 @@ Partial Class MainForm8
                 UpdateHostRow(worker.Host, probe)
             Next
         Next
-        ElapsedMilliseconds = CLng((Now.Ticks - StartTicks) / 10000)
         If echoes = 0 Then Exit Sub
 
         ' One point per collection for each line chart source: the mean reply time of this

@@ -1151,14 +1151,12 @@ Partial Friend NotInheritable Class MainForm9
     End Sub
 
     ''' <summary>
-    ''' Closes every tool window, leaving this window and the main window (the first one opened)
-    ''' open.
+    ''' Closes every tool window, leaving this window and the program's main window (MainForm8) open.
     ''' </summary>
     Private Sub CloseToolWindows(ByVal sender As Object, ByVal e As EventArgs) Handles BotFecharJanelas.Click
         On Error Resume Next
-        Dim mainWindow As Form = Application.OpenForms(0)
         For Each openForm As Form In Application.OpenForms.Cast(Of Form)().ToList()
-            If openForm IsNot Me AndAlso openForm IsNot mainWindow Then openForm.Close()
+            If openForm IsNot Me AndAlso Not TypeOf openForm Is MainForm8 Then openForm.Close()
         Next
     End Sub
 End Class

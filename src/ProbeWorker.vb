@@ -4,8 +4,8 @@ Imports System.Net.NetworkInformation
 ''' <summary>
 ''' Pings one address of a sweep on its own thread (gka), started and timed by HostProbe, which
 ''' polls gcq() until the status leaves Awaiting. An answer stores what is known of the address in
-''' SharedState.Entries under the sweep index: the address, its host name (empty when the reverse
-''' lookup gives none) and the reply's TTL, each field one line.
+''' SharedState.Entries under the sweep index: the address, its host name (empty until the reverse
+''' lookup gives one) and the reply's TTL, each field one line.
 ''' </summary>
 Friend NotInheritable Class ProbeWorker
 
@@ -36,16 +36,21 @@ Friend NotInheritable Class ProbeWorker
         Try
             Dim reply As PingReply = New Ping().Send(address, CInt(SharedState.MaxFileSize \ 10000))
             If reply.Status = IPStatus.Success Then
-                Dim hostName As String = String.Empty
-                Try
-                    hostName = Dns.GetHostEntry(address).HostName
-                Catch ex As Exception
-                End Try
-                If hostName = address.ToString Then hostName = String.Empty
                 Dim ttl As String = String.Empty
                 If reply.Options IsNot Nothing Then ttl = "TTL " & reply.Options.Ttl.ToString
+                Dim fields As String() = {itemIndex.ToString, address.ToString, String.Empty, ttl}
+                ' The host name is filled in when its lookup ends, so a slow lookup neither holds
+                ' the answer past the sweep's time limit nor adds to its time. The lookup starts
+                ' before the status is set, because HostProbe ends this thread once it reads it.
+                Dns.BeginGetHostEntry(address, Sub(lookup As IAsyncResult)
+                                                   Try
+                                                       Dim hostName As String = Dns.EndGetHostEntry(lookup).HostName
+                                                       If hostName <> address.ToString Then fields(2) = hostName
+                                                   Catch ex As Exception
+                                                   End Try
+                                               End Sub, Nothing)
                 SyncLock SharedState.Entries
-                    SharedState.Entries(itemIndex) = New KeywordSet(New String() {itemIndex.ToString, address.ToString, hostName, ttl})
+                    SharedState.Entries(itemIndex) = New KeywordSet(fields)
                 End SyncLock
                 status = ItemStatus.OK
             ElseIf reply.Status = IPStatus.TimedOut Then

@@ -104,6 +104,9 @@ Public Class EditorTests
             ' Forward from the selection, in any case; with no match after it the selection stays.
             find.ButtonSiguiente.PerformClick()
             Assert.Equal(11, editor.TextBox1.SelectionStart)
+            ' The dialog keeps the focus (a second Enter finds again) and the match stays shown.
+            Assert.False(editor.TextBox1.Focused)
+            Assert.False(editor.TextBox1.HideSelection)
             find.ButtonSiguiente.PerformClick()
             Assert.Equal(11, editor.TextBox1.SelectionStart)
             find.ButtonAnterior.PerformClick()

@@ -78,6 +78,10 @@ Public Class MainForm4Tests
             Assert.True(heldStill)
             Assert.True(CInt(window.ProcessedCountLabel.Text) < 10240)
             Assert.Equal(window.ItemList.Items.Count.ToString, window.PassedCountLabel.Text)
+            ' Loopback addresses answer, whatever their name lookups take; the address column
+            ' keeps its width once the list scrolls.
+            Assert.Equal("0", window.FailedCountLabel.Text)
+            Assert.True(window.ItemList.Columns(1).Width > 100)
             Assert.True(window.btnStart.Enabled)
         End Using
     End Sub

@@ -32,6 +32,11 @@ Public Class MainWindowTests
         WaitFor(Function() Not window._stopButton.Enabled, 20)
     End Sub
 
+    ''' <summary>The seconds that the report gives as the run's elapsed time.</summary>
+    Private Shared Function Elapsed(ByVal window As MainForm8) As String
+        Return Split(CStr(Run(window, "BuildReport", False)), ResourceStrings.Texts(380) & StringLookup.GetString2(-118228491))(1).Split(" "c)(0)
+    End Function
+
     Private Shared Function Hosts(ByVal table As ListView) As String()
         Return (From row As ListViewItem In table.Items Select row.Text).ToArray()
     End Function
@@ -76,16 +81,21 @@ Public Class MainWindowTests
             window._pausePingsMenuItem.PerformClick()
             WaitFor(Function() False, 0.4)
             Dim held As String = sent()
+            Dim heldTime As String = Elapsed(window)
             WaitFor(Function() False, 0.6)
             Assert.Equal(held, sent())
+            Assert.Equal(heldTime, Elapsed(window))
             window._pauseButton.PerformClick()
             WaitFor(Function() sent() <> held, 5)
             Assert.NotEqual(held, sent())
             window._stopPingsMenuItem.PerformClick()
             Assert.True(window._pingButton.Enabled AndAlso Not window._stopButton.Enabled)
             held = sent()
+            heldTime = Elapsed(window)
             WaitFor(Function() False, 0.6)
             Assert.Equal(held, sent())
+            ' Time counts only while the run goes: the ended run's time stays.
+            Assert.Equal(heldTime, Elapsed(window))
         End Using
     End Sub
 

@@ -140,6 +140,20 @@ Public Class SettingsWindowTests
     End Sub
 
     <Fact>
+    Public Sub CloseToolWindowsKeepsThisAndTheMainWindow()
+        WriteQuietSettingsFile()
+        Using main As New MainForm8, window As MainForm9 = ShowWindow()
+            main.Show()
+            ProcessLauncher.OpenWindow(StringLookup.GetString2(-118236904), "127.0.0.1")
+            Dim tool As MainForm7 = Application.OpenForms.OfType(Of MainForm7)().Last()
+            window.BotFecharJanelas.PerformClick()
+            Assert.True(tool.IsDisposed)
+            Assert.False(main.IsDisposed OrElse window.IsDisposed)
+            window.Close()
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub TextAreaToolsFollowTheSelection()
         WriteQuietSettingsFile()
         Using window As MainForm9 = ShowWindow()
