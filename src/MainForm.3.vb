@@ -672,6 +672,7 @@ Partial Friend NotInheritable Class MainForm
 	''' </summary>
 	Private Sub OnZoomOutMenuClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolButton01.Click
 		Try
+			PrintFromToolBar(PrintPreviewDialog1)
 			PrintPreviewDialog1.ShowDialog()
 		Catch ex As Exception
 			MsgBox(ResourceStrings.Texts(197), MsgBoxStyle.Critical, ResourceStrings.Texts(198))

@@ -189,6 +189,7 @@ Partial Friend NotInheritable Class MainForm2
                 .Text = ResourceStrings.Texts(196)
                 .PrintPreviewControl.Zoom = 1.0
                 .FormBorderStyle = FormBorderStyle.Fixed3D
+                PrintFromToolBar(LogPrintPreviewDialog)
                 .ShowDialog()
             End With
         Catch ex As Exception

@@ -687,6 +687,7 @@ Partial Friend NotInheritable Class MainForm3
                 .PrintPreviewControl.Zoom = 1
                 ' Fixed3D stops the preview window from being resized away from 900 by 700.
                 .FormBorderStyle = FormBorderStyle.Fixed3D
+                PrintFromToolBar(kk)
                 .ShowDialog()
             End With
         Catch ex As Exception

@@ -824,6 +824,7 @@ Partial Friend NotInheritable Class MainForm4
         .Document = pd
         .Text = ResourceStrings.Texts(196)
         .PrintPreviewControl.Zoom = 1.0
+        PrintFromToolBar(preview)
         .ShowDialog()
       End With
     Catch ex As Exception

@@ -338,6 +338,7 @@ Partial Friend NotInheritable Class MainForm5
                 .Text = ResourceStrings.Texts(196)
                 .PrintPreviewControl.Zoom = 1.0
                 .FormBorderStyle = FormBorderStyle.Fixed3D
+                PrintFromToolBar(ppd)
                 .ShowDialog()
 
             End With

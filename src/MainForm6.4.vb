@@ -435,6 +435,7 @@ Partial Friend NotInheritable Class MainForm6
                 .PrintPreviewControl.Zoom = 1
                 .FormBorderStyle = FormBorderStyle.Fixed3D
 
+                PrintFromToolBar(preview)
                 .ShowDialog()
             End With
         Catch ex As Exception

@@ -319,6 +319,7 @@ Partial Friend NotInheritable Class MainForm7
                 .Text = ResourceStrings.Texts(196)
                 .PrintPreviewControl.Zoom = 1.0
                 .FormBorderStyle = System.Windows.Forms.FormBorderStyle.Fixed3D
+                PrintFromToolBar(acp)
                 .ShowDialog()
             End With
         Catch ex As Exception

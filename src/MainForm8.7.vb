@@ -417,6 +417,7 @@ Partial Friend NotInheritable Class MainForm8
                 .Text = ResourceStrings.Texts(196)
                 .PrintPreviewControl.Zoom = 1
                 .FormBorderStyle = Windows.Forms.FormBorderStyle.Fixed3D
+                PrintFromToolBar(ppd)
                 .ShowDialog()
             End With
         Catch ex As Exception

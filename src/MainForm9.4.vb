@@ -969,6 +969,7 @@ Partial Friend NotInheritable Class MainForm9
     Private Sub PreviewText(ByVal sender As Object, ByVal e As EventArgs)
         Dim preview As New PrintPreviewDialog
         preview.Document = NewTextDocument()
+        PrintFromToolBar(preview)
         preview.ShowDialog(Me)
     End Sub
 
