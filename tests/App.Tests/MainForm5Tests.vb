@@ -115,6 +115,31 @@ Public Class MainForm5Tests
     End Sub
 
     <Fact>
+    Public Sub PreviewsPrintButtonSendsThePageToThePrinter()
+        ProcessLauncher.OpenWindow(WhoisKey, "")
+        Using window As MainForm5 = Application.OpenForms.OfType(Of MainForm5)().Last()
+            Dim printed As Integer
+            AddHandler window.TextPrintDocument.PrintPage, Sub(s As Object, e As PrintPageEventArgs)
+                                                               If Not window.TextPrintDocument.PrintController.IsPreview Then printed += 1
+                                                           End Sub
+            ' Once the preview shows: its toolbar's print button (Tag 0), then close it.
+            Dim press As New Windows.Forms.Timer With {.Interval = 500}
+            AddHandler press.Tick, Sub()
+                                       Dim preview As PrintPreviewDialog = Application.OpenForms.OfType(Of PrintPreviewDialog)().LastOrDefault()
+                                       If preview Is Nothing Then Return
+                                       press.Dispose()
+                                       Dim bar As ToolBar = preview.Controls.OfType(Of ToolBar)().Single()
+                                       Dim print As ToolBarButton = bar.Buttons.Cast(Of ToolBarButton)().First(Function(b) Object.Equals(b.Tag, 0))
+                                       GetType(ToolBar).GetMethod("OnButtonClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(bar, New Object() {New ToolBarButtonClickEventArgs(print)})
+                                       preview.Close()
+                                   End Sub
+            press.Start()
+            window.PrintToolButton.PerformClick()
+            Assert.Equal(1, printed)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub ClosingMidLookupEndsTheWait()
         ' A server that takes the query and says nothing until it is stopped after 6 s.
         Dim silent As New TcpListener(IPAddress.Loopback, 0)
