@@ -436,6 +436,9 @@ Partial Friend NotInheritable Class MainForm9
                     ReadSetting(line)
                 End If
             Next
+            ' The key the windows' saved-command menus are built for: a new file content makes
+            ' them build their items again for the selected address.
+            SharedState2._currentKey = Md5Hasher.ComputeMd5Hash(content)
         End If
 
         CheckTabMostrarAlertasVermelhos.Checked = Preferences.OptionEnabledA

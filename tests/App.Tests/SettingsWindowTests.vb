@@ -154,6 +154,31 @@ Public Class SettingsWindowTests
     End Sub
 
     <Fact>
+    Public Sub SavedCommandsReadFromTheFileFollowTheHostSelectedInTheMainWindow()
+        Dim placeholder As String = StringLookup.GetString2(-118242994)
+        SharedState2._itemsByName.Clear()
+        SharedState2._itemsByName.Add("ip or host", New SavedItem With {.Arguments = "ping " & placeholder, .Kind = SavedItem.ItemKind.IpOrHost})
+        SharedState2._itemsByName.Add("host", New SavedItem With {.Arguments = "host " & placeholder, .Kind = SavedItem.ItemKind.HostName})
+        WriteQuietSettingsFile()
+        SharedState2._itemsByName.Clear()
+        Using window As MainForm9 = ShowWindow(), main As New MainForm8
+            main.Show()
+            main._mainTable.Items.Add("127.0.0.1")
+            main._mainTable.Items.Add("example.com")
+            Dim states As Func(Of Boolean()) = Function() (From item As ToolStripItem In main._customContextItem.DropDownItems Select item.Enabled).ToArray()
+            For Each row As Integer In {0, 1}
+                main._mainTable.Items(row).Selected = True
+                main._mainTable.Items(1 - row).Selected = False
+                GetType(Control).GetMethod("OnMouseUp", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(main._mainTable, {New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0)})
+                Assert.Equal({True, row = 1}, states())
+                Assert.Equal("ping " & main._mainTable.Items(row).Text, main._customContextItem.DropDownItems(0).Text)
+            Next
+            window.Close()
+        End Using
+        SharedState2._itemsByName.Clear()
+    End Sub
+
+    <Fact>
     Public Sub TextAreaToolsFollowTheSelection()
         WriteQuietSettingsFile()
         Using window As MainForm9 = ShowWindow()
