@@ -156,6 +156,7 @@ Public Class MainForm3Tests
             Assert.Equal("localhost", My.Forms.FichasWMI.TextBoxDescripcion.Text)
             window.ThirteenthToolStripButton.PerformClick()
             Assert.Contains(Application.OpenForms.OfType(Of MainForm)(), Function(f) f.Visible)
+            Application.OpenForms.OfType(Of MainForm)().Last().Dispose()     ' the editor would ask to save when a later test closes it
             window.SeventhToolStripButton.PerformClick()
             Assert.Equal(0, box.SelectionStart)
         End Using
