@@ -40,15 +40,18 @@ Friend NotInheritable Class ProbeWorker
                 If reply.Options IsNot Nothing Then ttl = "TTL " & reply.Options.Ttl.ToString
                 Dim fields As String() = {itemIndex.ToString, address.ToString, String.Empty, ttl}
                 ' The host name is filled in when its lookup ends, so a slow lookup neither holds
-                ' the answer past the sweep's time limit nor adds to its time. The lookup starts
-                ' before the status is set, because HostProbe ends this thread once it reads it.
-                Dns.BeginGetHostEntry(address, Sub(lookup As IAsyncResult)
-                                                   Try
-                                                       Dim hostName As String = Dns.EndGetHostEntry(lookup).HostName
-                                                       If hostName <> address.ToString Then fields(2) = hostName
-                                                   Catch ex As Exception
-                                                   End Try
-                                               End Sub, Nothing)
+                ' the answer past the sweep's time limit nor adds to its time. The lookup gets its
+                ' own thread, started before the status is set, because HostProbe ends this thread
+                ' once it reads the status (and a sweep's lookups would crowd the thread pool).
+                Dim lookup As New Threading.Thread(Sub()
+                                                       Try
+                                                           Dim hostName As String = Dns.GetHostEntry(address).HostName
+                                                           If hostName <> address.ToString Then fields(2) = hostName
+                                                       Catch ex As Exception
+                                                       End Try
+                                                   End Sub)
+                lookup.IsBackground = True
+                lookup.Start()
                 SyncLock SharedState.Entries
                     SharedState.Entries(itemIndex) = New KeywordSet(fields)
                 End SyncLock
