@@ -167,9 +167,10 @@ Friend NotInheritable Class WhoisClient
         ' _succeeded becomes True only after a complete read. An exception or an unusable stream
         ' leaves it False, and the caller counts that as a failure.
         _succeeded = False
+        Dim tc As Net.Sockets.TcpClient = Nothing
         Try
             Dim sRes As String = String.Empty
-            Dim tc As New Net.Sockets.TcpClient
+            tc = New Net.Sockets.TcpClient
             ' A WhoisServer setting, when given, stands in for every server the code names (a
             ' whois server on this machine); WhoisPort defaults to 43, the WHOIS port.
             If My.Settings.WhoisServer <> String.Empty Then server = My.Settings.WhoisServer
@@ -202,6 +203,7 @@ Friend NotInheritable Class WhoisClient
             tc.Close()
             Return sRes
         Catch ex As Exception
+            If tc IsNot Nothing Then tc.Close()
             ' The exception text only chooses which message string is returned. In both cases
             ' _succeeded stays False.
             If ex.ToString.Contains(StringLookup.GetString2(-118299054)) Then
