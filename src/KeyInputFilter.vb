@@ -68,16 +68,17 @@ Friend NotInheritable Class KeyInputFilter
 
             End If
 
-            ' This check accepts any modifier, not only Control. A paste passes when the clipboard
-            ' parses to a non-zero number or equals the lookup string. The length and value limits
-            ' are not applied to the pasted text.
-            If keyArgs.KeyCode = Keys.V And Not keyArgs.Modifiers = Nothing Then
+            ' This check accepts only Control. A paste passes when the clipboard parses to a
+            ' non-zero number and the resulting text stays within the length and value limits, or
+            ' when the clipboard equals the lookup string.
+            If keyArgs.KeyCode = Keys.V And keyArgs.Modifiers = Keys.Control Then
                 Dim clipText As String = Clipboard.GetText
-                If LongParser2.ParseLongOrZero(clipText) <> Nothing Or clipText.ToString = StringLookup.GetString2(-118234831) Then
+                Dim pasted As String = .Text.Substring(0, .SelectionStart) & clipText & .Text.Substring(.SelectionStart + .SelectionLength, .Text.Length - (.SelectionStart + .SelectionLength))
+                If (LongParser2.ParseLongOrZero(clipText) <> Nothing And pasted.Length <= lengthLimit And LongParser2.ParseLongOrZero(pasted) <= valueLimit) Or clipText.ToString = StringLookup.GetString2(-118234831) Then
                     allow = True
                 End If
             End If
-            If (keyArgs.KeyCode = Keys.X And Not keyArgs.Modifiers = Nothing) Or (keyArgs.KeyCode = Keys.C And Not keyArgs.Modifiers = Nothing) Then
+            If (keyArgs.KeyCode = Keys.X And keyArgs.Modifiers = Keys.Control) Or (keyArgs.KeyCode = Keys.C And keyArgs.Modifiers = Keys.Control) Then
                 allow = True
             End If
 
@@ -155,13 +156,14 @@ Friend NotInheritable Class KeyInputFilter
 
             End If
 
-            If keyArgs.KeyCode = Keys.V And Not keyArgs.Modifiers = Nothing Then
+            If keyArgs.KeyCode = Keys.V And keyArgs.Modifiers = Keys.Control Then
                 Dim clipText As String = Clipboard.GetText
-                If LongParser2.ParseLongOrZero(clipText) <> Nothing Or clipText.ToString = StringLookup.GetString2(-118234831) Then
+                Dim pasted As String = .Text.Substring(0, .SelectionStart) & clipText & .Text.Substring(.SelectionStart + .SelectionLength, .Text.Length - (.SelectionStart + .SelectionLength))
+                If (LongParser2.ParseLongOrZero(clipText) <> Nothing And pasted.Length <= lengthLimit And LongParser2.ParseLongOrZero(pasted) <= valueLimit) Or clipText.ToString = StringLookup.GetString2(-118234831) Then
                     allow = True
                 End If
             End If
-            If (keyArgs.KeyCode = Keys.X And Not keyArgs.Modifiers = Nothing) Or (keyArgs.KeyCode = Keys.C And Not keyArgs.Modifiers = Nothing) Then
+            If (keyArgs.KeyCode = Keys.X And keyArgs.Modifiers = Keys.Control) Or (keyArgs.KeyCode = Keys.C And keyArgs.Modifiers = Keys.Control) Then
                 allow = True
             End If
 
@@ -201,7 +203,7 @@ Friend NotInheritable Class KeyInputFilter
 
             If (CInt(keyArgs.KeyCode) >= Keys.D0 And CInt(keyArgs.KeyCode) <= Keys.D9 And keyArgs.Modifiers = Nothing) Or _
             (Chr(CInt(keyArgs.KeyCode)) = StringLookup.GetString2(-118237023) Or Chr(CInt(keyArgs.KeyCode)) = StringLookup.GetString2(-118243149)) Or _
-            (keyArgs.KeyCode >= Keys.A And keyArgs.KeyCode <= Keys.Z) Or _
+            (keyArgs.KeyCode >= Keys.A And keyArgs.KeyCode <= Keys.Z And Not keyArgs.Control) Or _
             (CInt(keyArgs.KeyCode) >= 97 And CInt(keyArgs.KeyCode) <= 122) Or _
             ((keyArgs.KeyCode = Keys.OemPeriod Or keyArgs.KeyCode = Keys.Decimal Or keyArgs.KeyCode = Keys.OemMinus) And keyArgs.Modifiers = Nothing) Then
                 Dim withoutSelection As Text.StringBuilder = New Text.StringBuilder
@@ -363,7 +365,7 @@ Friend NotInheritable Class KeyInputFilter
             End With
         End If
 
-        If keyArgs.KeyCode = Keys.V And Not keyArgs.Modifiers = Nothing Then
+        If keyArgs.KeyCode = Keys.V And keyArgs.Modifiers = Keys.Control Then
             With box
                 Dim paste As String = Clipboard.GetText
                 Dim pasted As String
@@ -375,7 +377,7 @@ Friend NotInheritable Class KeyInputFilter
                 End If
             End With
         End If
-        If (keyArgs.KeyCode = Keys.X And Not keyArgs.Modifiers = Nothing) Or (keyArgs.KeyCode = Keys.C And Not keyArgs.Modifiers = Nothing) Then allow = True
+        If (keyArgs.KeyCode = Keys.X And keyArgs.Modifiers = Keys.Control) Or (keyArgs.KeyCode = Keys.C And keyArgs.Modifiers = Keys.Control) Then allow = True
 
         If keyArgs.KeyCode = Keys.Left Or keyArgs.KeyCode = Keys.Right Or keyArgs.KeyCode = Keys.Up Or keyArgs.KeyCode = Keys.Down Then allow = True
         If keyArgs.KeyCode = Keys.Back Or keyArgs.KeyCode = Keys.Delete Then allow = True
@@ -497,7 +499,7 @@ Friend NotInheritable Class KeyInputFilter
 
         ' Cut and copy pass. This filter has no allow rule for paste, so a V key with a modifier
         ' is suppressed.
-        If (keyArgs.KeyCode = Keys.X And Not keyArgs.Modifiers = Nothing) Or (keyArgs.KeyCode = Keys.C And Not keyArgs.Modifiers = Nothing) Then allow = True
+        If (keyArgs.KeyCode = Keys.X And keyArgs.Modifiers = Keys.Control) Or (keyArgs.KeyCode = Keys.C And keyArgs.Modifiers = Keys.Control) Then allow = True
 
         If keyArgs.KeyCode = Keys.Left Or keyArgs.KeyCode = Keys.Right Or keyArgs.KeyCode = Keys.Up Or keyArgs.KeyCode = Keys.Down Then allow = True
         If keyArgs.KeyCode = Keys.Back Or keyArgs.KeyCode = Keys.Delete Then allow = True

@@ -112,6 +112,18 @@ Public Class MainWindowTests
             Assert.Equal("89", window._orangeLimitBox.Text)
             Assert.Equal(89, window.ModeOneMin)
             Assert.NotSame(pie, window._pieChartBox.Image)
+            ' Only Ctrl+V pastes, and only a number that keeps the box within its limits.
+            window._redLimitBox.Text = String.Empty
+            Clipboard.SetText("50")
+            For Each key As Keys In {Keys.Shift Or Keys.V, Keys.Control Or Keys.V}
+                Dim press As New KeyEventArgs(key)
+                Run(window, "RestrictSecondTextBoxKey", window._redLimitBox, press)
+                Assert.Equal(key = (Keys.Shift Or Keys.V), press.SuppressKeyPress)
+            Next
+            Clipboard.SetText("500")
+            Dim overLimit As New KeyEventArgs(Keys.Control Or Keys.V)
+            Run(window, "RestrictSecondTextBoxKey", window._redLimitBox, overLimit)
+            Assert.True(overLimit.SuppressKeyPress)
             ' The time mode puts its own limits in the boxes.
             window._pieTimesRadio.Checked = True
             Assert.Equal({"100", "200"}, {window._orangeLimitBox.Text, window._redLimitBox.Text})
