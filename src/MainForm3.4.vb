@@ -471,11 +471,11 @@ Partial Friend NotInheritable Class MainForm3
 
             'trackbar
             With MainTrackBar
-                .Value = ColorScheme
                 ' Value must lie within Minimum to Maximum. Raising Minimum to 1 lifts a Value of
                 ' 0 to 1.
                 .Minimum = 1
                 .Maximum = 50
+                .Value = ColorScheme
                 .BackColor = Color.White
                 .Width = TrackBarPanel.Width - 4
                 .Left = 1
