@@ -99,6 +99,11 @@ Partial Class MainForm3
                 Clipboard.Clear()
             End If
             Application.DoEvents()
+            combinedImage.Dispose()
+            secondResized.Dispose()
+            secondImage.Dispose()
+            firstResized.Dispose()
+            firstImage.Dispose()
         End With
 
         ' PreviewImage is set only when the option is on and Test succeeds. Otherwise the previous
@@ -184,9 +189,11 @@ Partial Class MainForm3
         End With
         myString2 = _PageNumbers.ToString
 
+        fntView2.Dispose()
         fntView2 = New System.Drawing.Font("Microsoft Sans Serif", 8.25, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         sizef2 = e.Graphics.MeasureString(myString2, fntView2, New System.Drawing.SizeF(layoutWidth, layoutHeight), format2, myString2.Length, 1)
         e.Graphics.DrawString(myString2, fntView2, System.Drawing.Brushes.Black, PrintDocument1.DefaultPageSettings.PaperSize.Width - sizef2.Width - 65, PrintDocument1.DefaultPageSettings.PaperSize.Height - sizef2.Height - 55, New Drawing.StringFormat(StringFormatFlags.LineLimit))
+        fntView2.Dispose()
 
         ' PrintPage returns the offset of the first character not yet printed. Printing continues
         ' while that offset is short of TextLength.
