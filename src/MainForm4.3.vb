@@ -80,7 +80,7 @@ Partial Friend NotInheritable Class MainForm4
     MyMeasure = e.Graphics.MeasureString(MyHeaderString, MyTextFont, New SizeF(j, i), sf, MyHeaderString.Length, 1)
     ' The header is centred as half the paper width minus half the text width. For example, a
     ' paper width of 850 and a text width of 300 give x = 425 - 150 = 275.
-    e.Graphics.DrawString(MyHeaderString, MyTextFont, Brushes.Black, CInt(pd.DefaultPageSettings.PaperSize.Width * 0.5) - CInt(MyMeasure.Width * 0.5), 10, New StringFormat(StringFormatFlags.LineLimit))
+    e.Graphics.DrawString(MyHeaderString, MyTextFont, Brushes.Black, CInt(pd.DefaultPageSettings.PaperSize.Width * 0.5) - CInt(MyMeasure.Width * 0.5), 10, sf)
 
     'Build footer string
     Dim PageFooterString As New StringBuilder
@@ -91,7 +91,7 @@ Partial Friend NotInheritable Class MainForm4
     MyFooterDimensions = e.Graphics.MeasureString(MyFooterString, MyTextFont, New SizeF(j, i), sf, MyFooterString.Length, 1)
     ' The footer's bottom edge sits 55 units above the paper's bottom edge, whatever height the
     ' footer text measures.
-    e.Graphics.DrawString(MyFooterString, MyTextFont, Brushes.Black, CInt(pd.DefaultPageSettings.PaperSize.Width * 0.5) - CInt(MyFooterDimensions.Width * 0.5), pd.DefaultPageSettings.PaperSize.Height - MyFooterDimensions.Height - 55, New StringFormat(StringFormatFlags.LineLimit))
+    e.Graphics.DrawString(MyFooterString, MyTextFont, Brushes.Black, CInt(pd.DefaultPageSettings.PaperSize.Width * 0.5) - CInt(MyFooterDimensions.Width * 0.5), pd.DefaultPageSettings.PaperSize.Height - MyFooterDimensions.Height - 55, sf)
 
     'Draw the page number
     Dim PageNumberString As New StringBuilder
@@ -99,11 +99,14 @@ Partial Friend NotInheritable Class MainForm4
     PageNumberString.Append(" "c)
     PageNumberString.Append(_pageNumber.ToString)
     Dim MyPageNumberString As String = PageNumberString.ToString
+    MyTextFont.Dispose()
     MyTextFont = New Font(StringLookup.GetString2(-118237614), 8.25!, FontStyle.Regular, GraphicsUnit.Point, CType(0, Byte))
     MyMeasure = e.Graphics.MeasureString(MyPageNumberString, MyTextFont, New SizeF(j, i), sf, MyPageNumberString.Length, 1)
     ' The page number is right-aligned 65 units from the right edge, on the same vertical position
     ' as the footer.
-    e.Graphics.DrawString(MyPageNumberString, MyTextFont, Brushes.Black, pd.DefaultPageSettings.PaperSize.Width - MyMeasure.Width - 65, pd.DefaultPageSettings.PaperSize.Height - MyMeasure.Height - 55, New StringFormat(StringFormatFlags.LineLimit))
+    e.Graphics.DrawString(MyPageNumberString, MyTextFont, Brushes.Black, pd.DefaultPageSettings.PaperSize.Width - MyMeasure.Width - 65, pd.DefaultPageSettings.PaperSize.Height - MyMeasure.Height - 55, sf)
+    MyTextFont.Dispose()
+    sf.Dispose()
 
     ' PrintPage returns the index of the first character that did not fit. That index is fed back
     ' in on the next call, so each page continues where the previous one stopped.
@@ -756,6 +759,7 @@ Partial Friend NotInheritable Class MainForm4
             Exit Sub
           End If
           position += 1
+          If position >= allText.Length Then Exit Sub
         Loop
       End If
 
@@ -781,6 +785,7 @@ Partial Friend NotInheritable Class MainForm4
           Exit Do
         End If
         position += 1
+        If position >= allText.Length Then Exit Do
       Loop
       Exit Sub
     End If
