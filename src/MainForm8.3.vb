@@ -485,9 +485,9 @@ Partial Friend NotInheritable Class MainForm8
             .Left = _chartParametersPanel.Left
 
             With _trackBar
-                .Value = _chartSpacing
                 .Minimum = 1
                 .Maximum = 50
+                .Value = _chartSpacing
                 .BackColor = Color.White
                 .Width = _trackBarPanel.Width - 4
                 .Left = 1
