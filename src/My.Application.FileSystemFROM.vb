@@ -35,7 +35,9 @@ Friend NotInheritable Class FileHelper
         On Error Resume Next
         ' True whenever the Directory attribute bit is clear, so any non-directory entry counts as
         ' a file.
-        If (GetAttr(s) And FileAttribute.Directory) = 0 Then
+        Dim attr As FileAttribute = FileAttribute.Directory
+        attr = GetAttr(s)
+        If (attr And FileAttribute.Directory) = 0 Then
             Return True
         Else
             Return False
