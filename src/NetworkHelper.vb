@@ -54,7 +54,7 @@ Friend NotInheritable Class NetworkHelper
     Friend Shared Function IsIpAddress(ByVal Value As String) As Boolean
         On Error Resume Next
         Dim re As Regex
-        Dim sexp As String = "^\d{1,3}.\d{1,3}.\d{1,3}.\d{1,3}$"
+        Dim sexp As String = "^\d{1,3}\.\d{1,3}\.\d{1,3}\.\d{1,3}$"
         re = New Regex(sexp)
         Dim treffer As Boolean = False
         ' Benutzer hat nichts eingegeben
