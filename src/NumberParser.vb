@@ -24,11 +24,11 @@ Friend NotInheritable Class NumberParser
                     Period = "6" Or Period = "7" Or Period = "8" Or Period = "9" Then
 
                     NumberBuilder.Append(Period)
-                ElseIf Period = "~" Then
+                ElseIf Period = "-" Or Period = "~" Then
                     If I = 0 Then
-                        NumberBuilder.Append(Period)
+                        NumberBuilder.Append("-")
                     End If
-                ElseIf Period = "." Or Period = " " Then
+                ElseIf Period = "." Then
                     DecimalAmountFound += 1
                     ' Only the last point becomes the local decimal mark and earlier ones are
                     ' dropped as group marks, so "1.234,5" reads as 1234.5. A point in the final
