@@ -155,9 +155,10 @@ Friend NotInheritable Class PrintableRichTextBox : Inherits System.Windows.Forms
         strBullet.CopyTo(0, bf.BulletText, 0, Math.Min(31, strBullet.Length))
         Dim wpar As IntPtr = Runtime.InteropServices.Marshal.AllocCoTaskMem(Runtime.InteropServices.Marshal.SizeOf(bf))
         Runtime.InteropServices.Marshal.StructureToPtr(bf, wpar, False)
-        ' Applies to the current selection; True means the message returned zero.
+        ' Applies to the current selection; True means the message returned nonzero.
         Dim res As Integer = SendMessage(Me.Handle, 1092, scfSelection, wpar)
-        If res = 0 Then
+        Runtime.InteropServices.Marshal.FreeCoTaskMem(wpar)
+        If res <> 0 Then
             Return True
         Else
             Return False
@@ -174,7 +175,8 @@ Friend NotInheritable Class PrintableRichTextBox : Inherits System.Windows.Forms
         Dim wpar As IntPtr = Runtime.InteropServices.Marshal.AllocCoTaskMem(Runtime.InteropServices.Marshal.SizeOf(prf))
         Runtime.InteropServices.Marshal.StructureToPtr(prf, wpar, False)
         Dim res As Integer = SendMessage(Me.Handle, 1092, scfSelection, wpar)
-        If res = 0 Then
+        Runtime.InteropServices.Marshal.FreeCoTaskMem(wpar)
+        If res <> 0 Then
             Return True
         Else
             Return False
@@ -215,7 +217,8 @@ Friend NotInheritable Class PrintableRichTextBox : Inherits System.Windows.Forms
         Dim m_ptr As IntPtr = Runtime.InteropServices.Marshal.AllocCoTaskMem(Runtime.InteropServices.Marshal.SizeOf(m))
         Runtime.InteropServices.Marshal.StructureToPtr(m, m_ptr, False)
         Dim retval As Integer = SendMessage(Me.Handle, 1092, scfSelection, m_ptr)
-        If retval = 0 Then
+        Runtime.InteropServices.Marshal.FreeCoTaskMem(m_ptr)
+        If retval <> 0 Then
             Return True
         Else
             Return False
