@@ -8,7 +8,7 @@ Friend Module TextPatterns
     ''' <summary>
     ''' Same shape-only rule as NetworkHelper.IsIpAddress.
     ''' </summary>
-    Friend DottedNumberPattern As New Regex("^\d{1,3}.\d{1,3}.\d{1,3}.\d{1,3}$")
+    Friend DottedNumberPattern As New Regex("^\d{1,3}\.\d{1,3}\.\d{1,3}\.\d{1,3}$")
 
     Friend Function MatchesIpAddress(ByVal Value As String) As Boolean
         On Error Resume Next
