@@ -135,9 +135,12 @@ Friend Class UpdateCheckForm
             If My.Settings.UpdateServerUrl <> String.Empty Then _availableUpdatesURL = My.Settings.UpdateServerUrl
             _availableUpdatesWebs = HttpWebRequest.Create(_availableUpdatesURL)
 
-            Dim responseStream As WebResponse = _availableUpdatesWebs.GetResponse()
-            Dim reader As New StreamReader(responseStream.GetResponseStream())
-            Dim content As String = reader.ReadToEnd
+            Dim content As String
+            Using responseStream As WebResponse = _availableUpdatesWebs.GetResponse()
+                Using reader As New StreamReader(responseStream.GetResponseStream())
+                    content = reader.ReadToEnd
+                End Using
+            End Using
             ' A usable response is at least 18 characters and holds the separator: the version
             ' comes before its first occurrence, the change list after it.
             If (content.Length >= 18 And content.Contains(StringLookup.GetString2(-118243303))) Then
