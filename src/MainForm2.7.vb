@@ -65,7 +65,7 @@ Partial Friend NotInheritable Class MainForm2
         szf = Ev.Graphics.MeasureString(MyString, F, New SizeF(E_Width, E_Height), sf, MyString.Length, 1)
         ' Centered across the paper: half the paper width minus half the text width. With a paper
         ' width of 850 and text 300 wide, x = 425 - 150 = 275.
-        Ev.Graphics.DrawString(MyString, F, Brushes.Black, CInt(LogPrintDocument.DefaultPageSettings.PaperSize.Width * 0.5) - CInt(szf.Width * 0.5), 10, New StringFormat(StringFormatFlags.LineLimit))
+        Ev.Graphics.DrawString(MyString, F, Brushes.Black, CInt(LogPrintDocument.DefaultPageSettings.PaperSize.Width * 0.5) - CInt(szf.Width * 0.5), 10, sf)
 
         Dtxt = New StringBuilder
         Dtxt.Append(ResourceStrings.Texts(193))
@@ -73,7 +73,7 @@ Partial Friend NotInheritable Class MainForm2
         MyString = Dtxt.ToString
         szf = Ev.Graphics.MeasureString(MyString, F, New SizeF(E_Width, E_Height), sf, MyString.Length, 1)
         ' The footer sits 55 units above the bottom edge, after subtracting its own height.
-        Ev.Graphics.DrawString(MyString, F, Brushes.Black, CInt(LogPrintDocument.DefaultPageSettings.PaperSize.Width * 0.5) - CInt(szf.Width * 0.5), LogPrintDocument.DefaultPageSettings.PaperSize.Height - szf.Height - 55, New StringFormat(StringFormatFlags.LineLimit))
+        Ev.Graphics.DrawString(MyString, F, Brushes.Black, CInt(LogPrintDocument.DefaultPageSettings.PaperSize.Width * 0.5) - CInt(szf.Width * 0.5), LogPrintDocument.DefaultPageSettings.PaperSize.Height - szf.Height - 55, sf)
 
         Dtxt = New StringBuilder
         Dtxt.Append(ResourceStrings.Texts(199))
@@ -81,12 +81,15 @@ Partial Friend NotInheritable Class MainForm2
         Dtxt.Append(_defaultTtl.ToString())
         MyString = Dtxt.ToString
 
+        F.Dispose()
         fp = New Font(StringLookup.GetString2(-118237614), 8.25, FontStyle.Regular, GraphicsUnit.Point, 0)
 
         szf = Ev.Graphics.MeasureString(MyString, fp, New SizeF(E_Width, E_Height), sf, MyString.Length, 1)
         ' Right-aligned: the page number ends 65 units inside the right edge, level with the
         ' footer.
-        Ev.Graphics.DrawString(MyString, fp, Brushes.Black, LogPrintDocument.DefaultPageSettings.PaperSize.Width - szf.Width - 65, LogPrintDocument.DefaultPageSettings.PaperSize.Height - szf.Height - 55, New StringFormat(StringFormatFlags.LineLimit))
+        Ev.Graphics.DrawString(MyString, fp, Brushes.Black, LogPrintDocument.DefaultPageSettings.PaperSize.Width - szf.Width - 65, LogPrintDocument.DefaultPageSettings.PaperSize.Height - szf.Height - 55, sf)
+        fp.Dispose()
+        sf.Dispose()
 
         ' PrintPage returns the index where the next page must resume; it is kept in a field
         ' because each page is a separate call.

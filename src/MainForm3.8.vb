@@ -165,7 +165,7 @@ Partial Class MainForm3
         sizef2 = e.Graphics.MeasureString(myString2, fntView2, New System.Drawing.SizeF(layoutWidth, layoutHeight), format2, myString2.Length, 1)
         ' Centred horizontally: half the paper width minus half the text width. Example: paper
         ' 850, text 300, x = 425 - 150 = 275. Paper units are hundredths of an inch.
-        e.Graphics.DrawString(myString2, fntView2, System.Drawing.Brushes.Black, CInt(PrintDocument1.DefaultPageSettings.PaperSize.Width * 0.5) - CInt(sizef2.Width * 0.5), 10, New Drawing.StringFormat(StringFormatFlags.LineLimit))
+        e.Graphics.DrawString(myString2, fntView2, System.Drawing.Brushes.Black, CInt(PrintDocument1.DefaultPageSettings.PaperSize.Width * 0.5) - CInt(sizef2.Width * 0.5), 10, format2)
 
         '** Print Footer
         Dim _lFooter As New StringBuilder
@@ -178,7 +178,7 @@ Partial Class MainForm3
         sizef2 = e.Graphics.MeasureString(myString2, fntView2, New System.Drawing.SizeF(layoutWidth, layoutHeight), format2, myString2.Length, 1)
         ' Footer and page number share the baseline 55 units above the paper's bottom edge. The
         ' page number is right-aligned 65 units from the right edge.
-        e.Graphics.DrawString(myString2, fntView2, System.Drawing.Brushes.Black, CInt(PrintDocument1.DefaultPageSettings.PaperSize.Width * 0.5) - CInt(sizef2.Width * 0.5), PrintDocument1.DefaultPageSettings.PaperSize.Height - sizef2.Height - 55, New Drawing.StringFormat(StringFormatFlags.LineLimit))
+        e.Graphics.DrawString(myString2, fntView2, System.Drawing.Brushes.Black, CInt(PrintDocument1.DefaultPageSettings.PaperSize.Width * 0.5) - CInt(sizef2.Width * 0.5), PrintDocument1.DefaultPageSettings.PaperSize.Height - sizef2.Height - 55, format2)
 
         '** Page Numbers
         Dim _PageNumbers As New StringBuilder
@@ -192,8 +192,9 @@ Partial Class MainForm3
         fntView2.Dispose()
         fntView2 = New System.Drawing.Font("Microsoft Sans Serif", 8.25, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         sizef2 = e.Graphics.MeasureString(myString2, fntView2, New System.Drawing.SizeF(layoutWidth, layoutHeight), format2, myString2.Length, 1)
-        e.Graphics.DrawString(myString2, fntView2, System.Drawing.Brushes.Black, PrintDocument1.DefaultPageSettings.PaperSize.Width - sizef2.Width - 65, PrintDocument1.DefaultPageSettings.PaperSize.Height - sizef2.Height - 55, New Drawing.StringFormat(StringFormatFlags.LineLimit))
+        e.Graphics.DrawString(myString2, fntView2, System.Drawing.Brushes.Black, PrintDocument1.DefaultPageSettings.PaperSize.Width - sizef2.Width - 65, PrintDocument1.DefaultPageSettings.PaperSize.Height - sizef2.Height - 55, format2)
         fntView2.Dispose()
+        format2.Dispose()
 
         ' PrintPage returns the offset of the first character not yet printed. Printing continues
         ' while that offset is short of TextLength.

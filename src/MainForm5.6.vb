@@ -457,7 +457,7 @@ Partial Friend NotInheritable Class MainForm5
         siz = e.Graphics.MeasureString(sFoo, sf, New SizeF(length, height), trim, sFoo.Length, 1)
 
         ' print the text
-        e.Graphics.DrawString(sFoo, sf, Brushes.Black, CInt(TextPrintDocument.DefaultPageSettings.PaperSize.Width * 0.5) - CInt(siz.Width * 0.5), 10, New StringFormat(StringFormatFlags.LineLimit))
+        e.Graphics.DrawString(sFoo, sf, Brushes.Black, CInt(TextPrintDocument.DefaultPageSettings.PaperSize.Width * 0.5) - CInt(siz.Width * 0.5), 10, trim)
 
         ' footer text
         Dim sbMid As New StringBuilder()
@@ -472,7 +472,7 @@ Partial Friend NotInheritable Class MainForm5
         siz = e.Graphics.MeasureString(sMid, sf, New SizeF(length, height), trim, sMid.Length, 1)
 
         ' print the text
-        e.Graphics.DrawString(sMid, sf, Brushes.Black, CInt(TextPrintDocument.DefaultPageSettings.PaperSize.Width * 0.5) - CInt(siz.Width * 0.5), CType(TextPrintDocument.DefaultPageSettings.PaperSize.Height - siz.Height - 55.0F, Single), New StringFormat(StringFormatFlags.LineLimit))
+        e.Graphics.DrawString(sMid, sf, Brushes.Black, CInt(TextPrintDocument.DefaultPageSettings.PaperSize.Width * 0.5) - CInt(siz.Width * 0.5), CType(TextPrintDocument.DefaultPageSettings.PaperSize.Height - siz.Height - 55.0F, Single), trim)
 
         ' page number
         sHeader = New StringBuilder()
@@ -484,13 +484,16 @@ Partial Friend NotInheritable Class MainForm5
         sFoo = sHeader.ToString()
 
         ' set the font
+        sf.Dispose()
         sf = New Font(StringLookup.GetString2(-118237614), 8.25F, FontStyle.Regular, GraphicsUnit.Point, CType(0, Byte))
 
         ' measure the length and height of the string according to its font
         siz = e.Graphics.MeasureString(sFoo, sf, New SizeF(length, height), trim, sFoo.Length, 1)
 
         ' print the text
-        e.Graphics.DrawString(sFoo, sf, Brushes.Black, CType(TextPrintDocument.DefaultPageSettings.PaperSize.Width - siz.Width - 65.0F, Single), CType(TextPrintDocument.DefaultPageSettings.PaperSize.Height - siz.Height - 55.0F, Single), New StringFormat(StringFormatFlags.LineLimit))
+        e.Graphics.DrawString(sFoo, sf, Brushes.Black, CType(TextPrintDocument.DefaultPageSettings.PaperSize.Width - siz.Width - 65.0F, Single), CType(TextPrintDocument.DefaultPageSettings.PaperSize.Height - siz.Height - 55.0F, Single), trim)
+        sf.Dispose()
+        trim.Dispose()
 
         ' print the document
         _lastValue = _editor.PrintPage(False, e, _lastValue, _editor.TextLength)

@@ -519,7 +519,7 @@ Partial Friend NotInheritable Class MainForm6
         textSize = e.Graphics.MeasureString(title, printFont, New SizeF(CType(areaWidth, Single), CType(areaHeight, Single)), lineFormat, title.Length, 1)
         ' Centre the header across the paper width. For Letter paper (850 hundredths of an inch
         ' wide) and text 200 wide, x = 425 - 100 = 325. It is drawn 10 from the top edge.
-        e.Graphics.DrawString(title, printFont, Brushes.Black, CInt(_printDocument.DefaultPageSettings.PaperSize.Width * 0.5) - CInt(textSize.Width * 0.5), 10, New StringFormat(StringFormatFlags.LineLimit))
+        e.Graphics.DrawString(title, printFont, Brushes.Black, CInt(_printDocument.DefaultPageSettings.PaperSize.Width * 0.5) - CInt(textSize.Width * 0.5), 10, lineFormat)
         titleBuilder = New StringBuilder
         titleBuilder.Append(ResourceStrings.Texts(193))
         titleBuilder.Append(StringLookup.GetString2(-118237091))
@@ -527,16 +527,19 @@ Partial Friend NotInheritable Class MainForm6
         textSize = e.Graphics.MeasureString(title, printFont, New SizeF(CType(areaWidth, Single), CType(areaHeight, Single)), lineFormat, title.Length, 1)
         ' The footer is centred the same way and sits 55 above the bottom edge. With Letter height
         ' 1100 and text 13 high, y = 1100 - 13 - 55 = 1032.
-        e.Graphics.DrawString(title, printFont, Brushes.Black, CInt(_printDocument.DefaultPageSettings.PaperSize.Width * 0.5) - CInt(textSize.Width * 0.5), _printDocument.DefaultPageSettings.PaperSize.Height - textSize.Height - 55, New StringFormat(StringFormatFlags.LineLimit))
+        e.Graphics.DrawString(title, printFont, Brushes.Black, CInt(_printDocument.DefaultPageSettings.PaperSize.Width * 0.5) - CInt(textSize.Width * 0.5), _printDocument.DefaultPageSettings.PaperSize.Height - textSize.Height - 55, lineFormat)
         titleBuilder = New StringBuilder
         titleBuilder.Append(ResourceStrings.Texts(199))
         titleBuilder.Append(ChrW(32))
         titleBuilder.Append(_counter.ToString)
         title = titleBuilder.ToString
+        printFont.Dispose()
         printFont = New Font(StringLookup.GetString2(-118237614), CType(8.25, Single), FontStyle.Regular, GraphicsUnit.Point, CType(0, Byte))
         textSize = e.Graphics.MeasureString(title, printFont, New SizeF(CType(areaWidth, Single), CType(areaHeight, Single)), lineFormat, title.Length, 1)
         ' The page number is right-aligned 65 from the right edge, on the same line as the footer.
-        e.Graphics.DrawString(title, printFont, Brushes.Black, _printDocument.DefaultPageSettings.PaperSize.Width - textSize.Width - 65, _printDocument.DefaultPageSettings.PaperSize.Height - textSize.Height - 55, New StringFormat(StringFormatFlags.LineLimit))
+        e.Graphics.DrawString(title, printFont, Brushes.Black, _printDocument.DefaultPageSettings.PaperSize.Width - textSize.Width - 65, _printDocument.DefaultPageSettings.PaperSize.Height - textSize.Height - 55, lineFormat)
+        printFont.Dispose()
+        lineFormat.Dispose()
         ' The returned offset is where the next page starts. Pages keep being requested until it
         ' reaches TextLength.
         _charOffset = _options.PrintPage(False, e, _charOffset, _options.TextLength)

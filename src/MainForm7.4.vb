@@ -400,7 +400,7 @@ Partial Friend NotInheritable Class MainForm7
         Dim textSize As SizeF = e.Graphics.MeasureString(t2, printFont, New SizeF(boxWidth, boxHeight), s0, Nothing, Nothing)
         ' The header is centred on the paper. For example, a paper width of 850 and a text width
         ' of 200 give x = 425 - 100 = 325.
-        e.Graphics.DrawString(t2, printFont, Brushes.Black, CInt((PrintDocument1.DefaultPageSettings.PaperSize.Width * 0.5)) - CInt((textSize.Width * 0.5)), 10, New StringFormat(StringFormatFlags.LineLimit))
+        e.Graphics.DrawString(t2, printFont, Brushes.Black, CInt((PrintDocument1.DefaultPageSettings.PaperSize.Width * 0.5)) - CInt((textSize.Width * 0.5)), 10, s0)
         Dim tmp4 As System.Text.StringBuilder = New System.Text.StringBuilder()
         tmp4.Append(ResourceStrings.Texts(193))
         tmp4.Append(StringLookup.GetString2(-118237091))
@@ -408,17 +408,20 @@ Partial Friend NotInheritable Class MainForm7
         textSize = e.Graphics.MeasureString(t2, printFont, New SizeF(boxWidth, boxHeight), s0, Nothing, Nothing)
         ' The footer sits 55 units above the bottom edge. For example, a paper height of 1100 and
         ' a text height of 13 put it at y = 1032.
-        e.Graphics.DrawString(t2, printFont, Brushes.Black, CInt((PrintDocument1.DefaultPageSettings.PaperSize.Width * 0.5)) - CInt((textSize.Width * 0.5)), PrintDocument1.DefaultPageSettings.PaperSize.Height - textSize.Height - 55, New StringFormat(StringFormatFlags.LineLimit))
+        e.Graphics.DrawString(t2, printFont, Brushes.Black, CInt((PrintDocument1.DefaultPageSettings.PaperSize.Width * 0.5)) - CInt((textSize.Width * 0.5)), PrintDocument1.DefaultPageSettings.PaperSize.Height - textSize.Height - 55, s0)
         Dim tmp6 As System.Text.StringBuilder = New System.Text.StringBuilder()
         tmp6.Append(ResourceStrings.Texts(199))
         tmp6.Append(" "c)
         tmp6.Append(_pageNumber.ToString())
         t2 = tmp6.ToString()
+        printFont.Dispose()
         printFont = New Font(StringLookup.GetString2(-118237614), 8.25!, FontStyle.Regular, GraphicsUnit.Point, CType(0, Byte))
         textSize = e.Graphics.MeasureString(t2, printFont, New SizeF(boxWidth, boxHeight), s0, Nothing, Nothing)
         ' The page number is right-aligned, 65 units in from the right paper edge, on the same
         ' baseline as the footer.
-        e.Graphics.DrawString(t2, printFont, Brushes.Black, (PrintDocument1.DefaultPageSettings.PaperSize.Width - textSize.Width) - 65, (PrintDocument1.DefaultPageSettings.PaperSize.Height - textSize.Height) - 55, New StringFormat(StringFormatFlags.LineLimit))
+        e.Graphics.DrawString(t2, printFont, Brushes.Black, (PrintDocument1.DefaultPageSettings.PaperSize.Width - textSize.Width) - 65, (PrintDocument1.DefaultPageSettings.PaperSize.Height - textSize.Height) - 55, s0)
+        printFont.Dispose()
+        s0.Dispose()
         ' PrintPage returns the character offset where the next page must start. More pages are
         ' requested until that offset reaches TextLength, so the offset has to carry over between
         ' calls through _printOffset.

@@ -507,6 +507,11 @@ Partial Friend NotInheritable Class MainForm8
                 Clipboard.Clear()
             End If
             Application.DoEvents()
+            bmpW.Dispose()
+            bmp2.Dispose()
+            bmp1.Dispose()
+            bmp3.Dispose()
+            bmp.Dispose()
         End With
         ' The logo is loaded once per job. _chartImage is set only when HasImage() returns True, and it
         ' keeps its previous value otherwise.
@@ -566,24 +571,27 @@ Partial Friend NotInheritable Class MainForm8
         Dim [szSi] As SizeF = e.Graphics.MeasureString(szRst, [rxF], New System.Drawing.SizeF(mW, [mH]), [b0z], szRst.Length, 1)
         ' The header is centered horizontally at 10 from the top. For example, paper 850 wide and
         ' text 200 wide gives x = 425 - 100 = 325.
-        e.Graphics.DrawString(szRst, [rxF], Brushes.Black, CInt(_printDocument.DefaultPageSettings.PaperSize.Width * 0.5) - CInt([szSi].Width * 0.5), 10, New StringFormat(StringFormatFlags.LineLimit))
+        e.Graphics.DrawString(szRst, [rxF], Brushes.Black, CInt(_printDocument.DefaultPageSettings.PaperSize.Width * 0.5) - CInt([szSi].Width * 0.5), 10, [b0z])
         strFb0z = New Text.StringBuilder()
         strFb0z.Append(ResourceStrings.Texts(193))
         strFb0z.Append(StringLookup.GetString2(-118237091))
         szRst = strFb0z.ToString
         [szSi] = e.Graphics.MeasureString(szRst, [rxF], New System.Drawing.SizeF(mW, [mH]), [b0z], szRst.Length, 1)
         ' The footer is centered and placed 55 above the paper's bottom edge.
-        e.Graphics.DrawString(szRst, [rxF], Brushes.Black, CInt(_printDocument.DefaultPageSettings.PaperSize.Width * 0.5) - CInt([szSi].Width * 0.5), _printDocument.DefaultPageSettings.PaperSize.Height - [szSi].Height - 55, New StringFormat(StringFormatFlags.LineLimit))
+        e.Graphics.DrawString(szRst, [rxF], Brushes.Black, CInt(_printDocument.DefaultPageSettings.PaperSize.Width * 0.5) - CInt([szSi].Width * 0.5), _printDocument.DefaultPageSettings.PaperSize.Height - [szSi].Height - 55, [b0z])
         strFb0z = New Text.StringBuilder()
         strFb0z.Append(ResourceStrings.Texts(199))
         strFb0z.Append(" "c)
         strFb0z.Append(_currentTotal.ToString)
         szRst = strFb0z.ToString
+        [rxF].Dispose()
         [rxF] = New Drawing.Font(StringLookup.GetString2(-118237614), 8.25, FontStyle.Regular, GraphicsUnit.Point, CType(0, Byte))
         [szSi] = e.Graphics.MeasureString(szRst, [rxF], New System.Drawing.SizeF(mW, [mH]), [b0z], szRst.Length, 1)
         ' The page number is right-aligned 65 from the paper's right edge, on the same line as the
         ' footer.
-        e.Graphics.DrawString(szRst, [rxF], Brushes.Black, _printDocument.DefaultPageSettings.PaperSize.Width - [szSi].Width - 65, _printDocument.DefaultPageSettings.PaperSize.Height - [szSi].Height - 55, New StringFormat(StringFormatFlags.LineLimit))
+        e.Graphics.DrawString(szRst, [rxF], Brushes.Black, _printDocument.DefaultPageSettings.PaperSize.Width - [szSi].Width - 65, _printDocument.DefaultPageSettings.PaperSize.Height - [szSi].Height - 55, [b0z])
+        [rxF].Dispose()
+        [b0z].Dispose()
         ' The returned value becomes the start index for the next page. Pages continue while it is
         ' still below the text length.
         _activeTabIndex = _chartRenderer.PrintPage(False, e, _activeTabIndex, _chartRenderer.TextLength)
