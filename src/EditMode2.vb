@@ -1,5 +1,5 @@
 ''' <summary>
-''' The view mode MainForm9 starts in.
+''' The view mode SettingsWindow starts in.
 ''' </summary>
 Friend Enum EditMode2
     LiveView

@@ -1,5 +1,5 @@
 ''' <summary>
-''' A saved mass-ping session (SharedState2._handlersByName, edited in MainForm9): how its hosts are
+''' A saved mass-ping session (SharedState2._handlersByName, edited in SettingsWindow): how its hosts are
 ''' built (prefix, offset, suffix, separator, rows and columns), its texts and flags, the delay in
 ''' milliseconds, and the hosts of the current run (GetEntries).
 ''' </summary>

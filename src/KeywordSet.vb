@@ -14,7 +14,7 @@ Friend Class KeywordSet
         Return _fields
     End Function
 
-    ''' <summary>The same fields as MACSplited, under the name MainForm4.3 uses.</summary>
+    ''' <summary>The same fields as MACSplited, under the name SweepWindow.3 uses.</summary>
     Friend Function euv() As String()
         Return MACSplited()
     End Function

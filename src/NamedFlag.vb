@@ -1,5 +1,5 @@
 ''' <summary>
-''' The on/off choice of one WMI class of MainForm6's catalogue (Entries, keyed by the class name):
+''' The on/off choice of one WMI class of WmiWindow's catalogue (Entries, keyed by the class name):
 ''' a checked class is queried by the run.
 ''' </summary>
 Friend Class NamedFlag

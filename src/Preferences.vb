@@ -74,21 +74,21 @@ Friend Module Preferences
             .Append(details)
             .Append(StringLookup.GetString2(-118243313))
             .Append(StringLookup.GetString2(-118236561))
-            ' These five values are the live checkbox states of the default MainForm9 instance,
+            ' These five values are the live checkbox states of the default SettingsWindow instance,
             ' not stored settings.
-            .Append(My.Forms.MainForm9.CheckAutoLimpar.Checked.ToString)
+            .Append(My.Forms.SettingsWindow.CheckAutoLimpar.Checked.ToString)
             .Append(StringLookup.GetString2(-118243313))
             .Append(StringLookup.GetString2(-118236604))
-            .Append(My.Forms.MainForm9.CheckAutoColar.Checked.ToString)
+            .Append(My.Forms.SettingsWindow.CheckAutoColar.Checked.ToString)
             .Append(StringLookup.GetString2(-118243313))
             .Append(StringLookup.GetString2(-118236613))
-            .Append(My.Forms.MainForm9.CheckExtraccaoAutomatica.Checked.ToString)
+            .Append(My.Forms.SettingsWindow.CheckExtraccaoAutomatica.Checked.ToString)
             .Append(StringLookup.GetString2(-118243313))
             .Append(StringLookup.GetString2(-118236647))
-            .Append(My.Forms.MainForm9.CheckSacarIPs.Checked.ToString)
+            .Append(My.Forms.SettingsWindow.CheckSacarIPs.Checked.ToString)
             .Append(StringLookup.GetString2(-118243313))
             .Append(StringLookup.GetString2(-118236431))
-            .Append(My.Forms.MainForm9.CheckSacarDominios.Checked.ToString)
+            .Append(My.Forms.SettingsWindow.CheckSacarDominios.Checked.ToString)
             .Append(StringLookup.GetString2(-118243313))
 
             ' From here on the values come from module fields, which change only when something
@@ -199,7 +199,7 @@ Friend Module Preferences
         ' field.
         Dim numServerPort As Integer
 
-        With My.Forms.MainForm9
+        With My.Forms.SettingsWindow
 
             ' ComboBox2 feeds RetryCount and ComboBox1 feeds IntervalSeconds, in the reverse order
             ' of how the report writes them.

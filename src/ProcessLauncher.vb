@@ -12,32 +12,32 @@ Friend Module ProcessLauncher
     Friend Sub OpenWindow(ByVal key As String, ByVal text As String)
         Select Case key
             Case StringLookup.GetString2(-118236858)
-                Dim pingWindow As New MainForm2
+                Dim pingWindow As New PingWindow
                 pingWindow.DocumentTitle = text
                 pingWindow.Show()
             Case StringLookup.GetString2(-118237660)
-                Dim editor As New MainForm
+                Dim editor As New EditorWindow
                 editor._filePath = text
                 editor.Show()
             Case StringLookup.GetString2(-118236688)
-                Dim whoisWindow As New MainForm5
+                Dim whoisWindow As New WhoisWindow
                 whoisWindow.AddressTextBox.Text = text
                 whoisWindow.Show()
             Case StringLookup.GetString2(-118236904)
-                Dim lookupWindow As New MainForm7
+                Dim lookupWindow As New LookupWindow
                 lookupWindow.AddressBox.Text = text
                 lookupWindow.Show()
             Case StringLookup.GetString2(-118236895)
-                Dim traceWindow As New MainForm3
+                Dim traceWindow As New TraceRouteWindow
                 traceWindow.DocumentName = text
                 traceWindow.Show()
             Case StringLookup.GetString2(-118236700)
-                Dim sweepWindow As New MainForm4
+                Dim sweepWindow As New SweepWindow
                 sweepWindow.DocumentName = text
                 sweepWindow.HostNameTextBox.Text = text
                 sweepWindow.Show()
             Case StringLookup.GetString2(-118236707)
-                Dim wmiWindow As New MainForm6
+                Dim wmiWindow As New WmiWindow
                 wmiWindow.AppName = text
                 wmiWindow.Show()
             Case Else

@@ -1,5 +1,5 @@
 ''' <summary>
-''' What MainForm6's catalogue knows of one WMI class (Details, keyed by the lowercased class name):
+''' What WmiWindow's catalogue knows of one WMI class (Details, keyed by the lowercased class name):
 ''' term 0 is the class name, term 1 its description.
 ''' </summary>
 Friend Class SearchTermSet

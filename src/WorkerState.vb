@@ -1,7 +1,7 @@
 ''' <summary>
 ''' One ping session of the main window, kept in SharedState2._itemsById under the window's slot:
 ''' its threads and queues, whether it runs or is paused, and the statistics of each host it
-''' pings, by host. MainForm2 replays a host's results from GetTargets.
+''' pings, by host. PingWindow replays a host's results from GetTargets.
 ''' </summary>
 Friend Class WorkerState
     Friend Workers As System.Threading.Thread()

@@ -1,4 +1,4 @@
-Partial Friend NotInheritable Class MainForm8
+Partial Friend NotInheritable Class MainWindow
     Inherits System.Windows.Forms.Form
 
     Private StopRequested As Boolean

@@ -1,4 +1,4 @@
-Partial Friend NotInheritable Class MainForm3
+Partial Friend NotInheritable Class TraceRouteWindow
     Inherits System.Windows.Forms.Form
 
 

@@ -12,8 +12,8 @@ Namespace My
 		
 		Protected Overrides Sub OnCreateMainForm()
 			' The settings window does the start-up work in its Load (configuration, update check, tray).
-			Global.MainForm9.Show()
-			Me.MainForm = Global.MainForm8
+			Global.SettingsWindow.Show()
+			Me.MainForm = Global.MainWindow
 		End Sub
 	End Class
 End Namespace

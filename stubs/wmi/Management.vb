@@ -1,6 +1,6 @@
 ' STAND-IN, NOT THE REAL System.Management. WMI is a Windows service that Mono does not provide.
 ' This assembly (System.Management.dll, built from stubs/wmi) carries only the members the WMI
-' window (MainForm6) calls, and answers WQL queries on this machine alone from what Linux shows:
+' window (WmiWindow) calls, and answers WQL queries on this machine alone from what Linux shows:
 ' Win32_OperatingSystem (/etc/os-release, /proc), Win32_ComputerSystem, Win32_Processor
 ' (/proc/cpuinfo) and Win32_LogicalDisk (/proc/mounts, free space through DriveInfo). A query reads
 ' "SELECT * | property, ... FROM class [WHERE property = value [AND ...]]"; any other class gives

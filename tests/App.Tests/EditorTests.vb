@@ -3,7 +3,7 @@ Imports System.Drawing.Printing
 Imports System.Reflection
 
 ''' <summary>
-''' The text editor (MainForm) as the program opens it, its Find dialog (FichasWMI) and printing
+''' The text editor (EditorWindow) as the program opens it, its Find dialog (FichasWMI) and printing
 ''' through PrintableRichTextBox; the editor's own buttons and menu items do the work.
 ''' </summary>
 Public Class EditorTests
@@ -11,10 +11,10 @@ Public Class EditorTests
     ''' <summary>
     ''' Opens the editor the way the tool windows hand it a selection: by its key.
     ''' </summary>
-    Private Shared Function OpenEditor(ByVal text As String) As MainForm
+    Private Shared Function OpenEditor(ByVal text As String) As EditorWindow
         ProcessLauncher.OpenWindow(StringLookup.GetString2(-118237660), text)
         Application.DoEvents()
-        Return Application.OpenForms.OfType(Of MainForm)().Last()
+        Return Application.OpenForms.OfType(Of EditorWindow)().Last()
     End Function
 
     ''' <summary>
@@ -40,11 +40,11 @@ Public Class EditorTests
 
     <Fact>
     Public Sub EditorShowsTheTextOrTheReportItIsHanded()
-        Using editor As MainForm = OpenEditor("127.0.0.1 replied")
+        Using editor As EditorWindow = OpenEditor("127.0.0.1 replied")
             Assert.Equal("127.0.0.1 replied", editor.TextBox1.Text)
         End Using
         ' A whole report: the window keeps a copy of its RTF, which replaces the box on load.
-        Using report As New RichTextBox, editor As New MainForm
+        Using report As New RichTextBox, editor As New EditorWindow
             report.Text = "report line"
             report.SelectAll()
             report.SelectionFont = New Font(report.Font, FontStyle.Bold)
@@ -61,7 +61,7 @@ Public Class EditorTests
     Public Sub SavedAsTextAndOpenedTheTextComesBack()
         Dim file As String = IO.Path.GetTempFileName()
         Dim separator As String = StringLookup.GetString2(-118237532)
-        Using editor As MainForm = OpenEditor("first line" & vbLf & "second line")
+        Using editor As EditorWindow = OpenEditor("first line" & vbLf & "second line")
             ' Save writes RTF for every file type but the second, and then counts as unchanged.
             editor.SaveFileDialog1.FileName = file
             editor.ToolButton08.PerformClick()
@@ -84,7 +84,7 @@ Public Class EditorTests
     <Fact>
     Public Sub ExitAsksToSaveAndCloses()
         Dim file As String = IO.Path.GetTempFileName()
-        Dim editor As MainForm = OpenEditor("unsaved")
+        Dim editor As EditorWindow = OpenEditor("unsaved")
         editor.SaveFileDialog1.FileName = file
         ' The prompt's default answer, Yes, saves before the window closes.
         AnswerNextDialog(String.Empty)
@@ -96,7 +96,7 @@ Public Class EditorTests
 
     <Fact>
     Public Sub FindSelectsTheNextAndThePreviousMatch()
-        Using editor As MainForm = OpenEditor("Hello one, hello two")
+        Using editor As EditorWindow = OpenEditor("Hello one, hello two")
             editor.TextBox1.Select(0, 5)
             editor.ToolButton10.PerformClick()
             Dim find As FichasWMI = Global.My.MyProject.Forms.FichasWMI
@@ -118,7 +118,7 @@ Public Class EditorTests
 
     <Fact>
     Public Sub PreviewShowsEveryPageAndPrintThenGoesToThePrinter()
-        Using editor As MainForm = OpenEditor(String.Join(vbLf, Enumerable.Range(1, 150).Select(Function(i) "line " & i)))
+        Using editor As EditorWindow = OpenEditor(String.Join(vbLf, Enumerable.Range(1, 150).Select(Function(i) "line " & i)))
             Dim pages As Integer
             AddHandler editor.PrintDocument1.BeginPrint, Sub() pages = 0
             AddHandler editor.PrintDocument1.PrintPage, Sub(s As Object, e As PrintPageEventArgs)
@@ -138,7 +138,7 @@ Public Class EditorTests
 
     <Fact>
     Public Sub EditAndZoomCommands()
-        Using editor As MainForm = OpenEditor("alpha beta")
+        Using editor As EditorWindow = OpenEditor("alpha beta")
             With editor.TextBox1
                 .Select(0, 6)
                 editor.ToolButton13.PerformClick()
@@ -167,13 +167,13 @@ Public Class EditorTests
 
     <Fact>
     Public Sub ToolsActOnTheSelectedAddress()
-        Using editor As MainForm = OpenEditor("host 127.0.0.1 up")
+        Using editor As EditorWindow = OpenEditor("host 127.0.0.1 up")
             editor.TextBox1.Select(5, 9)
             ' The mouse-up over an address enables the address tools.
-            GetType(MainForm).GetMethod("HandleSelectionMouseUp", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(editor, {editor.TextBox1, New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0)})
+            GetType(EditorWindow).GetMethod("HandleSelectionMouseUp", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(editor, {editor.TextBox1, New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0)})
             Assert.True(editor.MenuItem26.Enabled)
             editor.MenuItem26.PerformClick()
-            Using lookup As MainForm7 = Application.OpenForms.OfType(Of MainForm7)().Last()
+            Using lookup As LookupWindow = Application.OpenForms.OfType(Of LookupWindow)().Last()
                 Assert.Equal("127.0.0.1", lookup.AddressBox.Text)
             End Using
         End Using

@@ -1,29 +1,29 @@
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
 ''' <summary>
-''' The main window (MainForm8): its jobs through its own handlers, pinging only this machine and a
+''' The main window (MainWindow): its jobs through its own handlers, pinging only this machine and a
 ''' name that does not resolve, then the rules they rest on.
 ''' </summary>
 Public Class MainWindowTests
 
-    Private Shared Function OpenWindow() As MainForm8
-        Dim window As New MainForm8
+    Private Shared Function OpenWindow() As MainWindow
+        Dim window As New MainWindow
         window.Show()
         Application.DoEvents()
         Return window
     End Function
 
     ''' <summary>Calls one of the window's private handlers or routines.</summary>
-    Private Shared Function Run(ByVal window As MainForm8, ByVal name As String, ParamArray args() As Object) As Object
-        Return GetType(MainForm8).GetMethod(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(window, args)
+    Private Shared Function Run(ByVal window As MainWindow, ByVal name As String, ParamArray args() As Object) As Object
+        Return GetType(MainWindow).GetMethod(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(window, args)
     End Function
 
-    Private Shared Function Value(ByVal window As MainForm8, ByVal name As String) As Object
-        Return GetType(MainForm8).GetField(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(window)
+    Private Shared Function Value(ByVal window As MainWindow, ByVal name As String) As Object
+        Return GetType(MainWindow).GetField(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(window)
     End Function
 
     ''' <summary>Two echoes to each host, 100 ms apart, started with the Start button.</summary>
-    Private Shared Sub PingHosts(ByVal window As MainForm8, ParamArray hosts() As String)
+    Private Shared Sub PingHosts(ByVal window As MainWindow, ParamArray hosts() As String)
         window._wordListBox.Items.AddRange(hosts)
         window._pingCountBox.Text = "2"
         window._pingTimeBox.Text = "100"
@@ -33,7 +33,7 @@ Public Class MainWindowTests
     End Sub
 
     ''' <summary>The seconds that the report gives as the run's elapsed time.</summary>
-    Private Shared Function Elapsed(ByVal window As MainForm8) As String
+    Private Shared Function Elapsed(ByVal window As MainWindow) As String
         Return Split(CStr(Run(window, "BuildReport", False)), ResourceStrings.Texts(380) & StringLookup.GetString2(-118228491))(1).Split(" "c)(0)
     End Function
 
@@ -43,7 +43,7 @@ Public Class MainWindowTests
 
     <Fact>
     Public Sub MainWindowIsCreatedAndLaidOut()
-        Using window As MainForm8 = Global.My.MyProject.Forms.MainForm8
+        Using window As MainWindow = Global.My.MyProject.Forms.MainWindow
             window.Show()
             Application.DoEvents()
             ' InitializeLayout sizes the window and puts the tables, menus and charts in place.
@@ -56,7 +56,7 @@ Public Class MainWindowTests
 
     <Fact>
     Public Sub PingingTheHostListFillsTablesAndStatistics()
-        Using window As MainForm8 = OpenWindow()
+        Using window As MainWindow = OpenWindow()
             PingHosts(window, "127.0.0.1", "localhost", "nohost.invalid")
             Dim rows As ListView.ListViewItemCollection = window._mainTable.Items
             Assert.Equal({"2", "2", "0"}, {rows(0).SubItems(5).Text, rows(0).SubItems(6).Text, rows(0).SubItems(8).Text})
@@ -71,7 +71,7 @@ Public Class MainWindowTests
 
     <Fact>
     Public Sub PauseHoldsTheEchoesAndStopEndsTheScan()
-        Using window As MainForm8 = OpenWindow()
+        Using window As MainWindow = OpenWindow()
             window._wordListBox.Items.Add("127.0.0.1")
             window._pingCountBox.Text = "0"
             window._pingTimeBox.Text = "100"
@@ -101,7 +101,7 @@ Public Class MainWindowTests
 
     <Fact>
     Public Sub ThresholdsStepAndRedrawThePie()
-        Using window As MainForm8 = OpenWindow()
+        Using window As MainWindow = OpenWindow()
             PingHosts(window, "127.0.0.1", "nohost.invalid")
             Assert.Equal({50.0, 0, 0, 50.0}, CType(Value(window, "_bandPercents"), Double()))
             Dim pie As Drawing.Image = window._pieChartBox.Image
@@ -132,7 +132,7 @@ Public Class MainWindowTests
 
     <Fact>
     Public Sub LineChartFollowsItsSourceAndTrackBar()
-        Using window As MainForm8 = OpenWindow()
+        Using window As MainWindow = OpenWindow()
             PingHosts(window, "127.0.0.1", "nohost.invalid")
             Dim chart As Drawing.Image = window._lineChartBox.Image
             window._lineOnlinePercentRadio.Checked = True
@@ -153,7 +153,7 @@ Public Class MainWindowTests
     <Fact>
     Public Sub ChartImageIsSavedUnderAGivenName()
         Dim path As String = IO.Path.Combine(IO.Path.GetTempPath(), "main-window-pie.png")
-        Using window As MainForm8 = OpenWindow()
+        Using window As MainWindow = OpenWindow()
             Run(window, "SaveImageFile", window._pieChartBox, "pie", path)
             Using saved As Drawing.Image = Drawing.Image.FromFile(path)
                 Assert.Equal(window._pieChartBox.Image.Size, saved.Size)
@@ -164,7 +164,7 @@ Public Class MainWindowTests
 
     <Fact>
     Public Sub FilteredTabTakesCheckedBandsAndColumnClicksSort()
-        Using window As MainForm8 = OpenWindow()
+        Using window As MainWindow = OpenWindow()
             PingHosts(window, "localhost", "nohost.invalid", "127.0.0.1")
             window._filteredRedCheck.Checked = True
             Assert.Equal({"nohost.invalid"}, Hosts(window._filterTable))
@@ -179,7 +179,7 @@ Public Class MainWindowTests
 
     <Fact>
     Public Sub SelectAllAndCopyPutTheRowsOnTheClipboard()
-        Using window As MainForm8 = OpenWindow()
+        Using window As MainWindow = OpenWindow()
             PingHosts(window, "127.0.0.1", "nohost.invalid")
             window._selectAllMenuItem.PerformClick()
             Assert.Equal(2, window._mainTable.SelectedItems.Count)
@@ -192,7 +192,7 @@ Public Class MainWindowTests
 
     <Fact>
     Public Sub ReportIsPrintedOnPages()
-        Using window As MainForm8 = OpenWindow()
+        Using window As MainWindow = OpenWindow()
             PingHosts(window, "127.0.0.1")
             Assert.True(PreviewPageCount(window._printDocument) > 0)
             ' The job's text is dropped at its end, so the next job starts empty.
@@ -202,13 +202,13 @@ Public Class MainWindowTests
 
     <Fact>
     Public Sub DoubleClickOnAFilteredRowOpensTheHostWindow()
-        Using window As MainForm8 = OpenWindow()
+        Using window As MainWindow = OpenWindow()
             PingHosts(window, "127.0.0.1")
             window._filteredWhiteCheck.Checked = True
             window._tabControl.SelectedTab = window._filteredTabPage
             window._filterTable.Items(0).Selected = True
             Run(window, "ShowSelectedDetail", Nothing, EventArgs.Empty)
-            Dim detail As MainForm2 = Application.OpenForms.OfType(Of MainForm2)().SingleOrDefault()
+            Dim detail As PingWindow = Application.OpenForms.OfType(Of PingWindow)().SingleOrDefault()
             Assert.NotNull(detail)
             Assert.Equal("127.0.0.1", detail.DocumentTitle)
             detail.Close()
@@ -219,12 +219,12 @@ Public Class MainWindowTests
     Public Sub ToolsRunOnTheSelectedHost()
         Dim mark As String = IO.Path.Combine(IO.Path.GetTempPath(), "main-window-custom-127.0.0.1")
         SharedState2._itemsByName("main window test") = New SavedItem With {.Arguments = "touch " & IO.Path.Combine(IO.Path.GetTempPath(), "main-window-custom-" & StringLookup.GetString2(-118242994))}
-        Using window As MainForm8 = OpenWindow()
+        Using window As MainWindow = OpenWindow()
             PingHosts(window, "127.0.0.1")
             window._mainTable.Items(0).Selected = True
             Run(window, "OpenSelectedItem", window._mainTable, Nothing)
             window._toolBarResolveDnsButton.PerformClick()
-            Dim lookup As MainForm7 = Application.OpenForms.OfType(Of MainForm7)().SingleOrDefault()
+            Dim lookup As LookupWindow = Application.OpenForms.OfType(Of LookupWindow)().SingleOrDefault()
             Assert.NotNull(lookup)
             Assert.Equal("127.0.0.1", lookup.AddressBox.Text)
             lookup.Close()
@@ -239,7 +239,7 @@ Public Class MainWindowTests
 
     <Fact>
     Public Sub TrayHidesTheWindowUntilTheIconIsClicked()
-        Using window As MainForm8 = OpenWindow()
+        Using window As MainWindow = OpenWindow()
             Dim hidden As Boolean
             Dim ticks As Integer
             Dim clicker As New Timer With {.Interval = 200}
@@ -250,7 +250,7 @@ Public Class MainWindowTests
                                              Run(window, "ShowFormAfterPreview", window._notifyIcon, New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0))
                                          ElseIf ticks > 25 Then
                                              ' Ends the wait of a broken tray path, so the test fails instead of hanging.
-                                             GetType(MainForm8).GetField("_isInitialized", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(window, False)
+                                             GetType(MainWindow).GetField("_isInitialized", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(window, False)
                                          End If
                                      End Sub
             clicker.Start()
@@ -264,7 +264,7 @@ Public Class MainWindowTests
 
     <Fact>
     Public Sub ExitDuringAScanStopsTheWorkers()
-        Dim window As MainForm8 = OpenWindow()
+        Dim window As MainWindow = OpenWindow()
         window._wordListBox.Items.Add("127.0.0.1")
         window._pingCountBox.Text = "0"
         window._pingButton.PerformClick()
@@ -279,7 +279,7 @@ Public Class MainWindowTests
 
     <Fact>
     Public Sub BandsFollowTheLimitsOfThePieMode()
-        Using window As MainForm8 = OpenWindow()
+        Using window As MainWindow = OpenWindow()
             window.ModeOneMin = 50 : window.ModeOneMax = 90
             Dim band As Func(Of String, String, Integer) =
                 Function(lost, time) CInt(Run(window, "BandOf", New ListViewItem({"h", "a", "s", time, "", "", "", lost & StringLookup.GetString2(-118380129)})))
@@ -301,7 +301,7 @@ Public Class MainWindowTests
 
     <Fact>
     Public Sub ColumnsSortByTheirKind()
-        Using window As MainForm8 = OpenWindow()
+        Using window As MainWindow = OpenWindow()
             For Each cells As String() In {New String() {"10.0.0.2", "", "", "100"}, New String() {"9.0.0.1", "", "", "9"}, New String() {"10.0.0.10", "", "", "10"}}
                 window._mainTable.Items.Add(New ListViewItem(cells))
             Next
@@ -315,7 +315,7 @@ Public Class MainWindowTests
 
     <Fact>
     Public Sub ReportHoldsTheHeaderAndTheSelectedRows()
-        Using window As MainForm8 = OpenWindow()
+        Using window As MainWindow = OpenWindow()
             window._mainTable.Items.Add(New ListViewItem({"first", "1"}))
             window._mainTable.Items.Add(New ListViewItem({"second", "2"}))
             window._mainTable.Items(1).Selected = True
@@ -330,7 +330,7 @@ Public Class MainWindowTests
 
     <Fact>
     Public Sub HostCommandsFollowTheKindOfTheSelectedHost()
-        Using window As MainForm8 = OpenWindow()
+        Using window As MainWindow = OpenWindow()
             Run(window, "ApplyFilter", "127.0.0.1")
             Assert.True(window._toolBarResolveDnsButton.Enabled AndAlso Not window._toolBarAlexaButton.Enabled)
             Run(window, "ApplyFilter", "example.com")

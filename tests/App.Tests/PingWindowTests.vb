@@ -2,7 +2,7 @@ Imports System.Drawing.Printing
 Imports System.Reflection
 
 ''' <summary>
-''' The single-host ping window (MainForm2) as the program opens it: live runs only to 127.0.0.1
+''' The single-host ping window (PingWindow) as the program opens it: live runs only to 127.0.0.1
 ''' and to a name that does not resolve, and the replay of a host's results as the main window
 ''' stores them.
 ''' </summary>
@@ -15,37 +15,37 @@ Public Class PingWindowTests
     ''' Opens a live window through the launcher with count and size set before its run starts
     ''' (Load posts the start), 100 ms apart.
     ''' </summary>
-    Private Shared Function OpenLive(ByVal host As String, ByVal count As String, Optional ByVal size As String = "1") As MainForm2
+    Private Shared Function OpenLive(ByVal host As String, ByVal count As String, Optional ByVal size As String = "1") As PingWindow
         ProcessLauncher.OpenWindow(PingKey, host)
-        Dim window As MainForm2 = Application.OpenForms.OfType(Of MainForm2)().Last()
+        Dim window As PingWindow = Application.OpenForms.OfType(Of PingWindow)().Last()
         window.CommentTextBox.Text = count
         window.SearchTextBox.Text = "100"
         window.FilterTextBox.Text = size
         Return window
     End Function
 
-    Private Shared Function Ended(ByVal window As MainForm2) As Func(Of Boolean)
+    Private Shared Function Ended(ByVal window As PingWindow) As Func(Of Boolean)
         ' The box starts with the closing text, so the summary's caption is looked for too.
         Return Function() window.ContentRichTextBox.Text.Contains(ResourceStrings.Texts(539) & ":") AndAlso window.ContentRichTextBox.Text.EndsWith(SummaryEnd)
     End Function
 
-    Private Shared Function Run(ByVal window As MainForm2, ByVal name As String, ParamArray args() As Object) As Object
-        Return GetType(MainForm2).GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(window, args)
+    Private Shared Function Run(ByVal window As PingWindow, ByVal name As String, ParamArray args() As Object) As Object
+        Return GetType(PingWindow).GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(window, args)
     End Function
 
-    Private Shared Function Value(ByVal window As MainForm2, ByVal name As String) As Object
-        Return GetType(MainForm2).GetField(name, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(window)
+    Private Shared Function Value(ByVal window As PingWindow, ByVal name As String) As Object
+        Return GetType(PingWindow).GetField(name, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(window)
     End Function
 
     ''' <summary>The reply lines of the log: address, size and time as RunSimulation writes them.</summary>
-    Private Shared Function Replies(ByVal window As MainForm2, ByVal size As String) As Integer
+    Private Shared Function Replies(ByVal window As PingWindow, ByVal size As String) As Integer
         Dim mark As String = ResourceStrings.Texts(535) & " 127.0.0.1" & StringLookup.GetString2(-118228491) & ResourceStrings.Texts(If(size = "1", 544, 536)) & "=" & size & " " & ResourceStrings.Texts(537) & "="
         Return (window.ContentRichTextBox.Text.Length - window.ContentRichTextBox.Text.Replace(mark, "").Length) \ mark.Length
     End Function
 
     <Fact>
     Public Sub LiveRunOpenedByTheLauncherLogsEachEchoAndTheSummary()
-        Using window As MainForm2 = OpenLive("127.0.0.1", "3", "56")
+        Using window As PingWindow = OpenLive("127.0.0.1", "3", "56")
             WaitFor(Ended(window), 15)
             Assert.Equal(3, Replies(window, "56"))
             ' sent, received, lost
@@ -57,7 +57,7 @@ Public Class PingWindowTests
 
     <Fact>
     Public Sub ANameThatDoesNotResolveEndsTheRunWithoutEchoes()
-        Using window As MainForm2 = OpenLive("nohost.invalid", "3")
+        Using window As PingWindow = OpenLive("nohost.invalid", "3")
             WaitFor(Function() window.ContentRichTextBox.Text.Contains(ResourceStrings.Texts(530) & "."), 15)
             Assert.Contains(ResourceStrings.Texts(530) & ".", window.ContentRichTextBox.Text)
             Assert.DoesNotContain("IP=", window.ContentRichTextBox.Text)
@@ -66,7 +66,7 @@ Public Class PingWindowTests
 
     <Fact>
     Public Sub PauseHoldsTheRunStopEndsItWithTheSummaryAndExitCloses()
-        Dim window As MainForm2 = OpenLive("127.0.0.1", "0")
+        Dim window As PingWindow = OpenLive("127.0.0.1", "0")
         Dim sent As New List(Of String)
         ' Pause, read the sent count twice half a second apart, resume, stop.
         Dim steps() As Action = {Sub() window.SaveButton.PerformClick(),
@@ -94,7 +94,7 @@ Public Class PingWindowTests
 
     <Fact>
     Public Sub ParameterBoxesTakeOnlyValuesInRangeAndLeavingResetsTheRest()
-        Using window As MainForm2 = OpenLive("127.0.0.1", "1", "56")
+        Using window As PingWindow = OpenLive("127.0.0.1", "1", "56")
             WaitFor(Ended(window), 15)
             ' box, text, field, value kept: size 1-65535, TTL capped at 255, timeout 100-10000,
             ' interval and count not negative.
@@ -134,8 +134,8 @@ Public Class PingWindowTests
         SharedState2._itemsById(57) = New WorkerState
         SharedState2._itemsById(57).TasksByKey.Add("127.0.0.1", stats)
         Try
-            ' As MainForm8's OpenSelectedRecord opens it.
-            Using window As New MainForm2
+            ' As MainWindow's OpenSelectedRecord opens it.
+            Using window As New PingWindow
                 window.LowerBound = 50
                 window.UpperBound = 90
                 window.SetTimestamp(2500)
@@ -181,7 +181,7 @@ Public Class PingWindowTests
 
     <Fact>
     Public Sub ToolsActOnTheAddressClickedInTheLog()
-        Using window As MainForm2 = OpenLive("127.0.0.1", "1")
+        Using window As PingWindow = OpenLive("127.0.0.1", "1")
             WaitFor(Ended(window), 15)
             With window.ContentRichTextBox
                 ' Dragged over the address: the hidden separators around it are digits too, so a
@@ -193,7 +193,7 @@ Public Class PingWindowTests
             Assert.True(window.ExitMenuItem.Enabled)
             ' The ping tool opens another ping window on the word.
             window.ExitMenuItem.PerformClick()
-            Using other As MainForm2 = Application.OpenForms.OfType(Of MainForm2)().Last()
+            Using other As PingWindow = Application.OpenForms.OfType(Of PingWindow)().Last()
                 Assert.NotSame(window, other)
                 Assert.Equal("127.0.0.1", other.DocumentTitle)
                 other.CommentTextBox.Text = "1"
@@ -204,7 +204,7 @@ Public Class PingWindowTests
 
     <Fact>
     Public Sub LogIsSelectedCopiedZoomedAndPrintedPageByPage()
-        Using window As MainForm2 = OpenLive("127.0.0.1", "2")
+        Using window As PingWindow = OpenLive("127.0.0.1", "2")
             WaitFor(Ended(window), 15)
             window.Menu3Item2.PerformClick()
             Assert.Equal(window.ContentRichTextBox.Text, window.ContentRichTextBox.SelectedText)
@@ -227,13 +227,13 @@ Public Class PingWindowTests
 
     <Fact>
     Public Sub WithoutASelectionTheEditorOpensWithTheWholeLog()
-        Using window As MainForm2 = OpenLive("127.0.0.1", "1")
+        Using window As PingWindow = OpenLive("127.0.0.1", "1")
             WaitFor(Ended(window), 15)
             window.ContentRichTextBox.Select(0, 0)
-            Dim others As MainForm() = Application.OpenForms.OfType(Of MainForm)().ToArray()
+            Dim others As EditorWindow() = Application.OpenForms.OfType(Of EditorWindow)().ToArray()
             window.Menu1Item2.PerformClick()
-            WaitFor(Function() Application.OpenForms.OfType(Of MainForm)().Except(others).Any(), 5)
-            Using editor As MainForm = Application.OpenForms.OfType(Of MainForm)().Except(others).Single()
+            WaitFor(Function() Application.OpenForms.OfType(Of EditorWindow)().Except(others).Any(), 5)
+            Using editor As EditorWindow = Application.OpenForms.OfType(Of EditorWindow)().Except(others).Single()
                 Assert.Equal(window.ContentRichTextBox.Text.TrimEnd(), editor.TextBox1.Text.TrimEnd())
             End Using
         End Using
@@ -241,7 +241,7 @@ Public Class PingWindowTests
 
     <Fact>
     Public Sub FindLooksForTheSelectionFurtherDownTheLog()
-        Using window As MainForm2 = OpenLive("127.0.0.1", "1")
+        Using window As PingWindow = OpenLive("127.0.0.1", "1")
             WaitFor(Ended(window), 15)
             Dim first As Integer = window.ContentRichTextBox.Text.IndexOf("127.0.0.1")
             window.ContentRichTextBox.Select(first, 9)

@@ -2,7 +2,7 @@ Imports System.Net
 Imports System.Threading
 
 ''' <summary>
-''' The settings and sessions window (MainForm9), its settings file and the update check.
+''' The settings and sessions window (SettingsWindow), its settings file and the update check.
 ''' </summary>
 Public Class SettingsWindowTests
 
@@ -15,15 +15,15 @@ Public Class SettingsWindowTests
     End Sub
 
     Private Shared Function SettingsFilePath() As String
-        Return IO.Path.Combine(IO.Path.GetDirectoryName(GetType(MainForm9).Assembly.Location), StringLookup.GetString2(-118242847))
+        Return IO.Path.Combine(IO.Path.GetDirectoryName(GetType(SettingsWindow).Assembly.Location), StringLookup.GetString2(-118242847))
     End Function
 
     ''' <summary>
     ''' Shows the application's default instance of the window, the one the Preferences module
     ''' reads through My.Forms.
     ''' </summary>
-    Private Shared Function ShowWindow() As MainForm9
-        Dim window As MainForm9 = Global.My.MyProject.Forms.MainForm9
+    Private Shared Function ShowWindow() As SettingsWindow
+        Dim window As SettingsWindow = Global.My.MyProject.Forms.SettingsWindow
         window.Show()
         Application.DoEvents()
         Return window
@@ -49,7 +49,7 @@ Public Class SettingsWindowTests
     <Fact>
     Public Sub OptionsAreSavedAndReadBack()
         WriteQuietSettingsFile()
-        Using window As MainForm9 = ShowWindow()
+        Using window As SettingsWindow = ShowWindow()
             window.BoxTempoLaranjaQueijo.Text = "55"
             window.BoxNumMaxThreads.Text = "123"
             window.CheckTabMostrarAlertasAmarelos.Checked = True
@@ -59,7 +59,7 @@ Public Class SettingsWindowTests
         Preferences.LowThreshold = 0
         Preferences.BatchSize = 0
         Preferences.OptionEnabledB = False
-        Using window As MainForm9 = ShowWindow()
+        Using window As SettingsWindow = ShowWindow()
             Assert.Equal(55, Preferences.LowThreshold)
             Assert.Equal(123, Preferences.BatchSize)
             Assert.True(Preferences.OptionEnabledB)
@@ -71,7 +71,7 @@ Public Class SettingsWindowTests
     <Fact>
     Public Sub SessionSaveRules()
         WriteQuietSettingsFile()
-        Using window As MainForm9 = ShowWindow()
+        Using window As SettingsWindow = ShowWindow()
             window.Tabs.SelectedTab = window.PaginaTabSessoes
             window.BotSessoesNovaSessao.PerformClick()
             window.BoxSessoesDadosComunsNumeroPings.Text = "4"
@@ -97,7 +97,7 @@ Public Class SettingsWindowTests
     <Fact>
     Public Sub SessionIsMadeEditedAndKept()
         WriteQuietSettingsFile()
-        Using window As MainForm9 = ShowWindow()
+        Using window As SettingsWindow = ShowWindow()
             window.Tabs.SelectedTab = window.PaginaTabSessoes
             window.BotSessoesNovaSessao.PerformClick()
             window.BoxSessoesDadosComunsNomeSessao.Text = "lab"
@@ -116,7 +116,7 @@ Public Class SettingsWindowTests
             window.Close()
         End Using
         SharedState2._handlersByName.Clear()
-        Using window As MainForm9 = ShowWindow()
+        Using window As SettingsWindow = ShowWindow()
             Assert.Equal("127.0.0.5", SharedState2._handlersByName("lab").Body)
             Assert.Equal("6", window.BoxSessoesDadosComunsNumeroPings.Text)
             window.Close()
@@ -126,7 +126,7 @@ Public Class SettingsWindowTests
     <Fact>
     Public Sub MaskGivesTheRangeAndHostCount()
         WriteQuietSettingsFile()
-        Using window As MainForm9 = ShowWindow()
+        Using window As SettingsWindow = ShowWindow()
             window.Tabs.SelectedTab = window.PaginaTabSessoes
             window.BotSessoesNovaSessao.PerformClick()
             window.BoxSessoesEnderecoIPMascara.Text = "10.0.1.77"
@@ -142,10 +142,10 @@ Public Class SettingsWindowTests
     <Fact>
     Public Sub CloseToolWindowsKeepsThisAndTheMainWindow()
         WriteQuietSettingsFile()
-        Using main As New MainForm8, window As MainForm9 = ShowWindow()
+        Using main As New MainWindow, window As SettingsWindow = ShowWindow()
             main.Show()
             ProcessLauncher.OpenWindow(StringLookup.GetString2(-118236904), "127.0.0.1")
-            Dim tool As MainForm7 = Application.OpenForms.OfType(Of MainForm7)().Last()
+            Dim tool As LookupWindow = Application.OpenForms.OfType(Of LookupWindow)().Last()
             window.BotFecharJanelas.PerformClick()
             Assert.True(tool.IsDisposed)
             Assert.False(main.IsDisposed OrElse window.IsDisposed)
@@ -161,7 +161,7 @@ Public Class SettingsWindowTests
         SharedState2._itemsByName.Add("host", New SavedItem With {.Arguments = "host " & placeholder, .Kind = SavedItem.ItemKind.HostName})
         WriteQuietSettingsFile()
         SharedState2._itemsByName.Clear()
-        Using window As MainForm9 = ShowWindow(), main As New MainForm8
+        Using window As SettingsWindow = ShowWindow(), main As New MainWindow
             main.Show()
             main._mainTable.Items.Add("127.0.0.1")
             main._mainTable.Items.Add("example.com")
@@ -181,7 +181,7 @@ Public Class SettingsWindowTests
     <Fact>
     Public Sub TextAreaToolsFollowTheSelection()
         WriteQuietSettingsFile()
-        Using window As MainForm9 = ShowWindow()
+        Using window As SettingsWindow = ShowWindow()
             window.Tabs.SelectedTab = window.PaginaTabIPCalculator
             window.BoxEditorDeTexto.Text = "host 127.0.0.1 up"
             window.BoxEditorDeTexto.Select(5, 9)
@@ -217,7 +217,7 @@ Public Class SettingsWindowTests
         server.Start()
         Global.My.MySettings.Default.Item("UpdateServerUrl") = "http://127.0.0.1:18766/"
         WriteQuietSettingsFile()
-        Using window As MainForm9 = ShowWindow()
+        Using window As SettingsWindow = ShowWindow()
             Using check As New UpdateCheckForm
                 check.SetShowDialogs(False)
                 check.SetDateStamp(String.Empty)

@@ -1,0 +1,656 @@
+Imports System.Threading
+Imports System.Drawing.Printing
+
+Partial Friend NotInheritable Class MainWindow
+    Inherits Form
+
+    Private _currentCount As Integer
+    ''' <summary>
+    ''' This is the page number of the page being printed. It is reset to 0 after the last page.
+    ''' </summary>
+    Private _currentTotal As Integer
+    Private _currentTitle As String
+
+    ''' <summary>
+    ''' This saves the report under a date-stamped default name, in one of three formats chosen by
+    ''' the dialog's filter: plain text, a web page with two chart image files, or rich text with
+    ''' both charts embedded.
+    ''' </summary>
+    Private Sub SaveClipboardContents()
+        Try
+            Dim [st] As SaveFileDialog = _saveDialog
+            Dim [rtb] As New RichTextBox()
+            [rtb].AppendText(BuildReport(False))
+            Dim [sv] As String = DatePart(StringLookup.GetString2(-118228572), Now).ToString(StringLookup.GetString2(-118228547))
+            Dim [sm] As String = Month(Now).ToString(StringLookup.GetString2(-118228547))
+            Dim [sy] As String = Year(Now).ToString(StringLookup.GetString2(-118228547))
+            Dim [sh] As String = Hour(Now).ToString(StringLookup.GetString2(-118228547))
+            Dim [smin] As String = Minute(Now).ToString(StringLookup.GetString2(-118228547))
+            Dim [ssec] As String = Second(Now).ToString(StringLookup.GetString2(-118228547))
+            Dim [stSv] As String
+            Dim [ss] As Text.StringBuilder
+
+            ' This timestamp, in year-month-day hour:minute:second order, is reused in the web
+            ' page title.
+            ss = New Text.StringBuilder()
+            ss.Append(sy)
+            ss.Append("-"c)
+            ss.Append(sm)
+            ss.Append("-"c)
+            ss.Append(sv)
+            ss.Append(" "c)
+            ss.Append(sh)
+            ss.Append(":"c)
+            ss.Append(smin)
+            ss.Append(":"c)
+            ss.Append(ssec)
+            [stSv] = ss.ToString()
+
+            ' The default file name carries the date and the hour and minute, but not the seconds.
+            ss = New Text.StringBuilder()
+            ss.Append(ResourceStrings.Texts(389))
+            ss.Append(StringLookup.GetString2(-118299259))
+            ss.Append("_"c)
+            ss.Append(sy)
+            ss.Append("-"c)
+            ss.Append(sm)
+            ss.Append("-"c)
+            ss.Append(sv)
+            ss.Append("_"c)
+            ss.Append(sh)
+            ss.Append(ResourceStrings.Texts(391))
+            ss.Append(smin)
+            Dim [s] As String = ss.ToString.Replace(StringLookup.GetString2(-118228972), ResourceStrings.Texts(189))
+
+            st.FileName = [s]
+            st.InitialDirectory = st.FileName
+
+            If st.ShowDialog = Windows.Forms.DialogResult.OK Then
+
+                ' FilterIndex is one-based. The third filter writes plain text, but only after the
+                ' user confirms the warning.
+                If st.FilterIndex = 3 Then
+                    If MsgBox(ResourceStrings.Texts(269), MsgBoxStyle.OkCancel, StringLookup.GetString2(-118237672) & ResourceStrings.Texts(270)) = MsgBoxResult.Cancel Then
+                        ' Cancel reopens the dialog through a fresh call, which builds a new
+                        ' default name. The Return keeps this call from saving as well.
+                        SaveClipboardContents()
+                        Return
+                    End If
+                End If
+                If st.FilterIndex = 3 Then
+                    ' rtb holds only the report text from BuildReport(False), so no charts go into
+                    ' this format.
+                    [rtb].SaveFile(st.FileName, RichTextBoxStreamType.TextTextOleObjs)
+                ElseIf st.FilterIndex = 2 Then
+                    ' Both image paths come from the chosen file name by replacing one substring.
+                    ' If that substring is absent, s2 and s3 equal the page path.
+                    Dim [s2] As String = st.FileName.Replace(StringLookup.GetString2(-118228989), StringLookup.GetString2(-118228980) & ResourceStrings.Texts(392) & StringLookup.GetString2(-118228748))
+                    Dim [s3] As String = st.FileName.Replace(StringLookup.GetString2(-118228989), StringLookup.GetString2(-118228980) & ResourceStrings.Texts(393) & StringLookup.GetString2(-118228748))
+
+                    ' Only the last path segment goes into the page. The images must therefore be
+                    ' saved in the same folder as the page for its references to resolve.
+                    Dim [parts] As String() = s2.Split("\"c)
+                    Dim [b64_0R] As String = parts(parts.Count - 1)
+                    parts = s3.Split("\"c)
+                    Dim [bowl64_0R] As String = parts(parts.Count - 1)
+
+                    Dim [ss2] As New Text.StringBuilder()
+                    Dim [ssTitle] As Text.StringBuilder
+                    Dim [title] As String
+
+                    With ss2
+                        .Append(StringLookup.GetString2(-118228767))
+                        .Append(StringLookup.GetString2(-118243313))
+                        .Append(StringLookup.GetString2(-118228828))
+                        .Append(StringLookup.GetString2(-118243313))
+                        .Append(StringLookup.GetString2(-118228845))
+                        .Append(StringLookup.GetString2(-118243313))
+                        .Append(StringLookup.GetString2(-118228834))
+                        .Append(ResourceStrings.Texts(394))
+                        .Append(StringLookup.GetString2(-118228158))
+                        .Append(StringLookup.GetString2(-118243313))
+                        .Append(StringLookup.GetString2(-118228147))
+                        .Append(StringLookup.GetString2(-118243313))
+                        .Append(StringLookup.GetString2(-118228190))
+                        .Append(StringLookup.GetString2(-118243313))
+                        .Append(StringLookup.GetString2(-118228014))
+                        .Append(StringLookup.GetString2(-118243313))
+                        .Append(StringLookup.GetString2(-118228033))
+                        .Append(StringLookup.GetString2(-118243313))
+                        .Append(StringLookup.GetString2(-118228088))
+                        .Append(StringLookup.GetString2(-118243313))
+                        .Append(StringLookup.GetString2(-118228375))
+                        .Append(StringLookup.GetString2(-118243313))
+                        .Append(StringLookup.GetString2(-118228395))
+                        .Append(StringLookup.GetString2(-118243313))
+                        .Append(StringLookup.GetString2(-118228228))
+                        .Append(StringLookup.GetString2(-118243313))
+                        .Append(StringLookup.GetString2(-118228288))
+                        .Append(StringLookup.GetString2(-118243313))
+                        .Append(StringLookup.GetString2(-118228275))
+                        .Append(StringLookup.GetString2(-118243313))
+                        .Append(StringLookup.GetString2(-118228291))
+                        .Append(StringLookup.GetString2(-118243313))
+                        .Append(StringLookup.GetString2(-118228309))
+                        .Append(ResourceStrings.Texts(395))
+                        .Append(StringLookup.GetString2(-118228324))
+                        .Append(StringLookup.GetString2(-118243313))
+                        ssTitle = New Text.StringBuilder()
+                        If _mainTable.Items.Count > 0 Then
+                            ssTitle.Append(ResourceStrings.Texts(400).Replace(StringLookup.GetString2(-118242308), _mainTable.Items.Count.ToString))
+                        Else
+                            ssTitle.Append(ResourceStrings.Texts(401).Replace(StringLookup.GetString2(-118242308), _mainTable.Items.Count.ToString))
+                        End If
+                        ssTitle.Append(StringLookup.GetString2(-118243281))
+                        ssTitle.Append(stSv)
+                        title = ssTitle.ToString
+                        .Append(StringLookup.GetString2(-118227630))
+                        .Append(title)
+                        .Append(StringLookup.GetString2(-118227634))
+                        .Append(StringLookup.GetString2(-118243313))
+                        .Append(StringLookup.GetString2(-118227672))
+                        .Append(b64_0R)
+                        .Append(StringLookup.GetString2(-118227685))
+                        .Append(ResourceStrings.Texts(396))
+                        .Append(StringLookup.GetString2(-118227701))
+                        .Append(StringLookup.GetString2(-118243313))
+                        .Append(StringLookup.GetString2(-118227672))
+                        .Append(bowl64_0R)
+                        .Append(StringLookup.GetString2(-118227685))
+                        .Append(ResourceStrings.Texts(397))
+                        .Append(StringLookup.GetString2(-118227489))
+                        .Append(StringLookup.GetString2(-118243313))
+                        .Append(StringLookup.GetString2(-118227564))
+                        .Append(BuildReport(True))
+                        .Append(StringLookup.GetString2(-118227850))
+                        .Append(StringLookup.GetString2(-118243313))
+                        ssTitle = New Text.StringBuilder()
+                        ssTitle.Append(ResourceStrings.Texts(193) & StringLookup.GetString2(-118237091))
+                        title = ssTitle.ToString
+                        .Append(StringLookup.GetString2(-118227860))
+                        .Append(title)
+                        .Append(StringLookup.GetString2(-118227634))
+                        .Append(StringLookup.GetString2(-118243313))
+                        .Append(StringLookup.GetString2(-118227891))
+                        .Append(StringLookup.GetString2(-118243313))
+                        .Append(StringLookup.GetString2(-118227909))
+                    End With
+
+                    ' The page is written before the two images. A failure while saving an image
+                    ' leaves the page on disk without it.
+                    FileWriter.WriteText(st.FileName, ss2.ToString)
+                    SaveImageFile(_lineChartBox, s2, s2)
+                    SaveImageFile(_pieChartBox, s3, s3)
+                Else
+                    ' The clipboard is about to be used to paste both charts into the rich text
+                    ' box. Its current contents are kept so they can be restored afterwards. Only
+                    ' the first matching format, checked in this order, is saved and put back.
+                    Dim [clipboardData] As Object = Nothing
+                    Dim [clipboardFormat] As Integer
+                    If Clipboard.ContainsText Then
+                        clipboardData = Clipboard.GetText()
+                        clipboardFormat = 1
+                    ElseIf Clipboard.ContainsImage Then
+                        clipboardData = Clipboard.GetImage()
+                        clipboardFormat = 2
+                    ElseIf Clipboard.ContainsAudio Then
+                        clipboardData = Clipboard.GetAudioStream()
+                        clipboardFormat = 3
+                    ElseIf Clipboard.ContainsFileDropList Then
+                        clipboardData = Clipboard.GetFileDropList()
+                        clipboardFormat = 4
+                    Else
+                        clipboardFormat = 0
+                    End If
+                    ' The second chart is redrawn scaled to the first chart's picture size, so
+                    ' both images appear at the same size.
+                    Dim [bmp] As New Bitmap(_pieChartBox.Width, _pieChartBox.Height)
+                    Dim [gr] As Graphics = Graphics.FromImage(bmp)
+                    gr.DrawImage(_lineChartBox.Image, 0, 0, _pieChartBox.Width, _pieChartBox.Height)
+                    Dim [rtbTarget] As New RichTextBox()
+                    With rtbTarget
+                        .Font = rtb.Font
+                        .Clear()
+                        Clipboard.SetImage(bmp)
+                        ' Moving the caret to the end before each paste keeps the images and text
+                        ' in the order they were added.
+                        .SelectionStart = .TextLength
+                        .SelectionLength = 0
+                        .Paste()
+                        Application.DoEvents()
+                        .AppendText(StringLookup.GetString2(-118236826))
+                        Clipboard.SetImage(_pieChartBox.Image)
+                        .SelectionStart = .TextLength
+                        .SelectionLength = 0
+                        .Paste()
+                        Application.DoEvents()
+                        .SelectionStart = .TextLength
+                        .SelectionLength = 0
+                        Application.DoEvents()
+
+                        .AppendText(StringLookup.GetString2(-118243313))
+                        .AppendText(StringLookup.GetString2(-118243313))
+                        .AppendText(rtb.Text)
+                        ' Saving as RichText keeps the pasted images. The plain text of the report
+                        ' follows them.
+                        .SaveFile(st.FileName, RichTextBoxStreamType.RichText)
+                    End With
+                    rtbTarget.Dispose()
+
+                    ' The clipboard is restored whatever format was saved. If no known format was
+                    ' found, it is cleared so the chart image does not remain there.
+                    If clipboardFormat = 1 Then
+                        Clipboard.SetText(CType(clipboardData, String))
+                    ElseIf clipboardFormat = 2 Then
+                        Clipboard.SetImage(CType(clipboardData, Image))
+                    ElseIf clipboardFormat = 3 Then
+                        Clipboard.SetAudio(CType(clipboardData, Byte()))
+                    ElseIf clipboardFormat = 4 Then
+                        Clipboard.SetFileDropList(CType(clipboardData, Specialized.StringCollection))
+                    Else
+                        Clipboard.Clear()
+                    End If
+                End If
+            End If
+            st = Nothing
+        Catch ex As Exception
+            MsgBox(ResourceStrings.Texts(194), MsgBoxStyle.Critical, ResourceStrings.Texts(195))
+        End Try
+    End Sub
+    ''' <summary>
+    ''' Every menu handler below forwards to an action with On Error Resume Next. An exception in
+    ''' the action is ignored and the click returns normally.
+    ''' </summary>
+    Private Sub OnCommandClick01(ByVal sender As Object, ByVal e As System.EventArgs) Handles _startPingMenuItem.Click, _startPingButton.Click, _pingButton.Click
+        On Error Resume Next
+        StartScan(sender, e)
+    End Sub
+    Private Sub OnCommandClick02(ByVal sender As Object, ByVal e As System.EventArgs) Handles _pausePingsMenuItem.Click, _pausePingButton.Click, _pauseButton.Click
+        On Error Resume Next
+        TogglePause(sender, e)
+    End Sub
+    Private Sub OnCommandClick03(ByVal sender As Object, ByVal e As System.EventArgs) Handles _stopPingsMenuItem.Click, _stopPingButton.Click, _stopButton.Click
+        On Error Resume Next
+        CancelScan(sender, e)
+    End Sub
+    Private Sub OnCommandClick04(ByVal sender As Object, ByVal e As System.EventArgs) Handles _pingHostMenuItem.Click
+        On Error Resume Next
+        OpenSelectedFirst(sender, e)
+    End Sub
+    Private Sub OnCommandClick05(ByVal sender As Object, ByVal e As System.EventArgs) Handles _traceRouteMenuItem.Click
+        On Error Resume Next
+        OnPrimaryExportClick(sender, e)
+    End Sub
+    Private Sub OnCommandClick06(ByVal sender As Object, ByVal e As System.EventArgs) Handles _resolveDnsMenuItem.Click
+        On Error Resume Next
+        OnSecondaryShowClick(sender, e)
+    End Sub
+    Private Sub OnCommandClick07(ByVal sender As Object, ByVal e As System.EventArgs) Handles _whoisMenuItem.Click
+        On Error Resume Next
+        OnOpenEntryClick(sender, e)
+    End Sub
+    Private Sub OnCommandClick08(ByVal sender As Object, ByVal e As System.EventArgs) Handles _portScanMenuItem.Click
+        On Error Resume Next
+        OnOpenLinkClick(sender, e)
+    End Sub
+    Private Sub OnCommandClick09(ByVal sender As Object, ByVal e As System.EventArgs) Handles _textEditorMenuItem.Click
+        On Error Resume Next
+        CopyReportToClipboard(sender, e)
+    End Sub
+    Private Sub OnCommandClick10(ByVal sender As Object, ByVal e As System.EventArgs) Handles _wmiQueriesMenuItem.Click
+        On Error Resume Next
+        OpenSelectedFile(sender, e)
+    End Sub
+    Private Sub OnCommandClick11(ByVal sender As Object, ByVal e As System.EventArgs) Handles _saveMenuItem.Click
+        On Error Resume Next
+        OnMenuStart(sender, e)
+    End Sub
+    Private Sub OnPrintPreviewClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles _printMenuItem.Click
+        On Error Resume Next
+        ShowPrintPreview(sender, e)
+    End Sub
+    Private Sub OnPrintPreviewMenuClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles _previewMenuItem.Click
+        On Error Resume Next
+        ShowPrintPreview(sender, e)
+    End Sub
+    Private Sub OnCommandClick12(ByVal sender As Object, ByVal e As System.EventArgs) Handles _exitMenuItem.Click
+        On Error Resume Next
+        OnExitClick2(sender, e)
+    End Sub
+    Private Sub OnCommandClick13(ByVal sender As Object, ByVal e As System.EventArgs) Handles _copyMenuItem.Click
+        On Error Resume Next
+        OnTertiaryCopyClick(sender, e)
+    End Sub
+    Private Sub OnCommandClick14(ByVal sender As Object, ByVal e As System.EventArgs) Handles _selectAllMenuItem.Click
+        On Error Resume Next
+        OnSecondaryCopyClick(sender, e)
+    End Sub
+    Private Sub OnCommandClick15(ByVal sender As Object, ByVal e As System.EventArgs) Handles _findMenuItem.Click
+        On Error Resume Next
+        FindInList(sender, e)
+    End Sub
+    Private Sub OnCommandClick16(ByVal sender As Object, ByVal e As System.EventArgs) Handles _helpSubMenuItem.Click
+        On Error Resume Next
+        OnOpenHomepageClick(sender, e)
+    End Sub
+    Private Sub ShowInfoMessage(ByVal sender As Object, ByVal e As System.EventArgs) Handles _aboutMenuItem.Click
+        On Error Resume Next
+        ProcessLauncher.OpenWindow(StringLookup.GetString2(-118237074), String.Empty)
+    End Sub
+    Private Sub OnCommandClick17(ByVal sender As Object, ByVal e As System.EventArgs) Handles _browseMenuItem.Click
+        On Error Resume Next
+        OpenSelectedFolder(sender, e)
+    End Sub
+    Private Sub OnCommandClick18(ByVal sender As Object, ByVal e As System.EventArgs) Handles _remoteDesktopMenuItem.Click
+        On Error Resume Next
+        ShowSelectedDetails(sender, e)
+    End Sub
+    Private Sub OnCommandClick19(ByVal sender As Object, ByVal e As System.EventArgs) Handles _sshMenuItem.Click
+        On Error Resume Next
+        ShowSelectedHistory(sender, e)
+    End Sub
+    Private Sub OnCommandClick20(ByVal sender As Object, ByVal e As System.EventArgs) Handles _telnetMenuItem.Click
+        On Error Resume Next
+        ShowSelectedSummary(sender, e)
+    End Sub
+    Private Sub OnCommandClick21(ByVal sender As Object, ByVal e As System.EventArgs) Handles _rloginMenuItem.Click
+        On Error Resume Next
+        ShowSelectedNotes(sender, e)
+    End Sub
+    Private Sub OnCommandClick22(ByVal sender As Object, ByVal e As System.EventArgs) Handles _rawMenuItem.Click
+        On Error Resume Next
+        ShowSelectedTrace(sender, e)
+    End Sub
+    Private Sub OnCommandClick23(ByVal sender As Object, ByVal e As System.EventArgs) Handles _alexaMenuItem.Click
+        On Error Resume Next
+        OpenSelectedSource(sender, e)
+    End Sub
+    Private Sub OnCommandClick24(ByVal sender As Object, ByVal e As System.EventArgs) Handles _internetArchiveMenuItem.Click
+        On Error Resume Next
+        OpenSelectedTarget(sender, e)
+    End Sub
+    Private Sub OnCommandClick25(ByVal sender As Object, ByVal e As System.EventArgs) Handles _searchEngineMenuItem.Click
+        On Error Resume Next
+        OpenSelectedOrigin(sender, e)
+    End Sub
+    ''' <summary>
+    ''' This brings the window back from the tray. Clearing the flag ends the wait loop started by
+    ''' ShowPreviewAndWait.
+    ''' </summary>
+    Private Sub ShowFormAfterPreview(ByVal sender As Object, ByVal e As MouseEventArgs) Handles _notifyIcon.MouseClick
+        On Error Resume Next
+        _notifyIcon.Visible = False
+        _isInitialized = False
+        Show()
+    End Sub
+    ''' <summary>
+    ''' This hides the window to the tray and does not return until ShowFormAfterPreview clears the
+    ''' flag. Messages keep being pumped meanwhile, and Sleep keeps the loop from running at full
+    ''' CPU.
+    ''' </summary>
+    Private Sub ShowPreviewAndWait(ByVal sender As Object, ByVal e As System.EventArgs) Handles _toolBarSystemTrayButton.Click
+        On Error Resume Next
+        _isInitialized = True
+        _notifyIcon.Text = Me.Text
+        _notifyIcon.Visible = True
+        Hide()
+        While _isInitialized
+            Thread.Sleep(10)
+            Application.DoEvents()
+        End While
+    End Sub
+    Private Sub OnPreviewWaitClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles _systemTrayMenuItem.Click
+        On Error Resume Next
+        ShowPreviewAndWait(sender, e)
+    End Sub
+    ''' <summary>
+    ''' This shows the preview for _printDocument in a fixed 900 by 700 dialog at 100 percent zoom. A failure
+    ''' shows a single error message.
+    ''' </summary>
+    Private Sub ShowPrintPreview(ByVal sender As Object, ByVal e As System.EventArgs) Handles _printContextItem.Click
+        Try
+            Dim [ppd] As New PrintPreviewDialog()
+            With ppd
+                .Width = 900
+                .Height = 700
+                .Document = _printDocument
+                .Text = ResourceStrings.Texts(196)
+                .PrintPreviewControl.Zoom = 1
+                .FormBorderStyle = Windows.Forms.FormBorderStyle.Fixed3D
+                PrintFromToolBar(ppd)
+                .ShowDialog()
+            End With
+        Catch ex As Exception
+            MsgBox(ResourceStrings.Texts(197), MsgBoxStyle.Critical, ResourceStrings.Texts(198))
+        End Try
+    End Sub
+    ''' <summary>
+    ''' This prepares a print job. The start index is reset to 0, and the report, preceded by two
+    ''' blank lines, is appended to _chartRenderer. The charts are then pasted at the top. The
+    ''' content is appended rather than replaced, so the box must be cleared after each job.
+    ''' </summary>
+    Private Sub PreparePrintJob(ByVal sender As Object, ByVal e As PrintEventArgs) Handles _printDocument.BeginPrint
+        On Error Resume Next
+        _activeTabIndex = 0
+        With _chartRenderer
+            .Font = New Drawing.Font(StringLookup.GetString2(-118229929), 9, FontStyle.Bold)
+            .AppendText(StringLookup.GetString2(-118243313))
+            .AppendText(StringLookup.GetString2(-118243313))
+            .AppendText(BuildReport(False))
+            .DetectUrls = False
+            .AppendText(StringLookup.GetString2(-118243313))
+            Dim [prs] As Drawing.Printing.PageSettings = _printDocument.DefaultPageSettings
+            ' Each margin is capped independently, at 35 on the right and 70 on the left, in
+            ' hundredths of an inch. Smaller margins are left as they are.
+            If prs.Margins.Right > 35 Then prs.Margins.Right = 35
+            If prs.Margins.Left > 70 Then prs.Margins.Left = 70
+            ' For example, a printable width of 827 with margins of 70 and 35 gives y1 = 722.
+            Dim [y1] As Integer = (prs.PrintableArea.Width - (prs.Margins.Left + prs.Margins.Right))
+            prs = Nothing
+            Dim [vMrg] As Integer = 5
+            ' Each chart gets half the width left after the gap, clamped to 200..350. VB's "/"
+            ' divides as floating point and rounds to even on assignment. For example, y1 = 600
+            ' gives s1 = 297.5, which rounds to 298.
+            Dim [s1] As Integer = ((y1 - vMrg) / 2)
+            If s1 > 350 Then s1 = 350
+            If s1 < 200 Then s1 = 200
+            Dim [h1] As Integer
+            ' When s1 already matches the first picture's width, that picture's current height is
+            ' used instead of the ratio.
+            If s1 <> _lineChartBox.Width Then
+                ' The height keeps the 350:230 proportion of the full-size chart. For example, s1
+                ' = 298 gives 298 * 230 / 350 = 195.8, so h1 = 196.
+                h1 = CInt(s1 * 230 / 350)
+            Else
+                h1 = _lineChartBox.Height
+            End If
+            Dim [bmp] As New Bitmap(_lineChartBox.Image)
+            Dim [bmp3] As Bitmap = New Bitmap(PlaceholderB.ResizeImage(bmp, s1, h1))
+            Dim [bmp1] As Bitmap = New Bitmap(_pieChartBox.Image)
+            Dim [bmp2] As Bitmap = New Bitmap(PlaceholderB.ResizeImage(bmp1, s1, h1))
+            Dim [bmpW] As Bitmap = PlaceholderB.CombineImages(bmp3, bmp2, vMrg, s1, h1, False)
+            Dim [clipboardData] As Object = Nothing
+            Dim [clipboardFormat] As Integer
+            If Clipboard.ContainsText Then
+                clipboardData = Clipboard.GetText()
+                clipboardFormat = 1
+            ElseIf Clipboard.ContainsImage Then
+                clipboardData = Clipboard.GetImage()
+                clipboardFormat = 2
+            ElseIf Clipboard.ContainsAudio Then
+                clipboardData = Clipboard.GetAudioStream()
+                clipboardFormat = 3
+            ElseIf Clipboard.ContainsFileDropList Then
+                clipboardData = Clipboard.GetFileDropList()
+                clipboardFormat = 4
+            Else
+                clipboardFormat = 0
+            End If
+            ' The combined chart bitmap goes in through the clipboard and is pasted at position 0.
+            ' This puts it above the two blank lines and the report text.
+            Clipboard.SetImage(bmpW)
+            .SelectionStart = 0
+            .SelectionLength = 0
+            .Paste()
+            Application.DoEvents()
+            ' The clipboard is put back after pasting. When nothing was recognized earlier, it is
+            ' cleared so the chart bitmap does not stay there.
+            If clipboardFormat = 1 Then
+                Clipboard.SetText(CType(clipboardData, String))
+            ElseIf clipboardFormat = 2 Then
+                Clipboard.SetImage(CType(clipboardData, Image))
+            ElseIf clipboardFormat = 3 Then
+                Clipboard.SetAudio(CType(clipboardData, Byte()))
+            ElseIf clipboardFormat = 4 Then
+                Clipboard.SetFileDropList(CType(clipboardData, Specialized.StringCollection))
+            Else
+                Clipboard.Clear()
+            End If
+            Application.DoEvents()
+            bmpW.Dispose()
+            bmp2.Dispose()
+            bmp1.Dispose()
+            bmp3.Dispose()
+            bmp.Dispose()
+        End With
+        ' The logo is loaded once per job. _chartImage is set only when HasImage() returns True, and it
+        ' keeps its previous value otherwise.
+        If Preferences.OptionEnabledD Then
+            _chartModel = New ImageSource(Preferences.SecondaryHost)
+            If _chartModel.HasImage() Then
+                _chartImage = New Bitmap(_chartModel.GetImagePath())
+            End If
+        End If
+    End Sub
+    ''' <summary>
+    ''' This runs once per printed page. _currentTotal is incremented before anything is drawn, so
+    ''' the first page is numbered 1.
+    ''' </summary>
+    Private Sub DrawPageContent(ByVal sender As Object, ByVal e As PrintPageEventArgs) Handles _printDocument.PrintPage
+        On Error Resume Next
+        Dim [mH] As Integer
+        Dim [rxF] As Drawing.Font
+        Dim [b0z] As New StringFormat(StringFormatFlags.LineLimit)
+        _currentTotal += 1
+        Dim [mW] As Integer
+        Dim [szRst] As String
+        ' The title stamp is built only on the first page and reused on later pages, so every page
+        ' shows the same time.
+        If _currentTotal = 1 Then
+            Dim [strFl] As New Text.StringBuilder
+            With strFl
+                .Append(Year(Now).ToString(StringLookup.GetString2(-118228547)))
+                .Append("-"c)
+                .Append(Month(Now).ToString(StringLookup.GetString2(-118228547)))
+                .Append("-"c)
+                .Append(DatePart(StringLookup.GetString2(-118228572), Now).ToString(StringLookup.GetString2(-118228547)))
+                .Append(" "c)
+                .Append(Hour(Now).ToString(StringLookup.GetString2(-118228547)))
+                .Append(":"c)
+                .Append(Minute(Now).ToString(StringLookup.GetString2(-118228547)))
+                .Append(":"c)
+                .Append(Second(Now).ToString(StringLookup.GetString2(-118228547)))
+                _currentTitle = .ToString
+                _currentTitle = DateTime.Now.ToString
+            End With
+
+        End If
+        _printDocument.DefaultPageSettings.Landscape = False
+        Dim [strFb0z] As New Text.StringBuilder
+        ' The singular or plural wording is chosen by whether the list has more than one item.
+        If _mainTable.Items.Count > 1 Then
+            strFb0z.Append(ResourceStrings.Texts(402).Replace(StringLookup.GetString2(-118242308), _mainTable.Items.Count.ToString))
+        Else
+            strFb0z.Append(ResourceStrings.Texts(403).Replace(StringLookup.GetString2(-118242308), _mainTable.Items.Count.ToString))
+        End If
+        strFb0z.Append(StringLookup.GetString2(-118243281))
+        strFb0z.Append(_currentTitle)
+        szRst = strFb0z.ToString
+        _printDocument.DocumentName = szRst
+        [rxF] = New Drawing.Font(StringLookup.GetString2(-118237614), 8.25, FontStyle.Regular, GraphicsUnit.Point, CType(0, Byte))
+        Dim [szSi] As SizeF = e.Graphics.MeasureString(szRst, [rxF], New System.Drawing.SizeF(mW, [mH]), [b0z], szRst.Length, 1)
+        ' The header is centered horizontally at 10 from the top. For example, paper 850 wide and
+        ' text 200 wide gives x = 425 - 100 = 325.
+        e.Graphics.DrawString(szRst, [rxF], Brushes.Black, CInt(_printDocument.DefaultPageSettings.PaperSize.Width * 0.5) - CInt([szSi].Width * 0.5), 10, [b0z])
+        strFb0z = New Text.StringBuilder()
+        strFb0z.Append(ResourceStrings.Texts(193))
+        strFb0z.Append(StringLookup.GetString2(-118237091))
+        szRst = strFb0z.ToString
+        [szSi] = e.Graphics.MeasureString(szRst, [rxF], New System.Drawing.SizeF(mW, [mH]), [b0z], szRst.Length, 1)
+        ' The footer is centered and placed 55 above the paper's bottom edge.
+        e.Graphics.DrawString(szRst, [rxF], Brushes.Black, CInt(_printDocument.DefaultPageSettings.PaperSize.Width * 0.5) - CInt([szSi].Width * 0.5), _printDocument.DefaultPageSettings.PaperSize.Height - [szSi].Height - 55, [b0z])
+        strFb0z = New Text.StringBuilder()
+        strFb0z.Append(ResourceStrings.Texts(199))
+        strFb0z.Append(" "c)
+        strFb0z.Append(_currentTotal.ToString)
+        szRst = strFb0z.ToString
+        [rxF].Dispose()
+        [rxF] = New Drawing.Font(StringLookup.GetString2(-118237614), 8.25, FontStyle.Regular, GraphicsUnit.Point, CType(0, Byte))
+        [szSi] = e.Graphics.MeasureString(szRst, [rxF], New System.Drawing.SizeF(mW, [mH]), [b0z], szRst.Length, 1)
+        ' The page number is right-aligned 65 from the paper's right edge, on the same line as the
+        ' footer.
+        e.Graphics.DrawString(szRst, [rxF], Brushes.Black, _printDocument.DefaultPageSettings.PaperSize.Width - [szSi].Width - 65, _printDocument.DefaultPageSettings.PaperSize.Height - [szSi].Height - 55, [b0z])
+        [rxF].Dispose()
+        [b0z].Dispose()
+        ' The returned value becomes the start index for the next page. Pages continue while it is
+        ' still below the text length.
+        _activeTabIndex = _chartRenderer.PrintPage(False, e, _activeTabIndex, _chartRenderer.TextLength)
+        If _activeTabIndex < _chartRenderer.TextLength Then
+            e.HasMorePages = True
+        Else
+            ' Both counters are reset after the last page, so the next preview or print starts
+            ' again at page 1.
+            _currentCount = 0
+            _currentTotal = 0
+            e.HasMorePages = False
+        End If
+        If Preferences.OptionEnabledD And _chartModel.HasImage() Then
+            Dim imX1, imY1 As Integer
+            ' Width and height are capped separately, so an oversized logo can be drawn with a
+            ' different aspect ratio.
+            If _chartImage.Width <= SharedState2.MaxLength Then imX1 = _chartImage.Width Else imX1 = SharedState2.MaxLength
+            If _chartImage.Height <= SharedState2.DefaultWidth Then imY1 = _chartImage.Height Else imY1 = SharedState2.DefaultWidth
+            e.Graphics.DrawImage(_chartImage, 70, 10, imX1, imY1)
+        End If
+
+    End Sub
+    ''' <summary>
+    ''' After a job the renderer is emptied, because PreparePrintJob appends to whatever text is
+    ''' already there.
+    ''' </summary>
+    Private Sub ResetPrintSource(ByVal sender As Object, ByVal e As PrintEventArgs) Handles _printDocument.EndPrint
+        On Error Resume Next
+        With _chartRenderer
+            .FlushPrintCache()
+            .Clear()
+        End With
+
+    End Sub
+    ''' <summary>
+    ''' With a selection, this filters by the first column of the first selected result. With no
+    ''' selection, it uses an empty filter.
+    ''' </summary>
+    Private Sub OpenSelectedItem(ByVal sender As Object, ByVal e As MouseEventArgs) Handles _mainTable.MouseUp
+        On Error Resume Next
+        If _mainTable.SelectedItems.Count > 0 Then
+            ApplyFilter(_mainTable.SelectedItems(0).SubItems(0).Text)
+        Else
+            ApplyFilter(String.Empty)
+        End If
+    End Sub
+    ''' <summary>
+    ''' This acts only when _pingSelectedButton is enabled and _wordListBox has a selected item whose text is
+    ''' not empty.
+    ''' </summary>
+    Private Sub OpenSelectedItemOnClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles _pingSelectedButton.Click
+        On Error Resume Next
+        If _pingSelectedButton.Enabled Then
+            If _wordListBox.SelectedItems.Count > 0 Then
+                If _wordListBox.SelectedItems.Item(0).ToString <> "" Then
+                    OpenSelectedItem(sender, Nothing)
+                End If
+            End If
+        End If
+    End Sub
+
+End Class
