@@ -18,58 +18,58 @@ Partial Friend NotInheritable Class MainWindow
     ''' </summary>
     Private Sub SaveClipboardContents()
         Try
-            Dim [st] As SaveFileDialog = _saveDialog
-            Dim [rtb] As New RichTextBox()
-            [rtb].AppendText(BuildReport(False))
-            Dim [sv] As String = DatePart(StringLookup.GetString2(-118228572), Now).ToString(StringLookup.GetString2(-118228547))
-            Dim [sm] As String = Month(Now).ToString(StringLookup.GetString2(-118228547))
-            Dim [sy] As String = Year(Now).ToString(StringLookup.GetString2(-118228547))
-            Dim [sh] As String = Hour(Now).ToString(StringLookup.GetString2(-118228547))
-            Dim [smin] As String = Minute(Now).ToString(StringLookup.GetString2(-118228547))
-            Dim [ssec] As String = Second(Now).ToString(StringLookup.GetString2(-118228547))
-            Dim [stSv] As String
-            Dim [ss] As Text.StringBuilder
+            Dim dialog As SaveFileDialog = _saveDialog
+            Dim reportBox As New RichTextBox()
+            reportBox.AppendText(BuildReport(False))
+            Dim dayText As String = DatePart(StringLookup.GetString2(-118228572), Now).ToString(StringLookup.GetString2(-118228547))
+            Dim monthText As String = Month(Now).ToString(StringLookup.GetString2(-118228547))
+            Dim yearText As String = Year(Now).ToString(StringLookup.GetString2(-118228547))
+            Dim hourText As String = Hour(Now).ToString(StringLookup.GetString2(-118228547))
+            Dim minuteText As String = Minute(Now).ToString(StringLookup.GetString2(-118228547))
+            Dim secondText As String = Second(Now).ToString(StringLookup.GetString2(-118228547))
+            Dim stamp As String
+            Dim builder As Text.StringBuilder
 
             ' This timestamp, in year-month-day hour:minute:second order, is reused in the web
             ' page title.
-            ss = New Text.StringBuilder()
-            ss.Append(sy)
-            ss.Append("-"c)
-            ss.Append(sm)
-            ss.Append("-"c)
-            ss.Append(sv)
-            ss.Append(" "c)
-            ss.Append(sh)
-            ss.Append(":"c)
-            ss.Append(smin)
-            ss.Append(":"c)
-            ss.Append(ssec)
-            [stSv] = ss.ToString()
+            builder = New Text.StringBuilder()
+            builder.Append(yearText)
+            builder.Append("-"c)
+            builder.Append(monthText)
+            builder.Append("-"c)
+            builder.Append(dayText)
+            builder.Append(" "c)
+            builder.Append(hourText)
+            builder.Append(":"c)
+            builder.Append(minuteText)
+            builder.Append(":"c)
+            builder.Append(secondText)
+            stamp = builder.ToString()
 
             ' The default file name carries the date and the hour and minute, but not the seconds.
-            ss = New Text.StringBuilder()
-            ss.Append(ResourceStrings.Texts(389))
-            ss.Append(StringLookup.GetString2(-118299259))
-            ss.Append("_"c)
-            ss.Append(sy)
-            ss.Append("-"c)
-            ss.Append(sm)
-            ss.Append("-"c)
-            ss.Append(sv)
-            ss.Append("_"c)
-            ss.Append(sh)
-            ss.Append(ResourceStrings.Texts(391))
-            ss.Append(smin)
-            Dim [s] As String = ss.ToString.Replace(StringLookup.GetString2(-118228972), ResourceStrings.Texts(189))
+            builder = New Text.StringBuilder()
+            builder.Append(ResourceStrings.Texts(389))
+            builder.Append(StringLookup.GetString2(-118299259))
+            builder.Append("_"c)
+            builder.Append(yearText)
+            builder.Append("-"c)
+            builder.Append(monthText)
+            builder.Append("-"c)
+            builder.Append(dayText)
+            builder.Append("_"c)
+            builder.Append(hourText)
+            builder.Append(ResourceStrings.Texts(391))
+            builder.Append(minuteText)
+            Dim defaultName As String = builder.ToString.Replace(StringLookup.GetString2(-118228972), ResourceStrings.Texts(189))
 
-            st.FileName = [s]
-            st.InitialDirectory = st.FileName
+            dialog.FileName = defaultName
+            dialog.InitialDirectory = dialog.FileName
 
-            If st.ShowDialog = Windows.Forms.DialogResult.OK Then
+            If dialog.ShowDialog = Windows.Forms.DialogResult.OK Then
 
                 ' FilterIndex is one-based. The third filter writes plain text, but only after the
                 ' user confirms the warning.
-                If st.FilterIndex = 3 Then
+                If dialog.FilterIndex = 3 Then
                     If MsgBox(ResourceStrings.Texts(269), MsgBoxStyle.OkCancel, StringLookup.GetString2(-118237672) & ResourceStrings.Texts(270)) = MsgBoxResult.Cancel Then
                         ' Cancel reopens the dialog through a fresh call, which builds a new
                         ' default name. The Return keeps this call from saving as well.
@@ -77,28 +77,28 @@ Partial Friend NotInheritable Class MainWindow
                         Return
                     End If
                 End If
-                If st.FilterIndex = 3 Then
-                    ' rtb holds only the report text from BuildReport(False), so no charts go into
+                If dialog.FilterIndex = 3 Then
+                    ' reportBox holds only the report text from BuildReport(False), so no charts go into
                     ' this format.
-                    [rtb].SaveFile(st.FileName, RichTextBoxStreamType.TextTextOleObjs)
-                ElseIf st.FilterIndex = 2 Then
+                    reportBox.SaveFile(dialog.FileName, RichTextBoxStreamType.TextTextOleObjs)
+                ElseIf dialog.FilterIndex = 2 Then
                     ' Both image paths come from the chosen file name by replacing one substring.
-                    ' If that substring is absent, s2 and s3 equal the page path.
-                    Dim [s2] As String = st.FileName.Replace(StringLookup.GetString2(-118228989), StringLookup.GetString2(-118228980) & ResourceStrings.Texts(392) & StringLookup.GetString2(-118228748))
-                    Dim [s3] As String = st.FileName.Replace(StringLookup.GetString2(-118228989), StringLookup.GetString2(-118228980) & ResourceStrings.Texts(393) & StringLookup.GetString2(-118228748))
+                    ' If that substring is absent, lineChartPath and pieChartPath equal the page path.
+                    Dim lineChartPath As String = dialog.FileName.Replace(StringLookup.GetString2(-118228989), StringLookup.GetString2(-118228980) & ResourceStrings.Texts(392) & StringLookup.GetString2(-118228748))
+                    Dim pieChartPath As String = dialog.FileName.Replace(StringLookup.GetString2(-118228989), StringLookup.GetString2(-118228980) & ResourceStrings.Texts(393) & StringLookup.GetString2(-118228748))
 
                     ' Only the last path segment goes into the page. The images must therefore be
                     ' saved in the same folder as the page for its references to resolve.
-                    Dim [parts] As String() = s2.Split("\"c)
-                    Dim [b64_0R] As String = parts(parts.Count - 1)
-                    parts = s3.Split("\"c)
-                    Dim [bowl64_0R] As String = parts(parts.Count - 1)
+                    Dim parts As String() = lineChartPath.Split("\"c)
+                    Dim lineChartFileName As String = parts(parts.Count - 1)
+                    parts = pieChartPath.Split("\"c)
+                    Dim pieChartFileName As String = parts(parts.Count - 1)
 
-                    Dim [ss2] As New Text.StringBuilder()
-                    Dim [ssTitle] As Text.StringBuilder
-                    Dim [title] As String
+                    Dim page As New Text.StringBuilder()
+                    Dim titleBuilder As Text.StringBuilder
+                    Dim title As String
 
-                    With ss2
+                    With page
                         .Append(StringLookup.GetString2(-118228767))
                         .Append(StringLookup.GetString2(-118243313))
                         .Append(StringLookup.GetString2(-118228828))
@@ -135,27 +135,27 @@ Partial Friend NotInheritable Class MainWindow
                         .Append(ResourceStrings.Texts(395))
                         .Append(StringLookup.GetString2(-118228324))
                         .Append(StringLookup.GetString2(-118243313))
-                        ssTitle = New Text.StringBuilder()
+                        titleBuilder = New Text.StringBuilder()
                         If _mainTable.Items.Count > 0 Then
-                            ssTitle.Append(ResourceStrings.Texts(400).Replace(StringLookup.GetString2(-118242308), _mainTable.Items.Count.ToString))
+                            titleBuilder.Append(ResourceStrings.Texts(400).Replace(StringLookup.GetString2(-118242308), _mainTable.Items.Count.ToString))
                         Else
-                            ssTitle.Append(ResourceStrings.Texts(401).Replace(StringLookup.GetString2(-118242308), _mainTable.Items.Count.ToString))
+                            titleBuilder.Append(ResourceStrings.Texts(401).Replace(StringLookup.GetString2(-118242308), _mainTable.Items.Count.ToString))
                         End If
-                        ssTitle.Append(StringLookup.GetString2(-118243281))
-                        ssTitle.Append(stSv)
-                        title = ssTitle.ToString
+                        titleBuilder.Append(StringLookup.GetString2(-118243281))
+                        titleBuilder.Append(stamp)
+                        title = titleBuilder.ToString
                         .Append(StringLookup.GetString2(-118227630))
                         .Append(title)
                         .Append(StringLookup.GetString2(-118227634))
                         .Append(StringLookup.GetString2(-118243313))
                         .Append(StringLookup.GetString2(-118227672))
-                        .Append(b64_0R)
+                        .Append(lineChartFileName)
                         .Append(StringLookup.GetString2(-118227685))
                         .Append(ResourceStrings.Texts(396))
                         .Append(StringLookup.GetString2(-118227701))
                         .Append(StringLookup.GetString2(-118243313))
                         .Append(StringLookup.GetString2(-118227672))
-                        .Append(bowl64_0R)
+                        .Append(pieChartFileName)
                         .Append(StringLookup.GetString2(-118227685))
                         .Append(ResourceStrings.Texts(397))
                         .Append(StringLookup.GetString2(-118227489))
@@ -164,9 +164,9 @@ Partial Friend NotInheritable Class MainWindow
                         .Append(BuildReport(True))
                         .Append(StringLookup.GetString2(-118227850))
                         .Append(StringLookup.GetString2(-118243313))
-                        ssTitle = New Text.StringBuilder()
-                        ssTitle.Append(ResourceStrings.Texts(193) & StringLookup.GetString2(-118237091))
-                        title = ssTitle.ToString
+                        titleBuilder = New Text.StringBuilder()
+                        titleBuilder.Append(ResourceStrings.Texts(193) & StringLookup.GetString2(-118237091))
+                        title = titleBuilder.ToString
                         .Append(StringLookup.GetString2(-118227860))
                         .Append(title)
                         .Append(StringLookup.GetString2(-118227634))
@@ -178,15 +178,15 @@ Partial Friend NotInheritable Class MainWindow
 
                     ' The page is written before the two images. A failure while saving an image
                     ' leaves the page on disk without it.
-                    FileWriter.WriteText(st.FileName, ss2.ToString)
-                    SaveImageFile(_lineChartBox, s2, s2)
-                    SaveImageFile(_pieChartBox, s3, s3)
+                    FileWriter.WriteText(dialog.FileName, page.ToString)
+                    SaveImageFile(_lineChartBox, lineChartPath, lineChartPath)
+                    SaveImageFile(_pieChartBox, pieChartPath, pieChartPath)
                 Else
                     ' The clipboard is about to be used to paste both charts into the rich text
                     ' box. Its current contents are kept so they can be restored afterwards. Only
                     ' the first matching format, checked in this order, is saved and put back.
-                    Dim [clipboardData] As Object = Nothing
-                    Dim [clipboardFormat] As Integer
+                    Dim clipboardData As Object = Nothing
+                    Dim clipboardFormat As Integer
                     If Clipboard.ContainsText Then
                         clipboardData = Clipboard.GetText()
                         clipboardFormat = 1
@@ -204,14 +204,14 @@ Partial Friend NotInheritable Class MainWindow
                     End If
                     ' The second chart is redrawn scaled to the first chart's picture size, so
                     ' both images appear at the same size.
-                    Dim [bmp] As New Bitmap(_pieChartBox.Width, _pieChartBox.Height)
-                    Dim [gr] As Graphics = Graphics.FromImage(bmp)
-                    gr.DrawImage(_lineChartBox.Image, 0, 0, _pieChartBox.Width, _pieChartBox.Height)
-                    Dim [rtbTarget] As New RichTextBox()
-                    With rtbTarget
-                        .Font = rtb.Font
+                    Dim chartImage As New Bitmap(_pieChartBox.Width, _pieChartBox.Height)
+                    Dim chartGraphics As Graphics = Graphics.FromImage(chartImage)
+                    chartGraphics.DrawImage(_lineChartBox.Image, 0, 0, _pieChartBox.Width, _pieChartBox.Height)
+                    Dim targetBox As New RichTextBox()
+                    With targetBox
+                        .Font = reportBox.Font
                         .Clear()
-                        Clipboard.SetImage(bmp)
+                        Clipboard.SetImage(chartImage)
                         ' Moving the caret to the end before each paste keeps the images and text
                         ' in the order they were added.
                         .SelectionStart = .TextLength
@@ -230,12 +230,12 @@ Partial Friend NotInheritable Class MainWindow
 
                         .AppendText(StringLookup.GetString2(-118243313))
                         .AppendText(StringLookup.GetString2(-118243313))
-                        .AppendText(rtb.Text)
+                        .AppendText(reportBox.Text)
                         ' Saving as RichText keeps the pasted images. The plain text of the report
                         ' follows them.
-                        .SaveFile(st.FileName, RichTextBoxStreamType.RichText)
+                        .SaveFile(dialog.FileName, RichTextBoxStreamType.RichText)
                     End With
-                    rtbTarget.Dispose()
+                    targetBox.Dispose()
 
                     ' The clipboard is restored whatever format was saved. If no known format was
                     ' found, it is cleared so the chart image does not remain there.
@@ -252,7 +252,7 @@ Partial Friend NotInheritable Class MainWindow
                     End If
                 End If
             End If
-            st = Nothing
+            dialog = Nothing
         Catch ex As Exception
             MsgBox(ResourceStrings.Texts(194), MsgBoxStyle.Critical, ResourceStrings.Texts(195))
         End Try
@@ -409,15 +409,15 @@ Partial Friend NotInheritable Class MainWindow
     ''' </summary>
     Private Sub ShowPrintPreview(ByVal sender As Object, ByVal e As System.EventArgs) Handles _printContextItem.Click
         Try
-            Dim [ppd] As New PrintPreviewDialog()
-            With ppd
+            Dim previewDialog As New PrintPreviewDialog()
+            With previewDialog
                 .Width = 900
                 .Height = 700
                 .Document = _printDocument
                 .Text = ResourceStrings.Texts(196)
                 .PrintPreviewControl.Zoom = 1
                 .FormBorderStyle = Windows.Forms.FormBorderStyle.Fixed3D
-                PrintFromToolBar(ppd)
+                PrintFromToolBar(previewDialog)
                 .ShowDialog()
             End With
         Catch ex As Exception
@@ -439,38 +439,38 @@ Partial Friend NotInheritable Class MainWindow
             .AppendText(BuildReport(False))
             .DetectUrls = False
             .AppendText(StringLookup.GetString2(-118243313))
-            Dim [prs] As Drawing.Printing.PageSettings = _printDocument.DefaultPageSettings
+            Dim pageSettings As Drawing.Printing.PageSettings = _printDocument.DefaultPageSettings
             ' Each margin is capped independently, at 35 on the right and 70 on the left, in
             ' hundredths of an inch. Smaller margins are left as they are.
-            If prs.Margins.Right > 35 Then prs.Margins.Right = 35
-            If prs.Margins.Left > 70 Then prs.Margins.Left = 70
-            ' For example, a printable width of 827 with margins of 70 and 35 gives y1 = 722.
-            Dim [y1] As Integer = (prs.PrintableArea.Width - (prs.Margins.Left + prs.Margins.Right))
-            prs = Nothing
-            Dim [vMrg] As Integer = 5
+            If pageSettings.Margins.Right > 35 Then pageSettings.Margins.Right = 35
+            If pageSettings.Margins.Left > 70 Then pageSettings.Margins.Left = 70
+            ' For example, a printable width of 827 with margins of 70 and 35 gives printWidth = 722.
+            Dim printWidth As Integer = (pageSettings.PrintableArea.Width - (pageSettings.Margins.Left + pageSettings.Margins.Right))
+            pageSettings = Nothing
+            Dim gap As Integer = 5
             ' Each chart gets half the width left after the gap, clamped to 200..350. VB's "/"
-            ' divides as floating point and rounds to even on assignment. For example, y1 = 600
-            ' gives s1 = 297.5, which rounds to 298.
-            Dim [s1] As Integer = ((y1 - vMrg) / 2)
-            If s1 > 350 Then s1 = 350
-            If s1 < 200 Then s1 = 200
-            Dim [h1] As Integer
-            ' When s1 already matches the first picture's width, that picture's current height is
+            ' divides as floating point and rounds to even on assignment. For example, printWidth = 600
+            ' gives pictureWidth = 297.5, which rounds to 298.
+            Dim pictureWidth As Integer = ((printWidth - gap) / 2)
+            If pictureWidth > 350 Then pictureWidth = 350
+            If pictureWidth < 200 Then pictureWidth = 200
+            Dim pictureHeight As Integer
+            ' When pictureWidth already matches the first picture's width, that picture's current height is
             ' used instead of the ratio.
-            If s1 <> _lineChartBox.Width Then
-                ' The height keeps the 350:230 proportion of the full-size chart. For example, s1
-                ' = 298 gives 298 * 230 / 350 = 195.8, so h1 = 196.
-                h1 = CInt(s1 * 230 / 350)
+            If pictureWidth <> _lineChartBox.Width Then
+                ' The height keeps the 350:230 proportion of the full-size chart. For example, pictureWidth
+                ' = 298 gives 298 * 230 / 350 = 195.8, so pictureHeight = 196.
+                pictureHeight = CInt(pictureWidth * 230 / 350)
             Else
-                h1 = _lineChartBox.Height
+                pictureHeight = _lineChartBox.Height
             End If
-            Dim [bmp] As New Bitmap(_lineChartBox.Image)
-            Dim [bmp3] As Bitmap = New Bitmap(PlaceholderB.ResizeImage(bmp, s1, h1))
-            Dim [bmp1] As Bitmap = New Bitmap(_pieChartBox.Image)
-            Dim [bmp2] As Bitmap = New Bitmap(PlaceholderB.ResizeImage(bmp1, s1, h1))
-            Dim [bmpW] As Bitmap = PlaceholderB.CombineImages(bmp3, bmp2, vMrg, s1, h1, False)
-            Dim [clipboardData] As Object = Nothing
-            Dim [clipboardFormat] As Integer
+            Dim lineChart As New Bitmap(_lineChartBox.Image)
+            Dim lineChartResized As Bitmap = New Bitmap(PlaceholderB.ResizeImage(lineChart, pictureWidth, pictureHeight))
+            Dim pieChart As Bitmap = New Bitmap(_pieChartBox.Image)
+            Dim pieChartResized As Bitmap = New Bitmap(PlaceholderB.ResizeImage(pieChart, pictureWidth, pictureHeight))
+            Dim combinedImage As Bitmap = PlaceholderB.CombineImages(lineChartResized, pieChartResized, gap, pictureWidth, pictureHeight, False)
+            Dim clipboardData As Object = Nothing
+            Dim clipboardFormat As Integer
             If Clipboard.ContainsText Then
                 clipboardData = Clipboard.GetText()
                 clipboardFormat = 1
@@ -488,7 +488,7 @@ Partial Friend NotInheritable Class MainWindow
             End If
             ' The combined chart bitmap goes in through the clipboard and is pasted at position 0.
             ' This puts it above the two blank lines and the report text.
-            Clipboard.SetImage(bmpW)
+            Clipboard.SetImage(combinedImage)
             .SelectionStart = 0
             .SelectionLength = 0
             .Paste()
@@ -507,11 +507,11 @@ Partial Friend NotInheritable Class MainWindow
                 Clipboard.Clear()
             End If
             Application.DoEvents()
-            bmpW.Dispose()
-            bmp2.Dispose()
-            bmp1.Dispose()
-            bmp3.Dispose()
-            bmp.Dispose()
+            combinedImage.Dispose()
+            pieChartResized.Dispose()
+            pieChart.Dispose()
+            lineChartResized.Dispose()
+            lineChart.Dispose()
         End With
         ' The logo is loaded once per job. _chartImage is set only when HasImage() returns True, and it
         ' keeps its previous value otherwise.
@@ -528,17 +528,17 @@ Partial Friend NotInheritable Class MainWindow
     ''' </summary>
     Private Sub DrawPageContent(ByVal sender As Object, ByVal e As PrintPageEventArgs) Handles _printDocument.PrintPage
         On Error Resume Next
-        Dim [mH] As Integer
-        Dim [rxF] As Drawing.Font
-        Dim [b0z] As New StringFormat(StringFormatFlags.LineLimit)
+        Dim areaHeight As Integer
+        Dim printFont As Drawing.Font
+        Dim lineFormat As New StringFormat(StringFormatFlags.LineLimit)
         _currentTotal += 1
-        Dim [mW] As Integer
-        Dim [szRst] As String
+        Dim areaWidth As Integer
+        Dim pageText As String
         ' The title stamp is built only on the first page and reused on later pages, so every page
         ' shows the same time.
         If _currentTotal = 1 Then
-            Dim [strFl] As New Text.StringBuilder
-            With strFl
+            Dim stampBuilder As New Text.StringBuilder
+            With stampBuilder
                 .Append(Year(Now).ToString(StringLookup.GetString2(-118228547)))
                 .Append("-"c)
                 .Append(Month(Now).ToString(StringLookup.GetString2(-118228547)))
@@ -556,42 +556,42 @@ Partial Friend NotInheritable Class MainWindow
 
         End If
         _printDocument.DefaultPageSettings.Landscape = False
-        Dim [strFb0z] As New Text.StringBuilder
+        Dim textBuilder As New Text.StringBuilder
         ' The singular or plural wording is chosen by whether the list has more than one item.
         If _mainTable.Items.Count > 1 Then
-            strFb0z.Append(ResourceStrings.Texts(402).Replace(StringLookup.GetString2(-118242308), _mainTable.Items.Count.ToString))
+            textBuilder.Append(ResourceStrings.Texts(402).Replace(StringLookup.GetString2(-118242308), _mainTable.Items.Count.ToString))
         Else
-            strFb0z.Append(ResourceStrings.Texts(403).Replace(StringLookup.GetString2(-118242308), _mainTable.Items.Count.ToString))
+            textBuilder.Append(ResourceStrings.Texts(403).Replace(StringLookup.GetString2(-118242308), _mainTable.Items.Count.ToString))
         End If
-        strFb0z.Append(StringLookup.GetString2(-118243281))
-        strFb0z.Append(_currentTitle)
-        szRst = strFb0z.ToString
-        _printDocument.DocumentName = szRst
-        [rxF] = New Drawing.Font(StringLookup.GetString2(-118237614), 8.25, FontStyle.Regular, GraphicsUnit.Point, CType(0, Byte))
-        Dim [szSi] As SizeF = e.Graphics.MeasureString(szRst, [rxF], New System.Drawing.SizeF(mW, [mH]), [b0z], szRst.Length, 1)
+        textBuilder.Append(StringLookup.GetString2(-118243281))
+        textBuilder.Append(_currentTitle)
+        pageText = textBuilder.ToString
+        _printDocument.DocumentName = pageText
+        printFont = New Drawing.Font(StringLookup.GetString2(-118237614), 8.25, FontStyle.Regular, GraphicsUnit.Point, CType(0, Byte))
+        Dim textSize As SizeF = e.Graphics.MeasureString(pageText, printFont, New System.Drawing.SizeF(areaWidth, areaHeight), lineFormat, pageText.Length, 1)
         ' The header is centered horizontally at 10 from the top. For example, paper 850 wide and
         ' text 200 wide gives x = 425 - 100 = 325.
-        e.Graphics.DrawString(szRst, [rxF], Brushes.Black, CInt(_printDocument.DefaultPageSettings.PaperSize.Width * 0.5) - CInt([szSi].Width * 0.5), 10, [b0z])
-        strFb0z = New Text.StringBuilder()
-        strFb0z.Append(ResourceStrings.Texts(193))
-        strFb0z.Append(StringLookup.GetString2(-118237091))
-        szRst = strFb0z.ToString
-        [szSi] = e.Graphics.MeasureString(szRst, [rxF], New System.Drawing.SizeF(mW, [mH]), [b0z], szRst.Length, 1)
+        e.Graphics.DrawString(pageText, printFont, Brushes.Black, CInt(_printDocument.DefaultPageSettings.PaperSize.Width * 0.5) - CInt(textSize.Width * 0.5), 10, lineFormat)
+        textBuilder = New Text.StringBuilder()
+        textBuilder.Append(ResourceStrings.Texts(193))
+        textBuilder.Append(StringLookup.GetString2(-118237091))
+        pageText = textBuilder.ToString
+        textSize = e.Graphics.MeasureString(pageText, printFont, New System.Drawing.SizeF(areaWidth, areaHeight), lineFormat, pageText.Length, 1)
         ' The footer is centered and placed 55 above the paper's bottom edge.
-        e.Graphics.DrawString(szRst, [rxF], Brushes.Black, CInt(_printDocument.DefaultPageSettings.PaperSize.Width * 0.5) - CInt([szSi].Width * 0.5), _printDocument.DefaultPageSettings.PaperSize.Height - [szSi].Height - 55, [b0z])
-        strFb0z = New Text.StringBuilder()
-        strFb0z.Append(ResourceStrings.Texts(199))
-        strFb0z.Append(" "c)
-        strFb0z.Append(_currentTotal.ToString)
-        szRst = strFb0z.ToString
-        [rxF].Dispose()
-        [rxF] = New Drawing.Font(StringLookup.GetString2(-118237614), 8.25, FontStyle.Regular, GraphicsUnit.Point, CType(0, Byte))
-        [szSi] = e.Graphics.MeasureString(szRst, [rxF], New System.Drawing.SizeF(mW, [mH]), [b0z], szRst.Length, 1)
+        e.Graphics.DrawString(pageText, printFont, Brushes.Black, CInt(_printDocument.DefaultPageSettings.PaperSize.Width * 0.5) - CInt(textSize.Width * 0.5), _printDocument.DefaultPageSettings.PaperSize.Height - textSize.Height - 55, lineFormat)
+        textBuilder = New Text.StringBuilder()
+        textBuilder.Append(ResourceStrings.Texts(199))
+        textBuilder.Append(" "c)
+        textBuilder.Append(_currentTotal.ToString)
+        pageText = textBuilder.ToString
+        printFont.Dispose()
+        printFont = New Drawing.Font(StringLookup.GetString2(-118237614), 8.25, FontStyle.Regular, GraphicsUnit.Point, CType(0, Byte))
+        textSize = e.Graphics.MeasureString(pageText, printFont, New System.Drawing.SizeF(areaWidth, areaHeight), lineFormat, pageText.Length, 1)
         ' The page number is right-aligned 65 from the paper's right edge, on the same line as the
         ' footer.
-        e.Graphics.DrawString(szRst, [rxF], Brushes.Black, _printDocument.DefaultPageSettings.PaperSize.Width - [szSi].Width - 65, _printDocument.DefaultPageSettings.PaperSize.Height - [szSi].Height - 55, [b0z])
-        [rxF].Dispose()
-        [b0z].Dispose()
+        e.Graphics.DrawString(pageText, printFont, Brushes.Black, _printDocument.DefaultPageSettings.PaperSize.Width - textSize.Width - 65, _printDocument.DefaultPageSettings.PaperSize.Height - textSize.Height - 55, lineFormat)
+        printFont.Dispose()
+        lineFormat.Dispose()
         ' The returned value becomes the start index for the next page. Pages continue while it is
         ' still below the text length.
         _activeTabIndex = _chartRenderer.PrintPage(False, e, _activeTabIndex, _chartRenderer.TextLength)
