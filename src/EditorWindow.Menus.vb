@@ -5,7 +5,7 @@ Partial Friend NotInheritable Class EditorWindow
 
 #Region " RichTextBox Input Fixing "
 
-    Private Sub HandleLeftMouseUp(ByVal e As Object, ByVal [as] As MouseEventArgs) Handles TextBox1.MouseUp
+    Private Sub HandleLeftMouseUp(ByVal sender As Object, ByVal e As MouseEventArgs) Handles TextBox1.MouseUp
 
         ' Under On Error Resume Next, a runtime error skips only the failing statement. Later
         ' steps, such as the caret restore below, still run.
@@ -16,7 +16,7 @@ Partial Friend NotInheritable Class EditorWindow
         Dim selStart = TextBox1.SelectionStart
         Dim selected = TextBox1.SelectedText
 
-        If [as].Button = Windows.Forms.MouseButtons.Left Then
+        If e.Button = Windows.Forms.MouseButtons.Left Then
             ' The wrap is skipped when the selection already contains the wrapper string, so a
             ' second mouse-up doesn't wrap the text again. Otherwise the same string is added on
             ' both sides of the selection.
@@ -52,14 +52,14 @@ Partial Friend NotInheritable Class EditorWindow
     ''' the menu from the trimmed selection, then shows it. The editor status is refreshed for every
     ''' button.
     ''' </summary>
-    Private Sub HandleRightMouseUp(ByVal e As Object, ByVal [as] As MouseEventArgs) Handles TextBox1.MouseUp
+    Private Sub HandleRightMouseUp(ByVal sender As Object, ByVal e As MouseEventArgs) Handles TextBox1.MouseUp
 
         On Error Resume Next
 
         Dim selected = TextBox1.SelectedText
         Dim trimmed As String
 
-        If [as].Button = Windows.Forms.MouseButtons.Right Then
+        If e.Button = Windows.Forms.MouseButtons.Right Then
             With TextBox1
 
                 ' The selection must start before the end of the text, so
@@ -132,11 +132,11 @@ Partial Friend NotInheritable Class EditorWindow
     ''' Only a left click with nothing selected normalizes the selection. The menu state follows
     ''' every left click, and the status follows every button.
     ''' </summary>
-    Private Sub HandleSelectionMouseUp(ByVal e As Object, ByVal [as] As MouseEventArgs) Handles TextBox1.MouseUp
+    Private Sub HandleSelectionMouseUp(ByVal sender As Object, ByVal e As MouseEventArgs) Handles TextBox1.MouseUp
 
         On Error Resume Next
 
-        If [as].Button = Windows.Forms.MouseButtons.Left Then
+        If e.Button = Windows.Forms.MouseButtons.Left Then
             ' NormalizeSelection runs only for an empty selection, so a range the user dragged is
             ' never changed here.
             If TextBox1.SelectionLength = 0 Then
@@ -153,15 +153,14 @@ Partial Friend NotInheritable Class EditorWindow
 
 #Region " Context Menu Builder "
 
-    Private Sub OnLookupMenuItemClick(ByVal e As Object, ByVal [as] As EventArgs)
+    Private Sub OnLookupMenuItemClick(ByVal sender As Object, ByVal e As EventArgs)
 
         On Error Resume Next
 
-        ' In these handlers e is the sender and [as] holds the event arguments. The sender is cast
-        ' to ToolStripMenuItem, and its Name is parsed as the saved-entry number, so each item
-        ' wired here must have an integer Name. A non-numeric Name or another sender type throws,
-        ' and the launch is skipped.
-        ProcessLauncher.LaunchSavedEntry(CInt(CType(e, ToolStripMenuItem).Name), TextBox1.SelectedText)
+        ' The sender is cast to ToolStripMenuItem, and its Name is parsed as the saved-entry number,
+        ' so each item wired here must have an integer Name. A non-numeric Name or another sender
+        ' type throws, and the launch is skipped.
+        ProcessLauncher.LaunchSavedEntry(CInt(CType(sender, ToolStripMenuItem).Name), TextBox1.SelectedText)
 
     End Sub
 
@@ -1010,7 +1009,7 @@ Partial Friend NotInheritable Class EditorWindow
 
 #Region "User Action"
 
-    Private Sub OnCutClick2(ByVal e As Object, ByVal [as] As EventArgs) Handles MenuItem55.Click
+    Private Sub OnCutClick2(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItem55.Click
 
         On Error Resume Next
 
@@ -1018,7 +1017,7 @@ Partial Friend NotInheritable Class EditorWindow
 
     End Sub
 
-    Private Sub OnCopyClick2(ByVal e As Object, ByVal [as] As EventArgs) Handles MenuItem54.Click
+    Private Sub OnCopyClick2(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItem54.Click
 
         On Error Resume Next
 
@@ -1030,7 +1029,7 @@ Partial Friend NotInheritable Class EditorWindow
 
     End Sub
 
-    Private Sub OnPasteClick2(ByVal e As Object, ByVal [as] As EventArgs) Handles MenuItem56.Click
+    Private Sub OnPasteClick2(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItem56.Click
 
         On Error Resume Next
 
@@ -1038,7 +1037,7 @@ Partial Friend NotInheritable Class EditorWindow
 
     End Sub
 
-    Private Sub OnDeleteClick2(ByVal e As Object, ByVal [as] As EventArgs) Handles MenuItem57.Click
+    Private Sub OnDeleteClick2(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItem57.Click
 
         On Error Resume Next
 
@@ -1048,7 +1047,7 @@ Partial Friend NotInheritable Class EditorWindow
 
     End Sub
 
-    Private Sub OnSelectAllClick2(ByVal e As Object, ByVal [as] As EventArgs) Handles MenuItem58.Click
+    Private Sub OnSelectAllClick2(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItem58.Click
 
         On Error Resume Next
 
@@ -1056,7 +1055,7 @@ Partial Friend NotInheritable Class EditorWindow
 
     End Sub
 
-    Private Sub OnFormatBoldClick(ByVal e As Object, ByVal [as] As EventArgs) Handles MenuItem59.Click
+    Private Sub OnFormatBoldClick(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItem59.Click
 
         On Error Resume Next
 
@@ -1066,7 +1065,7 @@ Partial Friend NotInheritable Class EditorWindow
 
     End Sub
 
-    Private Sub OnFormatItalicClick(ByVal e As Object, ByVal [as] As EventArgs) Handles MenuItem60.Click
+    Private Sub OnFormatItalicClick(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItem60.Click
 
         On Error Resume Next
 
@@ -1074,7 +1073,7 @@ Partial Friend NotInheritable Class EditorWindow
 
     End Sub
 
-    Private Sub OnFormatUnderlineClick(ByVal e As Object, ByVal [as] As EventArgs) Handles MenuItem15.Click
+    Private Sub OnFormatUnderlineClick(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItem15.Click
 
         On Error Resume Next
 
@@ -1086,35 +1085,35 @@ Partial Friend NotInheritable Class EditorWindow
     ''' Each handler from here on passes its sender and arguments unchanged to another handler. What
     ''' it does is whatever the target does, whatever its own name says.
     ''' </summary>
-    Private Sub OnInsertHeadingClick(ByVal e As Object, ByVal [as] As EventArgs) Handles MenuItem61.Click
+    Private Sub OnInsertHeadingClick(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItem61.Click
 
         On Error Resume Next
 
-        OnFontDialogClick(e, [as])
+        OnFontDialogClick(sender, e)
 
     End Sub
 
-    Private Sub OnInsertVerseClick(ByVal e As Object, ByVal [as] As EventArgs) Handles MenuItem14.Click
+    Private Sub OnInsertVerseClick(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItem14.Click
 
         On Error Resume Next
 
-        OnColorClick(e, [as])
+        OnColorClick(sender, e)
 
     End Sub
 
-    Private Sub OnInsertNoteClick(ByVal e As Object, ByVal [as] As EventArgs) Handles PrintMenuItem.Click
+    Private Sub OnInsertNoteClick(ByVal sender As Object, ByVal e As EventArgs) Handles PrintMenuItem.Click
 
         On Error Resume Next
 
-        OnZoomInMenuClick(e, [as])
+        OnZoomInMenuClick(sender, e)
 
     End Sub
 
-    Private Sub OnInsertCrossReferenceClick(ByVal e As Object, ByVal [as] As EventArgs) Handles MenuItem29.Click
+    Private Sub OnInsertCrossReferenceClick(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItem29.Click
 
         On Error Resume Next
 
-        OnSaveClick(e, [as])
+        OnSaveClick(sender, e)
 
     End Sub
 
@@ -1122,7 +1121,7 @@ Partial Friend NotInheritable Class EditorWindow
 
 #Region "Utility"
 
-    Private Sub OnSearchWordClick(ByVal e As Object, ByVal [as] As EventArgs) Handles MenuItem52.Click, MenuItem24.Click
+    Private Sub OnSearchWordClick(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItem52.Click, MenuItem24.Click
 
         On Error Resume Next
 
@@ -1132,7 +1131,7 @@ Partial Friend NotInheritable Class EditorWindow
 
     End Sub
 
-    Private Sub OnSearchPhraseClick(ByVal e As Object, ByVal [as] As EventArgs) Handles MenuItem53.Click, MenuItem25.Click
+    Private Sub OnSearchPhraseClick(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItem53.Click, MenuItem25.Click
 
         On Error Resume Next
 
@@ -1140,7 +1139,7 @@ Partial Friend NotInheritable Class EditorWindow
 
     End Sub
 
-    Private Sub OnSearchStrongClick(ByVal e As Object, ByVal [as] As EventArgs) Handles MenuItem20.Click, MenuItem26.Click
+    Private Sub OnSearchStrongClick(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItem20.Click, MenuItem26.Click
 
         On Error Resume Next
 
@@ -1148,7 +1147,7 @@ Partial Friend NotInheritable Class EditorWindow
 
     End Sub
 
-    Private Sub OnSearchDictionaryClick(ByVal e As Object, ByVal [as] As EventArgs) Handles MenuItem21.Click, MenuItem27.Click
+    Private Sub OnSearchDictionaryClick(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItem21.Click, MenuItem27.Click
 
         On Error Resume Next
 
@@ -1156,7 +1155,7 @@ Partial Friend NotInheritable Class EditorWindow
 
     End Sub
 
-    Private Sub OnSearchConcordanceClick(ByVal e As Object, ByVal [as] As EventArgs) Handles MenuItem22.Click, MenuItem28.Click
+    Private Sub OnSearchConcordanceClick(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItem22.Click, MenuItem28.Click
 
         On Error Resume Next
 
@@ -1167,15 +1166,15 @@ Partial Friend NotInheritable Class EditorWindow
     ''' <summary>
     ''' This handler and the next both end up in the same OpenWindow call, so they behave the same.
     ''' </summary>
-    Private Sub OnInsertImageClick(ByVal e As Object, ByVal [as] As EventArgs) Handles MenuQueriesWmi.Click
+    Private Sub OnInsertImageClick(ByVal sender As Object, ByVal e As EventArgs) Handles MenuQueriesWmi.Click
 
         On Error Resume Next
 
-        OnInsertLinkClick(e, [as])
+        OnInsertLinkClick(sender, e)
 
     End Sub
 
-    Private Sub OnInsertLinkClick(ByVal e As Object, ByVal [as] As EventArgs) Handles QueriesWmiMenuItem.Click
+    Private Sub OnInsertLinkClick(ByVal sender As Object, ByVal e As EventArgs) Handles QueriesWmiMenuItem.Click
 
         On Error Resume Next
 
@@ -1183,7 +1182,7 @@ Partial Friend NotInheritable Class EditorWindow
 
     End Sub
 
-    Private Sub OnSearchCommentaryClick(ByVal e As Object, ByVal [as] As EventArgs) Handles MenuItem30.Click, MenuItem41.Click
+    Private Sub OnSearchCommentaryClick(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItem30.Click, MenuItem41.Click
 
         On Error Resume Next
 
@@ -1191,7 +1190,7 @@ Partial Friend NotInheritable Class EditorWindow
 
     End Sub
 
-    Private Sub OnOpenTranslationClick(ByVal e As Object, ByVal [as] As EventArgs) Handles MenuItem32.Click, MenuItem43.Click
+    Private Sub OnOpenTranslationClick(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItem32.Click, MenuItem43.Click
 
         On Error Resume Next
 
@@ -1201,7 +1200,7 @@ Partial Friend NotInheritable Class EditorWindow
 
     End Sub
 
-    Private Sub OnOpenInterlinearClick(ByVal e As Object, ByVal [as] As EventArgs) Handles MenuItem33.Click, MenuItem44.Click
+    Private Sub OnOpenInterlinearClick(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItem33.Click, MenuItem44.Click
 
         On Error Resume Next
 
@@ -1209,7 +1208,7 @@ Partial Friend NotInheritable Class EditorWindow
 
     End Sub
 
-    Private Sub OnOpenLexiconClick(ByVal e As Object, ByVal [as] As EventArgs) Handles MenuItem34.Click, MenuItem45.Click
+    Private Sub OnOpenLexiconClick(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItem34.Click, MenuItem45.Click
 
         On Error Resume Next
 
@@ -1217,7 +1216,7 @@ Partial Friend NotInheritable Class EditorWindow
 
     End Sub
 
-    Private Sub OnOpenAtlasClick(ByVal e As Object, ByVal [as] As EventArgs) Handles MenuItem35.Click, MenuItem46.Click
+    Private Sub OnOpenAtlasClick(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItem35.Click, MenuItem46.Click
 
         On Error Resume Next
 
@@ -1225,7 +1224,7 @@ Partial Friend NotInheritable Class EditorWindow
 
     End Sub
 
-    Private Sub OnOpenTimelineClick(ByVal e As Object, ByVal [as] As EventArgs) Handles MenuItem36.Click, MenuItem47.Click
+    Private Sub OnOpenTimelineClick(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItem36.Click, MenuItem47.Click
 
         On Error Resume Next
 
@@ -1233,7 +1232,7 @@ Partial Friend NotInheritable Class EditorWindow
 
     End Sub
 
-    Private Sub OnSearchNameClick(ByVal e As Object, ByVal [as] As EventArgs) Handles MenuItem38.Click, MenuItem49.Click
+    Private Sub OnSearchNameClick(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItem38.Click, MenuItem49.Click
 
         On Error Resume Next
 
@@ -1241,7 +1240,7 @@ Partial Friend NotInheritable Class EditorWindow
 
     End Sub
 
-    Private Sub OnSearchPlaceClick(ByVal e As Object, ByVal [as] As EventArgs) Handles MenuItem39.Click, MenuItem50.Click
+    Private Sub OnSearchPlaceClick(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItem39.Click, MenuItem50.Click
 
         On Error Resume Next
 
@@ -1249,7 +1248,7 @@ Partial Friend NotInheritable Class EditorWindow
 
     End Sub
 
-    Private Sub OnSearchTopicClick(ByVal e As Object, ByVal [as] As EventArgs) Handles MenuItem40.Click, MenuItem51.Click
+    Private Sub OnSearchTopicClick(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItem40.Click, MenuItem51.Click
 
         On Error Resume Next
 
@@ -1261,35 +1260,35 @@ Partial Friend NotInheritable Class EditorWindow
     ''' Like the handlers above, each handler from here passes its sender and arguments to the named
     ''' target, so edits to the target change every handler that calls it.
     ''' </summary>
-    Private Sub OnShowHistoryClick(ByVal e As Object, ByVal [as] As EventArgs) Handles MenuItem63.Click
+    Private Sub OnShowHistoryClick(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItem63.Click
 
         On Error Resume Next
 
-        OnNewClick(e, [as])
+        OnNewClick(sender, e)
 
     End Sub
 
-    Private Sub OnEditorMouseDownRight(ByVal e As Object, ByVal [as] As EventArgs) Handles MenuItem64.Click
+    Private Sub OnEditorMouseDownRight(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItem64.Click
 
         On Error Resume Next
 
-        OnOpenClick(e, [as])
+        OnOpenClick(sender, e)
 
     End Sub
 
-    Private Sub OnToggleWrapClick(ByVal e As Object, ByVal [as] As EventArgs) Handles MenuItem65.Click
+    Private Sub OnToggleWrapClick(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItem65.Click
 
         On Error Resume Next
 
-        OnSaveClick(e, [as])
+        OnSaveClick(sender, e)
 
     End Sub
 
-    Private Sub OnToggleNumbersClick(ByVal e As Object, ByVal [as] As EventArgs) Handles MenuItem16.Click
+    Private Sub OnToggleNumbersClick(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItem16.Click
 
         On Error Resume Next
 
-        OnSaveAsClick(e, [as])
+        OnSaveAsClick(sender, e)
 
     End Sub
 
@@ -1297,115 +1296,115 @@ Partial Friend NotInheritable Class EditorWindow
     ''' This goes to OnZoomInMenuClick, while OnUndoClick2 below goes to OnZoomInClick. These are
     ''' two different targets.
     ''' </summary>
-    Private Sub OnZoomInClick2(ByVal e As Object, ByVal [as] As EventArgs) Handles MenuItem19.Click
+    Private Sub OnZoomInClick2(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItem19.Click
 
         On Error Resume Next
 
-        OnZoomInMenuClick(e, [as])
+        OnZoomInMenuClick(sender, e)
 
     End Sub
 
-    Private Sub OnZoomOutClick2(ByVal e As Object, ByVal [as] As EventArgs) Handles MenuItem01.Click
+    Private Sub OnZoomOutClick2(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItem01.Click
 
         On Error Resume Next
 
-        OnZoomOutMenuClick(e, [as])
+        OnZoomOutMenuClick(sender, e)
 
     End Sub
 
-    Private Sub OnShowSettingsClick(ByVal e As Object, ByVal [as] As EventArgs) Handles MenuItem66.Click
+    Private Sub OnShowSettingsClick(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItem66.Click
 
         On Error Resume Next
 
-        OnPrintClick(e, [as])
+        OnPrintClick(sender, e)
 
     End Sub
 
-    Private Sub OnShowAboutClick(ByVal e As Object, ByVal [as] As EventArgs) Handles MenuItem02.Click
+    Private Sub OnShowAboutClick(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItem02.Click
 
         On Error Resume Next
 
-        OnExitClick(e, [as])
+        OnExitClick(sender, e)
 
     End Sub
 
-    Private Sub OnShowHelpClick(ByVal e As Object, ByVal [as] As EventArgs) Handles MenuItem17.Click
+    Private Sub OnShowHelpClick(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItem17.Click
 
         On Error Resume Next
 
-        OnUndoClick(e, [as])
+        OnUndoClick(sender, e)
 
     End Sub
 
-    Private Sub OnCloseTabClick(ByVal e As Object, ByVal [as] As EventArgs) Handles MenuItem18.Click
+    Private Sub OnCloseTabClick(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItem18.Click
 
         On Error Resume Next
 
-        OnRedoClick(e, [as])
+        OnRedoClick(sender, e)
 
     End Sub
 
-    Private Sub OnNewTabClick(ByVal e As Object, ByVal [as] As EventArgs) Handles MenuItem03.Click
+    Private Sub OnNewTabClick(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItem03.Click
 
         On Error Resume Next
 
-        OnCopyClick(e, [as])
+        OnCopyClick(sender, e)
 
     End Sub
 
-    Private Sub OnSaveClick2(ByVal e As Object, ByVal [as] As EventArgs) Handles MenuItem05.Click
+    Private Sub OnSaveClick2(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItem05.Click
 
         On Error Resume Next
 
-        OnCutClick(e, [as])
+        OnCutClick(sender, e)
 
     End Sub
 
-    Private Sub OnOpenFileClick(ByVal e As Object, ByVal [as] As EventArgs) Handles MenuItem04.Click
+    Private Sub OnOpenFileClick(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItem04.Click
 
         On Error Resume Next
 
-        OnPasteClick(e, [as])
+        OnPasteClick(sender, e)
 
     End Sub
 
-    Private Sub OnPrintClick2(ByVal e As Object, ByVal [as] As EventArgs) Handles MenuItem06.Click
+    Private Sub OnPrintClick2(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItem06.Click
 
         On Error Resume Next
 
-        OnDeleteClick(e, [as])
+        OnDeleteClick(sender, e)
 
     End Sub
 
-    Private Sub OnExportClick(ByVal e As Object, ByVal [as] As EventArgs) Handles MenuItem07.Click
+    Private Sub OnExportClick(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItem07.Click
 
         On Error Resume Next
 
-        OnSelectAllClick(e, [as])
+        OnSelectAllClick(sender, e)
 
     End Sub
 
-    Private Sub OnImportClick(ByVal e As Object, ByVal [as] As EventArgs) Handles MenuItem13.Click
+    Private Sub OnImportClick(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItem13.Click
 
         On Error Resume Next
 
-        OnFindClick(e, [as])
+        OnFindClick(sender, e)
 
     End Sub
 
-    Private Sub OnUndoClick2(ByVal e As Object, ByVal [as] As EventArgs) Handles MenuItem08.Click
+    Private Sub OnUndoClick2(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItem08.Click
 
         On Error Resume Next
 
-        OnZoomInClick(e, [as])
+        OnZoomInClick(sender, e)
 
     End Sub
 
-    Private Sub OnRedoClick2(ByVal e As Object, ByVal [as] As EventArgs) Handles MenuItem09.Click
+    Private Sub OnRedoClick2(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItem09.Click
 
         On Error Resume Next
 
-        OnZoomOutClick(e, [as])
+        OnZoomOutClick(sender, e)
 
     End Sub
 
@@ -1413,19 +1412,19 @@ Partial Friend NotInheritable Class EditorWindow
     ''' This and the next handler go to the same targets as OnInsertHeadingClick and
     ''' OnInsertVerseClick.
     ''' </summary>
-    Private Sub OnInsertHeadingMenuClick(ByVal e As Object, ByVal [as] As EventArgs) Handles MenuItem70.Click
+    Private Sub OnInsertHeadingMenuClick(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItem70.Click
 
         On Error Resume Next
 
-        OnFontDialogClick(e, [as])
+        OnFontDialogClick(sender, e)
 
     End Sub
 
-    Private Sub OnInsertVerseMenuClick(ByVal e As Object, ByVal [as] As EventArgs) Handles MenuItem71.Click
+    Private Sub OnInsertVerseMenuClick(ByVal sender As Object, ByVal e As EventArgs) Handles MenuItem71.Click
 
         On Error Resume Next
 
-        OnColorClick(e, [as])
+        OnColorClick(sender, e)
 
     End Sub
 

@@ -126,7 +126,7 @@ Partial Friend NotInheritable Class MainWindow
     End Function
 
     Private Sub SortByColumn _
-       (ByVal lcClick As Object, ByVal leClick As ColumnClickEventArgs) Handles _mainTable.ColumnClick
+       (ByVal sender As Object, ByVal e As ColumnClickEventArgs) Handles _mainTable.ColumnClick
         On Error Resume Next
         ' _htmlVisible guards the sort handlers against reentry.
         If _htmlVisible = True Then Exit Sub
@@ -135,7 +135,7 @@ Partial Friend NotInheritable Class MainWindow
             .BeginUpdate()
             ' Both lists share one sorter, so its column and order carry over between them.
             ' Clicking the sorted column toggles the order; a new column starts ascending.
-            If leClick.Column = _columnSorter.gdd Then
+            If e.Column = _columnSorter.gdd Then
 
                 If _columnSorter.gkb = SortOrder.Ascending Then
 
@@ -146,7 +146,7 @@ Partial Friend NotInheritable Class MainWindow
                 End If
             Else
 
-                _columnSorter.gdd(leClick.Column)
+                _columnSorter.gdd(e.Column)
                 _columnSorter.gdd(SortOrder.Ascending)
             End If
             .Sort()
@@ -164,13 +164,13 @@ Partial Friend NotInheritable Class MainWindow
     ''' Same logic as SortByColumn, but for _filterTable and with the shared sorter state.
     ''' </summary>
     Private Sub SortOtherListByColumn _
-       (ByVal lcClick As Object, ByVal leClick As ColumnClickEventArgs) Handles _filterTable.ColumnClick
+       (ByVal sender As Object, ByVal e As ColumnClickEventArgs) Handles _filterTable.ColumnClick
         On Error Resume Next
         If _htmlVisible = True Then Exit Sub
         _htmlVisible = True
         With _filterTable
             .BeginUpdate()
-            If leClick.Column = _columnSorter.gdd Then
+            If e.Column = _columnSorter.gdd Then
 
                 If _columnSorter.gkb = SortOrder.Ascending Then
 
@@ -181,7 +181,7 @@ Partial Friend NotInheritable Class MainWindow
                 End If
             Else
 
-                _columnSorter.gdd(leClick.Column)
+                _columnSorter.gdd(e.Column)
                 _columnSorter.gdd(SortOrder.Ascending)
             End If
             .Sort()
@@ -519,7 +519,7 @@ Partial Friend NotInheritable Class MainWindow
         _bandPercents(3) = use * angran
     End Sub
 
-    Private Sub SelectAllFirstBox(ByVal lness As System.Object, ByVal lnessc As System.EventArgs) Handles _orangeLimitBox.Enter
+    Private Sub SelectAllFirstBox(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles _orangeLimitBox.Enter
         On Error Resume Next
         Dim lsen As TextBox = _orangeLimitBox
         ' Selects all text only if nothing is selected yet, so a partial selection the user made
@@ -531,7 +531,7 @@ Partial Friend NotInheritable Class MainWindow
         lsen = Nothing
     End Sub
 
-    Private Sub SelectAllSecondBox(ByVal leva As System.Object, ByVal levac As System.EventArgs) Handles _redLimitBox.Enter
+    Private Sub SelectAllSecondBox(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles _redLimitBox.Enter
         On Error Resume Next
         Dim mlle As TextBox = _redLimitBox
         If mlle.SelectedText = String.Empty And mlle.Text <> String.Empty Then
@@ -541,25 +541,25 @@ Partial Friend NotInheritable Class MainWindow
         mlle = Nothing
     End Sub
 
-    Private Sub RestrictTextBoxKey(ByVal londo As System.Object, ByVal londoc As System.Windows.Forms.KeyEventArgs) Handles _orangeLimitBox.KeyDown
+    Private Sub RestrictTextBoxKey(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles _orangeLimitBox.KeyDown
         On Error Resume Next
         If _pieOnlinePercentRadio.Checked Then
             ' The lower bound box is capped at one below the current max so it stays under the
             ' upper bound.
-            KeyInputFilter.FilterKeyPress(_orangeLimitBox, londoc, _orangeLimitBox.MaxLength, ModeOneMax - 1)
+            KeyInputFilter.FilterKeyPress(_orangeLimitBox, e, _orangeLimitBox.MaxLength, ModeOneMax - 1)
         ElseIf _pieTimesRadio.Checked Then
-            KeyInputFilter.FilterKeyPress(_orangeLimitBox, londoc, _orangeLimitBox.MaxLength, ModeTwoMax - 1)
+            KeyInputFilter.FilterKeyPress(_orangeLimitBox, e, _orangeLimitBox.MaxLength, ModeTwoMax - 1)
         End If
     End Sub
 
-    Private Sub RestrictSecondTextBoxKey(ByVal lesbo As System.Object, ByVal lesboc As System.Windows.Forms.KeyEventArgs) Handles _redLimitBox.KeyDown
+    Private Sub RestrictSecondTextBoxKey(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles _redLimitBox.KeyDown
         On Error Resume Next
         If _pieOnlinePercentRadio.Checked Then
             ' Upper bound box: up to 3 digits and 100 in mode one, up to 4 digits and 9999 in mode
             ' two.
-            KeyInputFilter.FilterKeyPress(_redLimitBox, lesboc, 3, 100)
+            KeyInputFilter.FilterKeyPress(_redLimitBox, e, 3, 100)
         ElseIf _pieTimesRadio.Checked Then
-            KeyInputFilter.FilterKeyPress(_redLimitBox, lesboc, 4, 9999)
+            KeyInputFilter.FilterKeyPress(_redLimitBox, e, 4, 9999)
         End If
     End Sub
 
@@ -567,7 +567,7 @@ Partial Friend NotInheritable Class MainWindow
     ''' Keeps the lower bound at least 1 and below the upper bound. An empty box gets the current
     ''' mode's min back.
     ''' </summary>
-    Private Sub StepLowerBound(ByVal blblblblb As System.Object, ByVal blblblblbblb As System.EventArgs) Handles _orangeLimitBox.Leave
+    Private Sub StepLowerBound(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles _orangeLimitBox.Leave
         On Error Resume Next
         If _orangeLimitBox.Text = String.Empty Then
             If _pieOnlinePercentRadio.Checked Then
@@ -612,7 +612,7 @@ Partial Friend NotInheritable Class MainWindow
     ''' Keeps the upper bound at least 1 and above the lower bound. An empty box gets the current
     ''' mode's max back.
     ''' </summary>
-    Private Sub StepUpperBound(ByVal blblblblb As System.Object, ByVal blblblblbblb As System.EventArgs) Handles _redLimitBox.Leave
+    Private Sub StepUpperBound(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles _redLimitBox.Leave
         On Error Resume Next
         If _redLimitBox.Text = String.Empty Then
             If _pieOnlinePercentRadio.Checked Then

@@ -6,7 +6,7 @@ Partial Friend NotInheritable Class PingWindow
     ''' is skipped and the next one runs, so an error while moving the selection does not end the
     ''' handler.
     ''' </summary>
-    Private Sub ShowWordMenu(ByVal e As Object, ByVal as1 As System.Windows.Forms.MouseEventArgs) Handles ContentRichTextBox.MouseUp
+    Private Sub ShowWordMenu(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles ContentRichTextBox.MouseUp
         'On right-click, move the selection onto the text beneath the cursor,
         'refresh the options and show the options menu at the cursor.
 
@@ -17,7 +17,7 @@ Partial Friend NotInheritable Class PingWindow
         Dim str_selectedText As String = ContentRichTextBox.SelectedText
 
         ' Any other button leaves the selection and the menus untouched.
-        If as1.Button = Windows.Forms.MouseButtons.Right Then
+        If e.Button = Windows.Forms.MouseButtons.Right Then
             'If the user right-clicked, analyze the text at the click point
             'before showing the menu of options.
             With ContentRichTextBox
@@ -89,12 +89,12 @@ Partial Friend NotInheritable Class PingWindow
         End If
 
     End Sub
-    Private Sub SelectWordOnClick(ByVal e As Object, ByVal as1 As System.Windows.Forms.MouseEventArgs) Handles ContentRichTextBox.MouseUp
+    Private Sub SelectWordOnClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles ContentRichTextBox.MouseUp
         'On a left mouse button, normalize an empty selection and refresh the options.
 
         On Error Resume Next '<--just in case...
 
-        If as1.Button = Windows.Forms.MouseButtons.Left Then
+        If e.Button = Windows.Forms.MouseButtons.Left Then
             ' Only an empty selection is passed to NormalizeSelection, so a selection the user
             ' dragged out is kept as made.
             If ContentRichTextBox.SelectionLength = 0 Then RichTextHelper.NormalizeSelection(ContentRichTextBox)
@@ -103,7 +103,7 @@ Partial Friend NotInheritable Class PingWindow
             UpdateMenuItems()
         End If
     End Sub
-    Private Sub RunSearchItem(ByVal e As Object, ByVal as1 As System.EventArgs)
+    Private Sub RunSearchItem(ByVal sender As Object, ByVal e As System.EventArgs)
         'The sender's Name is an Integer identifying the entry to launch
         'with the selected text of the RichTextBox.
 
@@ -112,7 +112,7 @@ Partial Friend NotInheritable Class PingWindow
         ' CInt throws when the sender's Name is not a number, and CType throws when the sender is
         ' not a ToolStripMenuItem. In both cases On Error Resume Next skips this whole statement,
         ' so nothing is launched.
-        ProcessLauncher.LaunchSavedEntry(CInt(CType(e, System.Windows.Forms.ToolStripMenuItem).Name), ContentRichTextBox.SelectedText)
+        ProcessLauncher.LaunchSavedEntry(CInt(CType(sender, System.Windows.Forms.ToolStripMenuItem).Name), ContentRichTextBox.SelectedText)
     End Sub
     ''' <summary>
     ''' Each action has three items that always get the same text and Enabled state, e.g.
@@ -746,14 +746,14 @@ Partial Friend NotInheritable Class PingWindow
     ''' handled there comes back here and is swallowed by On Error Resume Next, so it goes no
     ''' further.
     ''' </summary>
-    Private Sub HandleLeftMouseUp(ByVal e As Object, ByVal as1 As System.EventArgs) Handles CloseButton.Click, CutToolButton.Click, Menu2Item1.Click
+    Private Sub HandleLeftMouseUp(ByVal sender As Object, ByVal e As System.EventArgs) Handles CloseButton.Click, CutToolButton.Click, Menu2Item1.Click
         On Error Resume Next
-        StartRun(e, as1)
+        StartRun(sender, e)
     End Sub
 
-    Private Sub HandleRightMouseUp(ByVal e As Object, ByVal as1 As System.EventArgs) Handles SaveButton.Click, PasteToolButton.Click, Menu2Item2.Click
+    Private Sub HandleRightMouseUp(ByVal sender As Object, ByVal e As System.EventArgs) Handles SaveButton.Click, PasteToolButton.Click, Menu2Item2.Click
         On Error Resume Next
-        TogglePause(e, as1)
+        TogglePause(sender, e)
     End Sub
 
     ''' <summary>
@@ -761,99 +761,99 @@ Partial Friend NotInheritable Class PingWindow
     ''' RunAction05 calls SearchSelectedTextFourth and RunAction16 calls
     ''' SearchSelectedTextFifteenth.
     ''' </summary>
-    Private Sub RunAction01(ByVal e As Object, ByVal as1 As System.EventArgs) Handles OpenButton.Click, CopyToolButton.Click, Menu2Item3.Click
+    Private Sub RunAction01(ByVal sender As Object, ByVal e As System.EventArgs) Handles OpenButton.Click, CopyToolButton.Click, Menu2Item3.Click
         On Error Resume Next
-        StopRun(e, as1)
+        StopRun(sender, e)
     End Sub
 
-    Private Sub RunAction02(ByVal e As Object, ByVal as1 As System.EventArgs) Handles ExitMenuItem.Click, ToolButton1.Click, Menu2Item4.Click
+    Private Sub RunAction02(ByVal sender As Object, ByVal e As System.EventArgs) Handles ExitMenuItem.Click, ToolButton1.Click, Menu2Item4.Click
         On Error Resume Next
-        SearchSelectedTextFirst(e, as1)
+        SearchSelectedTextFirst(sender, e)
     End Sub
 
-    Private Sub RunAction03(ByVal e As Object, ByVal as1 As System.EventArgs) Handles SettingsMenuItem.Click, ToolButton2.Click, Menu2Item5.Click
+    Private Sub RunAction03(ByVal sender As Object, ByVal e As System.EventArgs) Handles SettingsMenuItem.Click, ToolButton2.Click, Menu2Item5.Click
         On Error Resume Next
-        SearchSelectedTextSecond(e, as1)
+        SearchSelectedTextSecond(sender, e)
     End Sub
 
-    Private Sub RunAction04(ByVal e As Object, ByVal as1 As System.EventArgs) Handles ContextItem1.Click, ToolButton3.Click, Menu2Item6.Click
+    Private Sub RunAction04(ByVal sender As Object, ByVal e As System.EventArgs) Handles ContextItem1.Click, ToolButton3.Click, Menu2Item6.Click
         On Error Resume Next
-        SearchSelectedTextThird(e, as1)
+        SearchSelectedTextThird(sender, e)
     End Sub
 
-    Private Sub RunAction05(ByVal e As Object, ByVal as1 As System.EventArgs) Handles ContextItem2.Click, ToolButton4.Click, Menu2Item7.Click
+    Private Sub RunAction05(ByVal sender As Object, ByVal e As System.EventArgs) Handles ContextItem2.Click, ToolButton4.Click, Menu2Item7.Click
         On Error Resume Next
-        SearchSelectedTextFourth(e, as1)
+        SearchSelectedTextFourth(sender, e)
     End Sub
 
-    Private Sub RunAction06(ByVal e As Object, ByVal as1 As System.EventArgs) Handles ContextItem3.Click, ToolButton5.Click, Menu2Item8.Click
+    Private Sub RunAction06(ByVal sender As Object, ByVal e As System.EventArgs) Handles ContextItem3.Click, ToolButton5.Click, Menu2Item8.Click
         On Error Resume Next
-        SearchSelectedTextFifth(e, as1)
+        SearchSelectedTextFifth(sender, e)
     End Sub
 
-    Private Sub RunAction07(ByVal e As Object, ByVal as1 As System.EventArgs) Handles ContextItem4.Click, ToolButton6.Click, Menu2Item9.Click
+    Private Sub RunAction07(ByVal sender As Object, ByVal e As System.EventArgs) Handles ContextItem4.Click, ToolButton6.Click, Menu2Item9.Click
         On Error Resume Next
-        SearchSelectedTextSixth(e, as1)
+        SearchSelectedTextSixth(sender, e)
     End Sub
 
-    Private Sub RunAction08(ByVal e As Object, ByVal as1 As System.EventArgs) Handles ContextItem5.Click, ToolButton7.Click, Menu2Item10.Click
+    Private Sub RunAction08(ByVal sender As Object, ByVal e As System.EventArgs) Handles ContextItem5.Click, ToolButton7.Click, Menu2Item10.Click
         On Error Resume Next
-        SearchSelectedTextSeventh(e, as1)
+        SearchSelectedTextSeventh(sender, e)
     End Sub
 
-    Private Sub RunAction09(ByVal e As Object, ByVal as1 As System.EventArgs) Handles ContextGroup1Item1.Click, ToolButton8.Click, Menu2Group1Item1.Click
+    Private Sub RunAction09(ByVal sender As Object, ByVal e As System.EventArgs) Handles ContextGroup1Item1.Click, ToolButton8.Click, Menu2Group1Item1.Click
         On Error Resume Next
-        SearchSelectedTextEighth(e, as1)
+        SearchSelectedTextEighth(sender, e)
     End Sub
 
-    Private Sub RunAction10(ByVal e As Object, ByVal as1 As System.EventArgs) Handles ContextGroup1Item2.Click, ToolButton9.Click, Menu2Group1Item2.Click
+    Private Sub RunAction10(ByVal sender As Object, ByVal e As System.EventArgs) Handles ContextGroup1Item2.Click, ToolButton9.Click, Menu2Group1Item2.Click
         On Error Resume Next
-        SearchSelectedTextNinth(e, as1)
+        SearchSelectedTextNinth(sender, e)
     End Sub
 
-    Private Sub RunAction11(ByVal e As Object, ByVal as1 As System.EventArgs) Handles ContextGroup1Item3.Click, ToolButton10.Click, Menu2Group1Item3.Click
+    Private Sub RunAction11(ByVal sender As Object, ByVal e As System.EventArgs) Handles ContextGroup1Item3.Click, ToolButton10.Click, Menu2Group1Item3.Click
         On Error Resume Next
-        SearchSelectedTextTenth(e, as1)
+        SearchSelectedTextTenth(sender, e)
     End Sub
 
-    Private Sub RunAction12(ByVal e As Object, ByVal as1 As System.EventArgs) Handles ContextGroup1Item4.Click, ToolButton11.Click, Menu2Group1Item4.Click
+    Private Sub RunAction12(ByVal sender As Object, ByVal e As System.EventArgs) Handles ContextGroup1Item4.Click, ToolButton11.Click, Menu2Group1Item4.Click
         On Error Resume Next
-        SearchSelectedTextEleventh(e, as1)
+        SearchSelectedTextEleventh(sender, e)
     End Sub
 
-    Private Sub RunAction13(ByVal e As Object, ByVal as1 As System.EventArgs) Handles ContextGroup1Item5.Click, ToolButton12.Click, Menu2Group1Item5.Click
+    Private Sub RunAction13(ByVal sender As Object, ByVal e As System.EventArgs) Handles ContextGroup1Item5.Click, ToolButton12.Click, Menu2Group1Item5.Click
         On Error Resume Next
-        SearchSelectedTextTwelfth(e, as1)
+        SearchSelectedTextTwelfth(sender, e)
     End Sub
 
-    Private Sub RunAction14(ByVal e As Object, ByVal as1 As System.EventArgs) Handles ContextGroup2Item1.Click, ToolButton13.Click, Menu2Group2Item1.Click
+    Private Sub RunAction14(ByVal sender As Object, ByVal e As System.EventArgs) Handles ContextGroup2Item1.Click, ToolButton13.Click, Menu2Group2Item1.Click
         On Error Resume Next
-        SearchSelectedTextThirteenth(e, as1)
+        SearchSelectedTextThirteenth(sender, e)
     End Sub
 
-    Private Sub RunAction15(ByVal e As Object, ByVal as1 As System.EventArgs) Handles ContextGroup2Item2.Click, ToolButton14.Click, Menu2Group2Item2.Click
+    Private Sub RunAction15(ByVal sender As Object, ByVal e As System.EventArgs) Handles ContextGroup2Item2.Click, ToolButton14.Click, Menu2Group2Item2.Click
         On Error Resume Next
-        SearchSelectedTextFourteenth(e, as1)
+        SearchSelectedTextFourteenth(sender, e)
     End Sub
 
-    Private Sub RunAction16(ByVal e As Object, ByVal as1 As System.EventArgs) Handles ContextGroup2Item3.Click, ToolButton15.Click, Menu2Group2Item3.Click
+    Private Sub RunAction16(ByVal sender As Object, ByVal e As System.EventArgs) Handles ContextGroup2Item3.Click, ToolButton15.Click, Menu2Group2Item3.Click
         On Error Resume Next
-        SearchSelectedTextFifteenth(e, as1)
+        SearchSelectedTextFifteenth(sender, e)
     End Sub
 
-    Private Sub ZoomOut(ByVal e As Object, ByVal as1 As System.EventArgs) Handles SettingsToolButton.Click, Menu4Item2.Click
+    Private Sub ZoomOut(ByVal sender As Object, ByVal e As System.EventArgs) Handles SettingsToolButton.Click, Menu4Item2.Click
         On Error Resume Next
         ' The zoom moves in whole steps between 1 and 10: 3 becomes 2, and at 1 nothing changes.
         If ContentRichTextBox.ZoomFactor > 1 Then ContentRichTextBox.ZoomFactor = ContentRichTextBox.ZoomFactor - 1
     End Sub
 
-    Private Sub ZoomIn(ByVal e As Object, ByVal as1 As System.EventArgs) Handles OpenToolButton.Click, Menu4Item1.Click
+    Private Sub ZoomIn(ByVal sender As Object, ByVal e As System.EventArgs) Handles OpenToolButton.Click, Menu4Item1.Click
         On Error Resume Next
         ' At 10 nothing changes, so 9 becomes 10 and goes no higher.
         If ContentRichTextBox.ZoomFactor < 10 Then ContentRichTextBox.ZoomFactor = ContentRichTextBox.ZoomFactor + 1
     End Sub
 
-    Private Sub SelectAllText(ByVal e As Object, ByVal as1 As System.EventArgs) Handles RedoToolButton.Click, Menu3Item2.Click
+    Private Sub SelectAllText(ByVal sender As Object, ByVal e As System.EventArgs) Handles RedoToolButton.Click, Menu3Item2.Click
         On Error Resume Next
         With ContentRichTextBox
             ' Focus comes first so the selection is visible, because with the default
@@ -864,7 +864,7 @@ Partial Friend NotInheritable Class PingWindow
         End With
     End Sub
 
-    Private Sub CopySelection(ByVal e As Object, ByVal as1 As System.EventArgs) Handles SaveToolButton.Click, Menu3Item1.Click
+    Private Sub CopySelection(ByVal sender As Object, ByVal e As System.EventArgs) Handles SaveToolButton.Click, Menu3Item1.Click
         On Error Resume Next
         ' An error raised by the copy is swallowed by On Error Resume Next, so a failed copy gives
         ' no message.

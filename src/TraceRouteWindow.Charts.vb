@@ -9,7 +9,7 @@ Partial Friend NotInheritable Class TraceRouteWindow
 
 #Region " -  Functions  - "
 
-    Private Sub StartSimulation(ByVal e As Object, ByVal [as] As System.EventArgs) Handles ThirdButton.Click
+    Private Sub StartSimulation(ByVal sender As Object, ByVal e As System.EventArgs) Handles ThirdButton.Click
         On Error Resume Next
 
         ' DoEvents in the wait loop below can deliver another start click while a run is in
@@ -141,7 +141,7 @@ Partial Friend NotInheritable Class TraceRouteWindow
 
     End Sub
 
-    Private Sub ResizeLayout(ByVal e As Object, ByVal [as] As System.EventArgs) Handles Me.Resize
+    Private Sub ResizeLayout(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
 
         On Error Resume Next
 
@@ -260,7 +260,7 @@ Partial Friend NotInheritable Class TraceRouteWindow
 
     End Sub
 
-    Private Sub OnWeightChanged(ByVal e As Object, ByVal [as] As System.EventArgs) Handles FourthRadioButton.CheckedChanged
+    Private Sub OnWeightChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles FourthRadioButton.CheckedChanged
 
         On Error Resume Next
 
@@ -272,7 +272,7 @@ Partial Friend NotInheritable Class TraceRouteWindow
 
     End Sub
 
-    Private Sub OnCountChanged(ByVal e As Object, ByVal [as] As System.EventArgs) Handles ThirdRadioButton.CheckedChanged
+    Private Sub OnCountChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles ThirdRadioButton.CheckedChanged
 
         On Error Resume Next
 
@@ -282,7 +282,7 @@ Partial Friend NotInheritable Class TraceRouteWindow
 
     End Sub
 
-    Private Sub OnRangeChanged(ByVal e As Object, ByVal [as] As System.EventArgs) Handles SecondRadioButton.CheckedChanged
+    Private Sub OnRangeChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles SecondRadioButton.CheckedChanged
 
         On Error Resume Next
 
@@ -292,7 +292,7 @@ Partial Friend NotInheritable Class TraceRouteWindow
 
     End Sub
 
-    Private Sub OnStepChanged(ByVal e As Object, ByVal [as] As System.EventArgs) Handles FirstRadioButton.CheckedChanged
+    Private Sub OnStepChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles FirstRadioButton.CheckedChanged
 
         On Error Resume Next
 
@@ -438,49 +438,49 @@ Partial Friend NotInheritable Class TraceRouteWindow
     ''' so nothing is typed. Pasted text and text set by code bypass this, so the Clamp and Read
     ''' handlers still check ranges.
     ''' </summary>
-    Private Sub FilterDigitKeys(ByVal e As Object, ByVal [as] As System.Windows.Forms.KeyPressEventArgs) Handles FourthTextBox.KeyPress
+    Private Sub FilterDigitKeys(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles FourthTextBox.KeyPress
 
         On Error Resume Next
 
-        If ([as].KeyChar < StringLookup.GetString2(-118234831) Or [as].KeyChar > StringLookup.GetString2(-118228600)) And [as].KeyChar <> StringLookup.GetString2(-118228880) Then
+        If (e.KeyChar < StringLookup.GetString2(-118234831) Or e.KeyChar > StringLookup.GetString2(-118228600)) And e.KeyChar <> StringLookup.GetString2(-118228880) Then
 
-            [as].KeyChar = ChrW(0)
+            e.KeyChar = ChrW(0)
 
         End If
 
     End Sub
 
-    Private Sub FilterDigitKeysForRange(ByVal e As Object, ByVal [as] As System.Windows.Forms.KeyPressEventArgs) Handles SecondTextBox.KeyPress
+    Private Sub FilterDigitKeysForRange(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles SecondTextBox.KeyPress
 
         On Error Resume Next
 
-        If ([as].KeyChar < StringLookup.GetString2(-118234831) Or [as].KeyChar > StringLookup.GetString2(-118228600)) And [as].KeyChar <> StringLookup.GetString2(-118228880) Then
+        If (e.KeyChar < StringLookup.GetString2(-118234831) Or e.KeyChar > StringLookup.GetString2(-118228600)) And e.KeyChar <> StringLookup.GetString2(-118228880) Then
 
-            [as].KeyChar = ChrW(0)
+            e.KeyChar = ChrW(0)
 
         End If
 
     End Sub
 
-    Private Sub FilterDigitKeysForCount(ByVal e As Object, ByVal [as] As System.Windows.Forms.KeyPressEventArgs) Handles FirstTextBox.KeyPress
+    Private Sub FilterDigitKeysForCount(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles FirstTextBox.KeyPress
 
         On Error Resume Next
 
-        If ([as].KeyChar < StringLookup.GetString2(-118234831) Or [as].KeyChar > StringLookup.GetString2(-118228600)) And [as].KeyChar <> StringLookup.GetString2(-118228880) Then
+        If (e.KeyChar < StringLookup.GetString2(-118234831) Or e.KeyChar > StringLookup.GetString2(-118228600)) And e.KeyChar <> StringLookup.GetString2(-118228880) Then
 
-            [as].KeyChar = ChrW(0)
+            e.KeyChar = ChrW(0)
 
         End If
 
     End Sub
 
-    Private Sub FilterDigitKeysForStart(ByVal e As Object, ByVal [as] As System.Windows.Forms.KeyPressEventArgs) Handles ThirdTextBox.KeyPress
+    Private Sub FilterDigitKeysForStart(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles ThirdTextBox.KeyPress
 
         On Error Resume Next
 
-        If ([as].KeyChar < StringLookup.GetString2(-118234831) Or [as].KeyChar > StringLookup.GetString2(-118228600)) And [as].KeyChar <> StringLookup.GetString2(-118228880) Then
+        If (e.KeyChar < StringLookup.GetString2(-118234831) Or e.KeyChar > StringLookup.GetString2(-118228600)) And e.KeyChar <> StringLookup.GetString2(-118228880) Then
 
-            [as].KeyChar = ChrW(0)
+            e.KeyChar = ChrW(0)
 
         End If
 
@@ -492,7 +492,7 @@ Partial Friend NotInheritable Class TraceRouteWindow
     ''' FourthTextBox is held between 1 and 255. Empty text is replaced with a default and the range
     ''' checks are skipped.
     ''' </summary>
-    Private Sub ClampFirstLimitText(ByVal e As Object, ByVal [as] As System.EventArgs) Handles FourthTextBox.Leave
+    Private Sub ClampFirstLimitText(ByVal sender As Object, ByVal e As System.EventArgs) Handles FourthTextBox.Leave
 
         On Error Resume Next
 
@@ -513,7 +513,7 @@ Partial Friend NotInheritable Class TraceRouteWindow
     ''' <summary>
     ''' ThirdTextBox is held between 1 and 65535.
     ''' </summary>
-    Private Sub ClampMaxValueText(ByVal e As Object, ByVal [as] As System.EventArgs) Handles ThirdTextBox.Leave
+    Private Sub ClampMaxValueText(ByVal sender As Object, ByVal e As System.EventArgs) Handles ThirdTextBox.Leave
 
         On Error Resume Next
 
@@ -532,7 +532,7 @@ Partial Friend NotInheritable Class TraceRouteWindow
 
     End Sub
 
-    Private Sub ClampSecondLimitText(ByVal e As Object, ByVal [as] As System.EventArgs) Handles SecondTextBox.Leave
+    Private Sub ClampSecondLimitText(ByVal sender As Object, ByVal e As System.EventArgs) Handles SecondTextBox.Leave
 
         On Error Resume Next
 
@@ -554,7 +554,7 @@ Partial Friend NotInheritable Class TraceRouteWindow
     ''' <summary>
     ''' FirstTextBox is held between 100 and 10000.
     ''' </summary>
-    Private Sub ClampRangeCountText(ByVal e As Object, ByVal [as] As System.EventArgs) Handles FirstTextBox.Leave
+    Private Sub ClampRangeCountText(ByVal sender As Object, ByVal e As System.EventArgs) Handles FirstTextBox.Leave
 
         On Error Resume Next
 
@@ -577,7 +577,7 @@ Partial Friend NotInheritable Class TraceRouteWindow
     ''' The field is updated only for 1 to 255. Out-of-range text leaves the previous FirstCounter
     ''' in place.
     ''' </summary>
-    Private Sub ReadFirstLimit(ByVal e As Object, ByVal [as] As System.EventArgs) Handles FourthTextBox.TextChanged
+    Private Sub ReadFirstLimit(ByVal sender As Object, ByVal e As System.EventArgs) Handles FourthTextBox.TextChanged
 
         On Error Resume Next
 
@@ -589,7 +589,7 @@ Partial Friend NotInheritable Class TraceRouteWindow
 
     End Sub
 
-    Private Sub ReadMaxValue(ByVal e As Object, ByVal [as] As System.EventArgs) Handles ThirdTextBox.TextChanged
+    Private Sub ReadMaxValue(ByVal sender As Object, ByVal e As System.EventArgs) Handles ThirdTextBox.TextChanged
 
         On Error Resume Next
 
@@ -605,7 +605,7 @@ Partial Friend NotInheritable Class TraceRouteWindow
 
     End Sub
 
-    Private Sub ReadSecondLimit(ByVal e As Object, ByVal [as] As System.EventArgs) Handles SecondTextBox.TextChanged
+    Private Sub ReadSecondLimit(ByVal sender As Object, ByVal e As System.EventArgs) Handles SecondTextBox.TextChanged
 
         On Error Resume Next
 
@@ -617,7 +617,7 @@ Partial Friend NotInheritable Class TraceRouteWindow
 
     End Sub
 
-    Private Sub ReadRangeCount(ByVal e As Object, ByVal [as] As System.EventArgs) Handles FirstTextBox.TextChanged
+    Private Sub ReadRangeCount(ByVal sender As Object, ByVal e As System.EventArgs) Handles FirstTextBox.TextChanged
 
         On Error Resume Next
 
@@ -630,7 +630,7 @@ Partial Friend NotInheritable Class TraceRouteWindow
 
     End Sub
 
-    Private Sub ResetAndRender(ByVal e As Object, ByVal [as] As System.EventArgs) Handles SecondCheckBox.CheckedChanged
+    Private Sub ResetAndRender(ByVal sender As Object, ByVal e As System.EventArgs) Handles SecondCheckBox.CheckedChanged
 
         On Error Resume Next
 
@@ -638,7 +638,7 @@ Partial Friend NotInheritable Class TraceRouteWindow
         RenderChart()
 
     End Sub
-    Private Sub ResetOnCommit(ByVal e As Object, ByVal [as] As System.EventArgs) Handles ThirdCheckBox.CheckedChanged
+    Private Sub ResetOnCommit(ByVal sender As Object, ByVal e As System.EventArgs) Handles ThirdCheckBox.CheckedChanged
 
         On Error Resume Next
 
@@ -647,14 +647,14 @@ Partial Friend NotInheritable Class TraceRouteWindow
         ' Start is re-normalised against end only when a threshold actually changed; StepStartDown
         ' then also applies the change if auto-apply is checked.
         If IsDirty Then
-            StepStartDown(e, [as])
+            StepStartDown(sender, e)
         End If
 
         RefreshChartImage()
 
     End Sub
 
-    Private Sub RenderIfReady(ByVal e As Object, ByVal [as] As System.EventArgs) Handles FourthCheckBox.CheckedChanged
+    Private Sub RenderIfReady(ByVal sender As Object, ByVal e As System.EventArgs) Handles FourthCheckBox.CheckedChanged
 
         On Error Resume Next
 
@@ -666,19 +666,19 @@ Partial Friend NotInheritable Class TraceRouteWindow
 
     End Sub
 
-    Private Sub OnFormClose(ByVal e As Object, ByVal [as] As System.EventArgs) Handles FourthButton.Click
+    Private Sub OnFormClose(ByVal sender As Object, ByVal e As System.EventArgs) Handles FourthButton.Click
 
         On Error Resume Next
 
         ' In Visual Basic, a Nothing string compares equal to String.Empty, so an unset name or
         ' target also skips the reset.
-        If DocumentName <> String.Empty And ResolvedTarget <> String.Empty Then OnResetClick(e, [as])
+        If DocumentName <> String.Empty And ResolvedTarget <> String.Empty Then OnResetClick(sender, e)
 
         Me.Close()
 
     End Sub
 
-    Private Sub SelectAllStartText(ByVal e As Object, ByVal [as] As System.EventArgs) Handles SixthTextBox.Click
+    Private Sub SelectAllStartText(ByVal sender As Object, ByVal e As System.EventArgs) Handles SixthTextBox.Click
 
         On Error Resume Next
 
@@ -693,7 +693,7 @@ Partial Friend NotInheritable Class TraceRouteWindow
 
     End Sub
 
-    Private Sub SelectAllEndText(ByVal e As Object, ByVal [as] As System.EventArgs) Handles FifthTextBox.Click
+    Private Sub SelectAllEndText(ByVal sender As Object, ByVal e As System.EventArgs) Handles FifthTextBox.Click
 
         On Error Resume Next
 
@@ -706,31 +706,31 @@ Partial Friend NotInheritable Class TraceRouteWindow
 
     End Sub
 
-    Private Sub FilterDigitKeysForEnd(ByVal e As Object, ByVal [as] As System.Windows.Forms.KeyPressEventArgs) Handles SixthTextBox.KeyPress
+    Private Sub FilterDigitKeysForEnd(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles SixthTextBox.KeyPress
 
         On Error Resume Next
 
-        If ([as].KeyChar < StringLookup.GetString2(-118234831) Or [as].KeyChar > StringLookup.GetString2(-118228600)) And [as].KeyChar <> StringLookup.GetString2(-118228880) Then
+        If (e.KeyChar < StringLookup.GetString2(-118234831) Or e.KeyChar > StringLookup.GetString2(-118228600)) And e.KeyChar <> StringLookup.GetString2(-118228880) Then
 
-            [as].KeyChar = ChrW(0)
+            e.KeyChar = ChrW(0)
 
         End If
 
     End Sub
 
-    Private Sub FilterDigitKeysForStep(ByVal e As Object, ByVal [as] As System.Windows.Forms.KeyPressEventArgs) Handles FifthTextBox.KeyPress
+    Private Sub FilterDigitKeysForStep(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles FifthTextBox.KeyPress
 
         On Error Resume Next
 
-        If ([as].KeyChar < StringLookup.GetString2(-118234831) Or [as].KeyChar > StringLookup.GetString2(-118228600)) And [as].KeyChar <> StringLookup.GetString2(-118228880) Then
+        If (e.KeyChar < StringLookup.GetString2(-118234831) Or e.KeyChar > StringLookup.GetString2(-118228600)) And e.KeyChar <> StringLookup.GetString2(-118228880) Then
 
-            [as].KeyChar = ChrW(0)
+            e.KeyChar = ChrW(0)
 
         End If
 
     End Sub
 
-    Private Sub StepStartDown(ByVal e As Object, ByVal [as] As System.EventArgs) Handles SixthTextBox.Leave
+    Private Sub StepStartDown(ByVal sender As Object, ByVal e As System.EventArgs) Handles SixthTextBox.Leave
 
         On Error Resume Next
 
@@ -757,7 +757,7 @@ Partial Friend NotInheritable Class TraceRouteWindow
 
     End Sub
 
-    Private Sub StepStartUp(ByVal e As Object, ByVal [as] As System.EventArgs) Handles FifthTextBox.Leave
+    Private Sub StepStartUp(ByVal sender As Object, ByVal e As System.EventArgs) Handles FifthTextBox.Leave
 
         On Error Resume Next
 
@@ -782,7 +782,7 @@ Partial Friend NotInheritable Class TraceRouteWindow
     End Sub
 
 
-    Private Sub ApplyEndIndex(ByVal e As Object, ByVal [as] As System.EventArgs) Handles FifthTextBox.TextChanged
+    Private Sub ApplyEndIndex(ByVal sender As Object, ByVal e As System.EventArgs) Handles FifthTextBox.TextChanged
 
         On Error Resume Next
 
@@ -799,7 +799,7 @@ Partial Friend NotInheritable Class TraceRouteWindow
 
     End Sub
 
-    Private Sub ApplyStartIndex(ByVal e As Object, ByVal [as] As System.EventArgs) Handles SixthTextBox.TextChanged
+    Private Sub ApplyStartIndex(ByVal sender As Object, ByVal e As System.EventArgs) Handles SixthTextBox.TextChanged
 
         On Error Resume Next
 

@@ -8,22 +8,22 @@ Partial Friend NotInheritable Class TraceRouteWindow
     ''' Every relay handler uses On Error Resume Next, so an error in the handler it forwards to
     ''' never reaches the event source.
     ''' </summary>
-    Private Sub RelayCommandA(ByVal e As Object, ByVal as1 As EventArgs) Handles PopupMenuItem13.Click
+    Private Sub RelayCommandA(ByVal sender As Object, ByVal e As EventArgs) Handles PopupMenuItem13.Click
         On Error Resume Next
-        InsertNoteTag(e, as1)
+        InsertNoteTag(sender, e)
     End Sub
 
-    Private Sub RelayCommandB(ByVal e As Object, ByVal as1 As EventArgs) Handles PopupMenuItem14.Click
+    Private Sub RelayCommandB(ByVal sender As Object, ByVal e As EventArgs) Handles PopupMenuItem14.Click
         On Error Resume Next
-        InsertWarningTag(e, as1)
+        InsertWarningTag(sender, e)
     End Sub
 
-    Private Sub RelayCommandC(ByVal e As Object, ByVal as1 As EventArgs) Handles PopupMenuItem15.Click
+    Private Sub RelayCommandC(ByVal sender As Object, ByVal e As EventArgs) Handles PopupMenuItem15.Click
         On Error Resume Next
-        InsertInfoTag(e, as1)
+        InsertInfoTag(sender, e)
     End Sub
 
-    Private Sub ZoomOut(ByVal e As Object, ByVal as1 As EventArgs) Handles TwelfthToolStripButton.Click
+    Private Sub ZoomOut(ByVal sender As Object, ByVal e As EventArgs) Handles TwelfthToolStripButton.Click
         On Error Resume Next
         ' Zoom moves in whole steps between 1 and 10. Starting from a whole number, it never
         ' leaves that range.
@@ -32,14 +32,14 @@ Partial Friend NotInheritable Class TraceRouteWindow
         End If
     End Sub
 
-    Private Sub ZoomIn(ByVal e As Object, ByVal as1 As EventArgs) Handles SecondToolStripButton.Click
+    Private Sub ZoomIn(ByVal sender As Object, ByVal e As EventArgs) Handles SecondToolStripButton.Click
         On Error Resume Next
         If MainRichTextBox.ZoomFactor < 10 Then
             MainRichTextBox.ZoomFactor += 1
         End If
     End Sub
 
-    Private Sub SelectAllText(ByVal e As Object, ByVal as1 As EventArgs) Handles SeventhToolStripButton.Click
+    Private Sub SelectAllText(ByVal sender As Object, ByVal e As EventArgs) Handles SeventhToolStripButton.Click
         On Error Resume Next
         ' Focus is set first so the selection is shown highlighted.
         MainRichTextBox.Focus()
@@ -48,13 +48,13 @@ Partial Friend NotInheritable Class TraceRouteWindow
 
     End Sub
 
-    Private Sub CopyText(ByVal e As Object, ByVal as1 As EventArgs) Handles ThirdToolStripButton.Click
+    Private Sub CopyText(ByVal sender As Object, ByVal e As EventArgs) Handles ThirdToolStripButton.Click
         On Error Resume Next
         MainRichTextBox.Copy()
 
     End Sub
 
-    Private Sub ShowSelectionInSidePanel(ByVal e As Object, ByVal as1 As EventArgs) Handles FifthToolStripButton.Click
+    Private Sub ShowSelectionInSidePanel(ByVal sender As Object, ByVal e As EventArgs) Handles FifthToolStripButton.Click
         On Error Resume Next
         MainRichTextBox.Focus()
         ' An empty selection clears the search box instead of leaving the previous term in it.
@@ -73,14 +73,14 @@ Partial Friend NotInheritable Class TraceRouteWindow
         My.Forms.FichasWMI.TextBoxDescripcion.Focus()
     End Sub
 
-    Private Sub SaveClick(ByVal e As Object, ByVal as1 As EventArgs) Handles FourthToolStripButton.Click
+    Private Sub SaveClick(ByVal sender As Object, ByVal e As EventArgs) Handles FourthToolStripButton.Click
         On Error Resume Next
         ' SaveDocument catches its own exceptions and reports them. Errors from it never reach
         ' this handler.
         Me.SaveDocument()
     End Sub
 
-    Private Sub ExportPageImage(ByVal e As Object, ByVal as1 As EventArgs)
+    Private Sub ExportPageImage(ByVal sender As Object, ByVal e As EventArgs)
         On Error Resume Next
         Dim captureForm As New EditorWindow()
         _dataStore = New PrintableRichTextBox()
@@ -167,182 +167,182 @@ Partial Friend NotInheritable Class TraceRouteWindow
         worker.Start()
     End Sub
 
-    Private Sub ExitClick(ByVal e As Object, ByVal as1 As EventArgs) Handles EleventhToolStripButton.Click
+    Private Sub ExitClick(ByVal sender As Object, ByVal e As EventArgs) Handles EleventhToolStripButton.Click
         On Error Resume Next
         Close()
     End Sub
 
-    Private Sub ShowHelpClick(ByVal e As Object, ByVal as1 As EventArgs) Handles FirstToolStripButton.Click
+    Private Sub ShowHelpClick(ByVal sender As Object, ByVal e As EventArgs) Handles FirstToolStripButton.Click
         On Error Resume Next
         ProcessLauncher.OpenWindow(StringLookup.GetString2(-118236806), String.Empty)
     End Sub
 
-    Private Sub RelayCommandD(ByVal e As Object, ByVal as1 As EventArgs) Handles btnPlayStartHideTraceroute.Click, btnHideTraceroutePlayStart.Click
+    Private Sub RelayCommandD(ByVal sender As Object, ByVal e As EventArgs) Handles btnPlayStartHideTraceroute.Click, btnHideTraceroutePlayStart.Click
         On Error Resume Next
-        StartSimulation(e, as1)
+        StartSimulation(sender, e)
     End Sub
 
-    Private Sub RelayCommandE(ByVal e As Object, ByVal as1 As EventArgs) Handles SecondButtonMenuItem.Click
+    Private Sub RelayCommandE(ByVal sender As Object, ByVal e As EventArgs) Handles SecondButtonMenuItem.Click
         On Error Resume Next
-        OnToggleClick(e, as1)
+        OnToggleClick(sender, e)
     End Sub
 
-    Private Sub RelayCommandF(ByVal e As Object, ByVal as1 As EventArgs) Handles FirstButtonMenuItem.Click
+    Private Sub RelayCommandF(ByVal sender As Object, ByVal e As EventArgs) Handles FirstButtonMenuItem.Click
         On Error Resume Next
-        OnResetClick(e, as1)
+        OnResetClick(sender, e)
     End Sub
 
-    Private Sub RelayCommandG(ByVal e As Object, ByVal as1 As EventArgs) Handles ToolMenuItem1.Click
+    Private Sub RelayCommandG(ByVal sender As Object, ByVal e As EventArgs) Handles ToolMenuItem1.Click
         On Error Resume Next
-        InsertLinkTag(e, as1)
+        InsertLinkTag(sender, e)
     End Sub
 
-    Private Sub RelayCommandH(ByVal e As Object, ByVal as1 As EventArgs) Handles ToolMenuItem2.Click
+    Private Sub RelayCommandH(ByVal sender As Object, ByVal e As EventArgs) Handles ToolMenuItem2.Click
         On Error Resume Next
-        ForwardToBul(e, as1)
+        ForwardToBul(sender, e)
     End Sub
 
-    Private Sub RelayCommandI(ByVal e As Object, ByVal as1 As EventArgs) Handles ToolMenuItem3.Click
+    Private Sub RelayCommandI(ByVal sender As Object, ByVal e As EventArgs) Handles ToolMenuItem3.Click
         On Error Resume Next
-        ForwardToBum(e, as1)
+        ForwardToBum(sender, e)
     End Sub
 
-    Private Sub RelayCommandJ(ByVal e As Object, ByVal as1 As EventArgs) Handles ToolMenuItem4.Click
+    Private Sub RelayCommandJ(ByVal sender As Object, ByVal e As EventArgs) Handles ToolMenuItem4.Click
         On Error Resume Next
-        ForwardToBun(e, as1)
+        ForwardToBun(sender, e)
     End Sub
 
-    Private Sub RelayCommandK(ByVal e As Object, ByVal as1 As EventArgs) Handles ToolMenuItem5.Click
+    Private Sub RelayCommandK(ByVal sender As Object, ByVal e As EventArgs) Handles ToolMenuItem5.Click
         On Error Resume Next
-        ForwardToBuo(e, as1)
+        ForwardToBuo(sender, e)
     End Sub
 
-    Private Sub RelayExportPageImage(ByVal e As Object, ByVal as1 As EventArgs) Handles EditorDeTextoToolStripMenuItem.Click
+    Private Sub RelayExportPageImage(ByVal sender As Object, ByVal e As EventArgs) Handles EditorDeTextoToolStripMenuItem.Click
         On Error Resume Next
-        ExportPageImage(e, as1)
+        ExportPageImage(sender, e)
     End Sub
 
-    Private Sub RelayCommandL(ByVal e As Object, ByVal as1 As EventArgs) Handles ToolMenuItem6.Click
+    Private Sub RelayCommandL(ByVal sender As Object, ByVal e As EventArgs) Handles ToolMenuItem6.Click
         On Error Resume Next
-        InsertQuoteTag(e, as1)
+        InsertQuoteTag(sender, e)
     End Sub
 
-    Private Sub RelaySaveClick(ByVal e As Object, ByVal as1 As EventArgs) Handles GravarToolStripMenuItem.Click
+    Private Sub RelaySaveClick(ByVal sender As Object, ByVal e As EventArgs) Handles GravarToolStripMenuItem.Click
         On Error Resume Next
-        SaveClick(e, as1)
+        SaveClick(sender, e)
     End Sub
 
-    Private Sub RelayCommandM(ByVal e As Object, ByVal as1 As EventArgs) Handles GravarGrafLinhasToolStripMenuItem.Click
+    Private Sub RelayCommandM(ByVal sender As Object, ByVal e As EventArgs) Handles GravarGrafLinhasToolStripMenuItem.Click
         On Error Resume Next
-        SaveSecondaryImageClick(e, as1)
+        SaveSecondaryImageClick(sender, e)
     End Sub
 
-    Private Sub RelayCommandN(ByVal e As Object, ByVal as1 As EventArgs) Handles GravarGrafQueijoToolStripMenuItem.Click
+    Private Sub RelayCommandN(ByVal sender As Object, ByVal e As EventArgs) Handles GravarGrafQueijoToolStripMenuItem.Click
         On Error Resume Next
-        SavePrimaryImageClick(e, as1)
+        SavePrimaryImageClick(sender, e)
     End Sub
 
-    Private Sub RelayCommandO(ByVal e As Object, ByVal as1 As EventArgs) Handles ImprimirToolStripMenuItem.Click
+    Private Sub RelayCommandO(ByVal sender As Object, ByVal e As EventArgs) Handles ImprimirToolStripMenuItem.Click
         On Error Resume Next
-        PrintPreviewClick(e, as1)
+        PrintPreviewClick(sender, e)
     End Sub
 
     ''' <summary>
     ''' Two menu entries lead to the same preview, one through this handler and one through
     ''' RelayCommandO.
     ''' </summary>
-    Private Sub RelayCommandP(ByVal e As Object, ByVal as1 As EventArgs) Handles MenuImprimir.Click
+    Private Sub RelayCommandP(ByVal sender As Object, ByVal e As EventArgs) Handles MenuImprimir.Click
         On Error Resume Next
-        PrintPreviewClick(e, as1)
+        PrintPreviewClick(sender, e)
     End Sub
 
-    Private Sub RelayExitClick(ByVal e As Object, ByVal as1 As EventArgs) Handles SairToolStripMenuItem.Click
+    Private Sub RelayExitClick(ByVal sender As Object, ByVal e As EventArgs) Handles SairToolStripMenuItem.Click
         On Error Resume Next
-        ExitClick(e, as1)
+        ExitClick(sender, e)
     End Sub
 
-    Private Sub RelayCopyText(ByVal e As Object, ByVal as1 As EventArgs) Handles CopiarToolStripMenuItem.Click
+    Private Sub RelayCopyText(ByVal sender As Object, ByVal e As EventArgs) Handles CopiarToolStripMenuItem.Click
         On Error Resume Next
-        CopyText(e, as1)
+        CopyText(sender, e)
     End Sub
 
-    Private Sub RelaySelectAllText(ByVal e As Object, ByVal as1 As EventArgs) Handles SeleccionarTudoToolStripMenuItem.Click
+    Private Sub RelaySelectAllText(ByVal sender As Object, ByVal e As EventArgs) Handles SeleccionarTudoToolStripMenuItem.Click
         On Error Resume Next
-        SelectAllText(e, as1)
+        SelectAllText(sender, e)
     End Sub
 
-    Private Sub RelayShowSelectionInSidePanel(ByVal e As Object, ByVal as1 As EventArgs) Handles LocalizarToolStripMenuItem.Click
+    Private Sub RelayShowSelectionInSidePanel(ByVal sender As Object, ByVal e As EventArgs) Handles LocalizarToolStripMenuItem.Click
         On Error Resume Next
-        ShowSelectionInSidePanel(e, as1)
+        ShowSelectionInSidePanel(sender, e)
     End Sub
 
-    Private Sub RelayZoomIn(ByVal e As Object, ByVal as1 As EventArgs) Handles AmpliarToolStripMenuItem.Click
+    Private Sub RelayZoomIn(ByVal sender As Object, ByVal e As EventArgs) Handles AmpliarToolStripMenuItem.Click
         On Error Resume Next
-        ZoomIn(e, as1)
+        ZoomIn(sender, e)
     End Sub
 
-    Private Sub RelayZoomOut(ByVal e As Object, ByVal as1 As EventArgs) Handles ReduzirToolStripMenuItem.Click
+    Private Sub RelayZoomOut(ByVal sender As Object, ByVal e As EventArgs) Handles ReduzirToolStripMenuItem.Click
         On Error Resume Next
-        ZoomOut(e, as1)
+        ZoomOut(sender, e)
     End Sub
 
-    Private Sub RelayShowHelpClick(ByVal e As Object, ByVal as1 As EventArgs) Handles AjudaSubToolStripMenuItem.Click
+    Private Sub RelayShowHelpClick(ByVal sender As Object, ByVal e As EventArgs) Handles AjudaSubToolStripMenuItem.Click
         On Error Resume Next
-        ShowHelpClick(e, as1)
+        ShowHelpClick(sender, e)
     End Sub
 
-    Private Sub ShowAboutClick(ByVal e As Object, ByVal as1 As EventArgs) Handles AcercaToolStripMenuItem.Click
+    Private Sub ShowAboutClick(ByVal sender As Object, ByVal e As EventArgs) Handles AcercaToolStripMenuItem.Click
         On Error Resume Next
         ProcessLauncher.OpenWindow(StringLookup.GetString2(-118237074), String.Empty)
     End Sub
 
-    Private Sub RelayCommandQ(ByVal e As Object, ByVal as1 As EventArgs) Handles ToolMenuItem7.Click
+    Private Sub RelayCommandQ(ByVal sender As Object, ByVal e As EventArgs) Handles ToolMenuItem7.Click
         On Error Resume Next
-        InsertCodeTag(e, as1)
+        InsertCodeTag(sender, e)
     End Sub
 
-    Private Sub RelayCommandR(ByVal e As Object, ByVal as1 As EventArgs) Handles ToolMenuItem8.Click
+    Private Sub RelayCommandR(ByVal sender As Object, ByVal e As EventArgs) Handles ToolMenuItem8.Click
         On Error Resume Next
-        InsertImageTag(e, as1)
+        InsertImageTag(sender, e)
     End Sub
 
-    Private Sub RelayCommandS(ByVal e As Object, ByVal as1 As EventArgs) Handles ToolMenuItem9.Click
+    Private Sub RelayCommandS(ByVal sender As Object, ByVal e As EventArgs) Handles ToolMenuItem9.Click
         On Error Resume Next
-        InsertTableTag(e, as1)
+        InsertTableTag(sender, e)
     End Sub
 
-    Private Sub RelayCommandT(ByVal e As Object, ByVal as1 As EventArgs) Handles ToolMenuItem10.Click
+    Private Sub RelayCommandT(ByVal sender As Object, ByVal e As EventArgs) Handles ToolMenuItem10.Click
         On Error Resume Next
-        InsertListTag(e, as1)
+        InsertListTag(sender, e)
     End Sub
 
-    Private Sub RelayCommandU(ByVal e As Object, ByVal as1 As EventArgs) Handles ToolMenuItem11.Click
+    Private Sub RelayCommandU(ByVal sender As Object, ByVal e As EventArgs) Handles ToolMenuItem11.Click
         On Error Resume Next
-        InsertQuoteBlock(e, as1)
+        InsertQuoteBlock(sender, e)
     End Sub
 
-    Private Sub RelayCommandV(ByVal e As Object, ByVal as1 As EventArgs) Handles ToolMenuItem12.Click
+    Private Sub RelayCommandV(ByVal sender As Object, ByVal e As EventArgs) Handles ToolMenuItem12.Click
         On Error Resume Next
-        InsertRule(e, as1)
+        InsertRule(sender, e)
     End Sub
 
-    Private Sub RelayCommandW(ByVal e As Object, ByVal as1 As EventArgs) Handles ToolMenuItem13.Click
+    Private Sub RelayCommandW(ByVal sender As Object, ByVal e As EventArgs) Handles ToolMenuItem13.Click
         On Error Resume Next
-        InsertNoteTag(e, as1)
+        InsertNoteTag(sender, e)
     End Sub
 
-    Private Sub RelayCommandX(ByVal e As Object, ByVal as1 As EventArgs) Handles ToolMenuItem14.Click
+    Private Sub RelayCommandX(ByVal sender As Object, ByVal e As EventArgs) Handles ToolMenuItem14.Click
         On Error Resume Next
-        InsertWarningTag(e, as1)
+        InsertWarningTag(sender, e)
     End Sub
 
-    Private Sub RelayCommandY(ByVal e As Object, ByVal as1 As EventArgs) Handles ToolMenuItem15.Click
+    Private Sub RelayCommandY(ByVal sender As Object, ByVal e As EventArgs) Handles ToolMenuItem15.Click
         On Error Resume Next
-        InsertInfoTag(e, as1)
+        InsertInfoTag(sender, e)
     End Sub
 
     '   Save Picture #1
-    Private Sub SavePrimaryImageClick(ByVal e As Object, ByVal as1 As EventArgs) Handles FourthPictureBox.Click
+    Private Sub SavePrimaryImageClick(ByVal sender As Object, ByVal e As EventArgs) Handles FourthPictureBox.Click
         On Error Resume Next
         ' The file name is emptied so SaveImage takes its dialog path and builds a fresh default
         ' name.
@@ -351,22 +351,22 @@ Partial Friend NotInheritable Class TraceRouteWindow
     End Sub
 
     '   Save Picture #2
-    Private Sub SaveSecondaryImageClick(ByVal e As Object, ByVal as1 As EventArgs) Handles ThirdPictureBox.Click
+    Private Sub SaveSecondaryImageClick(ByVal sender As Object, ByVal e As EventArgs) Handles ThirdPictureBox.Click
         On Error Resume Next
         ImageSaveDialog.FileName = String.Empty
         Me.SaveImage(FirstPictureBox, ResourceStrings.Texts(388), String.Empty)
     End Sub
 
-    Private Sub SaveImage(ByVal e As PictureBox, ByVal as1 As String, ByVal by As String)
+    Private Sub SaveImage(ByVal picture As PictureBox, ByVal label As String, ByVal path As String)
         Try
             With Me.ImageSaveDialog
 
                 ' A non-empty path means the caller already chose the file. The image is saved
                 ' straight to it without showing the dialog.
-                If by <> String.Empty Then
-                    .FileName = by
+                If path <> String.Empty Then
+                    .FileName = path
                     .InitialDirectory = .FileName
-                    e.Image.Save(.FileName)
+                    picture.Image.Save(.FileName)
 
 
 
@@ -377,7 +377,7 @@ Partial Friend NotInheritable Class TraceRouteWindow
                     Dim strSaveName As New System.Text.StringBuilder()
                     strSaveName.Append(ResourceStrings.Texts(456))
                     strSaveName.Append("_"c)
-                    strSaveName.Append(as1)
+                    strSaveName.Append(label)
                     strSaveName.Append("_"c)
                     strSaveName.Append(DocumentName.Replace(".", String.Empty))
                     strSaveName.Append("_"c)
@@ -397,9 +397,9 @@ Partial Friend NotInheritable Class TraceRouteWindow
                     ' saves nothing.
                     If .ShowDialog() = DialogResult.OK Then
                         If .FileName = String.Empty Then
-                            Me.SaveImage(e, as1, String.Empty)
+                            Me.SaveImage(picture, label, String.Empty)
                         Else
-                            e.Image.Save(.FileName)
+                            picture.Image.Save(.FileName)
                         End If
                     End If
                     ' The file name is reset so the next save starts from a freshly built default.
@@ -673,7 +673,7 @@ Partial Friend NotInheritable Class TraceRouteWindow
         End Try
     End Sub
 
-    Private Sub PrintPreviewClick(ByVal e As Object, ByVal as1 As EventArgs) Handles SixthToolStripButton.Click
+    Private Sub PrintPreviewClick(ByVal sender As Object, ByVal e As EventArgs) Handles SixthToolStripButton.Click
 
         Try
             Dim kk As New PrintPreviewDialog()

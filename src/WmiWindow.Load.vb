@@ -5,7 +5,7 @@ Imports System.Text
 Partial Friend NotInheritable Class WmiWindow
     Inherits Form
 
-    Private Sub OnFormLoad(e As Object, [as] As EventArgs) Handles MyBase.Load
+    Private Sub OnFormLoad(sender As Object, e As EventArgs) Handles MyBase.Load
 
         ' Any failing line is skipped and the handler carries on, so a failed step leaves that
         ' control as it was designed.
@@ -459,7 +459,7 @@ Partial Friend NotInheritable Class WmiWindow
 
     End Sub
 
-    Private Sub OnItemCheck(e As Object, [as] As ItemCheckEventArgs) Handles _wmiTitlesCheckedList.ItemCheck
+    Private Sub OnItemCheck(sender As Object, e As ItemCheckEventArgs) Handles _wmiTitlesCheckedList.ItemCheck
 
         On Error Resume Next
 
@@ -495,7 +495,7 @@ Partial Friend NotInheritable Class WmiWindow
 
     End Sub
 
-    Private Sub ClearGroupSelection(e As Object, [as] As EventArgs) Handles _sideTopLabel.Click
+    Private Sub ClearGroupSelection(sender As Object, e As EventArgs) Handles _sideTopLabel.Click
 
         On Error Resume Next
 
@@ -503,7 +503,7 @@ Partial Friend NotInheritable Class WmiWindow
 
     End Sub
 
-    Private Sub OnGroupSelected(e As Object, [as] As EventArgs) Handles _wmiTitlesCheckedList.SelectedIndexChanged
+    Private Sub OnGroupSelected(sender As Object, e As EventArgs) Handles _wmiTitlesCheckedList.SelectedIndexChanged
 
         On Error Resume Next
 
@@ -566,7 +566,7 @@ Partial Friend NotInheritable Class WmiWindow
 
     End Sub
 
-    Private Sub OnItemSelected(e As Object, [as] As EventArgs) Handles _wmiClassesCheckedList.MouseUp, _wmiClassesCheckedList.KeyUp
+    Private Sub OnItemSelected(sender As Object, e As EventArgs) Handles _wmiClassesCheckedList.MouseUp, _wmiClassesCheckedList.KeyUp
 
         On Error Resume Next
 

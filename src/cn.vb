@@ -3,7 +3,7 @@ Partial Friend NotInheritable Class MainWindow
 
     Private StopRequested As Boolean
 
-    Private Sub OnSelectionChanged(ByVal e As Object, ByVal [as] As EventArgs) Handles _wordListBox.SelectedIndexChanged
+    Private Sub OnSelectionChanged(ByVal sender As Object, ByVal e As EventArgs) Handles _wordListBox.SelectedIndexChanged
         'ตรวจสอบ
         On Error Resume Next
         If Me._wordListBox.SelectedItems.Count > 0 Then
@@ -20,7 +20,7 @@ Partial Friend NotInheritable Class MainWindow
         Me._pingSelectedButton.Enabled = False
 
     End Sub
-    Private Sub OnFormLoad(ByVal e As Object, ByVal [as] As EventArgs) Handles Me.Load
+    Private Sub OnFormLoad(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
 
         ' Setup runs only when the caption matches this resource text, and localized text is
         ' applied before the chart and layout steps.
@@ -28,7 +28,7 @@ Partial Friend NotInheritable Class MainWindow
             Me.ApplyLocalizedText()
             Me.RenderChart()
             Me.DrawChartCanvas()
-            Me.LayoutControls(e, [as])
+            Me.LayoutControls(sender, e)
         End If
 
     End Sub
