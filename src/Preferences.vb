@@ -53,7 +53,7 @@ Friend Module Preferences
     ''' from id -118243313, in the fixed order below, followed by one record per handler and then
     ''' per item.
     ''' </summary>
-    Friend Function BuildSettingsReport(ByVal elementncount As Integer, ByVal details As String) As String
+    Friend Function BuildSettingsReport(ByVal elementCount As Integer, ByVal details As String) As String
 
         ' A failing step is skipped and the next append still runs. A broken entry therefore
         ' leaves a gap instead of ending the report.
@@ -68,7 +68,7 @@ Friend Module Preferences
             .Append(ReportHeader)
             .Append(StringLookup.GetString2(-118243313))
             .Append(StringLookup.GetString2(-118236257))
-            .Append(elementncount.ToString)
+            .Append(elementCount.ToString)
             .Append(StringLookup.GetString2(-118243313))
             .Append(StringLookup.GetString2(-118236553))
             .Append(details)
