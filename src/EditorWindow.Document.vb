@@ -535,17 +535,17 @@ Partial Friend NotInheritable Class EditorWindow
 		If Me.TextBox1.SelectedText <> String.Empty Then
 			' The search form receives the selected text as its search term, or an empty string
 			' when nothing is selected, and is given this box and form to work on.
-			My.Forms.FichasWMI.TextBoxDescripcion.Text = Me.TextBox1.SelectedText
+			My.Forms.FindDialog.TextBoxDescripcion.Text = Me.TextBox1.SelectedText
 		Else
-			My.Forms.FichasWMI.TextBoxDescripcion.Text = String.Empty
+			My.Forms.FindDialog.TextBoxDescripcion.Text = String.Empty
 		End If
-		My.Forms.FichasWMI.AsignaRichtextBox(Me.TextBox1)
-		My.Forms.FichasWMI.AsignaForm(Me)
+		My.Forms.FindDialog.AsignaRichtextBox(Me.TextBox1)
+		My.Forms.FindDialog.AsignaForm(Me)
 		Me.TextBox1.Focus()
 		' Keeps the search form above this window while both are in use.
-		My.Forms.FichasWMI.TopMost = True
-		My.Forms.FichasWMI.Show()
-		My.Forms.FichasWMI.TextBoxDescripcion.Focus()
+		My.Forms.FindDialog.TopMost = True
+		My.Forms.FindDialog.Show()
+		My.Forms.FindDialog.TextBoxDescripcion.Focus()
 	End Sub
 
 	Private Sub OnFontDialogClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolButton21.Click

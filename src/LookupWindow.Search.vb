@@ -661,17 +661,17 @@ Partial Friend NotInheritable Class LookupWindow
         TextEditor.Focus()
 
         If Not TextEditor.SelectedText = String.Empty Then
-            My.Forms.FichasWMI.TextBoxDescripcion.Text = TextEditor.SelectedText
+            My.Forms.FindDialog.TextBoxDescripcion.Text = TextEditor.SelectedText
         Else
-            My.Forms.FichasWMI.TextBoxDescripcion.Text = String.Empty
+            My.Forms.FindDialog.TextBoxDescripcion.Text = String.Empty
         End If
 
-        My.Forms.FichasWMI.AsignaRichtextBox(TextEditor)
-        My.Forms.FichasWMI.AsignaForm(Me)
+        My.Forms.FindDialog.AsignaRichtextBox(TextEditor)
+        My.Forms.FindDialog.AsignaForm(Me)
         TextEditor.Focus()
-        My.Forms.FichasWMI.TopMost = True
-        My.Forms.FichasWMI.Show()
-        My.Forms.FichasWMI.TextBoxDescripcion.Focus()
+        My.Forms.FindDialog.TopMost = True
+        My.Forms.FindDialog.Show()
+        My.Forms.FindDialog.TextBoxDescripcion.Focus()
     End Sub
 
     Private Sub RefreshResults(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SaveOutputButton.Click

@@ -407,15 +407,15 @@ Partial Friend NotInheritable Class PingWindow
         On Error Resume Next
         ContentRichTextBox.Focus()
         If ContentRichTextBox.SelectedText <> String.Empty Then
-            My.Forms.FichasWMI.TextBoxDescripcion.Text = ContentRichTextBox.SelectedText
+            My.Forms.FindDialog.TextBoxDescripcion.Text = ContentRichTextBox.SelectedText
         Else
-            My.Forms.FichasWMI.TextBoxDescripcion.Text = String.Empty
+            My.Forms.FindDialog.TextBoxDescripcion.Text = String.Empty
         End If
-        My.Forms.FichasWMI.AsignaRichtextBox(ContentRichTextBox)
-        My.Forms.FichasWMI.AsignaForm(Me)
-        My.Forms.FichasWMI.TopMost = True
-        My.Forms.FichasWMI.Show()
-        My.Forms.FichasWMI.TextBoxDescripcion.Focus()
+        My.Forms.FindDialog.AsignaRichtextBox(ContentRichTextBox)
+        My.Forms.FindDialog.AsignaForm(Me)
+        My.Forms.FindDialog.TopMost = True
+        My.Forms.FindDialog.Show()
+        My.Forms.FindDialog.TextBoxDescripcion.Focus()
     End Sub
 
     Private Sub OnHelpClick(ByVal e As System.Object, ByVal i As System.EventArgs) Handles NewToolButton.Click, Menu5Item1.Click

@@ -738,23 +738,23 @@ Partial Friend NotInheritable Class SettingsWindow
         ' The find box is cleared when nothing is selected, so text from an earlier search is not
         ' carried over.
         If BoxEditorDeTexto.SelectedText <> String.Empty Then
-            My.Forms.FichasWMI.TextBoxDescripcion.Text = BoxEditorDeTexto.SelectedText
+            My.Forms.FindDialog.TextBoxDescripcion.Text = BoxEditorDeTexto.SelectedText
         Else
-            My.Forms.FichasWMI.TextBoxDescripcion.Text = String.Empty
+            My.Forms.FindDialog.TextBoxDescripcion.Text = String.Empty
         End If
 
-        My.Forms.FichasWMI.AsignaRichtextBox(BoxEditorDeTexto)
-        My.Forms.FichasWMI.AsignaForm(Me)
+        My.Forms.FindDialog.AsignaRichtextBox(BoxEditorDeTexto)
+        My.Forms.FindDialog.AsignaForm(Me)
 
         BoxEditorDeTexto.Focus()
 
         ' TopMost keeps the find window above this and other ordinary windows while the user moves
         ' between them.
-        My.Forms.FichasWMI.TopMost = True
+        My.Forms.FindDialog.TopMost = True
         ' Show must come before focusing FindTextBox, because a control on a hidden form cannot
         ' take focus.
-        My.Forms.FichasWMI.Show()
-        My.Forms.FichasWMI.TextBoxDescripcion.Focus()
+        My.Forms.FindDialog.Show()
+        My.Forms.FindDialog.TextBoxDescripcion.Focus()
 
     End Sub
 

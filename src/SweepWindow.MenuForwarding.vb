@@ -745,20 +745,20 @@ Partial Friend NotInheritable Class SweepWindow
         On Error Resume Next
         RichTextBoxResultados.Focus()
         If RichTextBoxResultados.SelectedText <> String.Empty Then
-            My.Forms.FichasWMI.TextBoxDescripcion.Text = RichTextBoxResultados.SelectedText
+            My.Forms.FindDialog.TextBoxDescripcion.Text = RichTextBoxResultados.SelectedText
         Else
-            My.Forms.FichasWMI.TextBoxDescripcion.Text = String.Empty
+            My.Forms.FindDialog.TextBoxDescripcion.Text = String.Empty
         End If
         ' The Find dialog is given the text box to search and this form as its owner.
-        My.Forms.FichasWMI.AsignaRichtextBox(RichTextBoxResultados)
-        My.Forms.FichasWMI.AsignaForm(Me)
+        My.Forms.FindDialog.AsignaRichtextBox(RichTextBoxResultados)
+        My.Forms.FindDialog.AsignaForm(Me)
         RichTextBoxResultados.Focus()
         ' TopMost keeps the panel above this form once focus returns to it.
-        My.Forms.FichasWMI.TopMost = True
-        My.Forms.FichasWMI.Show()
+        My.Forms.FindDialog.TopMost = True
+        My.Forms.FindDialog.Show()
         ' The search box takes focus only after Show, because a control on a hidden form cannot
         ' receive focus. Focus therefore ends in the panel, not in RichTextBoxResultados.
-        My.Forms.FichasWMI.TextBoxDescripcion.Focus()
+        My.Forms.FindDialog.TextBoxDescripcion.Focus()
     End Sub
 
     ''' <summary>

@@ -59,18 +59,18 @@ Partial Friend NotInheritable Class TraceRouteWindow
         MainRichTextBox.Focus()
         ' An empty selection clears the search box instead of leaving the previous term in it.
         If String.CompareOrdinal(MainRichTextBox.SelectedText, String.Empty) <> 0 Then
-            My.Forms.FichasWMI.TextBoxDescripcion.Text = MainRichTextBox.SelectedText
+            My.Forms.FindDialog.TextBoxDescripcion.Text = MainRichTextBox.SelectedText
         Else
-            My.Forms.FichasWMI.TextBoxDescripcion.Text = String.Empty
+            My.Forms.FindDialog.TextBoxDescripcion.Text = String.Empty
         End If
         ' The search window is pointed at this text box and form before it is shown, so the first
         ' search runs against this window's results.
-        My.Forms.FichasWMI.AsignaRichtextBox(MainRichTextBox)
-        My.Forms.FichasWMI.AsignaForm(Me)
+        My.Forms.FindDialog.AsignaRichtextBox(MainRichTextBox)
+        My.Forms.FindDialog.AsignaForm(Me)
         MainRichTextBox.Focus()
-        My.Forms.FichasWMI.TopMost = True
-        My.Forms.FichasWMI.Show()
-        My.Forms.FichasWMI.TextBoxDescripcion.Focus()
+        My.Forms.FindDialog.TopMost = True
+        My.Forms.FindDialog.Show()
+        My.Forms.FindDialog.TextBoxDescripcion.Focus()
     End Sub
 
     Private Sub SaveClick(ByVal sender As Object, ByVal e As EventArgs) Handles FourthToolStripButton.Click

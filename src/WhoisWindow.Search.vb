@@ -683,22 +683,22 @@ Partial Friend NotInheritable Class WhoisWindow
         ' The find box is filled with the selection, or cleared when nothing is selected. A term
         ' from an earlier search is never left in it.
         If TextEditorBox.SelectedText <> String.Empty = True Then
-            My.Forms.FichasWMI.TextBoxDescripcion.Text = TextEditorBox.SelectedText
+            My.Forms.FindDialog.TextBoxDescripcion.Text = TextEditorBox.SelectedText
         Else
-            My.Forms.FichasWMI.TextBoxDescripcion.Text = String.Empty
+            My.Forms.FindDialog.TextBoxDescripcion.Text = String.Empty
         End If
         ' Both the text box and this form are handed to the find dialog, box first. The search form is
         ' shared through MyInstances, so it may still hold a binding from another window until
         ' these calls run.
-        My.Forms.FichasWMI.AsignaRichtextBox(TextEditorBox)
-        My.Forms.FichasWMI.AsignaForm(Me)
+        My.Forms.FindDialog.AsignaRichtextBox(TextEditorBox)
+        My.Forms.FindDialog.AsignaForm(Me)
         TextEditorBox.Focus()
         ' TopMost keeps the search form above this window while the user moves between the two.
-        My.Forms.FichasWMI.TopMost = True
-        My.Forms.FichasWMI.Show()
+        My.Forms.FindDialog.TopMost = True
+        My.Forms.FindDialog.Show()
         ' Focus is set only after Show. Focus on a control that is not yet visible does not take
         ' effect.
-        My.Forms.FichasWMI.TextBoxDescripcion.Focus()
+        My.Forms.FindDialog.TextBoxDescripcion.Focus()
     End Sub
 
     Private Sub ResetView(ByVal e As Object, ByVal s As System.EventArgs) Handles SaveToolButton.Click

@@ -879,20 +879,20 @@ Partial Friend NotInheritable Class WmiWindow
         ' The search box always gets a new value: the current selection, or empty. A term from an
         ' earlier search never carries over.
         If _textEditorBox.SelectedText <> String.Empty Then
-            My.Forms.FichasWMI.TextBoxDescripcion.Text = _textEditorBox.SelectedText
+            My.Forms.FindDialog.TextBoxDescripcion.Text = _textEditorBox.SelectedText
         Else
-            My.Forms.FichasWMI.TextBoxDescripcion.Text = String.Empty
+            My.Forms.FindDialog.TextBoxDescripcion.Text = String.Empty
         End If
         ' The dialog is attached both to the text box it searches and to this form.
-        My.Forms.FichasWMI.AsignaRichtextBox(_textEditorBox)
-        My.Forms.FichasWMI.AsignaForm(Me)
+        My.Forms.FindDialog.AsignaRichtextBox(_textEditorBox)
+        My.Forms.FindDialog.AsignaForm(Me)
         _textEditorBox.Focus()
 
         ' TopMost keeps the shared dialog above this window. The search box gets focus last so
         ' that typing goes straight into it.
-        My.Forms.FichasWMI.TopMost = True
-        My.Forms.FichasWMI.Show()
-        My.Forms.FichasWMI.TextBoxDescripcion.Focus()
+        My.Forms.FindDialog.TopMost = True
+        My.Forms.FindDialog.Show()
+        My.Forms.FindDialog.TextBoxDescripcion.Focus()
 
     End Sub
 

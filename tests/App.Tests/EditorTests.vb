@@ -3,7 +3,7 @@ Imports System.Drawing.Printing
 Imports System.Reflection
 
 ''' <summary>
-''' The text editor (EditorWindow) as the program opens it, its Find dialog (FichasWMI) and printing
+''' The text editor (EditorWindow) as the program opens it, its Find dialog (FindDialog) and printing
 ''' through PrintableRichTextBox; the editor's own buttons and menu items do the work.
 ''' </summary>
 Public Class EditorTests
@@ -99,7 +99,7 @@ Public Class EditorTests
         Using editor As EditorWindow = OpenEditor("Hello one, hello two")
             editor.TextBox1.Select(0, 5)
             editor.ToolButton10.PerformClick()
-            Dim find As FichasWMI = Global.My.MyProject.Forms.FichasWMI
+            Dim find As FindDialog = Global.My.MyProject.Forms.FindDialog
             Assert.Equal("Hello", find.TextBoxDescripcion.Text)
             ' Forward from the selection, in any case; with no match after it the selection stays.
             find.ButtonSiguiente.PerformClick()

@@ -246,10 +246,10 @@ Public Class PingWindowTests
             Dim first As Integer = window.ContentRichTextBox.Text.IndexOf("127.0.0.1")
             window.ContentRichTextBox.Select(first, 9)
             window.Menu3Item3.PerformClick()
-            Assert.Equal("127.0.0.1", My.Forms.FichasWMI.TextBoxDescripcion.Text)
-            My.Forms.FichasWMI.ButtonSiguiente.PerformClick()
+            Assert.Equal("127.0.0.1", My.Forms.FindDialog.TextBoxDescripcion.Text)
+            My.Forms.FindDialog.ButtonSiguiente.PerformClick()
             Assert.Equal(window.ContentRichTextBox.Text.IndexOf("127.0.0.1", first + 1), window.ContentRichTextBox.SelectionStart)
-            My.Forms.FichasWMI.Close()
+            My.Forms.FindDialog.Close()
         End Using
     End Sub
 

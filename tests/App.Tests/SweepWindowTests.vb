@@ -138,8 +138,8 @@ Public Class SweepWindowTests
         window.Item238A.PerformClick()
         Assert.Equal(2.0F, window.RichTextBoxResultados.ZoomFactor)
         window.PrintMenuItem.PerformClick()
-        Assert.Equal(window.RichTextBoxResultados.Text, My.Forms.FichasWMI.TextBoxDescripcion.Text)
-        My.Forms.FichasWMI.Hide()
+        Assert.Equal(window.RichTextBoxResultados.Text, My.Forms.FindDialog.TextBoxDescripcion.Text)
+        My.Forms.FindDialog.Hide()
         ' With nothing selected the editor item opens the whole report in a new editor window.
         window.RichTextBoxResultados.Select(0, 0)
         window.LocalizeHostAddress.PerformClick()

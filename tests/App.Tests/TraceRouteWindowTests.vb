@@ -152,8 +152,8 @@ Public Class TraceRouteWindowTests
             window.SecondToolStripButton.PerformClick()
             Assert.Equal(2.0F, box.ZoomFactor)
             window.FifthToolStripButton.PerformClick()
-            Assert.True(My.Forms.FichasWMI.Visible)
-            Assert.Equal("localhost", My.Forms.FichasWMI.TextBoxDescripcion.Text)
+            Assert.True(My.Forms.FindDialog.Visible)
+            Assert.Equal("localhost", My.Forms.FindDialog.TextBoxDescripcion.Text)
             window.ThirteenthToolStripButton.PerformClick()
             Assert.Contains(Application.OpenForms.OfType(Of EditorWindow)(), Function(f) f.Visible)
             Application.OpenForms.OfType(Of EditorWindow)().Last().Dispose()     ' the editor would ask to save when a later test closes it

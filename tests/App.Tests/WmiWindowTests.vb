@@ -190,7 +190,7 @@ Public Class WmiWindowTests
         Assert.Equal(1.0F, window._textEditorBox.ZoomFactor)
         window._textEditorBox.Select(0, 5)
         window._findToolButton.PerformClick()
-        Assert.Equal("word1", My.Forms.FichasWMI.TextBoxDescripcion.Text)
+        Assert.Equal("word1", My.Forms.FindDialog.TextBoxDescripcion.Text)
         ' The preview's pages: 2000 words take more than one, and the run ends.
         Assert.True(PreviewPageCount(window._printDocument) > 1)
         window._exitToolButton.PerformClick()

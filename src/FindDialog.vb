@@ -4,7 +4,7 @@
 ''' the box's selection, find previous backward from its start; a match is selected in the box and
 ''' scrolled into view.
 ''' </summary>
-Friend NotInheritable Class FichasWMI
+Friend NotInheritable Class FindDialog
     Inherits System.Windows.Forms.Form
 
     Friend WithEvents TextBoxDescripcion As System.Windows.Forms.TextBox
