@@ -8,8 +8,8 @@ Partial Friend NotInheritable Class MainWindow
     ''' <summary>
     ''' This is the page number of the page being printed. It is reset to 0 after the last page.
     ''' </summary>
-    Private _currentTotal As Integer
-    Private _currentTitle As String
+    Private _pageNumber As Integer
+    Private _printStamp As String
 
     ''' <summary>
     ''' This saves the report under a date-stamped default name, in one of three formats chosen by
@@ -426,13 +426,13 @@ Partial Friend NotInheritable Class MainWindow
     End Sub
     ''' <summary>
     ''' This prepares a print job. The start index is reset to 0, and the report, preceded by two
-    ''' blank lines, is appended to _chartRenderer. The charts are then pasted at the top. The
+    ''' blank lines, is appended to _printBox. The charts are then pasted at the top. The
     ''' content is appended rather than replaced, so the box must be cleared after each job.
     ''' </summary>
     Private Sub PreparePrintJob(ByVal sender As Object, ByVal e As PrintEventArgs) Handles _printDocument.BeginPrint
         On Error Resume Next
-        _activeTabIndex = 0
-        With _chartRenderer
+        _printOffset = 0
+        With _printBox
             .Font = New Drawing.Font(StringLookup.GetString2(-118229929), 9, FontStyle.Bold)
             .AppendText(StringLookup.GetString2(-118243313))
             .AppendText(StringLookup.GetString2(-118243313))
@@ -513,17 +513,17 @@ Partial Friend NotInheritable Class MainWindow
             lineChartResized.Dispose()
             lineChart.Dispose()
         End With
-        ' The logo is loaded once per job. _chartImage is set only when HasImage() returns True, and it
+        ' The logo is loaded once per job. _logoImage is set only when HasImage() returns True, and it
         ' keeps its previous value otherwise.
         If Preferences.OptionEnabledD Then
-            _chartModel = New ImageSource(Preferences.SecondaryHost)
-            If _chartModel.HasImage() Then
-                _chartImage = New Bitmap(_chartModel.GetImagePath())
+            _logoSource = New ImageSource(Preferences.SecondaryHost)
+            If _logoSource.HasImage() Then
+                _logoImage = New Bitmap(_logoSource.GetImagePath())
             End If
         End If
     End Sub
     ''' <summary>
-    ''' This runs once per printed page. _currentTotal is incremented before anything is drawn, so
+    ''' This runs once per printed page. _pageNumber is incremented before anything is drawn, so
     ''' the first page is numbered 1.
     ''' </summary>
     Private Sub DrawPageContent(ByVal sender As Object, ByVal e As PrintPageEventArgs) Handles _printDocument.PrintPage
@@ -531,12 +531,12 @@ Partial Friend NotInheritable Class MainWindow
         Dim areaHeight As Integer
         Dim printFont As Drawing.Font
         Dim lineFormat As New StringFormat(StringFormatFlags.LineLimit)
-        _currentTotal += 1
+        _pageNumber += 1
         Dim areaWidth As Integer
         Dim pageText As String
         ' The title stamp is built only on the first page and reused on later pages, so every page
         ' shows the same time.
-        If _currentTotal = 1 Then
+        If _pageNumber = 1 Then
             Dim stampBuilder As New Text.StringBuilder
             With stampBuilder
                 .Append(Year(Now).ToString(StringLookup.GetString2(-118228547)))
@@ -550,8 +550,8 @@ Partial Friend NotInheritable Class MainWindow
                 .Append(Minute(Now).ToString(StringLookup.GetString2(-118228547)))
                 .Append(":"c)
                 .Append(Second(Now).ToString(StringLookup.GetString2(-118228547)))
-                _currentTitle = .ToString
-                _currentTitle = DateTime.Now.ToString
+                _printStamp = .ToString
+                _printStamp = DateTime.Now.ToString
             End With
 
         End If
@@ -564,7 +564,7 @@ Partial Friend NotInheritable Class MainWindow
             textBuilder.Append(ResourceStrings.Texts(403).Replace(StringLookup.GetString2(-118242308), _mainTable.Items.Count.ToString))
         End If
         textBuilder.Append(StringLookup.GetString2(-118243281))
-        textBuilder.Append(_currentTitle)
+        textBuilder.Append(_printStamp)
         pageText = textBuilder.ToString
         _printDocument.DocumentName = pageText
         printFont = New Drawing.Font(StringLookup.GetString2(-118237614), 8.25, FontStyle.Regular, GraphicsUnit.Point, CType(0, Byte))
@@ -582,7 +582,7 @@ Partial Friend NotInheritable Class MainWindow
         textBuilder = New Text.StringBuilder()
         textBuilder.Append(ResourceStrings.Texts(199))
         textBuilder.Append(" "c)
-        textBuilder.Append(_currentTotal.ToString)
+        textBuilder.Append(_pageNumber.ToString)
         pageText = textBuilder.ToString
         printFont.Dispose()
         printFont = New Drawing.Font(StringLookup.GetString2(-118237614), 8.25, FontStyle.Regular, GraphicsUnit.Point, CType(0, Byte))
@@ -594,23 +594,23 @@ Partial Friend NotInheritable Class MainWindow
         lineFormat.Dispose()
         ' The returned value becomes the start index for the next page. Pages continue while it is
         ' still below the text length.
-        _activeTabIndex = _chartRenderer.PrintPage(False, e, _activeTabIndex, _chartRenderer.TextLength)
-        If _activeTabIndex < _chartRenderer.TextLength Then
+        _printOffset = _printBox.PrintPage(False, e, _printOffset, _printBox.TextLength)
+        If _printOffset < _printBox.TextLength Then
             e.HasMorePages = True
         Else
             ' Both counters are reset after the last page, so the next preview or print starts
             ' again at page 1.
             _currentCount = 0
-            _currentTotal = 0
+            _pageNumber = 0
             e.HasMorePages = False
         End If
-        If Preferences.OptionEnabledD And _chartModel.HasImage() Then
+        If Preferences.OptionEnabledD And _logoSource.HasImage() Then
             Dim imX1, imY1 As Integer
             ' Width and height are capped separately, so an oversized logo can be drawn with a
             ' different aspect ratio.
-            If _chartImage.Width <= SharedState2.MaxLength Then imX1 = _chartImage.Width Else imX1 = SharedState2.MaxLength
-            If _chartImage.Height <= SharedState2.DefaultWidth Then imY1 = _chartImage.Height Else imY1 = SharedState2.DefaultWidth
-            e.Graphics.DrawImage(_chartImage, 70, 10, imX1, imY1)
+            If _logoImage.Width <= SharedState2.MaxLength Then imX1 = _logoImage.Width Else imX1 = SharedState2.MaxLength
+            If _logoImage.Height <= SharedState2.DefaultWidth Then imY1 = _logoImage.Height Else imY1 = SharedState2.DefaultWidth
+            e.Graphics.DrawImage(_logoImage, 70, 10, imX1, imY1)
         End If
 
     End Sub
@@ -620,7 +620,7 @@ Partial Friend NotInheritable Class MainWindow
     ''' </summary>
     Private Sub ResetPrintSource(ByVal sender As Object, ByVal e As PrintEventArgs) Handles _printDocument.EndPrint
         On Error Resume Next
-        With _chartRenderer
+        With _printBox
             .FlushPrintCache()
             .Clear()
         End With

@@ -308,9 +308,9 @@ Partial Friend NotInheritable Class MainWindow
     Private ScanFinished As Boolean
     Private _startTicks2 As Long
     Private _isInitialized As Boolean
-    Private _activeTabIndex As Integer
-    Private _chartModel As ImageSource
-    Private _chartImage As System.Drawing.Image
-    Private _chartRenderer As New PrintableRichTextBox
+    Private _printOffset As Integer
+    Private _logoSource As ImageSource
+    Private _logoImage As System.Drawing.Image
+    Private _printBox As New PrintableRichTextBox
 
 End Class

@@ -108,25 +108,25 @@ Partial Friend NotInheritable Class PingWindow
 
         ' This runs after HasMorePages is decided, so the chart is drawn on every page, not just
         ' the first.
-        If Preferences.OptionEnabledD And _chartRenderer.HasImage() Then
+        If Preferences.OptionEnabledD And _logoSource.HasImage() Then
             Dim IMAGE_WIDTH As Integer
             Dim IMAGE_HEIGHT As Integer
             ' Width and height are capped separately, so an oversized chart is squeezed rather
             ' than scaled to keep its shape. A 900 x 300 image with a width cap of 700 prints at
             ' 700 x 300.
-            If _chartImage.Width <= SharedState2.MaxLength Then
-                IMAGE_WIDTH = _chartImage.Width
+            If _logoImage.Width <= SharedState2.MaxLength Then
+                IMAGE_WIDTH = _logoImage.Width
             Else
                 IMAGE_WIDTH = SharedState2.MaxLength
             End If
 
-            If _chartImage.Height <= SharedState2.DefaultWidth Then
-                IMAGE_HEIGHT = _chartImage.Height
+            If _logoImage.Height <= SharedState2.DefaultWidth Then
+                IMAGE_HEIGHT = _logoImage.Height
             Else
                 IMAGE_HEIGHT = SharedState2.DefaultWidth
             End If
 
-            Ev.Graphics.DrawImage(_chartImage, 70, 10, IMAGE_WIDTH, IMAGE_HEIGHT)
+            Ev.Graphics.DrawImage(_logoImage, 70, 10, IMAGE_WIDTH, IMAGE_HEIGHT)
         End If
     End Sub
 
@@ -159,9 +159,9 @@ Partial Friend NotInheritable Class PingWindow
             .AppendText(ContentRichTextBox.Text)
         End With
         If Preferences.OptionEnabledD Then
-            _chartRenderer = New ImageSource(Preferences.SecondaryHost)
-            If _chartRenderer.HasImage() Then
-                _chartImage = New Bitmap(_chartRenderer.GetImagePath())
+            _logoSource = New ImageSource(Preferences.SecondaryHost)
+            If _logoSource.HasImage() Then
+                _logoImage = New Bitmap(_logoSource.GetImagePath())
             End If
         End If
     End Sub

@@ -298,8 +298,8 @@ Partial Friend NotInheritable Class PingWindow
     ''' This starts at 0, the first character of the text.
     ''' </summary>
     Private _printCharIndex As Integer
-    Private _chartRenderer As ImageSource
-    Private _chartImage As Image
+    Private _logoSource As ImageSource
+    Private _logoImage As Image
     ''' <summary>
     ''' One editor instance is created with the form and lives for the form's lifetime. It is not
     ''' created from the designer.

@@ -106,12 +106,12 @@ Partial Class TraceRouteWindow
             firstImage.Dispose()
         End With
 
-        ' PreviewImage is set only when the option is on and Test succeeds. Otherwise the previous
+        ' LogoImage is set only when the option is on and HasImage() returns True. Otherwise the previous
         ' value stays.
         If Preferences.OptionEnabledD Then
-            _chartDrawer = New ImageSource(Preferences.SecondaryHost)
-            If _chartDrawer.HasImage() Then
-                PreviewImage = New Bitmap(_chartDrawer.GetImagePath())
+            _logoSource = New ImageSource(Preferences.SecondaryHost)
+            If _logoSource.HasImage() Then
+                LogoImage = New Bitmap(_logoSource.GetImagePath())
             End If
         End If
     End Sub
@@ -209,22 +209,22 @@ Partial Class TraceRouteWindow
             e.HasMorePages = False
         End If
 
-        If Preferences.OptionEnabledD And _chartDrawer.HasImage() Then
+        If Preferences.OptionEnabledD And _logoSource.HasImage() Then
             'we Print in FULL size
-            If PreviewImage.Width <= SharedState2.MaxLength Then
-                intwidth = PreviewImage.Width
+            If LogoImage.Width <= SharedState2.MaxLength Then
+                intwidth = LogoImage.Width
             Else
                 intwidth = SharedState2.MaxLength
             End If
 
-            If PreviewImage.Height <= SharedState2.DefaultWidth Then
-                inHeight = PreviewImage.Height
+            If LogoImage.Height <= SharedState2.DefaultWidth Then
+                inHeight = LogoImage.Height
             Else
                 inHeight = SharedState2.DefaultWidth
             End If
             ' The image is drawn at its own size but never wider than MaxLength or taller than
             ' DefaultWidth.
-            e.Graphics.DrawImage(PreviewImage, 70, 10, intwidth, inHeight)
+            e.Graphics.DrawImage(LogoImage, 70, 10, intwidth, inHeight)
         End If
 
     End Sub

@@ -209,8 +209,8 @@ Partial Friend NotInheritable Class TraceRouteWindow
     Dim _chartRenderer As ChartRenderer
     Dim IsDirty As Boolean
     Dim PrintOffset As Integer
-    Dim _chartDrawer As ImageSource
-    Dim PreviewImage As System.Drawing.Image
+    Dim _logoSource As ImageSource
+    Dim LogoImage As System.Drawing.Image
     ''' <summary>
     ''' One printable text box and one column sorter are created for each form instance and live as
     ''' long as the form.

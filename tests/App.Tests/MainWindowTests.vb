@@ -196,7 +196,7 @@ Public Class MainWindowTests
             PingHosts(window, "127.0.0.1")
             Assert.True(PreviewPageCount(window._printDocument) > 0)
             ' The job's text is dropped at its end, so the next job starts empty.
-            Assert.Equal(0, CType(Value(window, "_chartRenderer"), RichTextBox).TextLength)
+            Assert.Equal(0, CType(Value(window, "_printBox"), RichTextBox).TextLength)
         End Using
     End Sub
 
