@@ -521,24 +521,20 @@ Partial Friend NotInheritable Class MainWindow
 
     Private Sub SelectAllFirstBox(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles _orangeLimitBox.Enter
         On Error Resume Next
-        Dim lsen As TextBox = _orangeLimitBox
         ' Selects all text only if nothing is selected yet, so a partial selection the user made
         ' is kept.
-        If lsen.SelectedText = String.Empty And lsen.Text <> String.Empty Then
-            lsen.SelectionStart = 0
-            lsen.SelectionLength = lsen.TextLength
+        If _orangeLimitBox.SelectedText = String.Empty And _orangeLimitBox.Text <> String.Empty Then
+            _orangeLimitBox.SelectionStart = 0
+            _orangeLimitBox.SelectionLength = _orangeLimitBox.TextLength
         End If
-        lsen = Nothing
     End Sub
 
     Private Sub SelectAllSecondBox(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles _redLimitBox.Enter
         On Error Resume Next
-        Dim mlle As TextBox = _redLimitBox
-        If mlle.SelectedText = String.Empty And mlle.Text <> String.Empty Then
-            mlle.SelectionStart = 0
-            mlle.SelectionLength = mlle.TextLength
+        If _redLimitBox.SelectedText = String.Empty And _redLimitBox.Text <> String.Empty Then
+            _redLimitBox.SelectionStart = 0
+            _redLimitBox.SelectionLength = _redLimitBox.TextLength
         End If
-        mlle = Nothing
     End Sub
 
     Private Sub RestrictTextBoxKey(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles _orangeLimitBox.KeyDown
