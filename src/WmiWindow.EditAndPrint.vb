@@ -515,7 +515,7 @@ Partial Friend NotInheritable Class WmiWindow
         _printDocument.DocumentName = title
         Dim textSize As SizeF
 
-        printFont = New Font(StringLookup.GetString2(-118237614), CType(8.25, Single), FontStyle.Regular, GraphicsUnit.Point, CType(0, Byte))
+        printFont = New Font(StringLookup.GetString2(-118237614), 8.25!, FontStyle.Regular, GraphicsUnit.Point, CType(0, Byte))
         textSize = e.Graphics.MeasureString(title, printFont, New SizeF(CType(areaWidth, Single), CType(areaHeight, Single)), lineFormat, title.Length, 1)
         ' Centre the header across the paper width. For Letter paper (850 hundredths of an inch
         ' wide) and text 200 wide, x = 425 - 100 = 325. It is drawn 10 from the top edge.
@@ -534,7 +534,7 @@ Partial Friend NotInheritable Class WmiWindow
         titleBuilder.Append(_counter.ToString)
         title = titleBuilder.ToString
         printFont.Dispose()
-        printFont = New Font(StringLookup.GetString2(-118237614), CType(8.25, Single), FontStyle.Regular, GraphicsUnit.Point, CType(0, Byte))
+        printFont = New Font(StringLookup.GetString2(-118237614), 8.25!, FontStyle.Regular, GraphicsUnit.Point, CType(0, Byte))
         textSize = e.Graphics.MeasureString(title, printFont, New SizeF(CType(areaWidth, Single), CType(areaHeight, Single)), lineFormat, title.Length, 1)
         ' The page number is right-aligned 65 from the right edge, on the same line as the footer.
         e.Graphics.DrawString(title, printFont, Brushes.Black, _printDocument.DefaultPageSettings.PaperSize.Width - textSize.Width - 65, _printDocument.DefaultPageSettings.PaperSize.Height - textSize.Height - 55, lineFormat)
