@@ -2,7 +2,7 @@
 ''' Line chart of a series of values (one label each) over time, drawn into a bitmap. Values stand
 ''' one band width apart from the value axis on. When there are more values than bands fit across
 ''' the plotting area, the values are grouped into as many buckets as fit, and each bucket shows its
-''' maximum, minimum, average or last value (sz 1 to 4). The value scale runs from 0 (or the lowest
+''' maximum, minimum, average or last value (SetBucketMode 1 to 4). The value scale runs from 0 (or the lowest
 ''' value below 0) in round steps over the given number of tick marks.
 ''' </summary>
 Friend NotInheritable Class HistogramChart
@@ -48,147 +48,147 @@ Friend NotInheritable Class HistogramChart
     End Sub
 
     ''' <summary>The values to plot, oldest first.</summary>
-    Friend Sub sn(ByVal values() As Double)
+    Friend Sub SetValues(ByVal values() As Double)
         _values = values
     End Sub
 
     ''' <summary>One label per value, written under the value's band.</summary>
-    Friend Sub so(ByVal labels() As String)
+    Friend Sub SetLabels(ByVal labels() As String)
         _labels = labels
     End Sub
 
     ''' <summary>Left margin; the value scale stands in it.</summary>
-    Friend Sub sn(ByVal leftMargin As Integer)
+    Friend Sub SetLeftMargin(ByVal leftMargin As Integer)
         _leftMargin = leftMargin
     End Sub
 
     ''' <summary>Right margin.</summary>
-    Friend Sub so(ByVal rightMargin As Integer)
+    Friend Sub SetRightMargin(ByVal rightMargin As Integer)
         _rightMargin = rightMargin
     End Sub
 
     ''' <summary>Top margin; the caption and sub-caption stand in it.</summary>
-    Friend Sub sp(ByVal topMargin As Integer)
+    Friend Sub SetTopMargin(ByVal topMargin As Integer)
         _topMargin = topMargin
     End Sub
 
     ''' <summary>Bottom margin; the labels, the axis text and the legend stand in it.</summary>
-    Friend Sub sq(ByVal bottomMargin As Integer)
+    Friend Sub SetBottomMargin(ByVal bottomMargin As Integer)
         _bottomMargin = bottomMargin
     End Sub
 
     ''' <summary>Marks each plotted value with a point.</summary>
-    Friend Sub sn(ByVal showPoints As Boolean)
+    Friend Sub SetShowPoints(ByVal showPoints As Boolean)
         _showPoints = showPoints
     End Sub
 
     ''' <summary>Number of tick marks (and grid lines) on the value scale, the 0 line included.</summary>
-    Friend Sub ss(ByVal numTickMarks As Integer)
+    Friend Sub SetTickMarkCount(ByVal numTickMarks As Integer)
         _numTickMarks = numTickMarks
     End Sub
 
     ''' <summary>Adds a dotted grid line halfway between the tick marks.</summary>
-    Friend Sub sq(ByVal showMinorGridLines As Boolean)
+    Friend Sub SetShowMinorGridLines(ByVal showMinorGridLines As Boolean)
         _showMinorGridLines = showMinorGridLines
     End Sub
 
     ''' <summary>Font of the value scale.</summary>
-    Friend Sub sn(ByVal valueFont As Font)
+    Friend Sub SetValueFont(ByVal valueFont As Font)
         _valueFont = valueFont
     End Sub
 
     ''' <summary>Decimal digits the scale and value texts are rounded to.</summary>
-    Friend Sub ta(ByVal numDecimalDigits As Integer)
+    Friend Sub SetDecimalDigits(ByVal numDecimalDigits As Integer)
         _numDecimalDigits = numDecimalDigits
     End Sub
 
     ''' <summary>Band width: pixels from one plotted value to the next (the zoom track bar, 1-50).</summary>
-    Friend Sub tc(ByVal bandWidth As Integer)
+    Friend Sub SetBandWidth(ByVal bandWidth As Integer)
         _bandWidth = bandWidth
     End Sub
 
     ''' <summary>Text under the label axis.</summary>
-    Friend Sub sn(ByVal axisLabelText As String)
+    Friend Sub SetAxisLabelText(ByVal axisLabelText As String)
         _axisLabelText = axisLabelText
     End Sub
 
     ''' <summary>Font of the caption and of the text under the label axis.</summary>
-    Friend Sub so(ByVal titleFont As Font)
+    Friend Sub SetTitleFont(ByVal titleFont As Font)
         _titleFont = titleFont
     End Sub
 
     ''' <summary>Width of the axis lines.</summary>
-    Friend Sub td(ByVal axisLineWidth As Integer)
+    Friend Sub SetAxisLineWidth(ByVal axisLineWidth As Integer)
         _axisLineWidth = axisLineWidth
     End Sub
 
     ''' <summary>Space between the label axis and the bottom of the value scale.</summary>
-    Friend Sub te(ByVal spaceBeforeAbscissa As Integer)
+    Friend Sub SetSpaceBeforeAbscissa(ByVal spaceBeforeAbscissa As Integer)
         _spaceBeforeAbscissa = spaceBeforeAbscissa
     End Sub
 
     ''' <summary>Pen of the value line.</summary>
-    Friend Sub sv(ByVal drawingPen As Pen)
+    Friend Sub SetDrawingPen(ByVal drawingPen As Pen)
         _drawingPen = drawingPen
     End Sub
 
     ''' <summary>Background of the plotting area.</summary>
-    Friend Sub st(ByVal plottingAreaBrush As Brush)
+    Friend Sub SetPlottingAreaBrush(ByVal plottingAreaBrush As Brush)
         _plottingAreaBrush = plottingAreaBrush
     End Sub
 
     ''' <summary>Space between the value axis and the first value.</summary>
-    Friend Sub tf(ByVal spaceAfterOrdinate As Integer)
+    Friend Sub SetSpaceAfterOrdinate(ByVal spaceAfterOrdinate As Integer)
         _spaceAfterOrdinate = spaceAfterOrdinate
     End Sub
 
     ''' <summary>Space between the label axis and the labels under it.</summary>
-    Friend Sub tg(ByVal spaceAfterAbscissa As Integer)
+    Friend Sub SetSpaceAfterAbscissa(ByVal spaceAfterAbscissa As Integer)
         _spaceAfterAbscissa = spaceAfterAbscissa
     End Sub
 
     ''' <summary>Space between the scale texts and the value axis.</summary>
-    Friend Sub th(ByVal spaceBeforeOrdinate As Integer)
+    Friend Sub SetSpaceBeforeOrdinate(ByVal spaceBeforeOrdinate As Integer)
         _spaceBeforeOrdinate = spaceBeforeOrdinate
     End Sub
 
     ''' <summary>Pen of the grid lines at the tick marks.</summary>
-    Friend Sub sw(ByVal majorGridLinesPen As Pen)
+    Friend Sub SetMajorGridLinesPen(ByVal majorGridLinesPen As Pen)
         _majorGridLinesPen = majorGridLinesPen
     End Sub
 
     ''' <summary>Caption, centred at the top.</summary>
-    Friend Sub sp(ByVal caption As String)
+    Friend Sub SetCaption(ByVal caption As String)
         _caption = caption
     End Sub
 
     ''' <summary>Sub-caption, centred under the caption.</summary>
-    Friend Sub so(ByVal subCaption As String)
+    Friend Sub SetSubCaption(ByVal subCaption As String)
         _subCaption = subCaption
     End Sub
 
     ''' <summary>Legend text of the value line.</summary>
-    Friend Sub sq(ByVal firstLegendText As String)
+    Friend Sub SetFirstLegendText(ByVal firstLegendText As String)
         _firstLegendText = firstLegendText
     End Sub
 
     ''' <summary>Legend text of the points.</summary>
-    Friend Sub sr(ByVal secondLegendText As String)
+    Friend Sub SetSecondLegendText(ByVal secondLegendText As String)
         _secondLegendText = secondLegendText
     End Sub
 
     ''' <summary>Font of the labels, the sub-caption, the legend and the texts above the values.</summary>
-    Friend Sub sp(ByVal labelFont As Font)
+    Friend Sub SetLabelFont(ByVal labelFont As Font)
         _labelFont = labelFont
     End Sub
 
     ''' <summary>What a bucket of several values shows: 1 maximum, 2 minimum, 3 average, 4 last.</summary>
-    Friend Sub sz(ByVal mode As Integer)
+    Friend Sub SetBucketMode(ByVal mode As Integer)
         _mode = mode
     End Sub
 
     ''' <summary>Writes each plotted value above its point.</summary>
-    Friend Sub sv(ByVal showValueAbove As Boolean)
+    Friend Sub SetShowValueAbove(ByVal showValueAbove As Boolean)
         _showValueAbove = showValueAbove
     End Sub
 

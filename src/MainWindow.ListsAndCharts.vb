@@ -347,58 +347,58 @@ Partial Friend NotInheritable Class MainWindow
         ' Marks the chart as drawn so the change handlers redraw from now on.
         _chartEnabled = True
         If _lineOnlinePercentRadio.Checked = True Then
-            logx.sn(CpuSamples.ToArray)
-            logx.so(GroupKeysB.ToArray)
+            logx.SetValues(CpuSamples.ToArray)
+            logx.SetLabels(GroupKeysB.ToArray)
         Else
-            logx.sn(GroupSizes.ToArray)
-            logx.so(GroupKeysA.ToArray)
+            logx.SetValues(GroupSizes.ToArray)
+            logx.SetLabels(GroupKeysA.ToArray)
         End If
-        logx.sn(40)
-        logx.so(20)
-        logx.sp(45)
-        logx.sq(50)
-        logx.sn(_linePointsCheck.Checked)
-        logx.ss(7)
-        logx.sq(False)
-        logx.sn(New Font(StringLookup.GetString2(-118235433), 7, FontStyle.Regular))
-        logx.ta(7)
-        logx.tc(_chartSpacing)
+        logx.SetLeftMargin(40)
+        logx.SetRightMargin(20)
+        logx.SetTopMargin(45)
+        logx.SetBottomMargin(50)
+        logx.SetShowPoints(_linePointsCheck.Checked)
+        logx.SetTickMarkCount(7)
+        logx.SetShowMinorGridLines(False)
+        logx.SetValueFont(New Font(StringLookup.GetString2(-118235433), 7, FontStyle.Regular))
+        logx.SetDecimalDigits(7)
+        logx.SetBandWidth(_chartSpacing)
         If _lineOnlinePercentRadio.Checked = True Then
-            logx.sn(ResourceStrings.Texts(352))
-            logx.sp(ResourceStrings.Texts(353))
-            logx.so(ResourceStrings.Texts(354))
-            logx.sq(ResourceStrings.Texts(355))
-            logx.sr(ResourceStrings.Texts(356))
+            logx.SetAxisLabelText(ResourceStrings.Texts(352))
+            logx.SetCaption(ResourceStrings.Texts(353))
+            logx.SetSubCaption(ResourceStrings.Texts(354))
+            logx.SetFirstLegendText(ResourceStrings.Texts(355))
+            logx.SetSecondLegendText(ResourceStrings.Texts(356))
         Else
-            logx.sn(ResourceStrings.Texts(357))
-            logx.sp(ResourceStrings.Texts(358))
-            logx.so(ResourceStrings.Texts(359))
-            logx.sq(ResourceStrings.Texts(360))
-            logx.sr(ResourceStrings.Texts(361))
+            logx.SetAxisLabelText(ResourceStrings.Texts(357))
+            logx.SetCaption(ResourceStrings.Texts(358))
+            logx.SetSubCaption(ResourceStrings.Texts(359))
+            logx.SetFirstLegendText(ResourceStrings.Texts(360))
+            logx.SetSecondLegendText(ResourceStrings.Texts(361))
         End If
-        logx.so(New Font(StringLookup.GetString2(-118235433), 10, FontStyle.Bold))
-        logx.td(1)
-        logx.te(3)
-        logx.sv(New Pen(Color.Black, 1))
-        logx.st(Brushes.White)
-        logx.tf(3)
-        logx.tg(2)
-        logx.th(2)
-        logx.sw(New Pen(Color.Gray, 1))
-        logx.sp(New System.Drawing.Font(StringLookup.GetString2(-118235433), 7, System.Drawing.FontStyle.Regular))
+        logx.SetTitleFont(New Font(StringLookup.GetString2(-118235433), 10, FontStyle.Bold))
+        logx.SetAxisLineWidth(1)
+        logx.SetSpaceBeforeAbscissa(3)
+        logx.SetDrawingPen(New Pen(Color.Black, 1))
+        logx.SetPlottingAreaBrush(Brushes.White)
+        logx.SetSpaceAfterOrdinate(3)
+        logx.SetSpaceAfterAbscissa(2)
+        logx.SetSpaceBeforeOrdinate(2)
+        logx.SetMajorGridLinesPen(New Pen(Color.Gray, 1))
+        logx.SetLabelFont(New System.Drawing.Font(StringLookup.GetString2(-118235433), 7, System.Drawing.FontStyle.Regular))
         ' The four choice buttons map to the values 1 to 4. If none is checked, _lastValueRadio is
         ' checked so the UI matches the value 4 used.
         If _maxValueRadio.Checked = True Then
-            logx.sz(1)
+            logx.SetBucketMode(1)
         ElseIf _minValueRadio.Checked = True Then
-            logx.sz(2)
+            logx.SetBucketMode(2)
         ElseIf _averageValueRadio.Checked = True Then
-            logx.sz(3)
+            logx.SetBucketMode(3)
         Else
             If _lastValueRadio.Checked = False Then _lastValueRadio.Checked = True
-            logx.sz(4)
+            logx.SetBucketMode(4)
         End If
-        logx.sv(False)
+        logx.SetShowValueAbove(False)
         logx.ggt()
         ' Bucket count and image are read after ggt().
         _bucketCount = logx.ggs

@@ -173,50 +173,50 @@ Partial Friend NotInheritable Class PingWindow
 
         ' create graph of the data
         Dim objGraph As HistogramChart = New HistogramChart(LogoPictureBox.Width, LogoPictureBox.Height)
-        objGraph.sn(Scores.ToArray)
-        objGraph.so(Timestamps.ToArray)
-        objGraph.sn(40)
-        objGraph.so(20)
-        objGraph.sp(45)
-        objGraph.sq(50)
-        objGraph.sn(AllCheckBox.Checked)
-        objGraph.ss(7)
-        objGraph.sq(False)
-        objGraph.sn(New Font(StringLookup.GetString2(-118235433), 7, FontStyle.Regular))
-        objGraph.ta(7)
-        objGraph.tc(_colorIndex)
-        objGraph.sn(ResourceStrings.Texts(357))
-        objGraph.so(New Font(StringLookup.GetString2(-118235433), 10, FontStyle.Bold))
-        objGraph.td(1)
-        objGraph.te(3)
-        objGraph.sv(New Pen(Color.Black, 1))
-        objGraph.st(System.Drawing.Brushes.White)
-        objGraph.tf(3)
-        objGraph.tg(2)
-        objGraph.th(2)
-        objGraph.sw(New Pen(Color.Gray, 1))
-        objGraph.sp(ResourceStrings.Texts(358))
-        objGraph.so(ResourceStrings.Texts(359))
-        objGraph.sq(ResourceStrings.Texts(360))
-        objGraph.sr(ResourceStrings.Texts(361))
-        objGraph.sp(New Font(StringLookup.GetString2(-118235433), 7, FontStyle.Regular))
+        objGraph.SetValues(Scores.ToArray)
+        objGraph.SetLabels(Timestamps.ToArray)
+        objGraph.SetLeftMargin(40)
+        objGraph.SetRightMargin(20)
+        objGraph.SetTopMargin(45)
+        objGraph.SetBottomMargin(50)
+        objGraph.SetShowPoints(AllCheckBox.Checked)
+        objGraph.SetTickMarkCount(7)
+        objGraph.SetShowMinorGridLines(False)
+        objGraph.SetValueFont(New Font(StringLookup.GetString2(-118235433), 7, FontStyle.Regular))
+        objGraph.SetDecimalDigits(7)
+        objGraph.SetBandWidth(_colorIndex)
+        objGraph.SetAxisLabelText(ResourceStrings.Texts(357))
+        objGraph.SetTitleFont(New Font(StringLookup.GetString2(-118235433), 10, FontStyle.Bold))
+        objGraph.SetAxisLineWidth(1)
+        objGraph.SetSpaceBeforeAbscissa(3)
+        objGraph.SetDrawingPen(New Pen(Color.Black, 1))
+        objGraph.SetPlottingAreaBrush(System.Drawing.Brushes.White)
+        objGraph.SetSpaceAfterOrdinate(3)
+        objGraph.SetSpaceAfterAbscissa(2)
+        objGraph.SetSpaceBeforeOrdinate(2)
+        objGraph.SetMajorGridLinesPen(New Pen(Color.Gray, 1))
+        objGraph.SetCaption(ResourceStrings.Texts(358))
+        objGraph.SetSubCaption(ResourceStrings.Texts(359))
+        objGraph.SetFirstLegendText(ResourceStrings.Texts(360))
+        objGraph.SetSecondLegendText(ResourceStrings.Texts(361))
+        objGraph.SetLabelFont(New Font(StringLookup.GetString2(-118235433), 7, FontStyle.Regular))
 
         ' When no mode button is checked, FirstRadioButton is checked and mode 4 is used, so the
         ' buttons always match the drawn mode.
         If FourthRadioButton.Checked Then
-            objGraph.sz(1)
+            objGraph.SetBucketMode(1)
         ElseIf ThirdRadioButton.Checked Then
-            objGraph.sz(2)
+            objGraph.SetBucketMode(2)
         ElseIf SecondRadioButton.Checked Then
-            objGraph.sz(3)
+            objGraph.SetBucketMode(3)
         Else
             If Not FirstRadioButton.Checked Then
                 FirstRadioButton.Checked = True
             End If
-            objGraph.sz(4)
+            objGraph.SetBucketMode(4)
         End If
 
-        objGraph.sv(False)
+        objGraph.SetShowValueAbove(False)
         objGraph.ggt()
 
         ' get values of the sorted list
