@@ -196,7 +196,7 @@ Friend NotInheritable Class HistogramChart
     ''' Draws the chart into a new bitmap and sets the bucket count (the number of bands that fit
     ''' across the plotting area).
     ''' </summary>
-    Friend Sub ggt()
+    Friend Sub Draw()
         On Error Resume Next
         _graph = New Bitmap(_width, _height)
         Dim g As Graphics = Graphics.FromImage(_graph)
@@ -312,13 +312,13 @@ Friend NotInheritable Class HistogramChart
         g.Dispose()
     End Sub
 
-    ''' <summary>Number of buckets the last ggt() had room for.</summary>
-    Friend Function ggs() As Integer
+    ''' <summary>Number of buckets the last Draw() had room for.</summary>
+    Friend Function GetBucketCount() As Integer
         Return _bucketCount
     End Function
 
-    ''' <summary>The bitmap drawn by the last ggt().</summary>
-    Friend Function sn() As Image
+    ''' <summary>The bitmap drawn by the last Draw().</summary>
+    Friend Function GetImage() As Image
         Return _graph
     End Function
 

@@ -399,10 +399,10 @@ Partial Friend NotInheritable Class MainWindow
             logx.SetBucketMode(4)
         End If
         logx.SetShowValueAbove(False)
-        logx.ggt()
-        ' Bucket count and image are read after ggt().
-        _bucketCount = logx.ggs
-        _lineChartBox.Image = logx.sn
+        logx.Draw()
+        ' Bucket count and image are read after Draw().
+        _bucketCount = logx.GetBucketCount
+        _lineChartBox.Image = logx.GetImage
         ' And binds tighter than Or, so this reads as (CPU source and CPU count check) or (group
         ' source and group count check). The buttons are enabled only when the source has more
         ' values than buckets. With 12 values and 10 buckets they are enabled; with 10 and 10 they

@@ -217,13 +217,13 @@ Partial Friend NotInheritable Class PingWindow
         End If
 
         objGraph.SetShowValueAbove(False)
-        objGraph.ggt()
+        objGraph.Draw()
 
         ' get values of the sorted list
-        _selectedSlice = objGraph.ggs()
+        _selectedSlice = objGraph.GetBucketCount()
 
         ' set image
-        LogoPictureBox.Image = objGraph.sn()
+        LogoPictureBox.Image = objGraph.GetImage()
 
         ' The mode buttons are enabled only when Scores holds an entry at index _selectedSlice.
         ' Each button is written only when its state actually differs.

@@ -680,9 +680,9 @@ Partial Friend NotInheritable Class SweepWindow
             objGraph.SetBucketMode(4)
         End If
         objGraph.SetShowValueAbove(False)
-        objGraph.ggt()
+        objGraph.Draw()
 
-        HistogramPicture.Image = objGraph.sn()
+        HistogramPicture.Image = objGraph.GetImage()
     End Sub
 
     ''' <summary>

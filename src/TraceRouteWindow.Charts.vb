@@ -348,10 +348,10 @@ Partial Friend NotInheritable Class TraceRouteWindow
                 .SetBucketMode(4)
             End If
             .SetShowValueAbove(False)
-            .ggt()
-            PeakIndex = .ggs()
+            .Draw()
+            PeakIndex = .GetBucketCount()
 
-            FirstPictureBox.Image = .sn()
+            FirstPictureBox.Image = .GetImage()
 
             ' When Values is empty, Count - 1 is -1, so the line-count buttons stay enabled only
             ' if the peak index is below zero.
