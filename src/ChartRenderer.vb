@@ -29,57 +29,57 @@ Friend Class ChartRenderer
     End Sub
 
     ''' <summary>Width of the pie area.</summary>
-    Friend Sub ws(ByVal areaWidth As Integer)
+    Friend Sub SetAreaWidth(ByVal areaWidth As Integer)
         _areaWidth = areaWidth
     End Sub
 
     ''' <summary>Height of the pie area.</summary>
-    Friend Sub wt(ByVal areaHeight As Integer)
+    Friend Sub SetAreaHeight(ByVal areaHeight As Integer)
         _areaHeight = areaHeight
     End Sub
 
     ''' <summary>Distance from one legend row to the next.</summary>
-    Friend Sub wx(ByVal rowSpacing As Integer)
+    Friend Sub SetRowSpacing(ByVal rowSpacing As Integer)
         _rowSpacing = rowSpacing
     End Sub
 
     ''' <summary>Background of the legend box.</summary>
-    Friend Sub wt(ByVal legendBrush As Brush)
+    Friend Sub SetLegendBrush(ByVal legendBrush As Brush)
         _legendBrush = legendBrush
     End Sub
 
     ''' <summary>Position and size of the legend box.</summary>
-    Friend Sub ws(ByVal legendBox As Rectangle)
+    Friend Sub SetLegendBox(ByVal legendBox As Rectangle)
         _legendBox = legendBox
     End Sub
 
     ''' <summary>Left of the legend rows (their colour squares).</summary>
-    Friend Sub wy(ByVal legendLeft As Integer)
+    Friend Sub SetLegendLeft(ByVal legendLeft As Integer)
         _legendLeft = legendLeft
     End Sub
 
     ''' <summary>Top of the first legend row; the title sits above it.</summary>
-    Friend Sub wz(ByVal legendTop As Integer)
+    Friend Sub SetLegendTop(ByVal legendTop As Integer)
         _legendTop = legendTop
     End Sub
 
     ''' <summary>Title, written at the top of the legend box.</summary>
-    Friend Sub ws(ByVal title As String)
+    Friend Sub SetTitle(ByVal title As String)
         _title = title
     End Sub
 
     ''' <summary>One legend text per share.</summary>
-    Friend Sub ws(ByVal legend() As String)
+    Friend Sub SetLegendTexts(ByVal legend() As String)
         _legend = legend
     End Sub
 
     ''' <summary>The shares in percent, one per slice.</summary>
-    Friend Sub ws(ByVal percents() As Double)
+    Friend Sub SetPercents(ByVal percents() As Double)
         _percents = percents
     End Sub
 
     ''' <summary>One colour per share.</summary>
-    Friend Sub ws(ByVal colours() As Color)
+    Friend Sub SetColours(ByVal colours() As Color)
         _colours = colours
     End Sub
 

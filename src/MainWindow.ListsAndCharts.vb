@@ -449,7 +449,7 @@ Partial Friend NotInheritable Class MainWindow
             saProps(2) = StringLookup.GetString2(-118228578) & CStr(ModeTwoMax) & StringLookup.GetString2(-118236826) & ResourceStrings.Texts(363)
             saProps(3) = ResourceStrings.Texts(364)
         End If
-        If ResetOnChange = True Then PreviewCanvas.ws(saProps)
+        If ResetOnChange = True Then PreviewCanvas.SetLegendTexts(saProps)
     End Sub
 
     ''' <summary>
@@ -462,25 +462,25 @@ Partial Friend NotInheritable Class MainWindow
         pg = _pieChartBox.CreateGraphics
         PreviewCanvas = New ChartRenderer(_pieChartBox.Width, _pieChartBox.Height)
         ResetOnChange = True
-        PreviewCanvas.ws(214)
-        PreviewCanvas.wt(174)
-        PreviewCanvas.wx(22)
-        PreviewCanvas.wt(Brushes.LightCyan)
-        PreviewCanvas.ws(New Rectangle(234, 66, 100, 135))
-        PreviewCanvas.wy(250)
-        PreviewCanvas.wz(81)
+        PreviewCanvas.SetAreaWidth(214)
+        PreviewCanvas.SetAreaHeight(174)
+        PreviewCanvas.SetRowSpacing(22)
+        PreviewCanvas.SetLegendBrush(Brushes.LightCyan)
+        PreviewCanvas.SetLegendBox(New Rectangle(234, 66, 100, 135))
+        PreviewCanvas.SetLegendLeft(250)
+        PreviewCanvas.SetLegendTop(81)
         If _pieOnlinePercentRadio.Checked Then
-            If ResetOnChange = True Then PreviewCanvas.ws(ResourceStrings.Texts(320))
+            If ResetOnChange = True Then PreviewCanvas.SetTitle(ResourceStrings.Texts(320))
         Else
             If _pieTimesRadio.Checked = True Then
-                If ResetOnChange = True Then PreviewCanvas.ws(ResourceStrings.Texts(318))
+                If ResetOnChange = True Then PreviewCanvas.SetTitle(ResourceStrings.Texts(318))
             End If
         End If
         BuildChartLabels()
         ' Percents are computed before they are handed to the renderer.
         ComputeBandPercents()
-        PreviewCanvas.ws(_bandPercents)
-        PreviewCanvas.ws(SharedState2.StatusColors)
+        PreviewCanvas.SetPercents(_bandPercents)
+        PreviewCanvas.SetColours(SharedState2.StatusColors)
         PreviewCanvas.ggv()
         _pieChartBox.Image = PreviewCanvas.ws
     End Function

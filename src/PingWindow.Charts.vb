@@ -264,16 +264,16 @@ Partial Friend NotInheritable Class PingWindow
 
         Dim g As Graphics = PreviewPictureBox.CreateGraphics
         _canvas = New ChartRenderer(PreviewPictureBox.Width, PreviewPictureBox.Height)
-        _canvas.ws(214)
-        _canvas.wt(174)
-        _canvas.wx(11 * 2)
-        _canvas.wt(Brushes.LightCyan)
+        _canvas.SetAreaWidth(214)
+        _canvas.SetAreaHeight(174)
+        _canvas.SetRowSpacing(11 * 2)
+        _canvas.SetLegendBrush(Brushes.LightCyan)
 
-        _canvas.ws(New Rectangle(234, 66, 100, 135))
+        _canvas.SetLegendBox(New Rectangle(234, 66, 100, 135))
 
-        _canvas.wy(250)
-        _canvas.wz(81)
-        _canvas.ws(ResourceStrings.Texts(318))
+        _canvas.SetLegendLeft(250)
+        _canvas.SetLegendTop(81)
+        _canvas.SetTitle(ResourceStrings.Texts(318))
         ' Four legend texts. The first three are built from the thresholds in the same lower, mid,
         ' upper order as PercentBuckets.
         Dim data1(3) As String
@@ -282,9 +282,9 @@ Partial Friend NotInheritable Class PingWindow
         data1(2) = StringLookup.GetString2(-118228578) & UpperBound & StringLookup.GetString2(-118236826) & ResourceStrings.Texts(363)
         data1(3) = ResourceStrings.Texts(364)
 
-        _canvas.ws(data1)
-        _canvas.ws(PercentBuckets)
-        _canvas.ws(SharedState2.StatusColors)
+        _canvas.SetLegendTexts(data1)
+        _canvas.SetPercents(PercentBuckets)
+        _canvas.SetColours(SharedState2.StatusColors)
         _canvas.ggv()
         PreviewPictureBox.Image = _canvas.ws()
     End Function
@@ -293,7 +293,7 @@ Partial Friend NotInheritable Class PingWindow
         On Error Resume Next
         ' This reuses the canvas from the last RenderSummaryImage call, so the layout set there
         ' stays and only the shares change.
-        _canvas.ws(PercentBuckets)
+        _canvas.SetPercents(PercentBuckets)
         _canvas.ggv()
         PreviewPictureBox.Image = _canvas.ws()
     End Function

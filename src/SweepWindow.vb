@@ -693,22 +693,22 @@ Partial Friend NotInheritable Class SweepWindow
         On Error Resume Next
 
         _pieChart = New ChartRenderer(ChartPicture.Width, ChartPicture.Height)
-        _pieChart.ws(214)
-        _pieChart.wt(174)
-        _pieChart.wx(11 * 2)
-        _pieChart.wt(Brushes.LightCyan)
-        _pieChart.ws(New Rectangle(234, 66, 100, 135))
-        _pieChart.wy(250)
-        _pieChart.wz(81)
-        _pieChart.ws(ResourceStrings.Texts(318))
-        _pieChart.ws(New String() {ResourceStrings.Texts(598), ResourceStrings.Texts(599), ResourceStrings.Texts(429)})
-        _pieChart.ws(New Color() {Color.LimeGreen, Color.Red, Color.Gray})
+        _pieChart.SetAreaWidth(214)
+        _pieChart.SetAreaHeight(174)
+        _pieChart.SetRowSpacing(11 * 2)
+        _pieChart.SetLegendBrush(Brushes.LightCyan)
+        _pieChart.SetLegendBox(New Rectangle(234, 66, 100, 135))
+        _pieChart.SetLegendLeft(250)
+        _pieChart.SetLegendTop(81)
+        _pieChart.SetTitle(ResourceStrings.Texts(318))
+        _pieChart.SetLegendTexts(New String() {ResourceStrings.Texts(598), ResourceStrings.Texts(599), ResourceStrings.Texts(429)})
+        _pieChart.SetColours(New Color() {Color.LimeGreen, Color.Red, Color.Gray})
         RenderPieSlices()
     End Sub
 
     Private Sub RenderPieSlices()
         On Error Resume Next
-        _pieChart.ws(ChartValues)
+        _pieChart.SetPercents(ChartValues)
         _pieChart.ggv()
         ChartPicture.Image = _pieChart.ws()
     End Sub

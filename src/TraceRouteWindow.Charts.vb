@@ -385,28 +385,28 @@ Partial Friend NotInheritable Class TraceRouteWindow
 
         With _chartRenderer
 
-            .ws(214)
-            .wt(174)
-            .wx(22)
-            .wt(Brushes.LightCyan)
+            .SetAreaWidth(214)
+            .SetAreaHeight(174)
+            .SetRowSpacing(22)
+            .SetLegendBrush(Brushes.LightCyan)
 
-            .ws(New Rectangle(234, 66, 100, 135))
+            .SetLegendBox(New Rectangle(234, 66, 100, 135))
 
-            .wy(250)
+            .SetLegendLeft(250)
 
-            .wz(81)
+            .SetLegendTop(81)
 
-            .ws(ResourceStrings.Texts(318))
+            .SetTitle(ResourceStrings.Texts(318))
 
             ' The captions take LowLimit and EndIndex as they are at this moment.
             ' RefreshChartImage does not rebuild them.
             Dim back() As String = New String() {StringLookup.GetString2(-118228585) & LowLimit & StringLookup.GetString2(-118236826) & ResourceStrings.Texts(363), StringLookup.GetString2(-118228585) & EndIndex & StringLookup.GetString2(-118236826) & ResourceStrings.Texts(363), StringLookup.GetString2(-118228578) & EndIndex & StringLookup.GetString2(-118236826) & ResourceStrings.Texts(363), ResourceStrings.Texts(364)}
 
-            .ws(back)
+            .SetLegendTexts(back)
 
-            .ws(Weights)
+            .SetPercents(Weights)
 
-            .ws(SharedState2.StatusColors)
+            .SetColours(SharedState2.StatusColors)
 
             .ggv()
 
@@ -423,7 +423,7 @@ Partial Friend NotInheritable Class TraceRouteWindow
 
         On Error Resume Next
 
-        _chartRenderer.ws(Weights)
+        _chartRenderer.SetPercents(Weights)
 
         _chartRenderer.ggv()
 
