@@ -87,7 +87,7 @@ Friend Class ChartRenderer
     ''' Draws the pie and the legend into a new bitmap. Slices start at the top and run clockwise;
     ''' shares of 0 (or not a number) get no slice but keep their legend row.
     ''' </summary>
-    Friend Sub ggv()
+    Friend Sub Draw()
         On Error Resume Next
         _image = New Bitmap(_width, _height)
         Dim g As Graphics = Graphics.FromImage(_image)
@@ -132,8 +132,8 @@ Friend Class ChartRenderer
         g.Dispose()
     End Sub
 
-    ''' <summary>The bitmap drawn by the last ggv().</summary>
-    Friend Function ws() As Image
+    ''' <summary>The bitmap drawn by the last Draw().</summary>
+    Friend Function GetImage() As Image
         Return _image
     End Function
 

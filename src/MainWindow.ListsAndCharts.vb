@@ -481,8 +481,8 @@ Partial Friend NotInheritable Class MainWindow
         ComputeBandPercents()
         PreviewCanvas.SetPercents(_bandPercents)
         PreviewCanvas.SetColours(SharedState2.StatusColors)
-        PreviewCanvas.ggv()
-        _pieChartBox.Image = PreviewCanvas.ws
+        PreviewCanvas.Draw()
+        _pieChartBox.Image = PreviewCanvas.GetImage
     End Function
 
     ''' <summary>

@@ -285,8 +285,8 @@ Partial Friend NotInheritable Class PingWindow
         _canvas.SetLegendTexts(data1)
         _canvas.SetPercents(PercentBuckets)
         _canvas.SetColours(SharedState2.StatusColors)
-        _canvas.ggv()
-        PreviewPictureBox.Image = _canvas.ws()
+        _canvas.Draw()
+        PreviewPictureBox.Image = _canvas.GetImage()
     End Function
 
     Private Function RedrawCanvas() As Boolean
@@ -294,8 +294,8 @@ Partial Friend NotInheritable Class PingWindow
         ' This reuses the canvas from the last RenderSummaryImage call, so the layout set there
         ' stays and only the shares change.
         _canvas.SetPercents(PercentBuckets)
-        _canvas.ggv()
-        PreviewPictureBox.Image = _canvas.ws()
+        _canvas.Draw()
+        PreviewPictureBox.Image = _canvas.GetImage()
     End Function
 
     Private Sub FilterKeysForLowerBound(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles NotesTextBox.KeyPress

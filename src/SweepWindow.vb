@@ -709,8 +709,8 @@ Partial Friend NotInheritable Class SweepWindow
     Private Sub RenderPieSlices()
         On Error Resume Next
         _pieChart.SetPercents(ChartValues)
-        _pieChart.ggv()
-        ChartPicture.Image = _pieChart.ws()
+        _pieChart.Draw()
+        ChartPicture.Image = _pieChart.GetImage()
     End Sub
 
 End Class

@@ -408,11 +408,11 @@ Partial Friend NotInheritable Class TraceRouteWindow
 
             .SetColours(SharedState2.StatusColors)
 
-            .ggv()
+            .Draw()
 
         End With
 
-        SecondPictureBox.Image = _chartRenderer.ws()
+        SecondPictureBox.Image = _chartRenderer.GetImage()
 
     End Function
 
@@ -425,9 +425,9 @@ Partial Friend NotInheritable Class TraceRouteWindow
 
         _chartRenderer.SetPercents(Weights)
 
-        _chartRenderer.ggv()
+        _chartRenderer.Draw()
 
-        SecondPictureBox.Image = _chartRenderer.ws()
+        SecondPictureBox.Image = _chartRenderer.GetImage()
 
     End Function
 
