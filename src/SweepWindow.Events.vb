@@ -741,7 +741,7 @@ Partial Friend NotInheritable Class SweepWindow
         pattern = StringLookup.GetString2(-118299864)
         Do
           wrapper = New TextWrapper2(allText, StringLookup.GetString2(-118237532), pattern, position)
-          segment = allText.Substring(position, wrapper.als() - wrapper.alr() + 1)
+          segment = allText.Substring(position, wrapper.RangeEnd() - wrapper.RangeStart() + 1)
           ' The same three strings are removed from both the segment and the target. This includes
           ' the padding added to wrapped lines, so wrapping does not prevent a match.
           cleanedSegment = segment.Replace(StringLookup.GetString2(-118236826), String.Empty).Replace(StringLookup.GetString2(-118237532), String.Empty).Replace(StringLookup.GetString2(-118236818), String.Empty)
@@ -752,7 +752,7 @@ Partial Friend NotInheritable Class SweepWindow
           If cleanedSegment.Length >= cleanedTarget.Length Then
             If cleanedSegment.Contains(cleanedTarget) Then
               With wrapper
-                SelectRange(position, .als() - .alr() + 1)
+                SelectRange(position, .RangeEnd() - .RangeStart() + 1)
               End With
               Exit Sub
             End If
@@ -772,13 +772,13 @@ Partial Friend NotInheritable Class SweepWindow
       pattern = StringLookup.GetString2(-118299864)
       Do
         wrapper = New TextWrapper2(allText, StringLookup.GetString2(-118237532), pattern, position)
-        segment = allText.Substring(position, wrapper.als() - wrapper.alr() + 1)
+        segment = allText.Substring(position, wrapper.RangeEnd() - wrapper.RangeStart() + 1)
         cleanedSegment = segment.Replace(StringLookup.GetString2(-118236826), String.Empty).Replace(StringLookup.GetString2(-118237532), String.Empty).Replace(StringLookup.GetString2(-118236818), String.Empty)
         cleanedTarget = searchText.Replace(StringLookup.GetString2(-118236826), String.Empty).Replace(StringLookup.GetString2(-118237532), String.Empty).Replace(StringLookup.GetString2(-118236818), String.Empty)
         If cleanedSegment.Length >= cleanedTarget.Length Then
           If cleanedSegment.Contains(cleanedTarget) Then
             With wrapper
-              SelectRange(position, .als() - .alr() + 1)
+              SelectRange(position, .RangeEnd() - .RangeStart() + 1)
             End With
             Exit Do
           End If

@@ -1,8 +1,8 @@
 ''' <summary>
 ''' The stretch of text between an opening and a closing delimiter around a position (for example
-''' the address in "[127.0.0.1]"). alr() is its first index and als() its last; without an opening
+''' the address in "[127.0.0.1]"). RangeStart() is its first index and RangeEnd() its last; without an opening
 ''' delimiter before the position it starts at 0, without a closing one after it ends at the end
-''' of the text. The Shared alr selects that stretch in a box around its caret.
+''' of the text. The Shared SelectEnclosedText selects that stretch in a box around its caret.
 ''' </summary>
 Friend Class TextWrapper2
 
@@ -20,11 +20,11 @@ Friend Class TextWrapper2
         If closeAt >= 0 Then _rangeEnd = closeAt - 1 Else _rangeEnd = text.Length - 1
     End Sub
 
-    Friend Function alr() As Integer
+    Friend Function RangeStart() As Integer
         Return _rangeStart
     End Function
 
-    Friend Function als() As Integer
+    Friend Function RangeEnd() As Integer
         Return _rangeEnd
     End Function
 
@@ -32,7 +32,7 @@ Friend Class TextWrapper2
     ''' When the caret of box stands between open and close on one line, with no other delimiter
     ''' in between, selects the text between them; otherwise leaves the selection as it is.
     ''' </summary>
-    Friend Shared Sub alr(ByVal box As RichTextBox, ByVal open As String, ByVal close As String)
+    Friend Shared Sub SelectEnclosedText(ByVal box As RichTextBox, ByVal open As String, ByVal close As String)
         Dim range As New TextWrapper2(box.Text, open, close, box.SelectionStart)
         If Not range._enclosed Or range._rangeEnd < range._rangeStart Then Exit Sub
         Dim inner As String = box.Text.Substring(range._rangeStart, range._rangeEnd - range._rangeStart + 1)
