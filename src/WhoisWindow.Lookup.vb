@@ -273,18 +273,18 @@ Partial Friend NotInheritable Class WhoisWindow
                     _currentPath = String.Empty
 
                     vobjLookupWorker = New LookupWorker
-                    vobjLookupWorker.aob(vstrQuery)
+                    vobjLookupWorker.SetQuery(vstrQuery)
                     ' The selected suffix must be a key of HashtableCache._entries. Its stored
                     ' value is passed to the worker.
-                    vobjLookupWorker.aoa(HashtableCache._entries(StatusLabel2.Text).ToString())
+                    vobjLookupWorker.SetServer(HashtableCache._entries(StatusLabel2.Text).ToString())
 
-                    vthrLookup = New Thread(AddressOf vobjLookupWorker.ghi)
+                    vthrLookup = New Thread(AddressOf vobjLookupWorker.RunQuery)
                     vthrLookup.Start()
 
                     TextEditorBox.AppendText(StringLookup.GetString2(-118243313))
                     TextEditorBox.AppendText(StringLookup.GetString2(-118237023))
 
-                    Do While vobjLookupWorker.aoa() = String.Empty
+                    Do While vobjLookupWorker.GetResult() = String.Empty
 
                         If _cancelRequested Then
 
@@ -306,7 +306,7 @@ Partial Friend NotInheritable Class WhoisWindow
 
                     Loop
 
-                    _currentPath = vobjLookupWorker.aoa()
+                    _currentPath = vobjLookupWorker.GetResult()
 
                 End If
 
