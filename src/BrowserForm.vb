@@ -1,8 +1,8 @@
 ''' <summary>
 ''' HTML view: a WebBrowser under a navigation bar (back, forward, stop, refresh, go) and an
 ''' address box.
-''' The caller either sets dxa to show a page, or sets dxd.DocumentText for a frozen copy with
-''' navigation turned off, and then runs dxk on its own STA thread. Where the runtime has no
+''' The caller either sets Address to show a page, or sets dxd.DocumentText for a frozen copy with
+''' navigation turned off, and then runs ShowModal on its own STA thread. Where the runtime has no
 ''' browser engine (Mono), the WebBrowser cannot draw, so the page's source, or else its
 ''' address, is shown as text in its place.
 ''' </summary>
@@ -137,7 +137,7 @@ Partial Friend Class BrowserForm
     ''' <summary>
     ''' Turns the browser's own navigation (keyboard shortcuts and context menu) on or off.
     ''' </summary>
-    Friend Sub dxc(ByVal enabled As Boolean)
+    Friend Sub SetNavigationEnabled(ByVal enabled As Boolean)
         dxd.WebBrowserShortcutsEnabled = enabled
         dxd.IsWebBrowserContextMenuEnabled = enabled
     End Sub
@@ -145,7 +145,7 @@ Partial Friend Class BrowserForm
     ''' <summary>
     ''' The address shown; setting it navigates there.
     ''' </summary>
-    Friend Property dxa() As String
+    Friend Property Address() As String
         Get
             Return _address
         End Get
@@ -162,7 +162,7 @@ Partial Friend Class BrowserForm
     ''' Thread entry: shows the form modally. Without a browser engine the source text of the
     ''' document (or the address when there is none) is shown instead of the WebBrowser.
     ''' </summary>
-    Friend Sub dxk()
+    Friend Sub ShowModal()
         On Error Resume Next
         If Type.GetType("Mono.Runtime") IsNot Nothing Then
             If dxd.DocumentText <> String.Empty Then SourceBox.Text = dxd.DocumentText
@@ -174,7 +174,7 @@ Partial Friend Class BrowserForm
 
     ''' <summary>
     ''' The WebBrowser of this form. It keeps the document text it is given, because a WebBrowser
-    ''' without an engine answers an empty text, and dxk shows that text in its place.
+    ''' without an engine answers an empty text, and ShowModal shows that text in its place.
     ''' </summary>
     Friend Class HtmlView
         Inherits System.Windows.Forms.WebBrowser
@@ -215,7 +215,7 @@ Partial Friend Class BrowserForm
 
     Private Sub GoToAddress(ByVal sender As Object, ByVal e As EventArgs) Handles dxh.Click
         On Error Resume Next
-        dxa = __n74b95eecb345bc2d64f4ac42.Text
+        Address = __n74b95eecb345bc2d64f4ac42.Text
     End Sub
 
     Private Sub ShowAddress(ByVal sender As Object, ByVal e As WebBrowserNavigatedEventArgs) Handles dxd.Navigated

@@ -250,7 +250,7 @@ Partial Friend NotInheritable Class MainWindow
         On Error Resume Next
         Dim mForm As New BrowserForm
         With mForm
-            .dxc(False)
+            .SetNavigationEnabled(False)
             .dxd.AllowNavigation = False
             .dxd.DocumentText = _browser.DocumentText
             .Text = ResourceStrings.Texts(209) & StringLookup.GetString2(-118243281) & Me.Text
@@ -261,7 +261,7 @@ Partial Friend NotInheritable Class MainWindow
             .dxh.Enabled = False
             .__n74b95eecb345bc2d64f4ac42.Visible = False
             Dim ThreadPOP As New System.Threading.Thread _
-                                       (AddressOf mForm.dxk)
+                                       (AddressOf mForm.ShowModal)
             ' The apartment state must be set before Start; the form window needs an STA thread.
             ThreadPOP.ApartmentState = ApartmentState.STA
             ThreadPOP.Start()
@@ -275,12 +275,12 @@ Partial Friend NotInheritable Class MainWindow
         On Error Resume Next
         Dim mForm As New BrowserForm
         With mForm
-            .dxc(True)
+            .SetNavigationEnabled(True)
             .dxd.AllowNavigation = True
-            .dxa = _browser.Url.ToString
+            .Address = _browser.Url.ToString
             .Text = ResourceStrings.Texts(209) & StringLookup.GetString2(-118243281) & Me.Text
             Dim ThreadPOP As New System.Threading.Thread _
-                                       (AddressOf mForm.dxk)
+                                       (AddressOf mForm.ShowModal)
             ThreadPOP.ApartmentState = ApartmentState.STA
             ThreadPOP.Start()
         End With

@@ -237,13 +237,13 @@ Partial Friend NotInheritable Class WhoisWindow
                     _currentPath = StringLookup.GetString2(-118228699) & ResourceStrings.Texts(506).Replace(StringLookup.GetString2(-118242308), StringLookup.GetString2(-118299135))
 
                     vfrmBrowser1 = New BrowserForm
-                    vfrmBrowser1.dxc(True)
-                    vfrmBrowser1.dxa = StringLookup.GetString2(-118299122)
+                    vfrmBrowser1.SetNavigationEnabled(True)
+                    vfrmBrowser1.Address = StringLookup.GetString2(-118299122)
                     vfrmBrowser1.Text = StringLookup.GetString2(-118237672) & ResourceStrings.Texts(507)
 
                     ' A form on a new thread needs a single-threaded apartment, and ApartmentState
                     ' takes effect only if set before Start.
-                    vthrBrowser1 = New Thread(AddressOf vfrmBrowser1.dxk)
+                    vthrBrowser1 = New Thread(AddressOf vfrmBrowser1.ShowModal)
                     vthrBrowser1.ApartmentState = ApartmentState.STA
                     vthrBrowser1.Start()
 
@@ -259,12 +259,12 @@ Partial Friend NotInheritable Class WhoisWindow
                     _currentPath = StringLookup.GetString2(-118228699) & ResourceStrings.Texts(506).Replace(StringLookup.GetString2(-118242308), StringLookup.GetString2(-118298926))
 
                     vfrmBrowser2 = New BrowserForm
-                    vfrmBrowser2.dxc(True)
+                    vfrmBrowser2.SetNavigationEnabled(True)
                     ' Unlike the branch above, this address has the query appended.
-                    vfrmBrowser2.dxa = StringLookup.GetString2(-118298943) & vstrQuery
+                    vfrmBrowser2.Address = StringLookup.GetString2(-118298943) & vstrQuery
                     vfrmBrowser2.Text = StringLookup.GetString2(-118237672) & ResourceStrings.Texts(507)
 
-                    vthrBrowser2 = New Thread(AddressOf vfrmBrowser2.dxk)
+                    vthrBrowser2 = New Thread(AddressOf vfrmBrowser2.ShowModal)
                     vthrBrowser2.ApartmentState = ApartmentState.STA
                     vthrBrowser2.Start()
 
