@@ -15,7 +15,7 @@ Friend Class KeywordSet
     End Function
 
     ''' <summary>The same fields as MACSplited, under the name SweepWindow.3 uses.</summary>
-    Friend Function euv() As String()
+    Friend Function Fields() As String()
         Return MACSplited()
     End Function
 

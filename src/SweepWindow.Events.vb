@@ -361,16 +361,16 @@ Partial Friend NotInheritable Class SweepWindow
       'Prevent lockup
       Application.DoEvents()
 
-      hosts = Split(SharedState.Entries(IPindex).euv()(1), StringLookup.GetString2(-118243313))
+      hosts = Split(SharedState.Entries(IPindex).Fields()(1), StringLookup.GetString2(-118243313))
 
       'Check if multi-port
       If hosts.Count > 0 Then
 
         'Fill arrays with the corresponding values of ports and ping times
-        puertos = Split(SharedState.Entries(IPindex).euv()(2), StringLookup.GetString2(-118243313))
+        puertos = Split(SharedState.Entries(IPindex).Fields()(2), StringLookup.GetString2(-118243313))
         ' Hosts, ports and ping times are matched by position. The port and ping fields must split
         ' into at least as many parts as the host field.
-        pingTimes = Split(SharedState.Entries(IPindex).euv()(3), StringLookup.GetString2(-118243313))
+        pingTimes = Split(SharedState.Entries(IPindex).Fields()(3), StringLookup.GetString2(-118243313))
 
         For puertoIndex As Integer = 0 To hosts.Length - 1
 
@@ -432,9 +432,9 @@ Partial Friend NotInheritable Class SweepWindow
       Else ' Not multi-port
         MyLvi = New ListViewItem(IPindex.ToString, 0)
         With MyLvi
-          .SubItems.Add(SharedState.Entries(IPindex).euv()(1))
-          .SubItems.Add(SharedState.Entries(IPindex).euv()(2))
-          .SubItems.Add(SharedState.Entries(IPindex).euv()(3))
+          .SubItems.Add(SharedState.Entries(IPindex).Fields()(1))
+          .SubItems.Add(SharedState.Entries(IPindex).Fields()(2))
+          .SubItems.Add(SharedState.Entries(IPindex).Fields()(3))
         End With
         listViewItems.Add(MyLvi)
         'Building textbox text
@@ -444,18 +444,18 @@ Partial Friend NotInheritable Class SweepWindow
           .Append(PlaceholderA.PadText(IPindex.ToString, StringLookup.GetString2(-118236826), ResourceStrings.Texts(560).Length, 1, 0))
           .Append(StringLookup.GetString2(-118258848))
           'Add the ping time and port, padded
-          .Append(SharedState.Entries(IPindex).euv()(1))
-          If SharedState.Entries(IPindex).euv()(2) <> String.Empty Or SharedState.Entries(IPindex).euv()(3) <> String.Empty Then
+          .Append(SharedState.Entries(IPindex).Fields()(1))
+          If SharedState.Entries(IPindex).Fields()(2) <> String.Empty Or SharedState.Entries(IPindex).Fields()(3) <> String.Empty Then
             .Append(StringLookup.GetString2(-118258902))
           End If
-          If SharedState.Entries(IPindex).euv()(2) <> String.Empty Then
-            .Append(SharedState.Entries(IPindex).euv()(2))
-            If SharedState.Entries(IPindex).euv()(3) <> String.Empty Then .Append(StringLookup.GetString2(-118243281))
+          If SharedState.Entries(IPindex).Fields()(2) <> String.Empty Then
+            .Append(SharedState.Entries(IPindex).Fields()(2))
+            If SharedState.Entries(IPindex).Fields()(3) <> String.Empty Then .Append(StringLookup.GetString2(-118243281))
           End If
-          If SharedState.Entries(IPindex).euv()(3) <> String.Empty Then
-            .Append(SharedState.Entries(IPindex).euv()(3))
+          If SharedState.Entries(IPindex).Fields()(3) <> String.Empty Then
+            .Append(SharedState.Entries(IPindex).Fields()(3))
           End If
-          If SharedState.Entries(IPindex).euv()(2) <> String.Empty Or SharedState.Entries(IPindex).euv()(3) <> String.Empty Then
+          If SharedState.Entries(IPindex).Fields()(2) <> String.Empty Or SharedState.Entries(IPindex).Fields()(3) <> String.Empty Then
             .Append(")"c)
           End If
           .Append(StringLookup.GetString2(-118243313))
