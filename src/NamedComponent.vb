@@ -2,8 +2,8 @@ Friend NotInheritable Class NamedComponent
     Inherits LabelValuePair
 
     Friend Sub New(ByVal name As String, ByVal value As String)
-        ' Any error raised by ff is ignored and construction continues.
+        ' Any error raised by SetLabelAndValue is ignored and construction continues.
         On Error Resume Next
-        ff(name, value)
+        SetLabelAndValue(name, value)
     End Sub
 End Class
