@@ -11,10 +11,10 @@ Friend Module ComboBoxFiller
         box.BeginUpdate()
         box.Items.Clear()
         For value As Integer = first To last Step stepSize
-            box.Items.Add(PlaceholderA.PadText(value.ToString, fill, width, 1, 0))
+            box.Items.Add(TextPadding.PadText(value.ToString, fill, width, 1, 0))
         Next
         box.EndUpdate()
-        box.Text = PlaceholderA.PadText(selected.ToString, fill, width, 1, 0)
+        box.Text = TextPadding.PadText(selected.ToString, fill, width, 1, 0)
     End Sub
 
 End Module

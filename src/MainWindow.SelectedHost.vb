@@ -234,7 +234,7 @@ Partial Friend NotInheritable Class MainWindow
                             ElseIf itemCell = 0 Then
                                 ' Only the first cell is padded, and only when all rows are
                                 ' listed. Selected-row output is not padded.
-                                sb.Append(PlaceholderA.PadText(.SubItems(itemCell).Text, StringLookup.GetString2(-118236826), 30, 2, 0))
+                                sb.Append(TextPadding.PadText(.SubItems(itemCell).Text, StringLookup.GetString2(-118236826), 30, 2, 0))
                             Else
                                 sb.Append(.SubItems(itemCell).Text)
                             End If

@@ -802,8 +802,8 @@ Partial Friend NotInheritable Class SettingsWindow
 
         ' The name is template 187 with its token replaced by three parts: the search box text, a
         ' fixed separator string, and the number parsed from FormatComboBox after it passes
-        ' through PlaceholderA.PadText.
-        exporter._fileName = ResourceStrings.Texts(187).Replace(StringLookup.GetString2(-118242308), BoxEnderecoIPCalc.Text & StringLookup.GetString2(-118242823) & PlaceholderA.PadText(IntegerParser.ParseInteger(ComboMasks.Text).ToString(), StringLookup.GetString2(-118234831), 2, 1, 0))
+        ' through TextPadding.PadText.
+        exporter._fileName = ResourceStrings.Texts(187).Replace(StringLookup.GetString2(-118242308), BoxEnderecoIPCalc.Text & StringLookup.GetString2(-118242823) & TextPadding.PadText(IntegerParser.ParseInteger(ComboMasks.Text).ToString(), StringLookup.GetString2(-118234831), 2, 1, 0))
 
         worker = New PublishWorker(worker)
         ' _dialog is assigned before Start, so it is already in place when OpenDialog begins on

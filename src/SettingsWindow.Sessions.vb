@@ -62,9 +62,9 @@ Partial Friend NotInheritable Class SettingsWindow
                 seconds = totalSeconds - (hours * 60 * 60) - (minutes * 60)
                 milliseconds = CInt(entry.Delay - (totalSeconds * 1000))
                 BoxSessoesDadosComunsHora.Text = hours.ToString
-                ComboSessoesDadosComunsMinutos.Text = PlaceholderA.PadText(minutes.ToString, StringLookup.GetString2(-118234831), 2, 1, 0)
-                ComboSessoesDadosComunsSegundos.Text = PlaceholderA.PadText(seconds.ToString, StringLookup.GetString2(-118234831), 2, 1, 0)
-                ComboSessoesDadosComunsMs.Text = PlaceholderA.PadText(milliseconds.ToString, StringLookup.GetString2(-118234831), 3, 1, 0)
+                ComboSessoesDadosComunsMinutos.Text = TextPadding.PadText(minutes.ToString, StringLookup.GetString2(-118234831), 2, 1, 0)
+                ComboSessoesDadosComunsSegundos.Text = TextPadding.PadText(seconds.ToString, StringLookup.GetString2(-118234831), 2, 1, 0)
+                ComboSessoesDadosComunsMs.Text = TextPadding.PadText(milliseconds.ToString, StringLookup.GetString2(-118234831), 3, 1, 0)
                 CheckSessoesActivoNoArranque.Checked = entry.Enabled
                 BoxSessoesDadosComunsNumeroPings.Text = entry.Padding.ToString
                 entry = Nothing

@@ -65,7 +65,7 @@ Partial Friend NotInheritable Class SettingsWindow
         ' boxes 0 to 59.
         ms = ms Mod (1000)
         ComboBoxFiller.PopulateComboBox(Me.ComboTempoPingsMs, 0, 999, CInt(ms), 10, StringLookup.GetString2(-118234831), 3)
-        Me.ComboTempoPingsMs.Text = PlaceholderA.PadText(Me.ComboTempoPingsMs.Text, StringLookup.GetString2(-118234831), 3, 1, 0)
+        Me.ComboTempoPingsMs.Text = TextPadding.PadText(Me.ComboTempoPingsMs.Text, StringLookup.GetString2(-118234831), 3, 1, 0)
 
         _hasSessionChanges = True
         _isEnabled = True
@@ -91,7 +91,7 @@ Partial Friend NotInheritable Class SettingsWindow
         ComboBoxFiller.PopulateComboBox(ComboSessoesDadosComunsSegundos, 0, 59, ls1, 1, StringLookup.GetString2(-118234831), 2)
         ms = ms Mod 1000
         ComboBoxFiller.PopulateComboBox(ComboSessoesDadosComunsMs, 0, 999, lld, 10, StringLookup.GetString2(-118234831), 3)
-        ComboSessoesDadosComunsMs.Text = PlaceholderA.PadText(ComboSessoesDadosComunsMs.Text, StringLookup.GetString2(-118234831), 3, 1, 0)
+        ComboSessoesDadosComunsMs.Text = TextPadding.PadText(ComboSessoesDadosComunsMs.Text, StringLookup.GetString2(-118234831), 3, 1, 0)
 
         RefreshComboRanges()
         ConfigureTabOrder()

@@ -390,7 +390,7 @@ Partial Friend NotInheritable Class SweepWindow
           'Building textbox text
           With MyStrBuilder
             'Add the number, then the machine and IP
-            .Append(PlaceholderA.PadText(IPindex.ToString, StringLookup.GetString2(-118236826), ResourceStrings.Texts(560).Length, 1, 0))
+            .Append(TextPadding.PadText(IPindex.ToString, StringLookup.GetString2(-118236826), ResourceStrings.Texts(560).Length, 1, 0))
             .Append(StringLookup.GetString2(-118258848))
             'Calculate the width required
             MyPingColumnWidth = 75 - ResourceStrings.Texts(560).Length
@@ -441,7 +441,7 @@ Partial Friend NotInheritable Class SweepWindow
         MyStrBuilder = New StringBuilder
         With MyStrBuilder
           'Add the number, then the machine and IP
-          .Append(PlaceholderA.PadText(IPindex.ToString, StringLookup.GetString2(-118236826), ResourceStrings.Texts(560).Length, 1, 0))
+          .Append(TextPadding.PadText(IPindex.ToString, StringLookup.GetString2(-118236826), ResourceStrings.Texts(560).Length, 1, 0))
           .Append(StringLookup.GetString2(-118258848))
           'Add the ping time and port, padded
           .Append(SharedState.Entries(IPindex).Fields()(1))
@@ -697,7 +697,7 @@ Partial Friend NotInheritable Class SweepWindow
     With sb
       ' This must match how RunSearch writes a report line: padded index, separator, then host. If
       ' either format changes, matching stops working.
-      .Append(PlaceholderA.PadText(ItemList.SelectedItems(0).SubItems(0).Text, StringLookup.GetString2(-118236826), ResourceStrings.Texts(560).Length, 1, 0))
+      .Append(TextPadding.PadText(ItemList.SelectedItems(0).SubItems(0).Text, StringLookup.GetString2(-118236826), ResourceStrings.Texts(560).Length, 1, 0))
       .Append(StringLookup.GetString2(-118258848))
       .Append(ItemList.SelectedItems(0).SubItems(1).Text)
       searchText = sb.ToString
@@ -709,7 +709,7 @@ Partial Friend NotInheritable Class SweepWindow
     If Not search.boolMatched Then
       sb = New StringBuilder
       With sb
-        .Append(PlaceholderA.PadText(ItemList.SelectedItems(0).SubItems(0).Text, StringLookup.GetString2(-118236826), ResourceStrings.Texts(560).Length, 1, 0))
+        .Append(TextPadding.PadText(ItemList.SelectedItems(0).SubItems(0).Text, StringLookup.GetString2(-118236826), ResourceStrings.Texts(560).Length, 1, 0))
         .Append(StringLookup.GetString2(-118299827))
         searchText = sb.ToString
         search = New SearchContext(allText, searchText, 10, separators, 0, True)

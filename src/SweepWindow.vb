@@ -209,15 +209,15 @@ Partial Friend NotInheritable Class SweepWindow
                                 ' Each report cell takes the length of its header text as its
                                 ' width, so changing those header resources changes the report
                                 ' columns.
-                                MACLineTT.Append(PlaceholderA.PadText(co.ToString, CChar(" "), ResourceStrings.Texts(560).Length, 1, 0))
+                                MACLineTT.Append(TextPadding.PadText(co.ToString, CChar(" "), ResourceStrings.Texts(560).Length, 1, 0))
                                 MACLineTT.Append(" | ")
                                 MACLineTT.Append(StringLookup.GetString2(-118258912))
-                                MACLineTT.Append(PlaceholderA.PadText(ResourceStrings.Texts(566), CChar(" "), ResourceStrings.Texts(561).Length, 1, 0))
+                                MACLineTT.Append(TextPadding.PadText(ResourceStrings.Texts(566), CChar(" "), ResourceStrings.Texts(561).Length, 1, 0))
                                 MACLineTT.Append(" | ")
                                 If ItemValues(co) < 0 Then
-                                    MACLineTT.Append(PlaceholderA.PadText(StringLookup.GetString2(-118234831), CChar(" "), ResourceStrings.Texts(562).Length, 1, 0))
+                                    MACLineTT.Append(TextPadding.PadText(StringLookup.GetString2(-118234831), CChar(" "), ResourceStrings.Texts(562).Length, 1, 0))
                                 Else
-                                    MACLineTT.Append(PlaceholderA.PadText(ItemValues(co).ToString, CChar(" "), ResourceStrings.Texts(562).Length, 1, 0))
+                                    MACLineTT.Append(TextPadding.PadText(ItemValues(co).ToString, CChar(" "), ResourceStrings.Texts(562).Length, 1, 0))
                                 End If
                                 MACLineTT.Append(ResourceStrings.Texts(363))
                                 MACLineTT.Append(" | ")
@@ -277,12 +277,12 @@ Partial Friend NotInheritable Class SweepWindow
                             ItemList.Items.Add(DumpListViewItem)
                             ' Dodanie do raportu
                             Dim MACLineTT As New System.Text.StringBuilder("")
-                            MACLineTT.Append(PlaceholderA.PadText(co.ToString, CChar(" "), ResourceStrings.Texts(560).Length, 1, 0))
+                            MACLineTT.Append(TextPadding.PadText(co.ToString, CChar(" "), ResourceStrings.Texts(560).Length, 1, 0))
                             MACLineTT.Append(" | ")
                             MACLineTT.Append(" | ")
-                            MACLineTT.Append(PlaceholderA.PadText(ResourceStrings.Texts(566), CChar(" "), ResourceStrings.Texts(561).Length, 1, 0))
+                            MACLineTT.Append(TextPadding.PadText(ResourceStrings.Texts(566), CChar(" "), ResourceStrings.Texts(561).Length, 1, 0))
                             MACLineTT.Append(" | ")
-                            MACLineTT.Append(PlaceholderA.PadText(ItemValues(co).ToString, CChar(" "), ResourceStrings.Texts(562).Length, 1, 0))
+                            MACLineTT.Append(TextPadding.PadText(ItemValues(co).ToString, CChar(" "), ResourceStrings.Texts(562).Length, 1, 0))
                             MACLineTT.Append(ResourceStrings.Texts(363))
                             MACLineTT.Append(" | ")
                             MACLineTT.Append(SharedState.Entries(co).MACSplited()(1))
@@ -321,12 +321,12 @@ Partial Friend NotInheritable Class SweepWindow
                     ' Dodanie do raportu
                     Dump = New System.Text.StringBuilder("")
                     With Dump
-                        .Append(PlaceholderA.PadText(co.ToString, CChar(" "), ResourceStrings.Texts(560).Length, 1, 0))
+                        .Append(TextPadding.PadText(co.ToString, CChar(" "), ResourceStrings.Texts(560).Length, 1, 0))
                         .Append(" | ")
                         .Append(" | ")
-                        .Append(PlaceholderA.PadText(ResourceStrings.Texts(566), CChar(" "), ResourceStrings.Texts(561).Length, 1, 0))
+                        .Append(TextPadding.PadText(ResourceStrings.Texts(566), CChar(" "), ResourceStrings.Texts(561).Length, 1, 0))
                         .Append(" | ")
-                        .Append(PlaceholderA.PadText(ItemValues(co).ToString, CChar(" "), ResourceStrings.Texts(562).Length, 1, 0))
+                        .Append(TextPadding.PadText(ItemValues(co).ToString, CChar(" "), ResourceStrings.Texts(562).Length, 1, 0))
                         .Append(ResourceStrings.Texts(363))
                         .Append(" | ")
                         .Append(ResourceStrings.Texts(567))

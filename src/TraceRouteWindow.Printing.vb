@@ -419,7 +419,7 @@ Partial Class TraceRouteWindow
             .Append(vbLf)
             ' The key is wrapped in a line feed and a trailing space, so it only matches at the
             ' start of a line and as a whole token.
-            .Append(PlaceholderA.PadText(ResultsView.SelectedItems(0).SubItems(0).Text, StringLookup.GetString2(-118236826), 3, 1, 0))
+            .Append(TextPadding.PadText(ResultsView.SelectedItems(0).SubItems(0).Text, StringLookup.GetString2(-118236826), 3, 1, 0))
             .Append(" "c)
             strIPtoFind = strHowCleanString.ToString
             FindMe = New SearchContext(TextInTextBox, strIPtoFind, 3, chrFoundChars, 0, True)

@@ -63,34 +63,34 @@ Partial Friend NotInheritable Class TraceRouteWindow
             ' left out.
             For i = 1 To Me.ResultsView.Items.Count
                 If Entries.ContainsKey(i) Then
-                    .Append(PlaceholderA.PadText(Entries(i).GetId().ToString, "#", 3, 1, 0))
+                    .Append(TextPadding.PadText(Entries(i).GetId().ToString, "#", 3, 1, 0))
                     With Entries(i)
                         ' In each of the three slots, Marks(k) means Counts(k) holds a reply time.
                         ' Otherwise Flags(k) chooses between "FAILED" and the "#" filler.
                         If .GetMarks()(0) Then
-                            report.Append(PlaceholderA.PadText(.GetCounts()(0).ToString, "#", 6, 1, 0))
+                            report.Append(TextPadding.PadText(.GetCounts()(0).ToString, "#", 6, 1, 0))
                             report.Append(" ")
                             report.Append(ResourceStrings.Texts(363))
                         Else
                             If .GetFlags()(0) Then
-                                report.Append(PlaceholderA.PadText("FAILED", "#", 9, 1, 3))
+                                report.Append(TextPadding.PadText("FAILED", "#", 9, 1, 3))
                             Else
-                                report.Append(PlaceholderA.PadText("#", "#", 9, 1, 3))
+                                report.Append(TextPadding.PadText("#", "#", 9, 1, 3))
                             End If
                         End If
                         If .GetMarks()(1) Then
-                            report.Append(PlaceholderA.PadText(.GetCounts()(1).ToString, "#", 6, 1, 0))
+                            report.Append(TextPadding.PadText(.GetCounts()(1).ToString, "#", 6, 1, 0))
                             report.Append(" ")
                             report.Append(ResourceStrings.Texts(363))
                         Else
                             If .GetFlags()(1) Then
-                                report.Append(PlaceholderA.PadText("FAILED", "#", 9, 1, 3))
+                                report.Append(TextPadding.PadText("FAILED", "#", 9, 1, 3))
                             Else
-                                report.Append(PlaceholderA.PadText("#", "#", 9, 1, 3))
+                                report.Append(TextPadding.PadText("#", "#", 9, 1, 3))
                             End If
                         End If
                         If .GetMarks()(2) Then
-                            report.Append(PlaceholderA.PadText(.GetCounts()(2).ToString, "#", 6, 1, 0))
+                            report.Append(TextPadding.PadText(.GetCounts()(2).ToString, "#", 6, 1, 0))
                             report.Append(" ")
                             report.Append(ResourceStrings.Texts(363))
                             report.Append("  ")
@@ -98,9 +98,9 @@ Partial Friend NotInheritable Class TraceRouteWindow
                             If .GetFlags()(2) Then
                                 ' This slot gets a width of 11 instead of 9 to match the two extra
                                 ' spaces added after a reply in this slot.
-                                report.Append(PlaceholderA.PadText("FAILED", "#", 11, 1, 5))
+                                report.Append(TextPadding.PadText("FAILED", "#", 11, 1, 5))
                             Else
-                                report.Append(PlaceholderA.PadText("#", "#", 11, 1, 5))
+                                report.Append(TextPadding.PadText("#", "#", 11, 1, 5))
                             End If
                         End If
 

@@ -104,7 +104,7 @@ Partial Friend NotInheritable Class WmiWindow
                 ' them from host rows by these traits.
                 tempListViewItem_Hosts.Add(New ListViewItem(GroupNames(p), StringLookup.GetString2(-118297710)))
                 tempListViewItem_Hosts(tempListViewItem_Hosts.Count - 1).BackColor = Color.LightCyan
-                .Append(PlaceholderA.PadText(p.ToString, StringLookup.GetString2(-118236826), 2, 1, 0))
+                .Append(TextPadding.PadText(p.ToString, StringLookup.GetString2(-118236826), 2, 1, 0))
                 .Append("."c)
                 .Append(StringLookup.GetString2(-118258848))
                 .Append(GroupNames(p))

@@ -1,7 +1,7 @@
 ''' <summary>
 ''' Fixed-width text for the plain-text and HTML reports.
 ''' </summary>
-Friend Module PlaceholderA
+Friend Module TextPadding
 
     ''' <summary>
     ''' Pads text with fill to width characters: mode 1 puts the fill before the text (right
