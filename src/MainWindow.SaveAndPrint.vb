@@ -465,10 +465,10 @@ Partial Friend NotInheritable Class MainWindow
                 pictureHeight = _lineChartBox.Height
             End If
             Dim lineChart As New Bitmap(_lineChartBox.Image)
-            Dim lineChartResized As Bitmap = New Bitmap(PlaceholderB.ResizeImage(lineChart, pictureWidth, pictureHeight))
+            Dim lineChartResized As Bitmap = New Bitmap(ImageHelper.ResizeImage(lineChart, pictureWidth, pictureHeight))
             Dim pieChart As Bitmap = New Bitmap(_pieChartBox.Image)
-            Dim pieChartResized As Bitmap = New Bitmap(PlaceholderB.ResizeImage(pieChart, pictureWidth, pictureHeight))
-            Dim combinedImage As Bitmap = PlaceholderB.CombineImages(lineChartResized, pieChartResized, gap, pictureWidth, pictureHeight, False)
+            Dim pieChartResized As Bitmap = New Bitmap(ImageHelper.ResizeImage(pieChart, pictureWidth, pictureHeight))
+            Dim combinedImage As Bitmap = ImageHelper.CombineImages(lineChartResized, pieChartResized, gap, pictureWidth, pictureHeight, False)
             Dim clipboardData As Object = Nothing
             Dim clipboardFormat As Integer
             If Clipboard.ContainsText Then

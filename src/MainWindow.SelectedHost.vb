@@ -586,7 +586,7 @@ Partial Friend NotInheritable Class MainWindow
             Dim bmpChart As New Bitmap(_pieChartBox.Image)
             ' The first chart is scaled to its own picture box's width and the second picture
             ' box's height before it is pasted.
-            Clipboard.SetImage(CType(PlaceholderB.ResizeImage(bmpChart, _pieChartBox.Width, _lineChartBox.Height), Image))
+            Clipboard.SetImage(CType(ImageHelper.ResizeImage(bmpChart, _pieChartBox.Width, _lineChartBox.Height), Image))
             .Paste()
             Application.DoEvents()
 

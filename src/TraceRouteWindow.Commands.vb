@@ -130,7 +130,7 @@ Partial Friend NotInheritable Class TraceRouteWindow
             Dim pageBitmap As New Bitmap(SecondPictureBox.Image)
             ' The second graph is scaled to SecondPictureBox's width but FirstPictureBox's height,
             ' so both graphs come out the same height on the page.
-            Clipboard.SetImage(PlaceholderB.ResizeImage(pageBitmap, SecondPictureBox.Width, FirstPictureBox.Height))
+            Clipboard.SetImage(ImageHelper.ResizeImage(pageBitmap, SecondPictureBox.Width, FirstPictureBox.Height))
             .Paste()
             Application.DoEvents()
 

@@ -53,10 +53,10 @@ Partial Class TraceRouteWindow
             End If
 
             Dim firstImage As New Bitmap(FirstPictureBox.Image)
-            Dim firstResized As New Bitmap(PlaceholderB.ResizeImage(firstImage, pictureWidth, pictureHeight))
+            Dim firstResized As New Bitmap(ImageHelper.ResizeImage(firstImage, pictureWidth, pictureHeight))
             Dim secondImage As New Bitmap(SecondPictureBox.Image)
-            Dim secondResized As New Bitmap(PlaceholderB.ResizeImage(secondImage, pictureWidth, pictureHeight))
-            combinedImage = PlaceholderB.CombineImages(firstResized, secondResized, between, pictureWidth, pictureHeight, False)
+            Dim secondResized As New Bitmap(ImageHelper.ResizeImage(secondImage, pictureWidth, pictureHeight))
+            combinedImage = ImageHelper.CombineImages(firstResized, secondResized, between, pictureWidth, pictureHeight, False)
 
             ' The clipboard carries the image into the RichTextBox. Only the first matching
             ' format, in the order text, image, audio, file list, is saved and put back. Any other

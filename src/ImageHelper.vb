@@ -1,7 +1,7 @@
 ''' <summary>
 ''' Image helpers for the chart reports: scale a chart, and put two charts on one picture.
 ''' </summary>
-Friend Module PlaceholderB
+Friend Module ImageHelper
 
     ''' <summary>A copy of the image drawn at the given size.</summary>
     Friend Function ResizeImage(ByVal source As Image, ByVal width As Integer, ByVal height As Integer) As Bitmap
