@@ -149,7 +149,7 @@ Friend Class UpdateCheckForm
                 ' separator: length 30 with the separator at 7 gives 22 characters from index 8.
                 _changes = content.Substring(content.IndexOf(StringLookup.GetString2(-118243303)) + 1, content.Length - content.IndexOf(StringLookup.GetString2(-118243303)) - 1)
                 Dim version_actual As String = My.Application.Info.Version.ToString
-                If (PlaceholderH.fm(_versionAsString, version_actual)) Then
+                If (VersionComparer.IsNewerVersion(_versionAsString, version_actual)) Then
 
                     MessageBox.Show(ResourceStrings.Texts(647).Replace(StringLookup.GetString2(-118243327), StringLookup.GetString2(-118243313)).Replace(StringLookup.GetString2(-118243082), version_actual).Replace(StringLookup.GetString2(-118243089), _versionAsString).Replace(StringLookup.GetString2(-118243136), _changes), ResourceStrings.Texts(648), MessageBoxButtons.OK, MessageBoxIcon.Information)
                     _thereIsAnUpdate = True

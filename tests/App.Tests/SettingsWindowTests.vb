@@ -31,10 +31,10 @@ Public Class SettingsWindowTests
 
     <Fact>
     Public Sub VersionComparison()
-        Assert.True(PlaceholderH.fm("1.2.10.0", "1.2.9.0"))
-        Assert.False(PlaceholderH.fm("1.2.9.0", "1.2.9.0"))
-        Assert.False(PlaceholderH.fm("0.9", "1.0.0.0"))
-        Assert.ThrowsAny(Of Exception)(Function() PlaceholderH.fm("not a version", "1.0"))
+        Assert.True(VersionComparer.IsNewerVersion("1.2.10.0", "1.2.9.0"))
+        Assert.False(VersionComparer.IsNewerVersion("1.2.9.0", "1.2.9.0"))
+        Assert.False(VersionComparer.IsNewerVersion("0.9", "1.0.0.0"))
+        Assert.ThrowsAny(Of Exception)(Function() VersionComparer.IsNewerVersion("not a version", "1.0"))
     End Sub
 
     <Fact>
