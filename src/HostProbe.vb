@@ -30,7 +30,7 @@ Friend NotInheritable Class HostProbe
 
         Dim worker As New ProbeWorker(address, itemIndex)
 
-        Dim workerThread As New Threading.Thread(AddressOf worker.gka)
+        Dim workerThread As New Threading.Thread(AddressOf worker.SendPing)
 
         With workerThread
             .IsBackground = True
@@ -47,7 +47,7 @@ Friend NotInheritable Class HostProbe
 
         Do While Now.Ticks < deadline
 
-            If worker.gcq() <> ProbeWorker.ItemStatus.Awaiting Then
+            If worker.GetStatus() <> ProbeWorker.ItemStatus.Awaiting Then
 
                 Exit Do
 
@@ -62,13 +62,13 @@ Friend NotInheritable Class HostProbe
         times(itemIndex) = CInt((Now.Ticks - startTicks) * 0.0001) - 1
 
         ' A status still at started when the deadline passes means no answer in time.
-        If worker.gcq() = ProbeWorker.ItemStatus.Awaiting Then
+        If worker.GetStatus() = ProbeWorker.ItemStatus.Awaiting Then
 
             statuses(itemIndex) = ProbeWorker.ItemStatus.Timeout
 
         Else
 
-            statuses(itemIndex) = worker.gcq()
+            statuses(itemIndex) = worker.GetStatus()
 
         End If
 

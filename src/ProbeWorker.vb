@@ -2,8 +2,8 @@ Imports System.Net
 Imports System.Net.NetworkInformation
 
 ''' <summary>
-''' Pings one address of a sweep on its own thread (gka), started and timed by HostProbe, which
-''' polls gcq() until the status leaves Awaiting. An answer stores what is known of the address in
+''' Pings one address of a sweep on its own thread (SendPing), started and timed by HostProbe, which
+''' polls GetStatus() until the status leaves Awaiting. An answer stores what is known of the address in
 ''' SharedState.Entries under the sweep index: the address, its host name (empty until the reverse
 ''' lookup gives one) and the reply's TTL, each field one line.
 ''' </summary>
@@ -32,7 +32,7 @@ Friend NotInheritable Class ProbeWorker
     ''' Thread entry: one echo request with the sweep's time limit (SharedState.MaxFileSize ticks).
     ''' An error in sending (an address that cannot be pinged) counts as unreachable.
     ''' </summary>
-    Friend Sub gka()
+    Friend Sub SendPing()
         Try
             Dim reply As PingReply = New Ping().Send(address, CInt(SharedState.MaxFileSize \ 10000))
             If reply.Status = IPStatus.Success Then
@@ -68,7 +68,7 @@ Friend NotInheritable Class ProbeWorker
     End Sub
 
     ''' <summary>The status so far: Awaiting until the answer (or its absence) is known.</summary>
-    Friend Function gcq() As ItemStatus
+    Friend Function GetStatus() As ItemStatus
         Return status
     End Function
 
