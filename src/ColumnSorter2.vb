@@ -19,20 +19,20 @@ Friend Class ColumnSorter2
     End Sub
 
     ''' <summary>The column sorted by.</summary>
-    Friend Function gdd() As Integer
+    Friend Function GetSortColumn() As Integer
         Return _column
     End Function
 
-    Friend Sub gdd(ByVal column As Integer)
+    Friend Sub SetSortColumn(ByVal column As Integer)
         _column = column
     End Sub
 
-    Friend Sub gdd(ByVal order As SortOrder)
+    Friend Sub SetSortOrder(ByVal order As SortOrder)
         _order = order
     End Sub
 
     ''' <summary>The current order.</summary>
-    Friend Function gkb() As SortOrder
+    Friend Function GetSortOrder() As SortOrder
         Return _order
     End Function
 

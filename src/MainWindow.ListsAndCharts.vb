@@ -135,19 +135,19 @@ Partial Friend NotInheritable Class MainWindow
             .BeginUpdate()
             ' Both lists share one sorter, so its column and order carry over between them.
             ' Clicking the sorted column toggles the order; a new column starts ascending.
-            If e.Column = _columnSorter.gdd Then
+            If e.Column = _columnSorter.GetSortColumn Then
 
-                If _columnSorter.gkb = SortOrder.Ascending Then
+                If _columnSorter.GetSortOrder = SortOrder.Ascending Then
 
-                    _columnSorter.gdd(SortOrder.Descending)
+                    _columnSorter.SetSortOrder(SortOrder.Descending)
                 Else
 
-                    _columnSorter.gdd(SortOrder.Ascending)
+                    _columnSorter.SetSortOrder(SortOrder.Ascending)
                 End If
             Else
 
-                _columnSorter.gdd(e.Column)
-                _columnSorter.gdd(SortOrder.Ascending)
+                _columnSorter.SetSortColumn(e.Column)
+                _columnSorter.SetSortOrder(SortOrder.Ascending)
             End If
             .Sort()
 
@@ -170,19 +170,19 @@ Partial Friend NotInheritable Class MainWindow
         _htmlVisible = True
         With _filterTable
             .BeginUpdate()
-            If e.Column = _columnSorter.gdd Then
+            If e.Column = _columnSorter.GetSortColumn Then
 
-                If _columnSorter.gkb = SortOrder.Ascending Then
+                If _columnSorter.GetSortOrder = SortOrder.Ascending Then
 
-                    _columnSorter.gdd(SortOrder.Descending)
+                    _columnSorter.SetSortOrder(SortOrder.Descending)
                 Else
 
-                    _columnSorter.gdd(SortOrder.Ascending)
+                    _columnSorter.SetSortOrder(SortOrder.Ascending)
                 End If
             Else
 
-                _columnSorter.gdd(e.Column)
-                _columnSorter.gdd(SortOrder.Ascending)
+                _columnSorter.SetSortColumn(e.Column)
+                _columnSorter.SetSortOrder(SortOrder.Ascending)
             End If
             .Sort()
 

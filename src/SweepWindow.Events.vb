@@ -303,8 +303,8 @@ Partial Friend NotInheritable Class SweepWindow
 
     _isArmed = True
     'Reset the column sorter
-    _columnSorter.gdd(0)
-    _columnSorter.gdd(SortOrder.None)
+    _columnSorter.SetSortColumn(0)
+    _columnSorter.SetSortOrder(SortOrder.None)
     'Suspend list updating
     ItemList.SuspendLayout()
     'Remove listed items
@@ -619,16 +619,16 @@ Partial Friend NotInheritable Class SweepWindow
       .BeginUpdate()
 
       'Reverse the sort order if the same column is clicked again
-      If e.Column = _columnSorter.gdd() Then
-        If _columnSorter.gkb() = SortOrder.Ascending Then
-          _columnSorter.gdd(SortOrder.Descending)
+      If e.Column = _columnSorter.GetSortColumn() Then
+        If _columnSorter.GetSortOrder() = SortOrder.Ascending Then
+          _columnSorter.SetSortOrder(SortOrder.Descending)
         Else
-          _columnSorter.gdd(SortOrder.Ascending)
+          _columnSorter.SetSortOrder(SortOrder.Ascending)
         End If
       Else
         ' Set the column number that is to be sorted; default to ascending.
-        _columnSorter.gdd(e.Column)
-        _columnSorter.gdd(SortOrder.Ascending)
+        _columnSorter.SetSortColumn(e.Column)
+        _columnSorter.SetSortOrder(SortOrder.Ascending)
       End If
 
       'Perform the sort with these new sort options.
