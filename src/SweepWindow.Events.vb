@@ -206,19 +206,19 @@ Partial Friend NotInheritable Class SweepWindow
       If .SelectedText <> String.Empty Then
         ProcessLauncher.OpenWindow(StringLookup.GetString2(-118237660), RichTextBoxResultados.SelectedText)
       Else
-        cir(sender, e)
+        OpenReportInEditor(sender, e)
       End If
     End With
   End Sub
 
   Private Sub OpenFindDialog(ByVal sender As Object, ByVal e As System.EventArgs) Handles Item225A.Click, Item225B.Click, Item225C.Click, PreviewPicture.Click, LogoPicture.Click
     On Error Resume Next
-    ckb(sender, e)
+    ShowPrintPreview(sender, e)
   End Sub
 
   Private Sub FindNextMatch(ByVal sender As Object, ByVal e As System.EventArgs) Handles NewFileMenuItem.Click, Item235.Click
     On Error Resume Next
-    cir(sender, e)
+    OpenReportInEditor(sender, e)
   End Sub
 
   Private Sub RepeatHostLookup(ByVal sender As Object, ByVal e As System.EventArgs) Handles OpenRemoteTCP_UDPToolStripMenuItem.Click
@@ -820,7 +820,7 @@ Partial Friend NotInheritable Class SweepWindow
   ''' <summary>
   ''' Shows the report's pages in a preview window, from which they can be printed.
   ''' </summary>
-  Private Sub ckb(ByVal sender As Object, ByVal e As System.EventArgs)
+  Private Sub ShowPrintPreview(ByVal sender As Object, ByVal e As System.EventArgs)
     Try
       Dim preview As New PrintPreviewDialog
       With preview
@@ -840,7 +840,7 @@ Partial Friend NotInheritable Class SweepWindow
   ''' <summary>
   ''' Opens the whole report in a new editor window.
   ''' </summary>
-  Private Sub cir(ByVal sender As Object, ByVal e As System.EventArgs)
+  Private Sub OpenReportInEditor(ByVal sender As Object, ByVal e As System.EventArgs)
     On Error Resume Next
     Dim editor As New EditorWindow
     editor.CaptureRtf(RichTextBoxResultados)
