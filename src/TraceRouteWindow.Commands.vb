@@ -199,22 +199,22 @@ Partial Friend NotInheritable Class TraceRouteWindow
 
     Private Sub RelayCommandH(ByVal sender As Object, ByVal e As EventArgs) Handles ToolMenuItem2.Click
         On Error Resume Next
-        ForwardToBul(sender, e)
+        ForwardToInsertBoldTag(sender, e)
     End Sub
 
     Private Sub RelayCommandI(ByVal sender As Object, ByVal e As EventArgs) Handles ToolMenuItem3.Click
         On Error Resume Next
-        ForwardToBum(sender, e)
+        ForwardToInsertItalicTag(sender, e)
     End Sub
 
     Private Sub RelayCommandJ(ByVal sender As Object, ByVal e As EventArgs) Handles ToolMenuItem4.Click
         On Error Resume Next
-        ForwardToBun(sender, e)
+        ForwardToInsertUnderlineTag(sender, e)
     End Sub
 
     Private Sub RelayCommandK(ByVal sender As Object, ByVal e As EventArgs) Handles ToolMenuItem5.Click
         On Error Resume Next
-        ForwardToBuo(sender, e)
+        ForwardToInsertHeadingTag(sender, e)
     End Sub
 
     Private Sub RelayExportPageImage(ByVal sender As Object, ByVal e As EventArgs) Handles EditorDeTextoToolStripMenuItem.Click

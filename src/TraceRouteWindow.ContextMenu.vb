@@ -781,7 +781,7 @@ Partial Friend NotInheritable Class TraceRouteWindow
     ''' The forwarders below pass sender and e on unchanged. An error in the target handler stops
     ''' that handler and is swallowed by this On Error Resume Next, so nothing is reported.
     ''' </summary>
-    Private Sub ForwardToBqy(ByVal sender As Object, ByVal e As System.EventArgs) Handles EighthToolStripButton.Click
+    Private Sub ForwardToStartSimulation(ByVal sender As Object, ByVal e As System.EventArgs) Handles EighthToolStripButton.Click
         On Error Resume Next
         StartSimulation(sender, e)
     End Sub
@@ -796,62 +796,62 @@ Partial Friend NotInheritable Class TraceRouteWindow
         OnResetClick(sender, e)
     End Sub
 
-    Private Sub ForwardToBuk(ByVal sender As Object, ByVal e As System.EventArgs) Handles PopupMenuItem1.Click
+    Private Sub ForwardToInsertLinkTag(ByVal sender As Object, ByVal e As System.EventArgs) Handles PopupMenuItem1.Click
         On Error Resume Next
         InsertLinkTag(sender, e)
     End Sub
 
-    Private Sub ForwardToBul(ByVal sender As Object, ByVal e As System.EventArgs) Handles PopupMenuItem2.Click
+    Private Sub ForwardToInsertBoldTag(ByVal sender As Object, ByVal e As System.EventArgs) Handles PopupMenuItem2.Click
         On Error Resume Next
         InsertBoldTag(sender, e)
     End Sub
 
-    Private Sub ForwardToBum(ByVal sender As Object, ByVal e As System.EventArgs) Handles PopupMenuItem3.Click
+    Private Sub ForwardToInsertItalicTag(ByVal sender As Object, ByVal e As System.EventArgs) Handles PopupMenuItem3.Click
         On Error Resume Next
         InsertItalicTag(sender, e)
     End Sub
 
-    Private Sub ForwardToBun(ByVal sender As Object, ByVal e As System.EventArgs) Handles PopupMenuItem4.Click
+    Private Sub ForwardToInsertUnderlineTag(ByVal sender As Object, ByVal e As System.EventArgs) Handles PopupMenuItem4.Click
         On Error Resume Next
         InsertUnderlineTag(sender, e)
     End Sub
 
-    Private Sub ForwardToBuo(ByVal sender As Object, ByVal e As System.EventArgs) Handles PopupMenuItem5.Click
+    Private Sub ForwardToInsertHeadingTag(ByVal sender As Object, ByVal e As System.EventArgs) Handles PopupMenuItem5.Click
         On Error Resume Next
         InsertHeadingTag(sender, e)
     End Sub
 
-    Private Sub ForwardToBup(ByVal sender As Object, ByVal e As System.EventArgs) Handles PopupMenuItem6.Click
+    Private Sub ForwardToInsertQuoteTag(ByVal sender As Object, ByVal e As System.EventArgs) Handles PopupMenuItem6.Click
         On Error Resume Next
         InsertQuoteTag(sender, e)
     End Sub
 
-    Private Sub ForwardToBus(ByVal sender As Object, ByVal e As System.EventArgs) Handles PopupMenuItem7.Click
+    Private Sub ForwardToInsertCodeTag(ByVal sender As Object, ByVal e As System.EventArgs) Handles PopupMenuItem7.Click
         On Error Resume Next
         InsertCodeTag(sender, e)
     End Sub
 
-    Private Sub ForwardToBut(ByVal sender As Object, ByVal e As System.EventArgs) Handles PopupMenuItem8.Click
+    Private Sub ForwardToInsertImageTag(ByVal sender As Object, ByVal e As System.EventArgs) Handles PopupMenuItem8.Click
         On Error Resume Next
         InsertImageTag(sender, e)
     End Sub
 
-    Private Sub ForwardToBuu(ByVal sender As Object, ByVal e As System.EventArgs) Handles PopupMenuItem9.Click
+    Private Sub ForwardToInsertTableTag(ByVal sender As Object, ByVal e As System.EventArgs) Handles PopupMenuItem9.Click
         On Error Resume Next
         InsertTableTag(sender, e)
     End Sub
 
-    Private Sub ForwardToBuv(ByVal sender As Object, ByVal e As System.EventArgs) Handles PopupMenuItem10.Click
+    Private Sub ForwardToInsertListTag(ByVal sender As Object, ByVal e As System.EventArgs) Handles PopupMenuItem10.Click
         On Error Resume Next
         InsertListTag(sender, e)
     End Sub
 
-    Private Sub ForwardToBuw(ByVal sender As Object, ByVal e As System.EventArgs) Handles PopupMenuItem11.Click
+    Private Sub ForwardToInsertQuoteBlock(ByVal sender As Object, ByVal e As System.EventArgs) Handles PopupMenuItem11.Click
         On Error Resume Next
         InsertQuoteBlock(sender, e)
     End Sub
 
-    Private Sub ForwardToBux(ByVal sender As Object, ByVal e As System.EventArgs) Handles PopupMenuItem12.Click
+    Private Sub ForwardToInsertRule(ByVal sender As Object, ByVal e As System.EventArgs) Handles PopupMenuItem12.Click
         On Error Resume Next
         InsertRule(sender, e)
     End Sub
