@@ -166,7 +166,7 @@ Partial Friend NotInheritable Class SweepWindow
 
   Private Sub SaveReport(ByVal sender As Object, ByVal e As System.EventArgs) Handles Item221A.Click, LastPageButton.Click
     On Error Resume Next
-    ForwardToChg(sender, e)
+    ForwardToRefreshView(sender, e)
   End Sub
 
   Private Sub LookUpSelectedWord(ByVal sender As Object, ByVal e As System.EventArgs) Handles LocalIPAddressHostCmd.Click, ActualSizeMenuItem.Click

@@ -606,92 +606,92 @@ Partial Friend NotInheritable Class SweepWindow
     ''' Each ForwardTo handler only passes its sender and arguments on. The error guard stops a
     ''' failure in the target handler from leaving the event.
     ''' </summary>
-    Private Sub ForwardToCel(sender As Object, e As EventArgs) Handles HelpToolButton.Click
+    Private Sub ForwardToStartSampling(sender As Object, e As EventArgs) Handles HelpToolButton.Click
         On Error Resume Next
         StartSampling(sender, e)
     End Sub
 
-    Private Sub ForwardToChc(sender As Object, e As EventArgs) Handles ToolStripButtonAbrir.Click
+    Private Sub ForwardToTogglePause(sender As Object, e As EventArgs) Handles ToolStripButtonAbrir.Click
         On Error Resume Next
         TogglePause(sender, e)
     End Sub
 
-    Private Sub ForwardToChb(sender As Object, e As EventArgs) Handles ToolStripButtonParar.Click
+    Private Sub ForwardToStopSampling(sender As Object, e As EventArgs) Handles ToolStripButtonParar.Click
         On Error Resume Next
         StopSampling(sender, e)
     End Sub
 
-    Private Sub ForwardToCkf(sender As Object, e As EventArgs) Handles FirstPageButton.Click
+    Private Sub ForwardToLookUpSelectedWord(sender As Object, e As EventArgs) Handles FirstPageButton.Click
         On Error Resume Next
         LookUpSelectedWord(sender, e)
     End Sub
 
-    Private Sub ForwardToCkg(sender As Object, e As EventArgs) Handles NewToolButton.Click
+    Private Sub ForwardToLookUpSelectedPhrase(sender As Object, e As EventArgs) Handles NewToolButton.Click
         On Error Resume Next
         LookUpSelectedPhrase(sender, e)
     End Sub
 
-    Private Sub ForwardToCkh(sender As Object, e As EventArgs) Handles LocalTCP_IPToolStripMenuItem.Click
+    Private Sub ForwardToLookUpSelectedCode(sender As Object, e As EventArgs) Handles LocalTCP_IPToolStripMenuItem.Click
         On Error Resume Next
         LookUpSelectedCode(sender, e)
     End Sub
 
-    Private Sub ForwardToCki(sender As Object, e As EventArgs) Handles SaveToolButton.Click
+    Private Sub ForwardToLookUpSelectedAddress(sender As Object, e As EventArgs) Handles SaveToolButton.Click
         On Error Resume Next
         LookUpSelectedAddress(sender, e)
     End Sub
 
-    Private Sub ForwardToCkj(sender As Object, e As EventArgs) Handles PrintToolButton.Click
+    Private Sub ForwardToLookUpSelectedUser(sender As Object, e As EventArgs) Handles PrintToolButton.Click
         On Error Resume Next
         LookUpSelectedUser(sender, e)
     End Sub
 
-    Private Sub ForwardToCkk(sender As Object, e As EventArgs) Handles RemoteTCP_UDPToolStripMenuItem.Click
+    Private Sub ForwardToLookUpSelectedHost(sender As Object, e As EventArgs) Handles RemoteTCP_UDPToolStripMenuItem.Click
         On Error Resume Next
         LookUpSelectedHost(sender, e)
     End Sub
 
-    Private Sub ForwardToCkp(sender As Object, e As EventArgs) Handles FullScreenButton.Click
+    Private Sub ForwardToLookUpSelectedDate(sender As Object, e As EventArgs) Handles FullScreenButton.Click
         On Error Resume Next
         LookUpSelectedDate(sender, e)
     End Sub
 
-    Private Sub ForwardToCkq(sender As Object, e As EventArgs) Handles IP_DeterminationToolStripMenuItem.Click
+    Private Sub ForwardToFilterSelectedValue(sender As Object, e As EventArgs) Handles IP_DeterminationToolStripMenuItem.Click
         On Error Resume Next
         FilterSelectedValue(sender, e)
     End Sub
 
-    Private Sub ForwardToCkr(sender As Object, e As EventArgs) Handles FTP_26_ToolStripMenuItem.Click
+    Private Sub ForwardToFilterSelectedName(sender As Object, e As EventArgs) Handles FTP_26_ToolStripMenuItem.Click
         On Error Resume Next
         FilterSelectedName(sender, e)
     End Sub
 
-    Private Sub ForwardToCks(sender As Object, e As EventArgs) Handles EMail_25_ToolStripMenuItem.Click
+    Private Sub ForwardToFilterSelectedKind(sender As Object, e As EventArgs) Handles EMail_25_ToolStripMenuItem.Click
         On Error Resume Next
         FilterSelectedKind(sender, e)
     End Sub
 
-    Private Sub ForwardToCkt(sender As Object, e As EventArgs) Handles HTTP_80_ToolStripMenuItem.Click
+    Private Sub ForwardToFilterSelectedSource(sender As Object, e As EventArgs) Handles HTTP_80_ToolStripMenuItem.Click
         On Error Resume Next
         FilterSelectedSource(sender, e)
     End Sub
 
-    Private Sub ForwardToCku(sender As Object, e As EventArgs) Handles IMAP_SSL_993_ToolStripMenuItem.Click
+    Private Sub ForwardToFilterSelectedTarget(sender As Object, e As EventArgs) Handles IMAP_SSL_993_ToolStripMenuItem.Click
         On Error Resume Next
         FilterSelectedTarget(sender, e)
     End Sub
 
-    Private Sub ForwardToCkv(sender As Object, e As EventArgs) Handles SMTP_SSL_465_ToolStripMenuItem.Click
+    Private Sub ForwardToLookUpSelectedIp(sender As Object, e As EventArgs) Handles SMTP_SSL_465_ToolStripMenuItem.Click
         On Error Resume Next
         LookUpSelectedIp(sender, e)
     End Sub
 
-    Private Sub ForwardToCkw(sender As Object, e As EventArgs) Handles LocalUDP_68_ToolStripMenuItem.Click
+    Private Sub ForwardToLookUpSelectedSession(sender As Object, e As EventArgs) Handles LocalUDP_68_ToolStripMenuItem.Click
         On Error Resume Next
         LookUpSelectedSession(sender, e)
     End Sub
 
-    Private Sub ForwardToCkx(sender As Object, e As EventArgs) Handles RemoteUDP_123_ToolStripMenuItem.Click
+    Private Sub ForwardToLookUpSelectedUrl(sender As Object, e As EventArgs) Handles RemoteUDP_123_ToolStripMenuItem.Click
         On Error Resume Next
         LookUpSelectedUrl(sender, e)
     End Sub
@@ -764,7 +764,7 @@ Partial Friend NotInheritable Class SweepWindow
     ''' <summary>
     ''' Calls RefreshView without passing on sender or e.
     ''' </summary>
-    Private Sub ForwardToChg(sender As Object, e As EventArgs) Handles Item221B.Click
+    Private Sub ForwardToRefreshView(sender As Object, e As EventArgs) Handles Item221B.Click
         On Error Resume Next
         RefreshView()
     End Sub
