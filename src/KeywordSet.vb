@@ -14,7 +14,7 @@ Friend Class KeywordSet
         Return _fields
     End Function
 
-    ''' <summary>The same fields as MACSplited, under the name SweepWindow.3 uses.</summary>
+    ''' <summary>The same fields as MACSplited, under the name the sweep window uses.</summary>
     Friend Function Fields() As String()
         Return MACSplited()
     End Function

@@ -671,7 +671,7 @@ Partial Friend NotInheritable Class SettingsWindow
 
     Private Sub OnSaveClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
         On Error Resume Next
-        FindReplace()
+        SaveText()
     End Sub
 
     Private Sub OnOpenClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
@@ -760,12 +760,12 @@ Partial Friend NotInheritable Class SettingsWindow
 
 
     ''' <summary>
-    ''' Runs FindReplace and nothing else.
+    ''' Runs SaveText and nothing else.
     ''' </summary>
-    Private Sub RefreshView(ByVal sender As System.Object, _
+    Private Sub OnSaveMenuClick(ByVal sender As System.Object, _
                     ByVal e As System.EventArgs) Handles GravarToolStripMenuItem.Click, BFBotGuardar.Click, MenuGravar.Click
         On Error Resume Next
-        FindReplace()
+        SaveText()
     End Sub
 
     ''' <summary>
@@ -939,7 +939,7 @@ Partial Friend NotInheritable Class SettingsWindow
     ''' Saves the text area to the file chosen in the save dialog, as rich text when the name ends
     ''' in .rtf and as plain text otherwise.
     ''' </summary>
-    Private Sub FindReplace()
+    Private Sub SaveText()
         If SaveFileDialog.ShowDialog(Me) <> Windows.Forms.DialogResult.OK Then Exit Sub
         If SaveFileDialog.FileName.ToLower.EndsWith(".rtf") Then
             BoxEditorDeTexto.SaveFile(SaveFileDialog.FileName, RichTextBoxStreamType.RichText)

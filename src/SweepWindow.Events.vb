@@ -166,7 +166,7 @@ Partial Friend NotInheritable Class SweepWindow
 
   Private Sub SaveReport(ByVal sender As Object, ByVal e As System.EventArgs) Handles Item221A.Click, LastPageButton.Click
     On Error Resume Next
-    ForwardToRefreshView(sender, e)
+    ForwardToSaveReportText(sender, e)
   End Sub
 
   Private Sub LookUpSelectedWord(ByVal sender As Object, ByVal e As System.EventArgs) Handles LocalIPAddressHostCmd.Click, ActualSizeMenuItem.Click
@@ -202,7 +202,7 @@ Partial Friend NotInheritable Class SweepWindow
   Private Sub CopyOrSearchSelection(ByVal sender As Object, ByVal e As System.EventArgs) Handles LocalizeHostAddress.Click
     On Error Resume Next
     With RichTextBoxResultados
-      ' With a selection this opens a lookup. Otherwise it behaves the same as FindNextMatch.
+      ' With a selection this opens a lookup. Otherwise it behaves the same as ForwardToOpenReportInEditor.
       If .SelectedText <> String.Empty Then
         ProcessLauncher.OpenWindow(StringLookup.GetString2(-118237660), RichTextBoxResultados.SelectedText)
       Else
@@ -211,12 +211,12 @@ Partial Friend NotInheritable Class SweepWindow
     End With
   End Sub
 
-  Private Sub OpenFindDialog(ByVal sender As Object, ByVal e As System.EventArgs) Handles Item225A.Click, Item225B.Click, Item225C.Click, PreviewPicture.Click, LogoPicture.Click
+  Private Sub ForwardToShowPrintPreview(ByVal sender As Object, ByVal e As System.EventArgs) Handles Item225A.Click, Item225B.Click, Item225C.Click, PreviewPicture.Click, LogoPicture.Click
     On Error Resume Next
     ShowPrintPreview(sender, e)
   End Sub
 
-  Private Sub FindNextMatch(ByVal sender As Object, ByVal e As System.EventArgs) Handles NewFileMenuItem.Click, Item235.Click
+  Private Sub ForwardToOpenReportInEditor(ByVal sender As Object, ByVal e As System.EventArgs) Handles NewFileMenuItem.Click, Item235.Click
     On Error Resume Next
     OpenReportInEditor(sender, e)
   End Sub
@@ -851,7 +851,7 @@ Partial Friend NotInheritable Class SweepWindow
   ''' <summary>
   ''' Writes the report as plain text to the file chosen in SaveDialog.
   ''' </summary>
-  Private Sub RefreshView()
+  Private Sub SaveReportText()
     On Error Resume Next
     If SaveDialog.ShowDialog() = DialogResult.OK Then
       FileWriter.WriteText(SaveDialog.FileName, RichTextBoxResultados.Text)

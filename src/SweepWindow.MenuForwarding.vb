@@ -762,11 +762,11 @@ Partial Friend NotInheritable Class SweepWindow
     End Sub
 
     ''' <summary>
-    ''' Calls RefreshView without passing on sender or e.
+    ''' Calls SaveReportText without passing on sender or e.
     ''' </summary>
-    Private Sub ForwardToRefreshView(sender As Object, e As EventArgs) Handles Item221B.Click
+    Private Sub ForwardToSaveReportText(sender As Object, e As EventArgs) Handles Item221B.Click
         On Error Resume Next
-        RefreshView()
+        SaveReportText()
     End Sub
 
 #End Region

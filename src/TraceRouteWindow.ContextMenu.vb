@@ -786,12 +786,12 @@ Partial Friend NotInheritable Class TraceRouteWindow
         StartSimulation(sender, e)
     End Sub
 
-    Private Sub ForwardToLeftClickRelease(ByVal sender As Object, ByVal e As System.EventArgs) Handles SecondButtonToolStripItem.Click
+    Private Sub ForwardToToggleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles SecondButtonToolStripItem.Click
         On Error Resume Next
         OnToggleClick(sender, e)
     End Sub
 
-    Private Sub ForwardToContextMenu(ByVal sender As Object, ByVal e As System.EventArgs) Handles FirstButtonToolStripItem.Click
+    Private Sub ForwardToResetClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles FirstButtonToolStripItem.Click
         On Error Resume Next
         OnResetClick(sender, e)
     End Sub
