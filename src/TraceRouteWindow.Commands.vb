@@ -8,19 +8,19 @@ Partial Friend NotInheritable Class TraceRouteWindow
     ''' Every relay handler uses On Error Resume Next, so an error in the handler it forwards to
     ''' never reaches the event source.
     ''' </summary>
-    Private Sub RelayCommandA(ByVal sender As Object, ByVal e As EventArgs) Handles PopupMenuItem13.Click
+    Private Sub ForwardToOpenWindowForMenuItem13(ByVal sender As Object, ByVal e As EventArgs) Handles PopupMenuItem13.Click
         On Error Resume Next
-        InsertNoteTag(sender, e)
+        OpenWindowForMenuItem13(sender, e)
     End Sub
 
-    Private Sub RelayCommandB(ByVal sender As Object, ByVal e As EventArgs) Handles PopupMenuItem14.Click
+    Private Sub ForwardToOpenWindowForMenuItem14(ByVal sender As Object, ByVal e As EventArgs) Handles PopupMenuItem14.Click
         On Error Resume Next
-        InsertWarningTag(sender, e)
+        OpenWindowForMenuItem14(sender, e)
     End Sub
 
-    Private Sub RelayCommandC(ByVal sender As Object, ByVal e As EventArgs) Handles PopupMenuItem15.Click
+    Private Sub ForwardToOpenWindowForMenuItem15(ByVal sender As Object, ByVal e As EventArgs) Handles PopupMenuItem15.Click
         On Error Resume Next
-        InsertInfoTag(sender, e)
+        OpenWindowForMenuItem15(sender, e)
     End Sub
 
     Private Sub ZoomOut(ByVal sender As Object, ByVal e As EventArgs) Handles TwelfthToolStripButton.Click
@@ -192,29 +192,29 @@ Partial Friend NotInheritable Class TraceRouteWindow
         OnResetClick(sender, e)
     End Sub
 
-    Private Sub RelayCommandG(ByVal sender As Object, ByVal e As EventArgs) Handles ToolMenuItem1.Click
+    Private Sub RelayOpenWindowForFirstMenuItem(ByVal sender As Object, ByVal e As EventArgs) Handles ToolMenuItem1.Click
         On Error Resume Next
-        InsertLinkTag(sender, e)
+        OpenWindowForFirstMenuItem(sender, e)
     End Sub
 
-    Private Sub RelayCommandH(ByVal sender As Object, ByVal e As EventArgs) Handles ToolMenuItem2.Click
+    Private Sub RelayOpenWindowForSecondMenuItem(ByVal sender As Object, ByVal e As EventArgs) Handles ToolMenuItem2.Click
         On Error Resume Next
-        ForwardToInsertBoldTag(sender, e)
+        ForwardToOpenWindowForSecondMenuItem(sender, e)
     End Sub
 
-    Private Sub RelayCommandI(ByVal sender As Object, ByVal e As EventArgs) Handles ToolMenuItem3.Click
+    Private Sub RelayOpenWindowForMenuItem3(ByVal sender As Object, ByVal e As EventArgs) Handles ToolMenuItem3.Click
         On Error Resume Next
-        ForwardToInsertItalicTag(sender, e)
+        ForwardToOpenWindowForMenuItem3(sender, e)
     End Sub
 
-    Private Sub RelayCommandJ(ByVal sender As Object, ByVal e As EventArgs) Handles ToolMenuItem4.Click
+    Private Sub RelayOpenWindowForMenuItem4(ByVal sender As Object, ByVal e As EventArgs) Handles ToolMenuItem4.Click
         On Error Resume Next
-        ForwardToInsertUnderlineTag(sender, e)
+        ForwardToOpenWindowForMenuItem4(sender, e)
     End Sub
 
-    Private Sub RelayCommandK(ByVal sender As Object, ByVal e As EventArgs) Handles ToolMenuItem5.Click
+    Private Sub RelayOpenWindowForMenuItem5(ByVal sender As Object, ByVal e As EventArgs) Handles ToolMenuItem5.Click
         On Error Resume Next
-        ForwardToInsertHeadingTag(sender, e)
+        ForwardToOpenWindowForMenuItem5(sender, e)
     End Sub
 
     Private Sub RelayExportPageImage(ByVal sender As Object, ByVal e As EventArgs) Handles EditorDeTextoToolStripMenuItem.Click
@@ -222,9 +222,9 @@ Partial Friend NotInheritable Class TraceRouteWindow
         ExportPageImage(sender, e)
     End Sub
 
-    Private Sub RelayCommandL(ByVal sender As Object, ByVal e As EventArgs) Handles ToolMenuItem6.Click
+    Private Sub RelayOpenWindowForMenuItem6(ByVal sender As Object, ByVal e As EventArgs) Handles ToolMenuItem6.Click
         On Error Resume Next
-        InsertQuoteTag(sender, e)
+        OpenWindowForMenuItem6(sender, e)
     End Sub
 
     Private Sub RelaySaveClick(ByVal sender As Object, ByVal e As EventArgs) Handles GravarToolStripMenuItem.Click
@@ -296,49 +296,49 @@ Partial Friend NotInheritable Class TraceRouteWindow
         ProcessLauncher.OpenWindow(StringLookup.GetString2(-118237074), String.Empty)
     End Sub
 
-    Private Sub RelayCommandQ(ByVal sender As Object, ByVal e As EventArgs) Handles ToolMenuItem7.Click
+    Private Sub RelayOpenWindowForMenuItem7(ByVal sender As Object, ByVal e As EventArgs) Handles ToolMenuItem7.Click
         On Error Resume Next
-        InsertCodeTag(sender, e)
+        OpenWindowForMenuItem7(sender, e)
     End Sub
 
-    Private Sub RelayCommandR(ByVal sender As Object, ByVal e As EventArgs) Handles ToolMenuItem8.Click
+    Private Sub RelayLaunchToolForMenuItem8(ByVal sender As Object, ByVal e As EventArgs) Handles ToolMenuItem8.Click
         On Error Resume Next
-        InsertImageTag(sender, e)
+        LaunchToolForMenuItem8(sender, e)
     End Sub
 
-    Private Sub RelayCommandS(ByVal sender As Object, ByVal e As EventArgs) Handles ToolMenuItem9.Click
+    Private Sub RelayLaunchToolForMenuItem9(ByVal sender As Object, ByVal e As EventArgs) Handles ToolMenuItem9.Click
         On Error Resume Next
-        InsertTableTag(sender, e)
+        LaunchToolForMenuItem9(sender, e)
     End Sub
 
-    Private Sub RelayCommandT(ByVal sender As Object, ByVal e As EventArgs) Handles ToolMenuItem10.Click
+    Private Sub RelayLaunchToolForMenuItem10(ByVal sender As Object, ByVal e As EventArgs) Handles ToolMenuItem10.Click
         On Error Resume Next
-        InsertListTag(sender, e)
+        LaunchToolForMenuItem10(sender, e)
     End Sub
 
-    Private Sub RelayCommandU(ByVal sender As Object, ByVal e As EventArgs) Handles ToolMenuItem11.Click
+    Private Sub RelayLaunchToolForMenuItem11(ByVal sender As Object, ByVal e As EventArgs) Handles ToolMenuItem11.Click
         On Error Resume Next
-        InsertQuoteBlock(sender, e)
+        LaunchToolForMenuItem11(sender, e)
     End Sub
 
-    Private Sub RelayCommandV(ByVal sender As Object, ByVal e As EventArgs) Handles ToolMenuItem12.Click
+    Private Sub RelayLaunchToolForMenuItem12(ByVal sender As Object, ByVal e As EventArgs) Handles ToolMenuItem12.Click
         On Error Resume Next
-        InsertRule(sender, e)
+        LaunchToolForMenuItem12(sender, e)
     End Sub
 
-    Private Sub RelayCommandW(ByVal sender As Object, ByVal e As EventArgs) Handles ToolMenuItem13.Click
+    Private Sub RelayOpenWindowForMenuItem13(ByVal sender As Object, ByVal e As EventArgs) Handles ToolMenuItem13.Click
         On Error Resume Next
-        InsertNoteTag(sender, e)
+        OpenWindowForMenuItem13(sender, e)
     End Sub
 
-    Private Sub RelayCommandX(ByVal sender As Object, ByVal e As EventArgs) Handles ToolMenuItem14.Click
+    Private Sub RelayOpenWindowForMenuItem14(ByVal sender As Object, ByVal e As EventArgs) Handles ToolMenuItem14.Click
         On Error Resume Next
-        InsertWarningTag(sender, e)
+        OpenWindowForMenuItem14(sender, e)
     End Sub
 
-    Private Sub RelayCommandY(ByVal sender As Object, ByVal e As EventArgs) Handles ToolMenuItem15.Click
+    Private Sub RelayOpenWindowForMenuItem15(ByVal sender As Object, ByVal e As EventArgs) Handles ToolMenuItem15.Click
         On Error Resume Next
-        InsertInfoTag(sender, e)
+        OpenWindowForMenuItem15(sender, e)
     End Sub
 
     '   Save Picture #1

@@ -796,64 +796,64 @@ Partial Friend NotInheritable Class TraceRouteWindow
         OnResetClick(sender, e)
     End Sub
 
-    Private Sub ForwardToInsertLinkTag(ByVal sender As Object, ByVal e As System.EventArgs) Handles PopupMenuItem1.Click
+    Private Sub ForwardToOpenWindowForFirstMenuItem(ByVal sender As Object, ByVal e As System.EventArgs) Handles PopupMenuItem1.Click
         On Error Resume Next
-        InsertLinkTag(sender, e)
+        OpenWindowForFirstMenuItem(sender, e)
     End Sub
 
-    Private Sub ForwardToInsertBoldTag(ByVal sender As Object, ByVal e As System.EventArgs) Handles PopupMenuItem2.Click
+    Private Sub ForwardToOpenWindowForSecondMenuItem(ByVal sender As Object, ByVal e As System.EventArgs) Handles PopupMenuItem2.Click
         On Error Resume Next
-        InsertBoldTag(sender, e)
+        OpenWindowForSecondMenuItem(sender, e)
     End Sub
 
-    Private Sub ForwardToInsertItalicTag(ByVal sender As Object, ByVal e As System.EventArgs) Handles PopupMenuItem3.Click
+    Private Sub ForwardToOpenWindowForMenuItem3(ByVal sender As Object, ByVal e As System.EventArgs) Handles PopupMenuItem3.Click
         On Error Resume Next
-        InsertItalicTag(sender, e)
+        OpenWindowForMenuItem3(sender, e)
     End Sub
 
-    Private Sub ForwardToInsertUnderlineTag(ByVal sender As Object, ByVal e As System.EventArgs) Handles PopupMenuItem4.Click
+    Private Sub ForwardToOpenWindowForMenuItem4(ByVal sender As Object, ByVal e As System.EventArgs) Handles PopupMenuItem4.Click
         On Error Resume Next
-        InsertUnderlineTag(sender, e)
+        OpenWindowForMenuItem4(sender, e)
     End Sub
 
-    Private Sub ForwardToInsertHeadingTag(ByVal sender As Object, ByVal e As System.EventArgs) Handles PopupMenuItem5.Click
+    Private Sub ForwardToOpenWindowForMenuItem5(ByVal sender As Object, ByVal e As System.EventArgs) Handles PopupMenuItem5.Click
         On Error Resume Next
-        InsertHeadingTag(sender, e)
+        OpenWindowForMenuItem5(sender, e)
     End Sub
 
-    Private Sub ForwardToInsertQuoteTag(ByVal sender As Object, ByVal e As System.EventArgs) Handles PopupMenuItem6.Click
+    Private Sub ForwardToOpenWindowForMenuItem6(ByVal sender As Object, ByVal e As System.EventArgs) Handles PopupMenuItem6.Click
         On Error Resume Next
-        InsertQuoteTag(sender, e)
+        OpenWindowForMenuItem6(sender, e)
     End Sub
 
-    Private Sub ForwardToInsertCodeTag(ByVal sender As Object, ByVal e As System.EventArgs) Handles PopupMenuItem7.Click
+    Private Sub ForwardToOpenWindowForMenuItem7(ByVal sender As Object, ByVal e As System.EventArgs) Handles PopupMenuItem7.Click
         On Error Resume Next
-        InsertCodeTag(sender, e)
+        OpenWindowForMenuItem7(sender, e)
     End Sub
 
-    Private Sub ForwardToInsertImageTag(ByVal sender As Object, ByVal e As System.EventArgs) Handles PopupMenuItem8.Click
+    Private Sub ForwardToLaunchToolForMenuItem8(ByVal sender As Object, ByVal e As System.EventArgs) Handles PopupMenuItem8.Click
         On Error Resume Next
-        InsertImageTag(sender, e)
+        LaunchToolForMenuItem8(sender, e)
     End Sub
 
-    Private Sub ForwardToInsertTableTag(ByVal sender As Object, ByVal e As System.EventArgs) Handles PopupMenuItem9.Click
+    Private Sub ForwardToLaunchToolForMenuItem9(ByVal sender As Object, ByVal e As System.EventArgs) Handles PopupMenuItem9.Click
         On Error Resume Next
-        InsertTableTag(sender, e)
+        LaunchToolForMenuItem9(sender, e)
     End Sub
 
-    Private Sub ForwardToInsertListTag(ByVal sender As Object, ByVal e As System.EventArgs) Handles PopupMenuItem10.Click
+    Private Sub ForwardToLaunchToolForMenuItem10(ByVal sender As Object, ByVal e As System.EventArgs) Handles PopupMenuItem10.Click
         On Error Resume Next
-        InsertListTag(sender, e)
+        LaunchToolForMenuItem10(sender, e)
     End Sub
 
-    Private Sub ForwardToInsertQuoteBlock(ByVal sender As Object, ByVal e As System.EventArgs) Handles PopupMenuItem11.Click
+    Private Sub ForwardToLaunchToolForMenuItem11(ByVal sender As Object, ByVal e As System.EventArgs) Handles PopupMenuItem11.Click
         On Error Resume Next
-        InsertQuoteBlock(sender, e)
+        LaunchToolForMenuItem11(sender, e)
     End Sub
 
-    Private Sub ForwardToInsertRule(ByVal sender As Object, ByVal e As System.EventArgs) Handles PopupMenuItem12.Click
+    Private Sub ForwardToLaunchToolForMenuItem12(ByVal sender As Object, ByVal e As System.EventArgs) Handles PopupMenuItem12.Click
         On Error Resume Next
-        InsertRule(sender, e)
+        LaunchToolForMenuItem12(sender, e)
     End Sub
 
 #End Region

@@ -256,32 +256,32 @@ Partial Class TraceRouteWindow
         SaveClick(sender, e)
     End Sub
 
-    Private Sub InsertLinkTag(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FirstMenuItem.Click
+    Private Sub OpenWindowForFirstMenuItem(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles FirstMenuItem.Click
         On Error Resume Next
         ProcessLauncher.OpenWindow(StringLookup.GetString2(-118236858), MainRichTextBox.SelectedText)
     End Sub
 
-    Private Sub InsertBoldTag(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SecondMenuItem.Click
+    Private Sub OpenWindowForSecondMenuItem(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SecondMenuItem.Click
         On Error Resume Next
         ProcessLauncher.OpenWindow(StringLookup.GetString2(-118236895), MainRichTextBox.SelectedText)
     End Sub
 
-    Private Sub InsertItalicTag(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem3.Click
+    Private Sub OpenWindowForMenuItem3(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem3.Click
         On Error Resume Next
         ProcessLauncher.OpenWindow(StringLookup.GetString2(-118236904), MainRichTextBox.SelectedText)
     End Sub
 
-    Private Sub InsertUnderlineTag(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem4.Click
+    Private Sub OpenWindowForMenuItem4(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem4.Click
         On Error Resume Next
         ProcessLauncher.OpenWindow(StringLookup.GetString2(-118236688), MainRichTextBox.SelectedText)
     End Sub
 
-    Private Sub InsertHeadingTag(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem5.Click
+    Private Sub OpenWindowForMenuItem5(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem5.Click
         On Error Resume Next
         ProcessLauncher.OpenWindow(StringLookup.GetString2(-118236700), MainRichTextBox.SelectedText)
     End Sub
 
-    Private Sub InsertQuoteTag(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem6.Click
+    Private Sub OpenWindowForMenuItem6(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem6.Click
         On Error Resume Next
         ProcessLauncher.OpenWindow(StringLookup.GetString2(-118236707), MainRichTextBox.SelectedText)
     End Sub
@@ -302,47 +302,47 @@ Partial Class TraceRouteWindow
         PrintPreviewClick(sender, e)
     End Sub
 
-    Private Sub InsertCodeTag(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem7.Click
+    Private Sub OpenWindowForMenuItem7(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem7.Click
         On Error Resume Next
         ProcessLauncher.OpenWindow(StringLookup.GetString2(-118242681), MainRichTextBox.SelectedText)
     End Sub
 
-    Private Sub InsertImageTag(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem8.Click
+    Private Sub LaunchToolForMenuItem8(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem8.Click
         On Error Resume Next
         ProcessLauncher.LaunchTool(StringLookup.GetString2(-118236724), MainRichTextBox.SelectedText)
     End Sub
 
-    Private Sub InsertTableTag(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem9.Click
+    Private Sub LaunchToolForMenuItem9(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem9.Click
         On Error Resume Next
         ProcessLauncher.LaunchTool(StringLookup.GetString2(-118241806), MainRichTextBox.SelectedText)
     End Sub
 
-    Private Sub InsertListTag(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem10.Click
+    Private Sub LaunchToolForMenuItem10(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem10.Click
         On Error Resume Next
         ProcessLauncher.LaunchTool(StringLookup.GetString2(-118241809), MainRichTextBox.SelectedText)
     End Sub
 
-    Private Sub InsertQuoteBlock(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem11.Click
+    Private Sub LaunchToolForMenuItem11(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem11.Click
         On Error Resume Next
         ProcessLauncher.LaunchTool(StringLookup.GetString2(-118241843), MainRichTextBox.SelectedText)
     End Sub
 
-    Private Sub InsertRule(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem12.Click
+    Private Sub LaunchToolForMenuItem12(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem12.Click
         On Error Resume Next
         ProcessLauncher.LaunchTool(StringLookup.GetString2(-118241882), MainRichTextBox.SelectedText)
     End Sub
 
-    Private Sub InsertNoteTag(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem13.Click
+    Private Sub OpenWindowForMenuItem13(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem13.Click
         On Error Resume Next
         ProcessLauncher.OpenWindow(StringLookup.GetString2(-118236768), MainRichTextBox.SelectedText)
     End Sub
 
-    Private Sub InsertWarningTag(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem14.Click
+    Private Sub OpenWindowForMenuItem14(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem14.Click
         On Error Resume Next
         ProcessLauncher.OpenWindow(StringLookup.GetString2(-118236777), MainRichTextBox.SelectedText)
     End Sub
 
-    Private Sub InsertInfoTag(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem15.Click
+    Private Sub OpenWindowForMenuItem15(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem15.Click
         On Error Resume Next
         ProcessLauncher.OpenWindow(StringLookup.GetString2(-118237068), MainRichTextBox.SelectedText)
     End Sub
