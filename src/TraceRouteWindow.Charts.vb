@@ -9,7 +9,7 @@ Partial Friend NotInheritable Class TraceRouteWindow
 
 #Region " -  Functions  - "
 
-    Private Sub StartSimulation(ByVal sender As Object, ByVal e As System.EventArgs) Handles ThirdButton.Click
+    Private Sub StartTrace(ByVal sender As Object, ByVal e As System.EventArgs) Handles ThirdButton.Click
         On Error Resume Next
 
         ' DoEvents in the wait loop below can deliver another start click while a run is in

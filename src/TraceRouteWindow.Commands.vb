@@ -177,17 +177,17 @@ Partial Friend NotInheritable Class TraceRouteWindow
         ProcessLauncher.OpenWindow(StringLookup.GetString2(-118236806), String.Empty)
     End Sub
 
-    Private Sub RelayCommandD(ByVal sender As Object, ByVal e As EventArgs) Handles btnPlayStartHideTraceroute.Click, btnHideTraceroutePlayStart.Click
+    Private Sub RelayStartTrace(ByVal sender As Object, ByVal e As EventArgs) Handles btnPlayStartHideTraceroute.Click, btnHideTraceroutePlayStart.Click
         On Error Resume Next
-        StartSimulation(sender, e)
+        StartTrace(sender, e)
     End Sub
 
-    Private Sub RelayCommandE(ByVal sender As Object, ByVal e As EventArgs) Handles SecondButtonMenuItem.Click
+    Private Sub RelayToggleClick(ByVal sender As Object, ByVal e As EventArgs) Handles SecondButtonMenuItem.Click
         On Error Resume Next
         OnToggleClick(sender, e)
     End Sub
 
-    Private Sub RelayCommandF(ByVal sender As Object, ByVal e As EventArgs) Handles FirstButtonMenuItem.Click
+    Private Sub RelayResetClick(ByVal sender As Object, ByVal e As EventArgs) Handles FirstButtonMenuItem.Click
         On Error Resume Next
         OnResetClick(sender, e)
     End Sub

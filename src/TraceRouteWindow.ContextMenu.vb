@@ -781,9 +781,9 @@ Partial Friend NotInheritable Class TraceRouteWindow
     ''' The forwarders below pass sender and e on unchanged. An error in the target handler stops
     ''' that handler and is swallowed by this On Error Resume Next, so nothing is reported.
     ''' </summary>
-    Private Sub ForwardToStartSimulation(ByVal sender As Object, ByVal e As System.EventArgs) Handles EighthToolStripButton.Click
+    Private Sub ForwardToStartTrace(ByVal sender As Object, ByVal e As System.EventArgs) Handles EighthToolStripButton.Click
         On Error Resume Next
-        StartSimulation(sender, e)
+        StartTrace(sender, e)
     End Sub
 
     Private Sub ForwardToToggleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles SecondButtonToolStripItem.Click

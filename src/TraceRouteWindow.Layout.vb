@@ -739,7 +739,7 @@ Partial Friend NotInheritable Class TraceRouteWindow
 #End Region
 
         ' Runs last, after layout, showing and tab order are complete.
-        StartSimulation(sender, e)
+        StartTrace(sender, e)
 
     End Sub
 
