@@ -232,26 +232,26 @@ Partial Friend NotInheritable Class TraceRouteWindow
         SaveClick(sender, e)
     End Sub
 
-    Private Sub RelayCommandM(ByVal sender As Object, ByVal e As EventArgs) Handles GravarGrafLinhasToolStripMenuItem.Click
+    Private Sub RelaySaveSecondaryImageClick(ByVal sender As Object, ByVal e As EventArgs) Handles GravarGrafLinhasToolStripMenuItem.Click
         On Error Resume Next
         SaveSecondaryImageClick(sender, e)
     End Sub
 
-    Private Sub RelayCommandN(ByVal sender As Object, ByVal e As EventArgs) Handles GravarGrafQueijoToolStripMenuItem.Click
+    Private Sub RelaySavePrimaryImageClick(ByVal sender As Object, ByVal e As EventArgs) Handles GravarGrafQueijoToolStripMenuItem.Click
         On Error Resume Next
         SavePrimaryImageClick(sender, e)
     End Sub
 
-    Private Sub RelayCommandO(ByVal sender As Object, ByVal e As EventArgs) Handles ImprimirToolStripMenuItem.Click
+    Private Sub RelayPrintPreviewClick(ByVal sender As Object, ByVal e As EventArgs) Handles ImprimirToolStripMenuItem.Click
         On Error Resume Next
         PrintPreviewClick(sender, e)
     End Sub
 
     ''' <summary>
     ''' Two menu entries lead to the same preview, one through this handler and one through
-    ''' RelayCommandO.
+    ''' RelayPrintPreviewClick.
     ''' </summary>
-    Private Sub RelayCommandP(ByVal sender As Object, ByVal e As EventArgs) Handles MenuImprimir.Click
+    Private Sub RelayPrintPreviewClickFromContextMenu(ByVal sender As Object, ByVal e As EventArgs) Handles MenuImprimir.Click
         On Error Resume Next
         PrintPreviewClick(sender, e)
     End Sub

@@ -251,7 +251,7 @@ Partial Class TraceRouteWindow
         MainRichTextBox.SelectAll()
     End Sub
 
-    Private Sub RunSharedAction(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuGravar.Click
+    Private Sub RelaySaveClickFromContextMenu(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuGravar.Click
         On Error Resume Next
         SaveClick(sender, e)
     End Sub
@@ -296,7 +296,7 @@ Partial Class TraceRouteWindow
         End If
     End Sub
 
-    Private Sub PasteFromClipboard(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PreverToolStripMenuItem.Click
+    Private Sub RelayPrintPreviewClickFromPreviewItem(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PreverToolStripMenuItem.Click
         On Error Resume Next
         ' Delegates to PrintPreviewClick and does not read the clipboard.
         PrintPreviewClick(sender, e)
