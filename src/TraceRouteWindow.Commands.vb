@@ -54,7 +54,7 @@ Partial Friend NotInheritable Class TraceRouteWindow
 
     End Sub
 
-    Private Sub ShowSelectionInSidePanel(ByVal sender As Object, ByVal e As EventArgs) Handles FifthToolStripButton.Click
+    Private Sub ShowFindDialog(ByVal sender As Object, ByVal e As EventArgs) Handles FifthToolStripButton.Click
         On Error Resume Next
         MainRichTextBox.Focus()
         ' An empty selection clears the search box instead of leaving the previous term in it.
@@ -80,7 +80,7 @@ Partial Friend NotInheritable Class TraceRouteWindow
         Me.SaveDocument()
     End Sub
 
-    Private Sub ExportPageImage(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OpenReportInEditor(ByVal sender As Object, ByVal e As EventArgs)
         On Error Resume Next
         Dim captureForm As New EditorWindow()
         _dataStore = New PrintableRichTextBox()
@@ -217,9 +217,9 @@ Partial Friend NotInheritable Class TraceRouteWindow
         ForwardToOpenWindowForMenuItem5(sender, e)
     End Sub
 
-    Private Sub RelayExportPageImage(ByVal sender As Object, ByVal e As EventArgs) Handles EditorDeTextoToolStripMenuItem.Click
+    Private Sub RelayOpenReportInEditor(ByVal sender As Object, ByVal e As EventArgs) Handles EditorDeTextoToolStripMenuItem.Click
         On Error Resume Next
-        ExportPageImage(sender, e)
+        OpenReportInEditor(sender, e)
     End Sub
 
     Private Sub RelayOpenWindowForMenuItem6(ByVal sender As Object, ByVal e As EventArgs) Handles ToolMenuItem6.Click
@@ -271,9 +271,9 @@ Partial Friend NotInheritable Class TraceRouteWindow
         SelectAllText(sender, e)
     End Sub
 
-    Private Sub RelayShowSelectionInSidePanel(ByVal sender As Object, ByVal e As EventArgs) Handles LocalizarToolStripMenuItem.Click
+    Private Sub RelayShowFindDialog(ByVal sender As Object, ByVal e As EventArgs) Handles LocalizarToolStripMenuItem.Click
         On Error Resume Next
-        ShowSelectionInSidePanel(sender, e)
+        ShowFindDialog(sender, e)
     End Sub
 
     Private Sub RelayZoomIn(ByVal sender As Object, ByVal e As EventArgs) Handles AmpliarToolStripMenuItem.Click

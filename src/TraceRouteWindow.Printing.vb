@@ -286,11 +286,11 @@ Partial Class TraceRouteWindow
         ProcessLauncher.OpenWindow(StringLookup.GetString2(-118236707), MainRichTextBox.SelectedText)
     End Sub
 
-    Private Sub CopyWithFallback(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SelectionMenuItem.Click, ThirteenthToolStripButton.Click
+    Private Sub OpenSelectionOrReport(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SelectionMenuItem.Click, ThirteenthToolStripButton.Click
         On Error Resume Next
         If MainRichTextBox.SelectedText = String.Empty Then
-            ' With nothing selected this exports the page image instead of opening a window.
-            ExportPageImage(sender, e)
+            ' With nothing selected this opens the report in the editor instead of opening a window.
+            OpenReportInEditor(sender, e)
         Else
             ProcessLauncher.OpenWindow(StringLookup.GetString2(-118237660), MainRichTextBox.SelectedText)
         End If
