@@ -319,7 +319,7 @@ Partial Friend NotInheritable Class TraceRouteWindow
             .SetShowMinorGridLines(False)
             .SetValueFont(New Font(StringLookup.GetString2(-118235433), 7, FontStyle.Regular))
             .SetDecimalDigits(7)
-            .SetBandWidth(ColorScheme)
+            .SetBandWidth(BandWidth)
             .SetAxisLabelText(ResourceStrings.Texts(357))
             .SetTitleFont(New Font(StringLookup.GetString2(-118235433), 10, FontStyle.Bold))
             .SetAxisLineWidth(1)

@@ -475,7 +475,7 @@ Partial Friend NotInheritable Class TraceRouteWindow
                 ' 0 to 1.
                 .Minimum = 1
                 .Maximum = 50
-                .Value = ColorScheme
+                .Value = BandWidth
                 .BackColor = Color.White
                 .Width = TrackBarPanel.Width - 4
                 .Left = 1

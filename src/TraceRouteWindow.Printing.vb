@@ -387,9 +387,9 @@ Partial Class TraceRouteWindow
         IsSorting = False
     End Sub
 
-    Private Sub OnFontSizeChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MainTrackBar.ValueChanged
+    Private Sub OnBandWidthChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MainTrackBar.ValueChanged
         On Error Resume Next
-        ColorScheme = MainTrackBar.Value
+        BandWidth = MainTrackBar.Value
         ' Redraws when SecondCheckBox is checked, or when nothing is running, or when the run is
         ' paused.
         If SecondCheckBox.Checked Or (Not IsRunning Or IsPaused) Then RenderChart()

@@ -200,7 +200,7 @@ Partial Friend NotInheritable Class TraceRouteWindow
     Dim Labels As New List(Of String)
     Dim PeakIndex As Integer
     Dim IsChartReady As Boolean
-    Dim ColorScheme As Integer = 10
+    Dim BandWidth As Integer = 10
     ''' <summary>
     ''' In Visual Basic the number in parentheses is the upper index, so this array has four
     ''' elements, Weights(0) to Weights(3), all starting at zero.
