@@ -29,17 +29,17 @@ Partial Friend NotInheritable Class WhoisWindow
     ''' </summary>
     Private Sub OnSelectionAction01Click(ByVal sender As Object, ByVal e As EventArgs) Handles AlexaMenuItem.Click
         On Error Resume Next
-        OnSelectionAction19Click(sender, e)
+        OnAlexaClick(sender, e)
     End Sub
 
     Private Sub OnSelectionAction02Click(ByVal sender As Object, ByVal e As EventArgs) Handles InternetArchiveMenuItem.Click
         On Error Resume Next
-        OnSelectionAction20Click(sender, e)
+        OnInternetArchiveClick(sender, e)
     End Sub
 
     Private Sub OnSelectionAction03Click(ByVal sender As Object, ByVal e As EventArgs) Handles SearchEngineMenuItem.Click
         On Error Resume Next
-        OnSelectionAction21Click(sender, e)
+        OnSearchEngineClick(sender, e)
     End Sub
 
     Private Sub OnSelectionAction04Click(ByVal sender As Object, ByVal e As EventArgs) Handles SaveMenuItem.Click
@@ -618,32 +618,32 @@ Partial Friend NotInheritable Class WhoisWindow
     ''' Selection handlers pass TextEditorBox.SelectedText as it is, which is empty when nothing is
     ''' selected.
     ''' </summary>
-    Private Sub OnSelectionAction12Click(ByVal sender As Object, ByVal e As EventArgs) Handles PingHostContextItem.Click, PingHostMenuItem.Click
+    Private Sub OnPingHostClick(ByVal sender As Object, ByVal e As EventArgs) Handles PingHostContextItem.Click, PingHostMenuItem.Click
         On Error Resume Next
         ProcessLauncher.OpenWindow(StringLookup.GetString2(-118236858), TextEditorBox.SelectedText)
     End Sub
 
-    Private Sub OnSelectionAction13Click(ByVal sender As Object, ByVal e As EventArgs) Handles TraceRouteContextItem.Click
+    Private Sub OnTraceRouteClick(ByVal sender As Object, ByVal e As EventArgs) Handles TraceRouteContextItem.Click
         On Error Resume Next
         ProcessLauncher.OpenWindow(StringLookup.GetString2(-118236895), TextEditorBox.SelectedText)
     End Sub
 
-    Private Sub OnSelectionAction14Click(ByVal sender As Object, ByVal e As EventArgs) Handles ResolveDomainContextItem.Click
+    Private Sub OnResolveDomainClick(ByVal sender As Object, ByVal e As EventArgs) Handles ResolveDomainContextItem.Click
         On Error Resume Next
         ProcessLauncher.OpenWindow(StringLookup.GetString2(-118236904), TextEditorBox.SelectedText)
     End Sub
 
-    Private Sub OnSelectionAction15Click(ByVal sender As Object, ByVal e As EventArgs) Handles WhoisDomainContextItem.Click
+    Private Sub OnWhoisDomainClick(ByVal sender As Object, ByVal e As EventArgs) Handles WhoisDomainContextItem.Click
         On Error Resume Next
         ProcessLauncher.OpenWindow(StringLookup.GetString2(-118236688), TextEditorBox.SelectedText)
     End Sub
 
-    Private Sub OnSelectionAction16Click(ByVal sender As Object, ByVal e As EventArgs) Handles PortScannerContextItem.Click
+    Private Sub OnPortScannerClick(ByVal sender As Object, ByVal e As EventArgs) Handles PortScannerContextItem.Click
         On Error Resume Next
         ProcessLauncher.OpenWindow(StringLookup.GetString2(-118236700), TextEditorBox.SelectedText)
     End Sub
 
-    Private Sub OnSelectionAction17Click(ByVal sender As Object, ByVal e As EventArgs) Handles WmiQueriesMenu.Click
+    Private Sub OnWmiQueriesClick(ByVal sender As Object, ByVal e As EventArgs) Handles WmiQueriesMenu.Click
         On Error Resume Next
         ProcessLauncher.OpenWindow(StringLookup.GetString2(-118236707), TextEditorBox.SelectedText)
     End Sub
@@ -652,7 +652,7 @@ Partial Friend NotInheritable Class WhoisWindow
     ''' With selected text this opens a window for it. With no selection it starts the background
     ''' export instead.
     ''' </summary>
-    Private Sub CopyOrDefaultAction(ByVal sender As Object, ByVal e As EventArgs) Handles TextEditorMenu.Click
+    Private Sub OnTextEditorClick(ByVal sender As Object, ByVal e As EventArgs) Handles TextEditorMenu.Click
 
         On Error Resume Next
 
@@ -671,47 +671,47 @@ Partial Friend NotInheritable Class WhoisWindow
         ShowPrintPreview(sender, e)
     End Sub
 
-    Private Sub OnSelectionAction18Click(ByVal sender As Object, ByVal e As EventArgs) Handles BrowseContextItem.Click
+    Private Sub OnBrowseClick(ByVal sender As Object, ByVal e As EventArgs) Handles BrowseContextItem.Click
         On Error Resume Next
         ProcessLauncher.OpenWindow(StringLookup.GetString2(-118242681), TextEditorBox.SelectedText)
     End Sub
 
-    Private Sub OnLookupAction01Click(ByVal sender As Object, ByVal e As EventArgs) Handles RemoteDesktopContextItem.Click
+    Private Sub OnRemoteDesktopClick(ByVal sender As Object, ByVal e As EventArgs) Handles RemoteDesktopContextItem.Click
         On Error Resume Next
         ProcessLauncher.LaunchTool(StringLookup.GetString2(-118236724), TextEditorBox.SelectedText)
     End Sub
 
-    Private Sub OnLookupAction02Click(ByVal sender As Object, ByVal e As EventArgs) Handles SshContextItem.Click
+    Private Sub OnSshClick(ByVal sender As Object, ByVal e As EventArgs) Handles SshContextItem.Click
         On Error Resume Next
         ProcessLauncher.LaunchTool(StringLookup.GetString2(-118241806), TextEditorBox.SelectedText)
     End Sub
 
-    Private Sub OnLookupAction03Click(ByVal sender As Object, ByVal e As EventArgs) Handles TelnetContextItem.Click
+    Private Sub OnTelnetClick(ByVal sender As Object, ByVal e As EventArgs) Handles TelnetContextItem.Click
         On Error Resume Next
         ProcessLauncher.LaunchTool(StringLookup.GetString2(-118241809), TextEditorBox.SelectedText)
     End Sub
 
-    Private Sub OnLookupAction04Click(ByVal sender As Object, ByVal e As EventArgs) Handles RloginContextItem.Click
+    Private Sub OnRloginClick(ByVal sender As Object, ByVal e As EventArgs) Handles RloginContextItem.Click
         On Error Resume Next
         ProcessLauncher.LaunchTool(StringLookup.GetString2(-118241843), TextEditorBox.SelectedText)
     End Sub
 
-    Private Sub OnLookupAction05Click(ByVal sender As Object, ByVal e As EventArgs) Handles RawContextItem.Click
+    Private Sub OnRawClick(ByVal sender As Object, ByVal e As EventArgs) Handles RawContextItem.Click
         On Error Resume Next
         ProcessLauncher.LaunchTool(StringLookup.GetString2(-118241882), TextEditorBox.SelectedText)
     End Sub
 
-    Private Sub OnSelectionAction19Click(ByVal sender As Object, ByVal e As EventArgs) Handles AlexaContextItem.Click
+    Private Sub OnAlexaClick(ByVal sender As Object, ByVal e As EventArgs) Handles AlexaContextItem.Click
         On Error Resume Next
         ProcessLauncher.OpenWindow(StringLookup.GetString2(-118236768), TextEditorBox.SelectedText)
     End Sub
 
-    Private Sub OnSelectionAction20Click(ByVal sender As Object, ByVal e As EventArgs) Handles InternetArchiveContextItem.Click
+    Private Sub OnInternetArchiveClick(ByVal sender As Object, ByVal e As EventArgs) Handles InternetArchiveContextItem.Click
         On Error Resume Next
         ProcessLauncher.OpenWindow(StringLookup.GetString2(-118236777), TextEditorBox.SelectedText)
     End Sub
 
-    Private Sub OnSelectionAction21Click(ByVal sender As Object, ByVal e As EventArgs) Handles SearchEngineContextItem.Click
+    Private Sub OnSearchEngineClick(ByVal sender As Object, ByVal e As EventArgs) Handles SearchEngineContextItem.Click
         On Error Resume Next
         ProcessLauncher.OpenWindow(StringLookup.GetString2(-118237068), TextEditorBox.SelectedText)
     End Sub

@@ -567,37 +567,37 @@ Partial Friend NotInheritable Class WhoisWindow
 
     Private Sub OnFindNextRequested(ByVal e As Object, ByVal s As System.EventArgs) Handles PingHostToolButton.Click
         On Error Resume Next
-        OnSelectionAction12Click(e, s)
+        OnPingHostClick(e, s)
     End Sub
 
     Private Sub OnFindPreviousRequested(ByVal e As Object, ByVal s As System.EventArgs) Handles TraceRouteToolButton.Click
         On Error Resume Next
-        OnSelectionAction13Click(e, s)
+        OnTraceRouteClick(e, s)
     End Sub
 
     Private Sub OnReplaceRequested(ByVal e As Object, ByVal s As System.EventArgs) Handles ResolveDomainToolButton.Click
         On Error Resume Next
-        OnSelectionAction14Click(e, s)
+        OnResolveDomainClick(e, s)
     End Sub
 
     Private Sub OnReplaceAllRequested(ByVal e As Object, ByVal s As System.EventArgs) Handles WhoisDomainToolButton.Click
         On Error Resume Next
-        OnSelectionAction15Click(e, s)
+        OnWhoisDomainClick(e, s)
     End Sub
 
     Private Sub OnMatchCaseToggled(ByVal e As Object, ByVal s As System.EventArgs) Handles PortScannerToolButton.Click
         On Error Resume Next
-        OnSelectionAction16Click(e, s)
+        OnPortScannerClick(e, s)
     End Sub
 
     Private Sub OnWholeWordToggled(ByVal e As Object, ByVal s As System.EventArgs) Handles WmiQueryBotButton.Click
         On Error Resume Next
-        OnSelectionAction17Click(e, s)
+        OnWmiQueriesClick(e, s)
     End Sub
 
     Private Sub OnHighlightAllToggled(ByVal e As Object, ByVal s As System.EventArgs) Handles BrowseBotButton.Click
         On Error Resume Next
-        OnSelectionAction18Click(e, s)
+        OnBrowseClick(e, s)
     End Sub
 
     ''' <summary>
@@ -606,42 +606,42 @@ Partial Friend NotInheritable Class WhoisWindow
     ''' </summary>
     Private Sub OnWrapAroundToggled(ByVal e As Object, ByVal s As System.EventArgs) Handles RemoteDesktopBotButton.Click
         On Error Resume Next
-        OnLookupAction01Click(e, s)
+        OnRemoteDesktopClick(e, s)
     End Sub
 
     Private Sub OnSearchUpChanged(ByVal e As Object, ByVal s As System.EventArgs) Handles SshBotButton.Click
         On Error Resume Next
-        OnLookupAction02Click(e, s)
+        OnSshClick(e, s)
     End Sub
 
     Private Sub OnSearchDownChanged(ByVal e As Object, ByVal s As System.EventArgs) Handles TelnetBotButton.Click
         On Error Resume Next
-        OnLookupAction03Click(e, s)
+        OnTelnetClick(e, s)
     End Sub
 
     Private Sub OnRegexToggled(ByVal e As Object, ByVal s As System.EventArgs) Handles RloginBotButton.Click
         On Error Resume Next
-        OnLookupAction04Click(e, s)
+        OnRloginClick(e, s)
     End Sub
 
     Private Sub OnExportOptionChanged(ByVal e As Object, ByVal s As System.EventArgs) Handles RawBotButton.Click
         On Error Resume Next
-        OnLookupAction05Click(e, s)
+        OnRawClick(e, s)
     End Sub
 
     Private Sub OnPrintOptionChanged(ByVal e As Object, ByVal s As System.EventArgs) Handles AlexaBotButton.Click
         On Error Resume Next
-        OnSelectionAction19Click(e, s)
+        OnAlexaClick(e, s)
     End Sub
 
     Private Sub OnLayoutOptionChanged(ByVal e As Object, ByVal s As System.EventArgs) Handles InternetArchiveBotButton.Click
         On Error Resume Next
-        OnSelectionAction20Click(e, s)
+        OnInternetArchiveClick(e, s)
     End Sub
 
     Private Sub OnThemeOptionChanged(ByVal e As Object, ByVal s As System.EventArgs) Handles SearchEngineBotButton.Click
         On Error Resume Next
-        OnSelectionAction21Click(e, s)
+        OnSearchEngineClick(e, s)
     End Sub
 
     Private Sub ZoomOut(ByVal e As Object, ByVal s As System.EventArgs) Handles ZoomOutToolButton.Click
@@ -802,37 +802,37 @@ Partial Friend NotInheritable Class WhoisWindow
 
     Private Sub OnSummaryRefresh(ByVal e As Object, ByVal s As System.EventArgs) Handles WmiQueriesMenuItem.Click
         On Error Resume Next
-        OnSelectionAction17Click(e, s)
+        OnWmiQueriesClick(e, s)
     End Sub
 
     Private Sub OnDetailRefresh(ByVal e As Object, ByVal s As System.EventArgs) Handles BrowseMenuItem.Click
         On Error Resume Next
-        OnSelectionAction18Click(e, s)
+        OnBrowseClick(e, s)
     End Sub
 
     Private Sub OnPreviewRefresh(ByVal e As Object, ByVal s As System.EventArgs) Handles RemoteDesktopMenuItem.Click
         On Error Resume Next
-        OnLookupAction01Click(e, s)
+        OnRemoteDesktopClick(e, s)
     End Sub
 
     Private Sub OnOutlineRefresh(ByVal e As Object, ByVal s As System.EventArgs) Handles SshMenuItem.Click
         On Error Resume Next
-        OnLookupAction02Click(e, s)
+        OnSshClick(e, s)
     End Sub
 
     Private Sub OnIndexRefresh(ByVal e As Object, ByVal s As System.EventArgs) Handles TelnetMenuItem.Click
         On Error Resume Next
-        OnLookupAction03Click(e, s)
+        OnTelnetClick(e, s)
     End Sub
 
     Private Sub OnFilterRefresh(ByVal e As Object, ByVal s As System.EventArgs) Handles RloginMenuItem.Click
         On Error Resume Next
-        OnLookupAction04Click(e, s)
+        OnRloginClick(e, s)
     End Sub
 
     Private Sub OnSortRefresh(ByVal e As Object, ByVal s As System.EventArgs) Handles RawMenuItem.Click
         On Error Resume Next
-        OnLookupAction05Click(e, s)
+        OnRawClick(e, s)
     End Sub
 
 
