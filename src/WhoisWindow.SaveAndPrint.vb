@@ -27,67 +27,67 @@ Partial Friend NotInheritable Class WhoisWindow
     ''' On Error Resume Next drops anything the forwarded handler throws, so a failure there shows
     ''' no message. Every handler below uses the same pattern.
     ''' </summary>
-    Private Sub OnSelectionAction01Click(ByVal sender As Object, ByVal e As EventArgs) Handles AlexaMenuItem.Click
+    Private Sub OnAlexaMenuItemClick(ByVal sender As Object, ByVal e As EventArgs) Handles AlexaMenuItem.Click
         On Error Resume Next
         OnAlexaClick(sender, e)
     End Sub
 
-    Private Sub OnSelectionAction02Click(ByVal sender As Object, ByVal e As EventArgs) Handles InternetArchiveMenuItem.Click
+    Private Sub OnInternetArchiveMenuItemClick(ByVal sender As Object, ByVal e As EventArgs) Handles InternetArchiveMenuItem.Click
         On Error Resume Next
         OnInternetArchiveClick(sender, e)
     End Sub
 
-    Private Sub OnSelectionAction03Click(ByVal sender As Object, ByVal e As EventArgs) Handles SearchEngineMenuItem.Click
+    Private Sub OnSearchEngineMenuItemClick(ByVal sender As Object, ByVal e As EventArgs) Handles SearchEngineMenuItem.Click
         On Error Resume Next
         OnSearchEngineClick(sender, e)
     End Sub
 
-    Private Sub OnSelectionAction04Click(ByVal sender As Object, ByVal e As EventArgs) Handles SaveMenuItem.Click
+    Private Sub OnSaveMenuItemClick(ByVal sender As Object, ByVal e As EventArgs) Handles SaveMenuItem.Click
         On Error Resume Next
         ResetView(sender, e)
     End Sub
 
-    Private Sub OnPreviewAction01Click(ByVal sender As Object, ByVal e As EventArgs) Handles PrintPreviewMenuItem.Click
+    Private Sub OnPrintPreviewMenuItemClick(ByVal sender As Object, ByVal e As EventArgs) Handles PrintPreviewMenuItem.Click
         On Error Resume Next
         ShowPrintPreview(sender, e)
     End Sub
 
-    Private Sub OnPreviewAction02Click(ByVal sender As Object, ByVal e As EventArgs) Handles PrintMenuItem.Click
+    Private Sub OnPrintMenuItemClick(ByVal sender As Object, ByVal e As EventArgs) Handles PrintMenuItem.Click
         On Error Resume Next
         ShowPrintPreview(sender, e)
     End Sub
 
-    Private Sub OnSelectionAction05Click(ByVal sender As Object, ByVal e As EventArgs) Handles ExitMenuItem.Click
+    Private Sub OnExitMenuItemClick(ByVal sender As Object, ByVal e As EventArgs) Handles ExitMenuItem.Click
         On Error Resume Next
         CloseForm(sender, e)
     End Sub
 
-    Private Sub OnSelectionAction06Click(ByVal sender As Object, ByVal e As EventArgs) Handles CopyMenuItem.Click
+    Private Sub OnCopyMenuItemClick(ByVal sender As Object, ByVal e As EventArgs) Handles CopyMenuItem.Click
         On Error Resume Next
         CopyText(sender, e)
     End Sub
 
-    Private Sub OnSelectionAction07Click(ByVal sender As Object, ByVal e As EventArgs) Handles SelectAllMenuItem.Click
+    Private Sub OnSelectAllMenuItemClick(ByVal sender As Object, ByVal e As EventArgs) Handles SelectAllMenuItem.Click
         On Error Resume Next
         SelectAllText(sender, e)
     End Sub
 
-    Private Sub OnSelectionAction08Click(ByVal sender As Object, ByVal e As EventArgs) Handles FindMenuItem.Click
+    Private Sub OnFindMenuItemClick(ByVal sender As Object, ByVal e As EventArgs) Handles FindMenuItem.Click
         On Error Resume Next
         ShowFindPanel(sender, e)
     End Sub
 
-    Private Sub OnSelectionAction09Click(ByVal sender As Object, ByVal e As EventArgs) Handles ZoomInMenuItem.Click
+    Private Sub OnZoomInMenuItemClick(ByVal sender As Object, ByVal e As EventArgs) Handles ZoomInMenuItem.Click
         On Error Resume Next
         ZoomIn(sender, e)
     End Sub
 
-    Private Sub OnSelectionAction10Click(ByVal sender As Object, ByVal e As EventArgs) Handles ZoomOutMenuItem.Click
+    Private Sub OnZoomOutMenuItemClick(ByVal sender As Object, ByVal e As EventArgs) Handles ZoomOutMenuItem.Click
         On Error Resume Next
         ZoomOut(sender, e)
     End Sub
 
-    Private Sub OnSelectionAction11Click(ByVal sender As Object, ByVal e As EventArgs) Handles HelpSubMenuItem.Click
+    Private Sub OnHelpSubMenuItemClick(ByVal sender As Object, ByVal e As EventArgs) Handles HelpSubMenuItem.Click
         On Error Resume Next
         OnHelpRequested(sender, e)
     End Sub
@@ -609,7 +609,7 @@ Partial Friend NotInheritable Class WhoisWindow
 
 #Region " Begin output location context menu options "
 
-    Private Sub OnPreviewAction03Click(ByVal sender As Object, ByVal e As EventArgs) Handles SaveContextItem.Click
+    Private Sub OnSaveContextItemClick(ByVal sender As Object, ByVal e As EventArgs) Handles SaveContextItem.Click
         On Error Resume Next
         ResetView(sender, e)
     End Sub
@@ -666,7 +666,7 @@ Partial Friend NotInheritable Class WhoisWindow
 
     End Sub
 
-    Private Sub OnPreviewAction04Click(ByVal sender As Object, ByVal e As EventArgs) Handles PrintMenu.Click
+    Private Sub OnPrintMenuClick(ByVal sender As Object, ByVal e As EventArgs) Handles PrintMenu.Click
         On Error Resume Next
         ShowPrintPreview(sender, e)
     End Sub
