@@ -44,7 +44,7 @@ Partial Friend NotInheritable Class WhoisWindow
 
     Private Sub OnSaveMenuItemClick(ByVal sender As Object, ByVal e As EventArgs) Handles SaveMenuItem.Click
         On Error Resume Next
-        ResetView(sender, e)
+        SaveText(sender, e)
     End Sub
 
     Private Sub OnPrintPreviewMenuItemClick(ByVal sender As Object, ByVal e As EventArgs) Handles PrintPreviewMenuItem.Click
@@ -611,7 +611,7 @@ Partial Friend NotInheritable Class WhoisWindow
 
     Private Sub OnSaveContextItemClick(ByVal sender As Object, ByVal e As EventArgs) Handles SaveContextItem.Click
         On Error Resume Next
-        ResetView(sender, e)
+        SaveText(sender, e)
     End Sub
 
     ''' <summary>

@@ -701,7 +701,7 @@ Partial Friend NotInheritable Class WhoisWindow
         My.Forms.FindDialog.TextBoxDescripcion.Focus()
     End Sub
 
-    Private Sub ResetView(ByVal e As Object, ByVal s As System.EventArgs) Handles SaveToolButton.Click
+    Private Sub SaveText(ByVal e As Object, ByVal s As System.EventArgs) Handles SaveToolButton.Click
         On Error Resume Next
         SaveDocument()
     End Sub
