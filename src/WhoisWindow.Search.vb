@@ -560,86 +560,86 @@ Partial Friend NotInheritable Class WhoisWindow
     ''' arguments. An error the target does not handle itself stops here, and the event source never
     ''' sees it.
     ''' </summary>
-    Private Sub OnRefreshRequested(ByVal e As Object, ByVal s As System.EventArgs) Handles WhoisToolButton.Click
+    Private Sub OnWhoisToolButtonClick(ByVal e As Object, ByVal s As System.EventArgs) Handles WhoisToolButton.Click
         On Error Resume Next
         LookupClick(e, s)
     End Sub
 
-    Private Sub OnFindNextRequested(ByVal e As Object, ByVal s As System.EventArgs) Handles PingHostToolButton.Click
+    Private Sub OnPingHostToolButtonClick(ByVal e As Object, ByVal s As System.EventArgs) Handles PingHostToolButton.Click
         On Error Resume Next
         OnPingHostClick(e, s)
     End Sub
 
-    Private Sub OnFindPreviousRequested(ByVal e As Object, ByVal s As System.EventArgs) Handles TraceRouteToolButton.Click
+    Private Sub OnTraceRouteToolButtonClick(ByVal e As Object, ByVal s As System.EventArgs) Handles TraceRouteToolButton.Click
         On Error Resume Next
         OnTraceRouteClick(e, s)
     End Sub
 
-    Private Sub OnReplaceRequested(ByVal e As Object, ByVal s As System.EventArgs) Handles ResolveDomainToolButton.Click
+    Private Sub OnResolveDomainToolButtonClick(ByVal e As Object, ByVal s As System.EventArgs) Handles ResolveDomainToolButton.Click
         On Error Resume Next
         OnResolveDomainClick(e, s)
     End Sub
 
-    Private Sub OnReplaceAllRequested(ByVal e As Object, ByVal s As System.EventArgs) Handles WhoisDomainToolButton.Click
+    Private Sub OnWhoisDomainToolButtonClick(ByVal e As Object, ByVal s As System.EventArgs) Handles WhoisDomainToolButton.Click
         On Error Resume Next
         OnWhoisDomainClick(e, s)
     End Sub
 
-    Private Sub OnMatchCaseToggled(ByVal e As Object, ByVal s As System.EventArgs) Handles PortScannerToolButton.Click
+    Private Sub OnPortScannerToolButtonClick(ByVal e As Object, ByVal s As System.EventArgs) Handles PortScannerToolButton.Click
         On Error Resume Next
         OnPortScannerClick(e, s)
     End Sub
 
-    Private Sub OnWholeWordToggled(ByVal e As Object, ByVal s As System.EventArgs) Handles WmiQueryBotButton.Click
+    Private Sub OnWmiQueryBotButtonClick(ByVal e As Object, ByVal s As System.EventArgs) Handles WmiQueryBotButton.Click
         On Error Resume Next
         OnWmiQueriesClick(e, s)
     End Sub
 
-    Private Sub OnHighlightAllToggled(ByVal e As Object, ByVal s As System.EventArgs) Handles BrowseBotButton.Click
+    Private Sub OnBrowseBotButtonClick(ByVal e As Object, ByVal s As System.EventArgs) Handles BrowseBotButton.Click
         On Error Resume Next
         OnBrowseClick(e, s)
     End Sub
 
     ''' <summary>
-    ''' The "Toggled" and "Changed" handlers forward to the OnLookupAction handlers. The earlier
-    ''' "Requested" handlers forward to the OnSelectionAction handlers.
+    ''' The RemoteDesktop to Raw "BotButton" handlers forward to the LaunchTool handlers. The earlier
+    ''' "ToolButton" handlers forward to the OpenWindow handlers.
     ''' </summary>
-    Private Sub OnWrapAroundToggled(ByVal e As Object, ByVal s As System.EventArgs) Handles RemoteDesktopBotButton.Click
+    Private Sub OnRemoteDesktopBotButtonClick(ByVal e As Object, ByVal s As System.EventArgs) Handles RemoteDesktopBotButton.Click
         On Error Resume Next
         OnRemoteDesktopClick(e, s)
     End Sub
 
-    Private Sub OnSearchUpChanged(ByVal e As Object, ByVal s As System.EventArgs) Handles SshBotButton.Click
+    Private Sub OnSshBotButtonClick(ByVal e As Object, ByVal s As System.EventArgs) Handles SshBotButton.Click
         On Error Resume Next
         OnSshClick(e, s)
     End Sub
 
-    Private Sub OnSearchDownChanged(ByVal e As Object, ByVal s As System.EventArgs) Handles TelnetBotButton.Click
+    Private Sub OnTelnetBotButtonClick(ByVal e As Object, ByVal s As System.EventArgs) Handles TelnetBotButton.Click
         On Error Resume Next
         OnTelnetClick(e, s)
     End Sub
 
-    Private Sub OnRegexToggled(ByVal e As Object, ByVal s As System.EventArgs) Handles RloginBotButton.Click
+    Private Sub OnRloginBotButtonClick(ByVal e As Object, ByVal s As System.EventArgs) Handles RloginBotButton.Click
         On Error Resume Next
         OnRloginClick(e, s)
     End Sub
 
-    Private Sub OnExportOptionChanged(ByVal e As Object, ByVal s As System.EventArgs) Handles RawBotButton.Click
+    Private Sub OnRawBotButtonClick(ByVal e As Object, ByVal s As System.EventArgs) Handles RawBotButton.Click
         On Error Resume Next
         OnRawClick(e, s)
     End Sub
 
-    Private Sub OnPrintOptionChanged(ByVal e As Object, ByVal s As System.EventArgs) Handles AlexaBotButton.Click
+    Private Sub OnAlexaBotButtonClick(ByVal e As Object, ByVal s As System.EventArgs) Handles AlexaBotButton.Click
         On Error Resume Next
         OnAlexaClick(e, s)
     End Sub
 
-    Private Sub OnLayoutOptionChanged(ByVal e As Object, ByVal s As System.EventArgs) Handles InternetArchiveBotButton.Click
+    Private Sub OnInternetArchiveBotButtonClick(ByVal e As Object, ByVal s As System.EventArgs) Handles InternetArchiveBotButton.Click
         On Error Resume Next
         OnInternetArchiveClick(e, s)
     End Sub
 
-    Private Sub OnThemeOptionChanged(ByVal e As Object, ByVal s As System.EventArgs) Handles SearchEngineBotButton.Click
+    Private Sub OnSearchEngineBotButtonClick(ByVal e As Object, ByVal s As System.EventArgs) Handles SearchEngineBotButton.Click
         On Error Resume Next
         OnSearchEngineClick(e, s)
     End Sub
@@ -759,36 +759,36 @@ Partial Friend NotInheritable Class WhoisWindow
     End Sub
 
     ''' <summary>
-    ''' This forwards through OnRefreshRequested to LookupClick, the same path OnTextRefresh takes.
+    ''' This forwards through OnWhoisToolButtonClick to LookupClick, the same path OnNewMenuItemClick takes.
     ''' </summary>
-    Private Sub OnSelectionRefresh(ByVal e As Object, ByVal s As System.EventArgs) Handles WhoisMenuItem.Click
+    Private Sub OnWhoisMenuItemClick(ByVal e As Object, ByVal s As System.EventArgs) Handles WhoisMenuItem.Click
         On Error Resume Next
-        OnRefreshRequested(e, s)
+        OnWhoisToolButtonClick(e, s)
     End Sub
 
-    Private Sub OnTextRefresh(ByVal e As Object, ByVal s As System.EventArgs) Handles NewMenuItem.Click
+    Private Sub OnNewMenuItemClick(ByVal e As Object, ByVal s As System.EventArgs) Handles NewMenuItem.Click
         On Error Resume Next
-        OnRefreshRequested(e, s)
+        OnWhoisToolButtonClick(e, s)
     End Sub
 
-    Private Sub OnStatusRefresh(ByVal e As Object, ByVal s As System.EventArgs) Handles TraceRouteMenuItem.Click
+    Private Sub OnTraceRouteMenuItemClick(ByVal e As Object, ByVal s As System.EventArgs) Handles TraceRouteMenuItem.Click
         On Error Resume Next
-        OnFindPreviousRequested(e, s)
+        OnTraceRouteToolButtonClick(e, s)
     End Sub
 
-    Private Sub OnCountRefresh(ByVal e As Object, ByVal s As System.EventArgs) Handles ResolveDomainMenuItem.Click
+    Private Sub OnResolveDomainMenuItemClick(ByVal e As Object, ByVal s As System.EventArgs) Handles ResolveDomainMenuItem.Click
         On Error Resume Next
-        OnReplaceRequested(e, s)
+        OnResolveDomainToolButtonClick(e, s)
     End Sub
 
-    Private Sub OnHistoryRefresh(ByVal e As Object, ByVal s As System.EventArgs) Handles WhoisDomainMenuItem.Click
+    Private Sub OnWhoisDomainMenuItemClick(ByVal e As Object, ByVal s As System.EventArgs) Handles WhoisDomainMenuItem.Click
         On Error Resume Next
-        OnReplaceAllRequested(e, s)
+        OnWhoisDomainToolButtonClick(e, s)
     End Sub
 
-    Private Sub OnBookmarkRefresh(ByVal e As Object, ByVal s As System.EventArgs) Handles PortScannerMenuItem.Click
+    Private Sub OnPortScannerMenuItemClick(ByVal e As Object, ByVal s As System.EventArgs) Handles PortScannerMenuItem.Click
         On Error Resume Next
-        OnMatchCaseToggled(e, s)
+        OnPortScannerToolButtonClick(e, s)
     End Sub
 
     ''' <summary>
@@ -800,37 +800,37 @@ Partial Friend NotInheritable Class WhoisWindow
         StartBackgroundExport(e, s)
     End Sub
 
-    Private Sub OnSummaryRefresh(ByVal e As Object, ByVal s As System.EventArgs) Handles WmiQueriesMenuItem.Click
+    Private Sub OnWmiQueriesMenuItemClick(ByVal e As Object, ByVal s As System.EventArgs) Handles WmiQueriesMenuItem.Click
         On Error Resume Next
         OnWmiQueriesClick(e, s)
     End Sub
 
-    Private Sub OnDetailRefresh(ByVal e As Object, ByVal s As System.EventArgs) Handles BrowseMenuItem.Click
+    Private Sub OnBrowseMenuItemClick(ByVal e As Object, ByVal s As System.EventArgs) Handles BrowseMenuItem.Click
         On Error Resume Next
         OnBrowseClick(e, s)
     End Sub
 
-    Private Sub OnPreviewRefresh(ByVal e As Object, ByVal s As System.EventArgs) Handles RemoteDesktopMenuItem.Click
+    Private Sub OnRemoteDesktopMenuItemClick(ByVal e As Object, ByVal s As System.EventArgs) Handles RemoteDesktopMenuItem.Click
         On Error Resume Next
         OnRemoteDesktopClick(e, s)
     End Sub
 
-    Private Sub OnOutlineRefresh(ByVal e As Object, ByVal s As System.EventArgs) Handles SshMenuItem.Click
+    Private Sub OnSshMenuItemClick(ByVal e As Object, ByVal s As System.EventArgs) Handles SshMenuItem.Click
         On Error Resume Next
         OnSshClick(e, s)
     End Sub
 
-    Private Sub OnIndexRefresh(ByVal e As Object, ByVal s As System.EventArgs) Handles TelnetMenuItem.Click
+    Private Sub OnTelnetMenuItemClick(ByVal e As Object, ByVal s As System.EventArgs) Handles TelnetMenuItem.Click
         On Error Resume Next
         OnTelnetClick(e, s)
     End Sub
 
-    Private Sub OnFilterRefresh(ByVal e As Object, ByVal s As System.EventArgs) Handles RloginMenuItem.Click
+    Private Sub OnRloginMenuItemClick(ByVal e As Object, ByVal s As System.EventArgs) Handles RloginMenuItem.Click
         On Error Resume Next
         OnRloginClick(e, s)
     End Sub
 
-    Private Sub OnSortRefresh(ByVal e As Object, ByVal s As System.EventArgs) Handles RawMenuItem.Click
+    Private Sub OnRawMenuItemClick(ByVal e As Object, ByVal s As System.EventArgs) Handles RawMenuItem.Click
         On Error Resume Next
         OnRawClick(e, s)
     End Sub
