@@ -707,7 +707,7 @@ Partial Friend NotInheritable Class WhoisWindow
             End With
 
 
-            RefreshSearchResults()
+            UpdateMenuItemsForSelection()
 
             ' Converting to client coordinates and back yields the cursor's screen position, so
             ' the menu opens at the pointer.
@@ -729,7 +729,7 @@ Partial Friend NotInheritable Class WhoisWindow
 
             End If
 
-            RefreshSearchResults()
+            UpdateMenuItemsForSelection()
 
         End If
 

@@ -14,7 +14,7 @@ Partial Friend NotInheritable Class WhoisWindow
     ''' state of every selection action from the current selection. The outcome is one of four: an
     ''' address, a host name, some other text, or nothing selected.
     ''' </summary>
-    Private Sub RefreshSearchResults() Handles Me.Resize
+    Private Sub UpdateMenuItemsForSelection() Handles Me.Resize
         ' Each assignment below is its own statement, so an error skips only that one assignment.
         ' The item it targets keeps whatever label or state it had before.
         On Error Resume Next
