@@ -298,7 +298,7 @@ Partial Class TraceRouteWindow
 
     Private Sub RelayPrintPreviewClickFromPreviewItem(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PreverToolStripMenuItem.Click
         On Error Resume Next
-        ' Delegates to PrintPreviewClick and does not read the clipboard.
+        ' Delegates to PrintPreviewClick.
         PrintPreviewClick(sender, e)
     End Sub
 
