@@ -261,47 +261,47 @@ Partial Friend NotInheritable Class MainWindow
     ''' Every menu handler below forwards to an action with On Error Resume Next. An exception in
     ''' the action is ignored and the click returns normally.
     ''' </summary>
-    Private Sub OnCommandClick01(ByVal sender As Object, ByVal e As System.EventArgs) Handles _startPingMenuItem.Click, _startPingButton.Click, _pingButton.Click
+    Private Sub OnStartPingClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles _startPingMenuItem.Click, _startPingButton.Click, _pingButton.Click
         On Error Resume Next
         StartScan(sender, e)
     End Sub
-    Private Sub OnCommandClick02(ByVal sender As Object, ByVal e As System.EventArgs) Handles _pausePingsMenuItem.Click, _pausePingButton.Click, _pauseButton.Click
+    Private Sub OnPausePingsClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles _pausePingsMenuItem.Click, _pausePingButton.Click, _pauseButton.Click
         On Error Resume Next
         TogglePause(sender, e)
     End Sub
-    Private Sub OnCommandClick03(ByVal sender As Object, ByVal e As System.EventArgs) Handles _stopPingsMenuItem.Click, _stopPingButton.Click, _stopButton.Click
+    Private Sub OnStopPingsClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles _stopPingsMenuItem.Click, _stopPingButton.Click, _stopButton.Click
         On Error Resume Next
         CancelScan(sender, e)
     End Sub
-    Private Sub OnCommandClick04(ByVal sender As Object, ByVal e As System.EventArgs) Handles _pingHostMenuItem.Click
+    Private Sub OnPingHostMenuClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles _pingHostMenuItem.Click
         On Error Resume Next
         OpenSelectedFirst(sender, e)
     End Sub
-    Private Sub OnCommandClick05(ByVal sender As Object, ByVal e As System.EventArgs) Handles _traceRouteMenuItem.Click
+    Private Sub OnTraceRouteMenuClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles _traceRouteMenuItem.Click
         On Error Resume Next
         OnPrimaryExportClick(sender, e)
     End Sub
-    Private Sub OnCommandClick06(ByVal sender As Object, ByVal e As System.EventArgs) Handles _resolveDnsMenuItem.Click
+    Private Sub OnResolveDnsMenuClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles _resolveDnsMenuItem.Click
         On Error Resume Next
         OnSecondaryShowClick(sender, e)
     End Sub
-    Private Sub OnCommandClick07(ByVal sender As Object, ByVal e As System.EventArgs) Handles _whoisMenuItem.Click
+    Private Sub OnWhoisMenuClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles _whoisMenuItem.Click
         On Error Resume Next
         OnOpenEntryClick(sender, e)
     End Sub
-    Private Sub OnCommandClick08(ByVal sender As Object, ByVal e As System.EventArgs) Handles _portScanMenuItem.Click
+    Private Sub OnPortScanMenuClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles _portScanMenuItem.Click
         On Error Resume Next
         OnOpenLinkClick(sender, e)
     End Sub
-    Private Sub OnCommandClick09(ByVal sender As Object, ByVal e As System.EventArgs) Handles _textEditorMenuItem.Click
+    Private Sub OnTextEditorMenuClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles _textEditorMenuItem.Click
         On Error Resume Next
         CopyReportToClipboard(sender, e)
     End Sub
-    Private Sub OnCommandClick10(ByVal sender As Object, ByVal e As System.EventArgs) Handles _wmiQueriesMenuItem.Click
+    Private Sub OnWmiQueriesMenuClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles _wmiQueriesMenuItem.Click
         On Error Resume Next
         OpenSelectedFile(sender, e)
     End Sub
-    Private Sub OnCommandClick11(ByVal sender As Object, ByVal e As System.EventArgs) Handles _saveMenuItem.Click
+    Private Sub OnSaveMenuClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles _saveMenuItem.Click
         On Error Resume Next
         OnMenuStart(sender, e)
     End Sub
@@ -313,23 +313,23 @@ Partial Friend NotInheritable Class MainWindow
         On Error Resume Next
         ShowPrintPreview(sender, e)
     End Sub
-    Private Sub OnCommandClick12(ByVal sender As Object, ByVal e As System.EventArgs) Handles _exitMenuItem.Click
+    Private Sub OnExitMenuClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles _exitMenuItem.Click
         On Error Resume Next
         OnExitClick2(sender, e)
     End Sub
-    Private Sub OnCommandClick13(ByVal sender As Object, ByVal e As System.EventArgs) Handles _copyMenuItem.Click
+    Private Sub OnCopyMenuClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles _copyMenuItem.Click
         On Error Resume Next
         OnTertiaryCopyClick(sender, e)
     End Sub
-    Private Sub OnCommandClick14(ByVal sender As Object, ByVal e As System.EventArgs) Handles _selectAllMenuItem.Click
+    Private Sub OnSelectAllMenuClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles _selectAllMenuItem.Click
         On Error Resume Next
         OnSecondaryCopyClick(sender, e)
     End Sub
-    Private Sub OnCommandClick15(ByVal sender As Object, ByVal e As System.EventArgs) Handles _findMenuItem.Click
+    Private Sub OnFindMenuClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles _findMenuItem.Click
         On Error Resume Next
         FindInList(sender, e)
     End Sub
-    Private Sub OnCommandClick16(ByVal sender As Object, ByVal e As System.EventArgs) Handles _helpSubMenuItem.Click
+    Private Sub OnHelpMenuClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles _helpSubMenuItem.Click
         On Error Resume Next
         OnOpenHomepageClick(sender, e)
     End Sub
@@ -337,39 +337,39 @@ Partial Friend NotInheritable Class MainWindow
         On Error Resume Next
         ProcessLauncher.OpenWindow(StringLookup.GetString2(-118237074), String.Empty)
     End Sub
-    Private Sub OnCommandClick17(ByVal sender As Object, ByVal e As System.EventArgs) Handles _browseMenuItem.Click
+    Private Sub OnBrowseMenuClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles _browseMenuItem.Click
         On Error Resume Next
         OpenSelectedFolder(sender, e)
     End Sub
-    Private Sub OnCommandClick18(ByVal sender As Object, ByVal e As System.EventArgs) Handles _remoteDesktopMenuItem.Click
+    Private Sub OnRemoteDesktopMenuClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles _remoteDesktopMenuItem.Click
         On Error Resume Next
         ShowSelectedDetails(sender, e)
     End Sub
-    Private Sub OnCommandClick19(ByVal sender As Object, ByVal e As System.EventArgs) Handles _sshMenuItem.Click
+    Private Sub OnSshMenuClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles _sshMenuItem.Click
         On Error Resume Next
         ShowSelectedHistory(sender, e)
     End Sub
-    Private Sub OnCommandClick20(ByVal sender As Object, ByVal e As System.EventArgs) Handles _telnetMenuItem.Click
+    Private Sub OnTelnetMenuClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles _telnetMenuItem.Click
         On Error Resume Next
         ShowSelectedSummary(sender, e)
     End Sub
-    Private Sub OnCommandClick21(ByVal sender As Object, ByVal e As System.EventArgs) Handles _rloginMenuItem.Click
+    Private Sub OnRloginMenuClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles _rloginMenuItem.Click
         On Error Resume Next
         ShowSelectedNotes(sender, e)
     End Sub
-    Private Sub OnCommandClick22(ByVal sender As Object, ByVal e As System.EventArgs) Handles _rawMenuItem.Click
+    Private Sub OnRawMenuClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles _rawMenuItem.Click
         On Error Resume Next
         ShowSelectedTrace(sender, e)
     End Sub
-    Private Sub OnCommandClick23(ByVal sender As Object, ByVal e As System.EventArgs) Handles _alexaMenuItem.Click
+    Private Sub OnAlexaMenuClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles _alexaMenuItem.Click
         On Error Resume Next
         OpenSelectedSource(sender, e)
     End Sub
-    Private Sub OnCommandClick24(ByVal sender As Object, ByVal e As System.EventArgs) Handles _internetArchiveMenuItem.Click
+    Private Sub OnInternetArchiveMenuClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles _internetArchiveMenuItem.Click
         On Error Resume Next
         OpenSelectedTarget(sender, e)
     End Sub
-    Private Sub OnCommandClick25(ByVal sender As Object, ByVal e As System.EventArgs) Handles _searchEngineMenuItem.Click
+    Private Sub OnSearchEngineMenuClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles _searchEngineMenuItem.Click
         On Error Resume Next
         OpenSelectedOrigin(sender, e)
     End Sub
