@@ -836,7 +836,7 @@ Partial Friend NotInheritable Class MainWindow
     ''' The three OpenSelected handlers differ only in the lookup string passed as the first
     ''' argument.
     ''' </summary>
-    Private Sub OpenSelectedFirst(ByVal sender As Object, ByVal e As System.EventArgs) Handles _pingMenuItem.Click
+    Private Sub OpenSelectedForPing(ByVal sender As Object, ByVal e As System.EventArgs) Handles _pingMenuItem.Click
         On Error Resume Next
         'Determins Addressed To Lookup
         If _mainTable.SelectedItems.Count < 1 Then Exit Sub
@@ -847,7 +847,7 @@ Partial Friend NotInheritable Class MainWindow
 
     End Sub
 
-    Private Sub OpenSelectedSecond(ByVal sender As Object, ByVal e As System.EventArgs) Handles _traceRouteContextItem.Click
+    Private Sub OpenSelectedForTraceRoute(ByVal sender As Object, ByVal e As System.EventArgs) Handles _traceRouteContextItem.Click
         On Error Resume Next
         'Determins Addressed To Lookup
         If _mainTable.SelectedItems.Count < 1 Then Exit Sub
@@ -858,7 +858,7 @@ Partial Friend NotInheritable Class MainWindow
 
     End Sub
 
-    Private Sub OpenSelectedThird(ByVal sender As Object, ByVal e As System.EventArgs) Handles _resolveDnsContextItem.Click
+    Private Sub OpenSelectedForResolveDns(ByVal sender As Object, ByVal e As System.EventArgs) Handles _resolveDnsContextItem.Click
         On Error Resume Next
         'Determins Addressed To Lookup
         If _mainTable.SelectedItems.Count < 1 Then Exit Sub

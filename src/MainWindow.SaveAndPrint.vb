@@ -275,7 +275,7 @@ Partial Friend NotInheritable Class MainWindow
     End Sub
     Private Sub OnPingHostMenuClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles _pingHostMenuItem.Click
         On Error Resume Next
-        OpenSelectedFirst(sender, e)
+        OpenSelectedForPing(sender, e)
     End Sub
     Private Sub OnTraceRouteMenuClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles _traceRouteMenuItem.Click
         On Error Resume Next
@@ -299,7 +299,7 @@ Partial Friend NotInheritable Class MainWindow
     End Sub
     Private Sub OnWmiQueriesMenuClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles _wmiQueriesMenuItem.Click
         On Error Resume Next
-        OpenSelectedFile(sender, e)
+        OpenSelectedForWmi(sender, e)
     End Sub
     Private Sub OnSaveMenuClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles _saveMenuItem.Click
         On Error Resume Next
@@ -339,39 +339,39 @@ Partial Friend NotInheritable Class MainWindow
     End Sub
     Private Sub OnBrowseMenuClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles _browseMenuItem.Click
         On Error Resume Next
-        OpenSelectedFolder(sender, e)
+        OpenSelectedForBrowse(sender, e)
     End Sub
     Private Sub OnRemoteDesktopMenuClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles _remoteDesktopMenuItem.Click
         On Error Resume Next
-        ShowSelectedDetails(sender, e)
+        LaunchRemoteDesktopForSelected(sender, e)
     End Sub
     Private Sub OnSshMenuClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles _sshMenuItem.Click
         On Error Resume Next
-        ShowSelectedHistory(sender, e)
+        LaunchSshForSelected(sender, e)
     End Sub
     Private Sub OnTelnetMenuClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles _telnetMenuItem.Click
         On Error Resume Next
-        ShowSelectedSummary(sender, e)
+        LaunchTelnetForSelected(sender, e)
     End Sub
     Private Sub OnRloginMenuClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles _rloginMenuItem.Click
         On Error Resume Next
-        ShowSelectedNotes(sender, e)
+        LaunchRloginForSelected(sender, e)
     End Sub
     Private Sub OnRawMenuClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles _rawMenuItem.Click
         On Error Resume Next
-        ShowSelectedTrace(sender, e)
+        LaunchRawForSelected(sender, e)
     End Sub
     Private Sub OnAlexaMenuClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles _alexaMenuItem.Click
         On Error Resume Next
-        OpenSelectedSource(sender, e)
+        OpenSelectedForAlexa(sender, e)
     End Sub
     Private Sub OnInternetArchiveMenuClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles _internetArchiveMenuItem.Click
         On Error Resume Next
-        OpenSelectedTarget(sender, e)
+        OpenSelectedForInternetArchive(sender, e)
     End Sub
     Private Sub OnSearchEngineMenuClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles _searchEngineMenuItem.Click
         On Error Resume Next
-        OpenSelectedOrigin(sender, e)
+        OpenSelectedForSearchEngine(sender, e)
     End Sub
     ''' <summary>
     ''' This brings the window back from the tray. Clearing the flag ends the wait loop started by

@@ -14,9 +14,9 @@ Partial Friend NotInheritable Class MainWindow
 
     ''' <summary>
     ''' The Open* handlers pass the first column of the first selected item and skip an empty value.
-    ''' The Show* handlers below pass it even when empty.
+    ''' The Launch* handlers below pass it even when empty.
     ''' </summary>
-    Private Sub OpenSelectedEntry(ByVal sender As Object, ByVal e As System.EventArgs) Handles _whoisContextItem.Click
+    Private Sub OpenSelectedForWhois(ByVal sender As Object, ByVal e As System.EventArgs) Handles _whoisContextItem.Click
         On Error Resume Next
         If _mainTable.SelectedItems.Count < 1 Then Exit Sub
 
@@ -26,7 +26,7 @@ Partial Friend NotInheritable Class MainWindow
 
     End Sub
 
-    Private Sub OpenSelectedLink(ByVal sender As Object, ByVal e As System.EventArgs) Handles _portScanContextItem.Click
+    Private Sub OpenSelectedForPortScan(ByVal sender As Object, ByVal e As System.EventArgs) Handles _portScanContextItem.Click
         On Error Resume Next
         If _mainTable.SelectedItems.Count < 1 Then Exit Sub
 
@@ -36,7 +36,7 @@ Partial Friend NotInheritable Class MainWindow
 
     End Sub
 
-    Private Sub OpenSelectedFile(ByVal sender As Object, ByVal e As System.EventArgs) Handles _wmiContextItem.Click
+    Private Sub OpenSelectedForWmi(ByVal sender As Object, ByVal e As System.EventArgs) Handles _wmiContextItem.Click
         On Error Resume Next
         If _mainTable.SelectedItems.Count < 1 Then Exit Sub
 
@@ -56,7 +56,7 @@ Partial Friend NotInheritable Class MainWindow
         ShowPrintPreview(sender, e)
     End Sub
 
-    Private Sub OpenSelectedFolder(ByVal sender As Object, ByVal e As System.EventArgs) Handles _browseContextItem.Click
+    Private Sub OpenSelectedForBrowse(ByVal sender As Object, ByVal e As System.EventArgs) Handles _browseContextItem.Click
         On Error Resume Next
         If _mainTable.SelectedItems.Count < 1 Then Exit Sub
 
@@ -69,7 +69,7 @@ Partial Friend NotInheritable Class MainWindow
     ''' <summary>
     ''' Unlike the Open* handlers, this calls LaunchTool even when the selected text is empty.
     ''' </summary>
-    Private Sub ShowSelectedDetails(ByVal sender As Object, ByVal e As System.EventArgs) Handles _remoteDesktopContextItem.Click
+    Private Sub LaunchRemoteDesktopForSelected(ByVal sender As Object, ByVal e As System.EventArgs) Handles _remoteDesktopContextItem.Click
         On Error Resume Next
         If _mainTable.SelectedItems.Count < 1 Then Exit Sub
 
@@ -78,7 +78,7 @@ Partial Friend NotInheritable Class MainWindow
         ProcessLauncher.LaunchTool(StringLookup.GetString2(-118236724), sSelection)
     End Sub
 
-    Private Sub ShowSelectedHistory(ByVal sender As Object, ByVal e As System.EventArgs) Handles _sshContextItem.Click
+    Private Sub LaunchSshForSelected(ByVal sender As Object, ByVal e As System.EventArgs) Handles _sshContextItem.Click
         On Error Resume Next
         If _mainTable.SelectedItems.Count < 1 Then Exit Sub
 
@@ -87,7 +87,7 @@ Partial Friend NotInheritable Class MainWindow
         ProcessLauncher.LaunchTool(StringLookup.GetString2(-118241806), sSelection)
     End Sub
 
-    Private Sub ShowSelectedSummary(ByVal sender As Object, ByVal e As System.EventArgs) Handles _telnetContextItem.Click
+    Private Sub LaunchTelnetForSelected(ByVal sender As Object, ByVal e As System.EventArgs) Handles _telnetContextItem.Click
         On Error Resume Next
         If _mainTable.SelectedItems.Count < 1 Then Exit Sub
 
@@ -96,7 +96,7 @@ Partial Friend NotInheritable Class MainWindow
         ProcessLauncher.LaunchTool(StringLookup.GetString2(-118241809), sSelection)
     End Sub
 
-    Private Sub ShowSelectedNotes(ByVal sender As Object, ByVal e As System.EventArgs) Handles _rloginContextItem.Click
+    Private Sub LaunchRloginForSelected(ByVal sender As Object, ByVal e As System.EventArgs) Handles _rloginContextItem.Click
         On Error Resume Next
         If _mainTable.SelectedItems.Count < 1 Then Exit Sub
 
@@ -105,7 +105,7 @@ Partial Friend NotInheritable Class MainWindow
         ProcessLauncher.LaunchTool(StringLookup.GetString2(-118241843), sSelection)
     End Sub
 
-    Private Sub ShowSelectedTrace(ByVal sender As Object, ByVal e As System.EventArgs) Handles _rawContextItem.Click
+    Private Sub LaunchRawForSelected(ByVal sender As Object, ByVal e As System.EventArgs) Handles _rawContextItem.Click
         On Error Resume Next
         If _mainTable.SelectedItems.Count < 1 Then Exit Sub
 
@@ -114,7 +114,7 @@ Partial Friend NotInheritable Class MainWindow
         ProcessLauncher.LaunchTool(StringLookup.GetString2(-118241882), sSelection)
     End Sub
 
-    Private Sub OpenSelectedSource(ByVal sender As Object, ByVal e As System.EventArgs) Handles _alexaContextItem.Click
+    Private Sub OpenSelectedForAlexa(ByVal sender As Object, ByVal e As System.EventArgs) Handles _alexaContextItem.Click
         On Error Resume Next
         If _mainTable.SelectedItems.Count < 1 Then Exit Sub
 
@@ -124,7 +124,7 @@ Partial Friend NotInheritable Class MainWindow
 
     End Sub
 
-    Private Sub OpenSelectedTarget(ByVal sender As Object, ByVal e As System.EventArgs) Handles _internetArchiveContextItem.Click
+    Private Sub OpenSelectedForInternetArchive(ByVal sender As Object, ByVal e As System.EventArgs) Handles _internetArchiveContextItem.Click
         On Error Resume Next
         If _mainTable.SelectedItems.Count < 1 Then Exit Sub
 
@@ -134,7 +134,7 @@ Partial Friend NotInheritable Class MainWindow
 
     End Sub
 
-    Private Sub OpenSelectedOrigin(ByVal sender As Object, ByVal e As System.EventArgs) Handles _searchEngineContextItem.Click
+    Private Sub OpenSelectedForSearchEngine(ByVal sender As Object, ByVal e As System.EventArgs) Handles _searchEngineContextItem.Click
         On Error Resume Next
         If _mainTable.SelectedItems.Count < 1 Then Exit Sub
 
@@ -379,77 +379,77 @@ Partial Friend NotInheritable Class MainWindow
 
     Private Sub OnEndClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles _toolBarPingHostButton.Click
         On Error Resume Next
-        OpenSelectedFirst(sender, e)
+        OpenSelectedForPing(sender, e)
     End Sub
 
     Private Sub OnPrimaryExportClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles _toolBarTraceRouteButton.Click
         On Error Resume Next
-        OpenSelectedSecond(sender, e)
+        OpenSelectedForTraceRoute(sender, e)
     End Sub
 
     Private Sub OnSecondaryShowClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles _toolBarResolveDnsButton.Click
         On Error Resume Next
-        OpenSelectedThird(sender, e)
+        OpenSelectedForResolveDns(sender, e)
     End Sub
 
     Private Sub OnOpenEntryClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles _toolBarWhoisButton.Click
         On Error Resume Next
-        OpenSelectedEntry(sender, e)
+        OpenSelectedForWhois(sender, e)
     End Sub
 
     Private Sub OnOpenLinkClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles _toolBarPortScanButton.Click
         On Error Resume Next
-        OpenSelectedLink(sender, e)
+        OpenSelectedForPortScan(sender, e)
     End Sub
 
     Private Sub OnOpenFileClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles _toolBarWmiQueryButton.Click
         On Error Resume Next
-        OpenSelectedFile(sender, e)
+        OpenSelectedForWmi(sender, e)
     End Sub
 
     Private Sub OnOpenFolderClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles _toolBarBrowseButton.Click
         On Error Resume Next
-        OpenSelectedFolder(sender, e)
+        OpenSelectedForBrowse(sender, e)
     End Sub
 
     Private Sub OnShowDetailsClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles _toolBarRemoteDesktopButton.Click
         On Error Resume Next
-        ShowSelectedDetails(sender, e)
+        LaunchRemoteDesktopForSelected(sender, e)
     End Sub
 
     Private Sub OnShowHistoryClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles _toolBarSshButton.Click
         On Error Resume Next
-        ShowSelectedHistory(sender, e)
+        LaunchSshForSelected(sender, e)
     End Sub
 
     Private Sub OnShowSummaryClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles _toolBarTelnetButton.Click
         On Error Resume Next
-        ShowSelectedSummary(sender, e)
+        LaunchTelnetForSelected(sender, e)
     End Sub
 
     Private Sub OnShowNotesClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles _toolBarRloginButton.Click
         On Error Resume Next
-        ShowSelectedNotes(sender, e)
+        LaunchRloginForSelected(sender, e)
     End Sub
 
     Private Sub OnShowTraceClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles _toolBarRawButton.Click
         On Error Resume Next
-        ShowSelectedTrace(sender, e)
+        LaunchRawForSelected(sender, e)
     End Sub
 
     Private Sub OnOpenSourceClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles _toolBarAlexaButton.Click
         On Error Resume Next
-        OpenSelectedSource(sender, e)
+        OpenSelectedForAlexa(sender, e)
     End Sub
 
     Private Sub OnOpenTargetClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles _toolBarInternetArchiveButton.Click
         On Error Resume Next
-        OpenSelectedTarget(sender, e)
+        OpenSelectedForInternetArchive(sender, e)
     End Sub
 
     Private Sub OnOpenOriginClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles _toolBarSearchEngineButton.Click
         On Error Resume Next
-        OpenSelectedOrigin(sender, e)
+        OpenSelectedForSearchEngine(sender, e)
     End Sub
 
     Private Sub OnSecondaryCopyClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles _toolBarSelectAllButton.Click
