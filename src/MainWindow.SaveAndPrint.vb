@@ -279,19 +279,19 @@ Partial Friend NotInheritable Class MainWindow
     End Sub
     Private Sub OnTraceRouteMenuClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles _traceRouteMenuItem.Click
         On Error Resume Next
-        OnPrimaryExportClick(sender, e)
+        OnToolBarTraceRouteClick(sender, e)
     End Sub
     Private Sub OnResolveDnsMenuClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles _resolveDnsMenuItem.Click
         On Error Resume Next
-        OnSecondaryShowClick(sender, e)
+        OnToolBarResolveDnsClick(sender, e)
     End Sub
     Private Sub OnWhoisMenuClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles _whoisMenuItem.Click
         On Error Resume Next
-        OnOpenEntryClick(sender, e)
+        OnToolBarWhoisClick(sender, e)
     End Sub
     Private Sub OnPortScanMenuClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles _portScanMenuItem.Click
         On Error Resume Next
-        OnOpenLinkClick(sender, e)
+        OnToolBarPortScanClick(sender, e)
     End Sub
     Private Sub OnTextEditorMenuClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles _textEditorMenuItem.Click
         On Error Resume Next

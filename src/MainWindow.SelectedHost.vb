@@ -377,77 +377,77 @@ Partial Friend NotInheritable Class MainWindow
         Return sb.ToString()
     End Function
 
-    Private Sub OnEndClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles _toolBarPingHostButton.Click
+    Private Sub OnToolBarPingHostClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles _toolBarPingHostButton.Click
         On Error Resume Next
         OpenSelectedForPing(sender, e)
     End Sub
 
-    Private Sub OnPrimaryExportClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles _toolBarTraceRouteButton.Click
+    Private Sub OnToolBarTraceRouteClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles _toolBarTraceRouteButton.Click
         On Error Resume Next
         OpenSelectedForTraceRoute(sender, e)
     End Sub
 
-    Private Sub OnSecondaryShowClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles _toolBarResolveDnsButton.Click
+    Private Sub OnToolBarResolveDnsClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles _toolBarResolveDnsButton.Click
         On Error Resume Next
         OpenSelectedForResolveDns(sender, e)
     End Sub
 
-    Private Sub OnOpenEntryClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles _toolBarWhoisButton.Click
+    Private Sub OnToolBarWhoisClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles _toolBarWhoisButton.Click
         On Error Resume Next
         OpenSelectedForWhois(sender, e)
     End Sub
 
-    Private Sub OnOpenLinkClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles _toolBarPortScanButton.Click
+    Private Sub OnToolBarPortScanClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles _toolBarPortScanButton.Click
         On Error Resume Next
         OpenSelectedForPortScan(sender, e)
     End Sub
 
-    Private Sub OnOpenFileClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles _toolBarWmiQueryButton.Click
+    Private Sub OnToolBarWmiQueryClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles _toolBarWmiQueryButton.Click
         On Error Resume Next
         OpenSelectedForWmi(sender, e)
     End Sub
 
-    Private Sub OnOpenFolderClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles _toolBarBrowseButton.Click
+    Private Sub OnToolBarBrowseClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles _toolBarBrowseButton.Click
         On Error Resume Next
         OpenSelectedForBrowse(sender, e)
     End Sub
 
-    Private Sub OnShowDetailsClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles _toolBarRemoteDesktopButton.Click
+    Private Sub OnToolBarRemoteDesktopClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles _toolBarRemoteDesktopButton.Click
         On Error Resume Next
         LaunchRemoteDesktopForSelected(sender, e)
     End Sub
 
-    Private Sub OnShowHistoryClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles _toolBarSshButton.Click
+    Private Sub OnToolBarSshClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles _toolBarSshButton.Click
         On Error Resume Next
         LaunchSshForSelected(sender, e)
     End Sub
 
-    Private Sub OnShowSummaryClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles _toolBarTelnetButton.Click
+    Private Sub OnToolBarTelnetClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles _toolBarTelnetButton.Click
         On Error Resume Next
         LaunchTelnetForSelected(sender, e)
     End Sub
 
-    Private Sub OnShowNotesClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles _toolBarRloginButton.Click
+    Private Sub OnToolBarRloginClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles _toolBarRloginButton.Click
         On Error Resume Next
         LaunchRloginForSelected(sender, e)
     End Sub
 
-    Private Sub OnShowTraceClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles _toolBarRawButton.Click
+    Private Sub OnToolBarRawClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles _toolBarRawButton.Click
         On Error Resume Next
         LaunchRawForSelected(sender, e)
     End Sub
 
-    Private Sub OnOpenSourceClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles _toolBarAlexaButton.Click
+    Private Sub OnToolBarAlexaClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles _toolBarAlexaButton.Click
         On Error Resume Next
         OpenSelectedForAlexa(sender, e)
     End Sub
 
-    Private Sub OnOpenTargetClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles _toolBarInternetArchiveButton.Click
+    Private Sub OnToolBarInternetArchiveClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles _toolBarInternetArchiveButton.Click
         On Error Resume Next
         OpenSelectedForInternetArchive(sender, e)
     End Sub
 
-    Private Sub OnOpenOriginClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles _toolBarSearchEngineButton.Click
+    Private Sub OnToolBarSearchEngineClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles _toolBarSearchEngineButton.Click
         On Error Resume Next
         OpenSelectedForSearchEngine(sender, e)
     End Sub
