@@ -825,7 +825,7 @@ Partial Friend NotInheritable Class MainWindow
 
     End Sub
 
-    Private Sub ForwardClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles _toolBarSaveButton.Click
+    Private Sub OnToolBarSaveClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles _toolBarSaveButton.Click
         On Error Resume Next
         ' Errors raised inside OnMenuStart are caught by this handler and ignored.
         OnMenuStart(sender, e)

@@ -315,15 +315,15 @@ Partial Friend NotInheritable Class MainWindow
     End Sub
     Private Sub OnExitMenuClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles _exitMenuItem.Click
         On Error Resume Next
-        OnExitClick2(sender, e)
+        OnExitClick(sender, e)
     End Sub
     Private Sub OnCopyMenuClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles _copyMenuItem.Click
         On Error Resume Next
-        OnTertiaryCopyClick(sender, e)
+        OnToolBarCopyClick(sender, e)
     End Sub
     Private Sub OnSelectAllMenuClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles _selectAllMenuItem.Click
         On Error Resume Next
-        OnSecondaryCopyClick(sender, e)
+        OnToolBarSelectAllClick(sender, e)
     End Sub
     Private Sub OnFindMenuClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles _findMenuItem.Click
         On Error Resume Next
@@ -331,7 +331,7 @@ Partial Friend NotInheritable Class MainWindow
     End Sub
     Private Sub OnHelpMenuClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles _helpSubMenuItem.Click
         On Error Resume Next
-        OnOpenHomepageClick(sender, e)
+        OnToolBarHelpClick(sender, e)
     End Sub
     Private Sub ShowInfoMessage(ByVal sender As Object, ByVal e As System.EventArgs) Handles _aboutMenuItem.Click
         On Error Resume Next

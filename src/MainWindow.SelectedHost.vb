@@ -46,12 +46,12 @@ Partial Friend NotInheritable Class MainWindow
 
     End Sub
 
-    Private Sub OnCopyReportClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles _toolBarEditTextButton.Click
+    Private Sub OnToolBarEditTextClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles _toolBarEditTextButton.Click
         On Error Resume Next
         CopyReportToClipboard(sender, e)
     End Sub
 
-    Private Sub OnSecondaryExportClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles _toolBarPrintButton.Click
+    Private Sub OnToolBarPrintClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles _toolBarPrintButton.Click
         On Error Resume Next
         ShowPrintPreview(sender, e)
     End Sub
@@ -452,12 +452,12 @@ Partial Friend NotInheritable Class MainWindow
         OpenSelectedForSearchEngine(sender, e)
     End Sub
 
-    Private Sub OnSecondaryCopyClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles _toolBarSelectAllButton.Click
+    Private Sub OnToolBarSelectAllClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles _toolBarSelectAllButton.Click
         On Error Resume Next
         SelectAllItems(sender, e)
     End Sub
 
-    Private Sub OnTertiaryCopyClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles _toolBarCopyButton.Click
+    Private Sub OnToolBarCopyClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles _toolBarCopyButton.Click
         On Error Resume Next
         CopySelectedRows(sender, e)
     End Sub
@@ -628,12 +628,12 @@ Partial Friend NotInheritable Class MainWindow
         SaveClipboardContents()
     End Sub
 
-    Private Sub OnExitClick2(ByVal sender As Object, ByVal e As System.EventArgs) Handles _toolBarExitButton.Click, _exitButton.Click
+    Private Sub OnExitClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles _toolBarExitButton.Click, _exitButton.Click
         On Error Resume Next
         Close()
     End Sub
 
-    Private Sub OnOpenHomepageClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles _toolBarHelpButton.Click
+    Private Sub OnToolBarHelpClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles _toolBarHelpButton.Click
         On Error Resume Next
         ProcessLauncher.OpenWindow(StringLookup.GetString2(-118236806), String.Empty)
     End Sub
