@@ -120,7 +120,7 @@ Partial Friend NotInheritable Class MainWindow
         _pingTtlLabel.Text = ResourceStrings.Texts(365)
         _pingSizeLabel.Text = ResourceStrings.Texts(366)
         _notifyIcon.Text = Me.Text
-        ' The filter order fixes the FilterIndex values SaveClipboardContents tests: 1 rich text, 2
+        ' The filter order fixes the FilterIndex values SaveReport tests: 1 rich text, 2
         ' web page, 3 plain text.
         _saveDialog.Filter = ResourceStrings.Texts(328) & StringLookup.GetString2(-118237456) & ResourceStrings.Texts(329) & StringLookup.GetString2(-118228517) & ResourceStrings.Texts(330) & StringLookup.GetString2(-118237466) & ResourceStrings.Texts(266) & StringLookup.GetString2(-118237476)
         _imageSaveDialog.Filter = StringLookup.GetString2(-118229276)

@@ -827,8 +827,8 @@ Partial Friend NotInheritable Class MainWindow
 
     Private Sub OnToolBarSaveClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles _toolBarSaveButton.Click
         On Error Resume Next
-        ' Errors raised inside OnMenuStart are caught by this handler and ignored.
-        OnMenuStart(sender, e)
+        ' Errors raised inside OnSaveReportClick are caught by this handler and ignored.
+        OnSaveReportClick(sender, e)
     End Sub
 
     ''' <summary>

@@ -16,7 +16,7 @@ Partial Friend NotInheritable Class MainWindow
     ''' the dialog's filter: plain text, a web page with two chart image files, or rich text with
     ''' both charts embedded.
     ''' </summary>
-    Private Sub SaveClipboardContents()
+    Private Sub SaveReport()
         Try
             Dim dialog As SaveFileDialog = _saveDialog
             Dim reportBox As New RichTextBox()
@@ -73,7 +73,7 @@ Partial Friend NotInheritable Class MainWindow
                     If MsgBox(ResourceStrings.Texts(269), MsgBoxStyle.OkCancel, StringLookup.GetString2(-118237672) & ResourceStrings.Texts(270)) = MsgBoxResult.Cancel Then
                         ' Cancel reopens the dialog through a fresh call, which builds a new
                         ' default name. The Return keeps this call from saving as well.
-                        SaveClipboardContents()
+                        SaveReport()
                         Return
                     End If
                 End If
@@ -295,7 +295,7 @@ Partial Friend NotInheritable Class MainWindow
     End Sub
     Private Sub OnTextEditorMenuClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles _textEditorMenuItem.Click
         On Error Resume Next
-        CopyReportToClipboard(sender, e)
+        OpenReportInEditor(sender, e)
     End Sub
     Private Sub OnWmiQueriesMenuClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles _wmiQueriesMenuItem.Click
         On Error Resume Next
@@ -303,7 +303,7 @@ Partial Friend NotInheritable Class MainWindow
     End Sub
     Private Sub OnSaveMenuClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles _saveMenuItem.Click
         On Error Resume Next
-        OnMenuStart(sender, e)
+        OnSaveReportClick(sender, e)
     End Sub
     Private Sub OnPrintPreviewClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles _printMenuItem.Click
         On Error Resume Next

@@ -48,7 +48,7 @@ Partial Friend NotInheritable Class MainWindow
 
     Private Sub OnToolBarEditTextClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles _toolBarEditTextButton.Click
         On Error Resume Next
-        CopyReportToClipboard(sender, e)
+        OpenReportInEditor(sender, e)
     End Sub
 
     Private Sub OnToolBarPrintClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles _toolBarPrintButton.Click
@@ -537,7 +537,7 @@ Partial Friend NotInheritable Class MainWindow
     ''' opens that form on its own thread. The clipboard is used to move the images in, so its
     ''' current content is saved first and put back afterwards.
     ''' </summary>
-    Private Sub CopyReportToClipboard(ByVal sender As Object, ByVal e As System.EventArgs) Handles _textEditorContextItem.Click
+    Private Sub OpenReportInEditor(ByVal sender As Object, ByVal e As System.EventArgs) Handles _textEditorContextItem.Click
         On Error Resume Next
         Dim frmReport As New EditorWindow()
         Dim tPublish As Thread
@@ -623,9 +623,9 @@ Partial Friend NotInheritable Class MainWindow
         tPublish.Start()
     End Sub
 
-    Private Sub OnMenuStart(ByVal sender As Object, ByVal e As System.EventArgs) Handles _saveContextItem.Click
+    Private Sub OnSaveReportClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles _saveContextItem.Click
         On Error Resume Next
-        SaveClipboardContents()
+        SaveReport()
     End Sub
 
     Private Sub OnExitClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles _toolBarExitButton.Click, _exitButton.Click
