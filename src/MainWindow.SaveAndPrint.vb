@@ -375,20 +375,20 @@ Partial Friend NotInheritable Class MainWindow
     End Sub
     ''' <summary>
     ''' This brings the window back from the tray. Clearing the flag ends the wait loop started by
-    ''' ShowPreviewAndWait.
+    ''' HideToTrayAndWait.
     ''' </summary>
-    Private Sub ShowFormAfterPreview(ByVal sender As Object, ByVal e As MouseEventArgs) Handles _notifyIcon.MouseClick
+    Private Sub RestoreFromTray(ByVal sender As Object, ByVal e As MouseEventArgs) Handles _notifyIcon.MouseClick
         On Error Resume Next
         _notifyIcon.Visible = False
         _isInitialized = False
         Show()
     End Sub
     ''' <summary>
-    ''' This hides the window to the tray and does not return until ShowFormAfterPreview clears the
+    ''' This hides the window to the tray and does not return until RestoreFromTray clears the
     ''' flag. Messages keep being pumped meanwhile, and Sleep keeps the loop from running at full
     ''' CPU.
     ''' </summary>
-    Private Sub ShowPreviewAndWait(ByVal sender As Object, ByVal e As System.EventArgs) Handles _toolBarSystemTrayButton.Click
+    Private Sub HideToTrayAndWait(ByVal sender As Object, ByVal e As System.EventArgs) Handles _toolBarSystemTrayButton.Click
         On Error Resume Next
         _isInitialized = True
         _notifyIcon.Text = Me.Text
@@ -399,9 +399,9 @@ Partial Friend NotInheritable Class MainWindow
             Application.DoEvents()
         End While
     End Sub
-    Private Sub OnPreviewWaitClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles _systemTrayMenuItem.Click
+    Private Sub OnSystemTrayMenuClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles _systemTrayMenuItem.Click
         On Error Resume Next
-        ShowPreviewAndWait(sender, e)
+        HideToTrayAndWait(sender, e)
     End Sub
     ''' <summary>
     ''' This shows the preview for _printDocument in a fixed 900 by 700 dialog at 100 percent zoom. A failure

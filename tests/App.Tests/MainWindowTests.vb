@@ -247,7 +247,7 @@ Public Class MainWindowTests
                                          ticks += 1
                                          If ticks = 1 Then
                                              hidden = Not window.Visible AndAlso window._notifyIcon.Visible
-                                             Run(window, "ShowFormAfterPreview", window._notifyIcon, New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0))
+                                             Run(window, "RestoreFromTray", window._notifyIcon, New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0))
                                          ElseIf ticks > 25 Then
                                              ' Ends the wait of a broken tray path, so the test fails instead of hanging.
                                              GetType(MainWindow).GetField("_isInitialized", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(window, False)
