@@ -746,12 +746,12 @@ Partial Friend NotInheritable Class PingWindow
     ''' handled there comes back here and is swallowed by On Error Resume Next, so it goes no
     ''' further.
     ''' </summary>
-    Private Sub HandleLeftMouseUp(ByVal sender As Object, ByVal e As System.EventArgs) Handles CloseButton.Click, CutToolButton.Click, Menu2Item1.Click
+    Private Sub OnStartPingClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles CloseButton.Click, CutToolButton.Click, Menu2Item1.Click
         On Error Resume Next
         StartRun(sender, e)
     End Sub
 
-    Private Sub HandleRightMouseUp(ByVal sender As Object, ByVal e As System.EventArgs) Handles SaveButton.Click, PasteToolButton.Click, Menu2Item2.Click
+    Private Sub OnPauseClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles SaveButton.Click, PasteToolButton.Click, Menu2Item2.Click
         On Error Resume Next
         TogglePause(sender, e)
     End Sub
