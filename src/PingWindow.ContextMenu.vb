@@ -757,86 +757,86 @@ Partial Friend NotInheritable Class PingWindow
     End Sub
 
     ''' <summary>
-    ''' RunAction01 stops the run. RunAction02 to RunAction16 call the search one place lower, e.g.
-    ''' RunAction05 calls SearchSelectedTextFourth and RunAction16 calls
+    ''' OnStopClick stops the run. OnPingHostClick to OnSearchEngineClick call the search one place lower, e.g.
+    ''' OnWhoisClick calls SearchSelectedTextFourth and OnSearchEngineClick calls
     ''' SearchSelectedTextFifteenth.
     ''' </summary>
-    Private Sub RunAction01(ByVal sender As Object, ByVal e As System.EventArgs) Handles OpenButton.Click, CopyToolButton.Click, Menu2Item3.Click
+    Private Sub OnStopClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles OpenButton.Click, CopyToolButton.Click, Menu2Item3.Click
         On Error Resume Next
         StopRun(sender, e)
     End Sub
 
-    Private Sub RunAction02(ByVal sender As Object, ByVal e As System.EventArgs) Handles ExitMenuItem.Click, ToolButton1.Click, Menu2Item4.Click
+    Private Sub OnPingHostClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ExitMenuItem.Click, ToolButton1.Click, Menu2Item4.Click
         On Error Resume Next
         SearchSelectedTextFirst(sender, e)
     End Sub
 
-    Private Sub RunAction03(ByVal sender As Object, ByVal e As System.EventArgs) Handles SettingsMenuItem.Click, ToolButton2.Click, Menu2Item5.Click
+    Private Sub OnTraceRouteClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles SettingsMenuItem.Click, ToolButton2.Click, Menu2Item5.Click
         On Error Resume Next
         SearchSelectedTextSecond(sender, e)
     End Sub
 
-    Private Sub RunAction04(ByVal sender As Object, ByVal e As System.EventArgs) Handles ContextItem1.Click, ToolButton3.Click, Menu2Item6.Click
+    Private Sub OnResolveDnsClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ContextItem1.Click, ToolButton3.Click, Menu2Item6.Click
         On Error Resume Next
         SearchSelectedTextThird(sender, e)
     End Sub
 
-    Private Sub RunAction05(ByVal sender As Object, ByVal e As System.EventArgs) Handles ContextItem2.Click, ToolButton4.Click, Menu2Item7.Click
+    Private Sub OnWhoisClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ContextItem2.Click, ToolButton4.Click, Menu2Item7.Click
         On Error Resume Next
         SearchSelectedTextFourth(sender, e)
     End Sub
 
-    Private Sub RunAction06(ByVal sender As Object, ByVal e As System.EventArgs) Handles ContextItem3.Click, ToolButton5.Click, Menu2Item8.Click
+    Private Sub OnPortScanClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ContextItem3.Click, ToolButton5.Click, Menu2Item8.Click
         On Error Resume Next
         SearchSelectedTextFifth(sender, e)
     End Sub
 
-    Private Sub RunAction07(ByVal sender As Object, ByVal e As System.EventArgs) Handles ContextItem4.Click, ToolButton6.Click, Menu2Item9.Click
+    Private Sub OnWmiQueriesClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ContextItem4.Click, ToolButton6.Click, Menu2Item9.Click
         On Error Resume Next
         SearchSelectedTextSixth(sender, e)
     End Sub
 
-    Private Sub RunAction08(ByVal sender As Object, ByVal e As System.EventArgs) Handles ContextItem5.Click, ToolButton7.Click, Menu2Item10.Click
+    Private Sub OnBrowserClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ContextItem5.Click, ToolButton7.Click, Menu2Item10.Click
         On Error Resume Next
         SearchSelectedTextSeventh(sender, e)
     End Sub
 
-    Private Sub RunAction09(ByVal sender As Object, ByVal e As System.EventArgs) Handles ContextGroup1Item1.Click, ToolButton8.Click, Menu2Group1Item1.Click
+    Private Sub OnRemoteDesktopClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ContextGroup1Item1.Click, ToolButton8.Click, Menu2Group1Item1.Click
         On Error Resume Next
         SearchSelectedTextEighth(sender, e)
     End Sub
 
-    Private Sub RunAction10(ByVal sender As Object, ByVal e As System.EventArgs) Handles ContextGroup1Item2.Click, ToolButton9.Click, Menu2Group1Item2.Click
+    Private Sub OnSshClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ContextGroup1Item2.Click, ToolButton9.Click, Menu2Group1Item2.Click
         On Error Resume Next
         SearchSelectedTextNinth(sender, e)
     End Sub
 
-    Private Sub RunAction11(ByVal sender As Object, ByVal e As System.EventArgs) Handles ContextGroup1Item3.Click, ToolButton10.Click, Menu2Group1Item3.Click
+    Private Sub OnTelnetClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ContextGroup1Item3.Click, ToolButton10.Click, Menu2Group1Item3.Click
         On Error Resume Next
         SearchSelectedTextTenth(sender, e)
     End Sub
 
-    Private Sub RunAction12(ByVal sender As Object, ByVal e As System.EventArgs) Handles ContextGroup1Item4.Click, ToolButton11.Click, Menu2Group1Item4.Click
+    Private Sub OnRloginClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ContextGroup1Item4.Click, ToolButton11.Click, Menu2Group1Item4.Click
         On Error Resume Next
         SearchSelectedTextEleventh(sender, e)
     End Sub
 
-    Private Sub RunAction13(ByVal sender As Object, ByVal e As System.EventArgs) Handles ContextGroup1Item5.Click, ToolButton12.Click, Menu2Group1Item5.Click
+    Private Sub OnRawClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ContextGroup1Item5.Click, ToolButton12.Click, Menu2Group1Item5.Click
         On Error Resume Next
         SearchSelectedTextTwelfth(sender, e)
     End Sub
 
-    Private Sub RunAction14(ByVal sender As Object, ByVal e As System.EventArgs) Handles ContextGroup2Item1.Click, ToolButton13.Click, Menu2Group2Item1.Click
+    Private Sub OnAlexaClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ContextGroup2Item1.Click, ToolButton13.Click, Menu2Group2Item1.Click
         On Error Resume Next
         SearchSelectedTextThirteenth(sender, e)
     End Sub
 
-    Private Sub RunAction15(ByVal sender As Object, ByVal e As System.EventArgs) Handles ContextGroup2Item2.Click, ToolButton14.Click, Menu2Group2Item2.Click
+    Private Sub OnInternetArchiveClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ContextGroup2Item2.Click, ToolButton14.Click, Menu2Group2Item2.Click
         On Error Resume Next
         SearchSelectedTextFourteenth(sender, e)
     End Sub
 
-    Private Sub RunAction16(ByVal sender As Object, ByVal e As System.EventArgs) Handles ContextGroup2Item3.Click, ToolButton15.Click, Menu2Group2Item3.Click
+    Private Sub OnSearchEngineClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ContextGroup2Item3.Click, ToolButton15.Click, Menu2Group2Item3.Click
         On Error Resume Next
         SearchSelectedTextFifteenth(sender, e)
     End Sub
