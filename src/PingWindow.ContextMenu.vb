@@ -758,8 +758,8 @@ Partial Friend NotInheritable Class PingWindow
 
     ''' <summary>
     ''' OnStopClick stops the run. OnPingHostClick to OnSearchEngineClick call the search one place lower, e.g.
-    ''' OnWhoisClick calls SearchSelectedTextFourth and OnSearchEngineClick calls
-    ''' SearchSelectedTextFifteenth.
+    ''' OnWhoisClick calls OpenSelectedTextForWhois and OnSearchEngineClick calls
+    ''' OpenSelectedTextForSearchEngine.
     ''' </summary>
     Private Sub OnStopClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles OpenButton.Click, CopyToolButton.Click, Menu2Item3.Click
         On Error Resume Next
@@ -768,77 +768,77 @@ Partial Friend NotInheritable Class PingWindow
 
     Private Sub OnPingHostClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ExitMenuItem.Click, ToolButton1.Click, Menu2Item4.Click
         On Error Resume Next
-        SearchSelectedTextFirst(sender, e)
+        OpenSelectedTextForPing(sender, e)
     End Sub
 
     Private Sub OnTraceRouteClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles SettingsMenuItem.Click, ToolButton2.Click, Menu2Item5.Click
         On Error Resume Next
-        SearchSelectedTextSecond(sender, e)
+        OpenSelectedTextForTraceRoute(sender, e)
     End Sub
 
     Private Sub OnResolveDnsClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ContextItem1.Click, ToolButton3.Click, Menu2Item6.Click
         On Error Resume Next
-        SearchSelectedTextThird(sender, e)
+        OpenSelectedTextForResolveDns(sender, e)
     End Sub
 
     Private Sub OnWhoisClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ContextItem2.Click, ToolButton4.Click, Menu2Item7.Click
         On Error Resume Next
-        SearchSelectedTextFourth(sender, e)
+        OpenSelectedTextForWhois(sender, e)
     End Sub
 
     Private Sub OnPortScanClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ContextItem3.Click, ToolButton5.Click, Menu2Item8.Click
         On Error Resume Next
-        SearchSelectedTextFifth(sender, e)
+        OpenSelectedTextForPortScan(sender, e)
     End Sub
 
     Private Sub OnWmiQueriesClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ContextItem4.Click, ToolButton6.Click, Menu2Item9.Click
         On Error Resume Next
-        SearchSelectedTextSixth(sender, e)
+        OpenSelectedTextForWmiQueries(sender, e)
     End Sub
 
     Private Sub OnBrowserClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ContextItem5.Click, ToolButton7.Click, Menu2Item10.Click
         On Error Resume Next
-        SearchSelectedTextSeventh(sender, e)
+        OpenSelectedTextForBrowser(sender, e)
     End Sub
 
     Private Sub OnRemoteDesktopClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ContextGroup1Item1.Click, ToolButton8.Click, Menu2Group1Item1.Click
         On Error Resume Next
-        SearchSelectedTextEighth(sender, e)
+        LaunchRemoteDesktopForSelectedText(sender, e)
     End Sub
 
     Private Sub OnSshClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ContextGroup1Item2.Click, ToolButton9.Click, Menu2Group1Item2.Click
         On Error Resume Next
-        SearchSelectedTextNinth(sender, e)
+        LaunchSshForSelectedText(sender, e)
     End Sub
 
     Private Sub OnTelnetClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ContextGroup1Item3.Click, ToolButton10.Click, Menu2Group1Item3.Click
         On Error Resume Next
-        SearchSelectedTextTenth(sender, e)
+        LaunchTelnetForSelectedText(sender, e)
     End Sub
 
     Private Sub OnRloginClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ContextGroup1Item4.Click, ToolButton11.Click, Menu2Group1Item4.Click
         On Error Resume Next
-        SearchSelectedTextEleventh(sender, e)
+        LaunchRloginForSelectedText(sender, e)
     End Sub
 
     Private Sub OnRawClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ContextGroup1Item5.Click, ToolButton12.Click, Menu2Group1Item5.Click
         On Error Resume Next
-        SearchSelectedTextTwelfth(sender, e)
+        LaunchRawForSelectedText(sender, e)
     End Sub
 
     Private Sub OnAlexaClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ContextGroup2Item1.Click, ToolButton13.Click, Menu2Group2Item1.Click
         On Error Resume Next
-        SearchSelectedTextThirteenth(sender, e)
+        OpenSelectedTextForAlexa(sender, e)
     End Sub
 
     Private Sub OnInternetArchiveClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ContextGroup2Item2.Click, ToolButton14.Click, Menu2Group2Item2.Click
         On Error Resume Next
-        SearchSelectedTextFourteenth(sender, e)
+        OpenSelectedTextForInternetArchive(sender, e)
     End Sub
 
     Private Sub OnSearchEngineClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles ContextGroup2Item3.Click, ToolButton15.Click, Menu2Group2Item3.Click
         On Error Resume Next
-        SearchSelectedTextFifteenth(sender, e)
+        OpenSelectedTextForSearchEngine(sender, e)
     End Sub
 
     Private Sub ZoomOut(ByVal sender As Object, ByVal e As System.EventArgs) Handles SettingsToolButton.Click, Menu4Item2.Click

@@ -218,32 +218,32 @@ Partial Friend NotInheritable Class PingWindow
         ClearALLRichTextboxResults(e, i)
     End Sub
 
-    Private Sub SearchSelectedTextFirst(ByVal e As System.Object, ByVal i As System.EventArgs)
+    Private Sub OpenSelectedTextForPing(ByVal e As System.Object, ByVal i As System.EventArgs)
         On Error Resume Next
         ProcessLauncher.OpenWindow(StringLookup.GetString2(-118236858), ContentRichTextBox.SelectedText)
     End Sub
 
-    Private Sub SearchSelectedTextSecond(ByVal e As System.Object, ByVal i As System.EventArgs)
+    Private Sub OpenSelectedTextForTraceRoute(ByVal e As System.Object, ByVal i As System.EventArgs)
         On Error Resume Next
         ProcessLauncher.OpenWindow(StringLookup.GetString2(-118236895), ContentRichTextBox.SelectedText)
     End Sub
 
-    Private Sub SearchSelectedTextThird(ByVal e As System.Object, ByVal i As System.EventArgs)
+    Private Sub OpenSelectedTextForResolveDns(ByVal e As System.Object, ByVal i As System.EventArgs)
         On Error Resume Next
         ProcessLauncher.OpenWindow(StringLookup.GetString2(-118236904), ContentRichTextBox.SelectedText)
     End Sub
 
-    Private Sub SearchSelectedTextFourth(ByVal e As System.Object, ByVal i As System.EventArgs)
+    Private Sub OpenSelectedTextForWhois(ByVal e As System.Object, ByVal i As System.EventArgs)
         On Error Resume Next
         ProcessLauncher.OpenWindow(StringLookup.GetString2(-118236688), ContentRichTextBox.SelectedText)
     End Sub
 
-    Private Sub SearchSelectedTextFifth(ByVal e As System.Object, ByVal i As System.EventArgs)
+    Private Sub OpenSelectedTextForPortScan(ByVal e As System.Object, ByVal i As System.EventArgs)
         On Error Resume Next
         ProcessLauncher.OpenWindow(StringLookup.GetString2(-118236700), ContentRichTextBox.SelectedText)
     End Sub
 
-    Private Sub SearchSelectedTextSixth(ByVal e As System.Object, ByVal i As System.EventArgs)
+    Private Sub OpenSelectedTextForWmiQueries(ByVal e As System.Object, ByVal i As System.EventArgs)
         On Error Resume Next
         ProcessLauncher.OpenWindow(StringLookup.GetString2(-118236707), ContentRichTextBox.SelectedText)
     End Sub
@@ -472,47 +472,47 @@ Partial Friend NotInheritable Class PingWindow
         End Try
     End Sub
 
-    Private Sub SearchSelectedTextSeventh(ByVal e As System.Object, ByVal i As System.EventArgs)
+    Private Sub OpenSelectedTextForBrowser(ByVal e As System.Object, ByVal i As System.EventArgs)
         On Error Resume Next
         ProcessLauncher.OpenWindow(StringLookup.GetString2(-118242681), ContentRichTextBox.SelectedText)
     End Sub
 
-    Private Sub SearchSelectedTextEighth(ByVal e As System.Object, ByVal i As System.EventArgs)
+    Private Sub LaunchRemoteDesktopForSelectedText(ByVal e As System.Object, ByVal i As System.EventArgs)
         On Error Resume Next
         ProcessLauncher.LaunchTool(StringLookup.GetString2(-118236724), ContentRichTextBox.SelectedText)
     End Sub
 
-    Private Sub SearchSelectedTextNinth(ByVal e As System.Object, ByVal i As System.EventArgs)
+    Private Sub LaunchSshForSelectedText(ByVal e As System.Object, ByVal i As System.EventArgs)
         On Error Resume Next
         ProcessLauncher.LaunchTool(StringLookup.GetString2(-118241806), ContentRichTextBox.SelectedText)
     End Sub
 
-    Private Sub SearchSelectedTextTenth(ByVal e As System.Object, ByVal i As System.EventArgs)
+    Private Sub LaunchTelnetForSelectedText(ByVal e As System.Object, ByVal i As System.EventArgs)
         On Error Resume Next
         ProcessLauncher.LaunchTool(StringLookup.GetString2(-118241809), ContentRichTextBox.SelectedText)
     End Sub
 
-    Private Sub SearchSelectedTextEleventh(ByVal e As System.Object, ByVal i As System.EventArgs)
+    Private Sub LaunchRloginForSelectedText(ByVal e As System.Object, ByVal i As System.EventArgs)
         On Error Resume Next
         ProcessLauncher.LaunchTool(StringLookup.GetString2(-118241843), ContentRichTextBox.SelectedText)
     End Sub
 
-    Private Sub SearchSelectedTextTwelfth(ByVal e As System.Object, ByVal i As System.EventArgs)
+    Private Sub LaunchRawForSelectedText(ByVal e As System.Object, ByVal i As System.EventArgs)
         On Error Resume Next
         ProcessLauncher.LaunchTool(StringLookup.GetString2(-118241882), ContentRichTextBox.SelectedText)
     End Sub
 
-    Private Sub SearchSelectedTextThirteenth(ByVal e As System.Object, ByVal i As System.EventArgs)
+    Private Sub OpenSelectedTextForAlexa(ByVal e As System.Object, ByVal i As System.EventArgs)
         On Error Resume Next
         ProcessLauncher.OpenWindow(StringLookup.GetString2(-118236768), ContentRichTextBox.SelectedText)
     End Sub
 
-    Private Sub SearchSelectedTextFourteenth(ByVal e As System.Object, ByVal i As System.EventArgs)
+    Private Sub OpenSelectedTextForInternetArchive(ByVal e As System.Object, ByVal i As System.EventArgs)
         On Error Resume Next
         ProcessLauncher.OpenWindow(StringLookup.GetString2(-118236777), ContentRichTextBox.SelectedText)
     End Sub
 
-    Private Sub SearchSelectedTextFifteenth(ByVal e As System.Object, ByVal i As System.EventArgs)
+    Private Sub OpenSelectedTextForSearchEngine(ByVal e As System.Object, ByVal i As System.EventArgs)
         On Error Resume Next
         ProcessLauncher.OpenWindow(StringLookup.GetString2(-118237068), ContentRichTextBox.SelectedText)
     End Sub
