@@ -183,7 +183,7 @@ Partial Friend NotInheritable Class PingWindow
     ''' <summary>
     ''' Shows the log's pages in the preview dialog.
     ''' </summary>
-    Private Sub PasteItemToTextBox(ByVal e As System.Object, ByVal i As System.EventArgs)
+    Private Sub ShowPrintPreview(ByVal e As System.Object, ByVal i As System.EventArgs)
         Try
             With LogPrintPreviewDialog
                 .Width = 900
@@ -213,9 +213,9 @@ Partial Friend NotInheritable Class PingWindow
         ContentRichTextBox.SelectAll()
     End Sub
 
-    Private Sub OnToolbarClick(ByVal e As System.Object, ByVal i As System.EventArgs) Handles PrintToolButton.Click, Menu1Item3.Click, ContextItem10.Click
+    Private Sub OnSaveClick(ByVal e As System.Object, ByVal i As System.EventArgs) Handles PrintToolButton.Click, Menu1Item3.Click, ContextItem10.Click
         On Error Resume Next
-        ClearALLRichTextboxResults(e, i)
+        SaveLog(e, i)
     End Sub
 
     Private Sub OpenSelectedTextForPing(ByVal e As System.Object, ByVal i As System.EventArgs)
@@ -248,27 +248,27 @@ Partial Friend NotInheritable Class PingWindow
         ProcessLauncher.OpenWindow(StringLookup.GetString2(-118236707), ContentRichTextBox.SelectedText)
     End Sub
 
-    Private Sub CopyOrPasteSelection(ByVal e As System.Object, ByVal i As System.EventArgs) Handles ThemeToolButton.Click, Menu1Item2.Click, ContextItem9.Click
+    Private Sub OnTextEditorClick(ByVal e As System.Object, ByVal i As System.EventArgs) Handles ThemeToolButton.Click, Menu1Item2.Click, ContextItem9.Click
         On Error Resume Next
         ' With no selection this item pastes; with a selection it opens a lookup for the selected
         ' text.
         If ContentRichTextBox.SelectedText = String.Empty Then
-            PasteIntoEditor(e, i)
+            OpenLogInEditor(e, i)
         Else
             ProcessLauncher.OpenWindow(StringLookup.GetString2(-118237660), ContentRichTextBox.SelectedText)
         End If
     End Sub
 
-    Private Sub OnInsertClick(ByVal e As System.Object, ByVal i As System.EventArgs) Handles Menu1Item6.Click, ContextItem11.Click
+    Private Sub OnPrintPreviewClick(ByVal e As System.Object, ByVal i As System.EventArgs) Handles Menu1Item6.Click, ContextItem11.Click
         On Error Resume Next
-        PasteItemToTextBox(e, i)
+        ShowPrintPreview(e, i)
     End Sub
 
     ''' <summary>
     ''' Saves the log under a name built from the target and the time. FilterIndex follows
     ''' SaveDialog's filter: 3 is plain text, 2 an HTML report, any other rich text.
     ''' </summary>
-    Private Sub ClearALLRichTextboxResults(ByVal e As System.Object, ByVal i As System.EventArgs)
+    Private Sub SaveLog(ByVal e As System.Object, ByVal i As System.EventArgs)
         Try
             With SaveDialog
                 Dim weekText As String = DatePart("ww", Now).ToString(StringLookup.GetString2(-118228547))
@@ -378,7 +378,7 @@ Partial Friend NotInheritable Class PingWindow
     ''' Copies the log into a new EditorWindow and shows that form on its own STA thread. The method
     ''' returns at once, without waiting for the new window.
     ''' </summary>
-    Private Sub PasteIntoEditor(ByVal e As System.Object, ByVal i As System.EventArgs)
+    Private Sub OpenLogInEditor(ByVal e As System.Object, ByVal i As System.EventArgs)
         On Error Resume Next
         Dim editorForm As EditorWindow = New EditorWindow
         Dim holder As PublishWorker = Nothing
