@@ -757,8 +757,8 @@ Partial Friend NotInheritable Class PingWindow
     End Sub
 
     ''' <summary>
-    ''' OnStopClick stops the run. OnPingHostClick to OnSearchEngineClick call the search one place lower, e.g.
-    ''' OnWhoisClick calls OpenSelectedTextForWhois and OnSearchEngineClick calls
+    ''' OnStopClick stops the run. OnPingHostClick to OnSearchEngineClick each call the routine of
+    ''' their tool, e.g. OnWhoisClick calls OpenSelectedTextForWhois and OnSearchEngineClick calls
     ''' OpenSelectedTextForSearchEngine.
     ''' </summary>
     Private Sub OnStopClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles OpenButton.Click, CopyToolButton.Click, Menu2Item3.Click

@@ -169,7 +169,7 @@ Partial Friend NotInheritable Class PingWindow
     ''' <summary>
     ''' Prints the log on the default printer.
     ''' </summary>
-    Private Sub PrintLog(ByVal e As System.Object, ByVal i As System.EventArgs) Handles UndoToolButton.Click, Menu1Item7.Click
+    Private Sub PrintLog(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UndoToolButton.Click, Menu1Item7.Click
         Try
             ' Mono's preview leaves its own controller on the document, so a print after a preview
             ' would only draw preview pages; the standard controller sends the job to the printer.
@@ -183,7 +183,7 @@ Partial Friend NotInheritable Class PingWindow
     ''' <summary>
     ''' Shows the log's pages in the preview dialog.
     ''' </summary>
-    Private Sub ShowPrintPreview(ByVal e As System.Object, ByVal i As System.EventArgs)
+    Private Sub ShowPrintPreview(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Try
             With LogPrintPreviewDialog
                 .Width = 900
@@ -202,73 +202,73 @@ Partial Friend NotInheritable Class PingWindow
 
 #End Region
 
-    Private Sub CopySelection2(ByVal e As System.Object, ByVal i As System.EventArgs) Handles ContextItem8.Click
+    Private Sub CopySelection2(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ContextItem8.Click
         On Error Resume Next
         If ContentRichTextBox.SelectionLength > 0 Then _
             ContentRichTextBox.Copy()
     End Sub
 
-    Private Sub SelectAllText2(ByVal e As System.Object, ByVal i As System.EventArgs) Handles ContextItem7.Click
+    Private Sub SelectAllText2(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ContextItem7.Click
         On Error Resume Next
         ContentRichTextBox.SelectAll()
     End Sub
 
-    Private Sub OnSaveClick(ByVal e As System.Object, ByVal i As System.EventArgs) Handles PrintToolButton.Click, Menu1Item3.Click, ContextItem10.Click
+    Private Sub OnSaveClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PrintToolButton.Click, Menu1Item3.Click, ContextItem10.Click
         On Error Resume Next
-        SaveLog(e, i)
+        SaveLog(sender, e)
     End Sub
 
-    Private Sub OpenSelectedTextForPing(ByVal e As System.Object, ByVal i As System.EventArgs)
+    Private Sub OpenSelectedTextForPing(ByVal sender As System.Object, ByVal e As System.EventArgs)
         On Error Resume Next
         ProcessLauncher.OpenWindow(StringLookup.GetString2(-118236858), ContentRichTextBox.SelectedText)
     End Sub
 
-    Private Sub OpenSelectedTextForTraceRoute(ByVal e As System.Object, ByVal i As System.EventArgs)
+    Private Sub OpenSelectedTextForTraceRoute(ByVal sender As System.Object, ByVal e As System.EventArgs)
         On Error Resume Next
         ProcessLauncher.OpenWindow(StringLookup.GetString2(-118236895), ContentRichTextBox.SelectedText)
     End Sub
 
-    Private Sub OpenSelectedTextForResolveDns(ByVal e As System.Object, ByVal i As System.EventArgs)
+    Private Sub OpenSelectedTextForResolveDns(ByVal sender As System.Object, ByVal e As System.EventArgs)
         On Error Resume Next
         ProcessLauncher.OpenWindow(StringLookup.GetString2(-118236904), ContentRichTextBox.SelectedText)
     End Sub
 
-    Private Sub OpenSelectedTextForWhois(ByVal e As System.Object, ByVal i As System.EventArgs)
+    Private Sub OpenSelectedTextForWhois(ByVal sender As System.Object, ByVal e As System.EventArgs)
         On Error Resume Next
         ProcessLauncher.OpenWindow(StringLookup.GetString2(-118236688), ContentRichTextBox.SelectedText)
     End Sub
 
-    Private Sub OpenSelectedTextForPortScan(ByVal e As System.Object, ByVal i As System.EventArgs)
+    Private Sub OpenSelectedTextForPortScan(ByVal sender As System.Object, ByVal e As System.EventArgs)
         On Error Resume Next
         ProcessLauncher.OpenWindow(StringLookup.GetString2(-118236700), ContentRichTextBox.SelectedText)
     End Sub
 
-    Private Sub OpenSelectedTextForWmiQueries(ByVal e As System.Object, ByVal i As System.EventArgs)
+    Private Sub OpenSelectedTextForWmiQueries(ByVal sender As System.Object, ByVal e As System.EventArgs)
         On Error Resume Next
         ProcessLauncher.OpenWindow(StringLookup.GetString2(-118236707), ContentRichTextBox.SelectedText)
     End Sub
 
-    Private Sub OnTextEditorClick(ByVal e As System.Object, ByVal i As System.EventArgs) Handles ThemeToolButton.Click, Menu1Item2.Click, ContextItem9.Click
+    Private Sub OnTextEditorClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ThemeToolButton.Click, Menu1Item2.Click, ContextItem9.Click
         On Error Resume Next
-        ' With no selection this item pastes; with a selection it opens a lookup for the selected
-        ' text.
+        ' With no selection this item opens the log in the editor; with a selection it opens a
+        ' window for the selected text.
         If ContentRichTextBox.SelectedText = String.Empty Then
-            OpenLogInEditor(e, i)
+            OpenLogInEditor(sender, e)
         Else
             ProcessLauncher.OpenWindow(StringLookup.GetString2(-118237660), ContentRichTextBox.SelectedText)
         End If
     End Sub
 
-    Private Sub OnPrintPreviewClick(ByVal e As System.Object, ByVal i As System.EventArgs) Handles Menu1Item6.Click, ContextItem11.Click
+    Private Sub OnPrintPreviewClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Menu1Item6.Click, ContextItem11.Click
         On Error Resume Next
-        ShowPrintPreview(e, i)
+        ShowPrintPreview(sender, e)
     End Sub
 
     ''' <summary>
     ''' Saves the log under a name built from the target and the time. FilterIndex follows
     ''' SaveDialog's filter: 3 is plain text, 2 an HTML report, any other rich text.
     ''' </summary>
-    Private Sub SaveLog(ByVal e As System.Object, ByVal i As System.EventArgs)
+    Private Sub SaveLog(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Try
             With SaveDialog
                 Dim weekText As String = DatePart("ww", Now).ToString(StringLookup.GetString2(-118228547))
@@ -378,7 +378,7 @@ Partial Friend NotInheritable Class PingWindow
     ''' Copies the log into a new EditorWindow and shows that form on its own STA thread. The method
     ''' returns at once, without waiting for the new window.
     ''' </summary>
-    Private Sub OpenLogInEditor(ByVal e As System.Object, ByVal i As System.EventArgs)
+    Private Sub OpenLogInEditor(ByVal sender As System.Object, ByVal e As System.EventArgs)
         On Error Resume Next
         Dim editorForm As EditorWindow = New EditorWindow
         Dim holder As PublishWorker = Nothing
@@ -403,7 +403,7 @@ Partial Friend NotInheritable Class PingWindow
     ''' <summary>
     ''' Opens the shared find dialog on the log, with the selection as the text to find.
     ''' </summary>
-    Private Sub ShowFindPanel(ByVal e As System.Object, ByVal i As System.EventArgs) Handles ExportToolButton.Click, Menu3Item3.Click
+    Private Sub ShowFindPanel(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExportToolButton.Click, Menu3Item3.Click
         On Error Resume Next
         ContentRichTextBox.Focus()
         If ContentRichTextBox.SelectedText <> String.Empty Then
@@ -418,24 +418,24 @@ Partial Friend NotInheritable Class PingWindow
         My.Forms.FindDialog.TextBoxDescripcion.Focus()
     End Sub
 
-    Private Sub OnHelpClick(ByVal e As System.Object, ByVal i As System.EventArgs) Handles NewToolButton.Click, Menu5Item1.Click
+    Private Sub OnHelpClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NewToolButton.Click, Menu5Item1.Click
         On Error Resume Next
         ProcessLauncher.OpenWindow(StringLookup.GetString2(-118236806), String.Empty)
     End Sub
 
-    Private Sub OnAboutClick(ByVal e As System.Object, ByVal i As System.EventArgs) Handles Menu5Item2.Click
+    Private Sub OnAboutClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Menu5Item2.Click
         On Error Resume Next
         ProcessLauncher.OpenWindow(StringLookup.GetString2(-118237074), String.Empty)
     End Sub
 
     '   Save the line chart
-    Private Sub SaveChartImageClick(ByVal e As System.Object, ByVal i As System.EventArgs) Handles GreenPictureBox.Click, Menu1Item4.Click
+    Private Sub SaveChartImageClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GreenPictureBox.Click, Menu1Item4.Click
         On Error Resume Next
         Me.SaveImage(LogoPictureBox, ResourceStrings.Texts(388))
     End Sub
 
     '   Save the pie chart
-    Private Sub SaveSummaryImageClick(ByVal e As System.Object, ByVal i As System.EventArgs) Handles RedPictureBox.Click, Menu1Item5.Click
+    Private Sub SaveSummaryImageClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RedPictureBox.Click, Menu1Item5.Click
         On Error Resume Next
         Me.SaveImage(PreviewPictureBox, ResourceStrings.Texts(387))
     End Sub
@@ -472,52 +472,52 @@ Partial Friend NotInheritable Class PingWindow
         End Try
     End Sub
 
-    Private Sub OpenSelectedTextForBrowser(ByVal e As System.Object, ByVal i As System.EventArgs)
+    Private Sub OpenSelectedTextForBrowser(ByVal sender As System.Object, ByVal e As System.EventArgs)
         On Error Resume Next
         ProcessLauncher.OpenWindow(StringLookup.GetString2(-118242681), ContentRichTextBox.SelectedText)
     End Sub
 
-    Private Sub LaunchRemoteDesktopForSelectedText(ByVal e As System.Object, ByVal i As System.EventArgs)
+    Private Sub LaunchRemoteDesktopForSelectedText(ByVal sender As System.Object, ByVal e As System.EventArgs)
         On Error Resume Next
         ProcessLauncher.LaunchTool(StringLookup.GetString2(-118236724), ContentRichTextBox.SelectedText)
     End Sub
 
-    Private Sub LaunchSshForSelectedText(ByVal e As System.Object, ByVal i As System.EventArgs)
+    Private Sub LaunchSshForSelectedText(ByVal sender As System.Object, ByVal e As System.EventArgs)
         On Error Resume Next
         ProcessLauncher.LaunchTool(StringLookup.GetString2(-118241806), ContentRichTextBox.SelectedText)
     End Sub
 
-    Private Sub LaunchTelnetForSelectedText(ByVal e As System.Object, ByVal i As System.EventArgs)
+    Private Sub LaunchTelnetForSelectedText(ByVal sender As System.Object, ByVal e As System.EventArgs)
         On Error Resume Next
         ProcessLauncher.LaunchTool(StringLookup.GetString2(-118241809), ContentRichTextBox.SelectedText)
     End Sub
 
-    Private Sub LaunchRloginForSelectedText(ByVal e As System.Object, ByVal i As System.EventArgs)
+    Private Sub LaunchRloginForSelectedText(ByVal sender As System.Object, ByVal e As System.EventArgs)
         On Error Resume Next
         ProcessLauncher.LaunchTool(StringLookup.GetString2(-118241843), ContentRichTextBox.SelectedText)
     End Sub
 
-    Private Sub LaunchRawForSelectedText(ByVal e As System.Object, ByVal i As System.EventArgs)
+    Private Sub LaunchRawForSelectedText(ByVal sender As System.Object, ByVal e As System.EventArgs)
         On Error Resume Next
         ProcessLauncher.LaunchTool(StringLookup.GetString2(-118241882), ContentRichTextBox.SelectedText)
     End Sub
 
-    Private Sub OpenSelectedTextForAlexa(ByVal e As System.Object, ByVal i As System.EventArgs)
+    Private Sub OpenSelectedTextForAlexa(ByVal sender As System.Object, ByVal e As System.EventArgs)
         On Error Resume Next
         ProcessLauncher.OpenWindow(StringLookup.GetString2(-118236768), ContentRichTextBox.SelectedText)
     End Sub
 
-    Private Sub OpenSelectedTextForInternetArchive(ByVal e As System.Object, ByVal i As System.EventArgs)
+    Private Sub OpenSelectedTextForInternetArchive(ByVal sender As System.Object, ByVal e As System.EventArgs)
         On Error Resume Next
         ProcessLauncher.OpenWindow(StringLookup.GetString2(-118236777), ContentRichTextBox.SelectedText)
     End Sub
 
-    Private Sub OpenSelectedTextForSearchEngine(ByVal e As System.Object, ByVal i As System.EventArgs)
+    Private Sub OpenSelectedTextForSearchEngine(ByVal sender As System.Object, ByVal e As System.EventArgs)
         On Error Resume Next
         ProcessLauncher.OpenWindow(StringLookup.GetString2(-118237068), ContentRichTextBox.SelectedText)
     End Sub
 
-    Private Sub OnZoomChanged(ByVal e As System.Object, ByVal i As System.EventArgs) Handles SpeedTrackBar.ValueChanged
+    Private Sub OnZoomChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SpeedTrackBar.ValueChanged
         On Error Resume Next
         _colorIndex = SpeedTrackBar.Value
         ' While a run is active and not paused, the chart is redrawn here only if
@@ -527,7 +527,7 @@ Partial Friend NotInheritable Class PingWindow
         End If
     End Sub
 
-    Private Sub OnTrayIconClick(ByVal e As Object, ByVal i As System.Windows.Forms.MouseEventArgs) Handles TrayNotifyIcon.MouseClick
+    Private Sub OnTrayIconClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles TrayNotifyIcon.MouseClick
         On Error Resume Next
         ' Clearing _isLoaded ends the wait loop in MinimizeToTray.
         TrayNotifyIcon.Visible = False
@@ -535,7 +535,7 @@ Partial Friend NotInheritable Class PingWindow
         Me.Show()
     End Sub
 
-    Private Sub MinimizeToTray(ByVal e As System.Object, ByVal i As System.EventArgs)
+    Private Sub MinimizeToTray(ByVal sender As System.Object, ByVal e As System.EventArgs)
         On Error Resume Next
         ' The flag must be set before hiding, because the loop below tests it right away.
         _isLoaded = True
@@ -550,9 +550,9 @@ Partial Friend NotInheritable Class PingWindow
         End While
     End Sub
 
-    Private Sub OnMinimizeClick(ByVal e As System.Object, ByVal i As System.EventArgs) Handles ToolButton16.Click, Menu1Item8.Click
+    Private Sub OnMinimizeClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolButton16.Click, Menu1Item8.Click
         On Error Resume Next
-        MinimizeToTray(e, i)
+        MinimizeToTray(sender, e)
     End Sub
 
     ''' <summary>
@@ -674,12 +674,12 @@ Partial Friend NotInheritable Class PingWindow
     ''' Both the opening and paint handlers call the update, and the cache in UpdateMenuItems2 keeps
     ''' repeated paint calls cheap.
     ''' </summary>
-    Private Sub OnMenuOpening(ByVal e As System.Object, ByVal i As System.EventArgs) Handles ContextMenu.Opening
+    Private Sub OnMenuOpening(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ContextMenu.Opening
         On Error Resume Next
         UpdateMenuItems2()
     End Sub
 
-    Private Sub OnMenuPaint(ByVal e As System.Object, ByVal i As System.Windows.Forms.PaintEventArgs) Handles TopMenuStrip.Paint
+    Private Sub OnMenuPaint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles TopMenuStrip.Paint
         On Error Resume Next
         UpdateMenuItems2()
     End Sub
@@ -827,12 +827,12 @@ Partial Friend NotInheritable Class PingWindow
     ''' Handles TextChanged rather than Load. The localized setup, chart rendering and layout run
     ''' only when the caption equals localized text 627.
     ''' </summary>
-    Private Sub OnFormLoad(ByVal e As System.Object, ByVal i As System.EventArgs) Handles Me.TextChanged
+    Private Sub OnFormLoad(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.TextChanged
         If Me.Text = ResourceStrings.Texts(627) Then
             ApplyLocalizedText()
             RenderChart()
             RenderSummaryImage()
-            LayoutControls(e, i)
+            LayoutControls(sender, e)
         End If
     End Sub
 
