@@ -1,7 +1,7 @@
 ''' <summary>
 ''' HTML view: a WebBrowser under a navigation bar (back, forward, stop, refresh, go) and an
 ''' address box.
-''' The caller either sets Address to show a page, or sets dxd.DocumentText for a frozen copy with
+''' The caller either sets Address to show a page, or sets Browser.DocumentText for a frozen copy with
 ''' navigation turned off, and then runs ShowModal on its own STA thread. Where the runtime has no
 ''' browser engine (Mono), the WebBrowser cannot draw, so the page's source, or else its
 ''' address, is shown as text in its place.
@@ -28,71 +28,71 @@ Partial Friend Class BrowserForm
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
         Me.NavigationBar = New System.Windows.Forms.ToolStrip
-        Me.dxe = New System.Windows.Forms.ToolStripButton
-        Me.dxf = New System.Windows.Forms.ToolStripButton
-        Me.__n7ac734aeda7845908ca05e35 = New System.Windows.Forms.ToolStripButton
-        Me.dxg = New System.Windows.Forms.ToolStripButton
-        Me.__n74b95eecb345bc2d64f4ac42 = New System.Windows.Forms.TextBox
-        Me.dxh = New System.Windows.Forms.ToolStripButton
-        Me.dxd = New HtmlView
+        Me.BackButton = New System.Windows.Forms.ToolStripButton
+        Me.ForwardButton = New System.Windows.Forms.ToolStripButton
+        Me.StopButton = New System.Windows.Forms.ToolStripButton
+        Me.RefreshButton = New System.Windows.Forms.ToolStripButton
+        Me.AddressBox = New System.Windows.Forms.TextBox
+        Me.GoButton = New System.Windows.Forms.ToolStripButton
+        Me.Browser = New HtmlView
         Me.SourceBox = New System.Windows.Forms.TextBox
         Me.NavigationBar.SuspendLayout()
         Me.SuspendLayout()
         '
         'NavigationBar
         '
-        Me.NavigationBar.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.dxe, Me.dxf, Me.__n7ac734aeda7845908ca05e35, Me.dxg, Me.dxh})
+        Me.NavigationBar.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.BackButton, Me.ForwardButton, Me.StopButton, Me.RefreshButton, Me.GoButton})
         Me.NavigationBar.Location = New System.Drawing.Point(0, 0)
         Me.NavigationBar.Name = "NavigationBar"
         Me.NavigationBar.Size = New System.Drawing.Size(800, 25)
         Me.NavigationBar.TabIndex = 0
         '
-        'dxe
+        'BackButton
         '
-        Me.dxe.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Text
-        Me.dxe.Name = "dxe"
-        Me.dxe.Text = "<"
+        Me.BackButton.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Text
+        Me.BackButton.Name = "BackButton"
+        Me.BackButton.Text = "<"
         '
-        'dxf
+        'ForwardButton
         '
-        Me.dxf.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Text
-        Me.dxf.Name = "dxf"
-        Me.dxf.Text = ">"
+        Me.ForwardButton.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Text
+        Me.ForwardButton.Name = "ForwardButton"
+        Me.ForwardButton.Text = ">"
         '
-        '__n7ac734aeda7845908ca05e35
+        'StopButton
         '
-        Me.__n7ac734aeda7845908ca05e35.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Text
-        Me.__n7ac734aeda7845908ca05e35.Name = "__n7ac734aeda7845908ca05e35"
-        Me.__n7ac734aeda7845908ca05e35.Text = "X"
+        Me.StopButton.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Text
+        Me.StopButton.Name = "StopButton"
+        Me.StopButton.Text = "X"
         '
-        'dxg
+        'RefreshButton
         '
-        Me.dxg.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Text
-        Me.dxg.Name = "dxg"
-        Me.dxg.Text = "@"
+        Me.RefreshButton.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Text
+        Me.RefreshButton.Name = "RefreshButton"
+        Me.RefreshButton.Text = "@"
         '
-        '__n74b95eecb345bc2d64f4ac42
+        'AddressBox
         '
-        Me.__n74b95eecb345bc2d64f4ac42.Dock = System.Windows.Forms.DockStyle.Top
-        Me.__n74b95eecb345bc2d64f4ac42.Location = New System.Drawing.Point(0, 25)
-        Me.__n74b95eecb345bc2d64f4ac42.Name = "__n74b95eecb345bc2d64f4ac42"
-        Me.__n74b95eecb345bc2d64f4ac42.Size = New System.Drawing.Size(800, 20)
-        Me.__n74b95eecb345bc2d64f4ac42.TabIndex = 3
+        Me.AddressBox.Dock = System.Windows.Forms.DockStyle.Top
+        Me.AddressBox.Location = New System.Drawing.Point(0, 25)
+        Me.AddressBox.Name = "AddressBox"
+        Me.AddressBox.Size = New System.Drawing.Size(800, 20)
+        Me.AddressBox.TabIndex = 3
         '
-        'dxh
+        'GoButton
         '
-        Me.dxh.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Text
-        Me.dxh.Name = "dxh"
-        Me.dxh.Text = "->"
+        Me.GoButton.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Text
+        Me.GoButton.Name = "GoButton"
+        Me.GoButton.Text = "->"
         '
-        'dxd
+        'Browser
         '
-        Me.dxd.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.dxd.Location = New System.Drawing.Point(0, 45)
-        Me.dxd.MinimumSize = New System.Drawing.Size(20, 20)
-        Me.dxd.Name = "dxd"
-        Me.dxd.Size = New System.Drawing.Size(800, 555)
-        Me.dxd.TabIndex = 1
+        Me.Browser.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.Browser.Location = New System.Drawing.Point(0, 45)
+        Me.Browser.MinimumSize = New System.Drawing.Size(20, 20)
+        Me.Browser.Name = "Browser"
+        Me.Browser.Size = New System.Drawing.Size(800, 555)
+        Me.Browser.TabIndex = 1
         '
         'SourceBox
         '
@@ -112,9 +112,9 @@ Partial Friend Class BrowserForm
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(800, 600)
-        Me.Controls.Add(Me.dxd)
+        Me.Controls.Add(Me.Browser)
         Me.Controls.Add(Me.SourceBox)
-        Me.Controls.Add(Me.__n74b95eecb345bc2d64f4ac42)
+        Me.Controls.Add(Me.AddressBox)
         Me.Controls.Add(Me.NavigationBar)
         Me.Name = "BrowserForm"
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
@@ -125,21 +125,21 @@ Partial Friend Class BrowserForm
 
     End Sub
     Friend WithEvents NavigationBar As System.Windows.Forms.ToolStrip
-    Friend WithEvents dxe As System.Windows.Forms.ToolStripButton
-    Friend WithEvents dxf As System.Windows.Forms.ToolStripButton
-    Friend WithEvents __n7ac734aeda7845908ca05e35 As System.Windows.Forms.ToolStripButton
-    Friend WithEvents dxg As System.Windows.Forms.ToolStripButton
-    Friend WithEvents __n74b95eecb345bc2d64f4ac42 As System.Windows.Forms.TextBox
-    Friend WithEvents dxh As System.Windows.Forms.ToolStripButton
-    Friend WithEvents dxd As HtmlView
+    Friend WithEvents BackButton As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ForwardButton As System.Windows.Forms.ToolStripButton
+    Friend WithEvents StopButton As System.Windows.Forms.ToolStripButton
+    Friend WithEvents RefreshButton As System.Windows.Forms.ToolStripButton
+    Friend WithEvents AddressBox As System.Windows.Forms.TextBox
+    Friend WithEvents GoButton As System.Windows.Forms.ToolStripButton
+    Friend WithEvents Browser As HtmlView
     Friend WithEvents SourceBox As System.Windows.Forms.TextBox
 
     ''' <summary>
     ''' Turns the browser's own navigation (keyboard shortcuts and context menu) on or off.
     ''' </summary>
     Friend Sub SetNavigationEnabled(ByVal enabled As Boolean)
-        dxd.WebBrowserShortcutsEnabled = enabled
-        dxd.IsWebBrowserContextMenuEnabled = enabled
+        Browser.WebBrowserShortcutsEnabled = enabled
+        Browser.IsWebBrowserContextMenuEnabled = enabled
     End Sub
 
     ''' <summary>
@@ -152,9 +152,9 @@ Partial Friend Class BrowserForm
         Set(ByVal value As String)
             On Error Resume Next
             _address = value
-            __n74b95eecb345bc2d64f4ac42.Text = value
+            AddressBox.Text = value
             SourceBox.Text = value
-            dxd.Navigate(value)
+            Browser.Navigate(value)
         End Set
     End Property
 
@@ -165,8 +165,8 @@ Partial Friend Class BrowserForm
     Friend Sub ShowModal()
         On Error Resume Next
         If Type.GetType("Mono.Runtime") IsNot Nothing Then
-            If dxd.DocumentText <> String.Empty Then SourceBox.Text = dxd.DocumentText
-            dxd.Visible = False
+            If Browser.DocumentText <> String.Empty Then SourceBox.Text = Browser.DocumentText
+            Browser.Visible = False
             SourceBox.Visible = True
         End If
         Me.ShowDialog()
@@ -193,35 +193,35 @@ Partial Friend Class BrowserForm
         End Property
     End Class
 
-    Private Sub GoBack(ByVal sender As Object, ByVal e As EventArgs) Handles dxe.Click
+    Private Sub GoBack(ByVal sender As Object, ByVal e As EventArgs) Handles BackButton.Click
         On Error Resume Next
-        dxd.GoBack()
+        Browser.GoBack()
     End Sub
 
-    Private Sub GoForward(ByVal sender As Object, ByVal e As EventArgs) Handles dxf.Click
+    Private Sub GoForward(ByVal sender As Object, ByVal e As EventArgs) Handles ForwardButton.Click
         On Error Resume Next
-        dxd.GoForward()
+        Browser.GoForward()
     End Sub
 
-    Private Sub StopLoading(ByVal sender As Object, ByVal e As EventArgs) Handles __n7ac734aeda7845908ca05e35.Click
+    Private Sub StopLoading(ByVal sender As Object, ByVal e As EventArgs) Handles StopButton.Click
         On Error Resume Next
-        dxd.Stop()
+        Browser.Stop()
     End Sub
 
-    Private Sub RefreshPage(ByVal sender As Object, ByVal e As EventArgs) Handles dxg.Click
+    Private Sub RefreshPage(ByVal sender As Object, ByVal e As EventArgs) Handles RefreshButton.Click
         On Error Resume Next
-        dxd.Refresh()
+        Browser.Refresh()
     End Sub
 
-    Private Sub GoToAddress(ByVal sender As Object, ByVal e As EventArgs) Handles dxh.Click
+    Private Sub GoToAddress(ByVal sender As Object, ByVal e As EventArgs) Handles GoButton.Click
         On Error Resume Next
-        Address = __n74b95eecb345bc2d64f4ac42.Text
+        Address = AddressBox.Text
     End Sub
 
-    Private Sub ShowAddress(ByVal sender As Object, ByVal e As WebBrowserNavigatedEventArgs) Handles dxd.Navigated
+    Private Sub ShowAddress(ByVal sender As Object, ByVal e As WebBrowserNavigatedEventArgs) Handles Browser.Navigated
         On Error Resume Next
         _address = e.Url.ToString
-        __n74b95eecb345bc2d64f4ac42.Text = _address
+        AddressBox.Text = _address
     End Sub
 
 End Class

@@ -251,15 +251,15 @@ Partial Friend NotInheritable Class MainWindow
         Dim mForm As New BrowserForm
         With mForm
             .SetNavigationEnabled(False)
-            .dxd.AllowNavigation = False
-            .dxd.DocumentText = _browser.DocumentText
+            .Browser.AllowNavigation = False
+            .Browser.DocumentText = _browser.DocumentText
             .Text = ResourceStrings.Texts(209) & StringLookup.GetString2(-118243281) & Me.Text
-            .dxe.Enabled = False
-            .dxf.Enabled = False
-            .__n7ac734aeda7845908ca05e35.Enabled = False
-            .dxg.Enabled = False
-            .dxh.Enabled = False
-            .__n74b95eecb345bc2d64f4ac42.Visible = False
+            .BackButton.Enabled = False
+            .ForwardButton.Enabled = False
+            .StopButton.Enabled = False
+            .RefreshButton.Enabled = False
+            .GoButton.Enabled = False
+            .AddressBox.Visible = False
             Dim ThreadPOP As New System.Threading.Thread _
                                        (AddressOf mForm.ShowModal)
             ' The apartment state must be set before Start; the form window needs an STA thread.
@@ -276,7 +276,7 @@ Partial Friend NotInheritable Class MainWindow
         Dim mForm As New BrowserForm
         With mForm
             .SetNavigationEnabled(True)
-            .dxd.AllowNavigation = True
+            .Browser.AllowNavigation = True
             .Address = _browser.Url.ToString
             .Text = ResourceStrings.Texts(209) & StringLookup.GetString2(-118243281) & Me.Text
             Dim ThreadPOP As New System.Threading.Thread _
