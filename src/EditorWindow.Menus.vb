@@ -23,7 +23,7 @@ Partial Friend NotInheritable Class EditorWindow
             If selected.Contains(StringLookup.GetString2(-118237532)) Or selected.Contains(StringLookup.GetString2(-118237532)) Then
                 'Do Nothing
             Else
-                TextWrapper2.SelectEnclosedText(TextBox1, StringLookup.GetString2(-118237532), StringLookup.GetString2(-118237532))
+                DelimitedRange.SelectEnclosedText(TextBox1, StringLookup.GetString2(-118237532), StringLookup.GetString2(-118237532))
             End If
         End If
 

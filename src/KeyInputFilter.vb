@@ -62,7 +62,7 @@ Friend NotInheritable Class KeyInputFilter
 
                     ' Example: lengthLimit 3 and valueLimit 255, with text 25 and the caret at the
                     ' end. Key 6 gives 256, which is over the limit, so the key is refused.
-                    If candidate.Length > lengthLimit Or LongParser2.ParseLongOrZero(candidate.ToString) > valueLimit Then allow = False
+                    If candidate.Length > lengthLimit Or LongParser.ParseLongOrZero(candidate.ToString) > valueLimit Then allow = False
 
                 End If
 
@@ -74,7 +74,7 @@ Friend NotInheritable Class KeyInputFilter
             If keyArgs.KeyCode = Keys.V And keyArgs.Modifiers = Keys.Control Then
                 Dim clipText As String = Clipboard.GetText
                 Dim pasted As String = .Text.Substring(0, .SelectionStart) & clipText & .Text.Substring(.SelectionStart + .SelectionLength, .Text.Length - (.SelectionStart + .SelectionLength))
-                If (LongParser2.ParseLongOrZero(clipText) <> Nothing And pasted.Length <= lengthLimit And LongParser2.ParseLongOrZero(pasted) <= valueLimit) Or clipText.ToString = StringLookup.GetString2(-118234831) Then
+                If (LongParser.ParseLongOrZero(clipText) <> Nothing And pasted.Length <= lengthLimit And LongParser.ParseLongOrZero(pasted) <= valueLimit) Or clipText.ToString = StringLookup.GetString2(-118234831) Then
                     allow = True
                 End If
             End If
@@ -150,7 +150,7 @@ Friend NotInheritable Class KeyInputFilter
                         Next
                     End If
 
-                    If candidate.Length > lengthLimit Or LongParser2.ParseLongOrZero(candidate.ToString) > valueLimit Then allow = False
+                    If candidate.Length > lengthLimit Or LongParser.ParseLongOrZero(candidate.ToString) > valueLimit Then allow = False
 
                 End If
 
@@ -159,7 +159,7 @@ Friend NotInheritable Class KeyInputFilter
             If keyArgs.KeyCode = Keys.V And keyArgs.Modifiers = Keys.Control Then
                 Dim clipText As String = Clipboard.GetText
                 Dim pasted As String = .Text.Substring(0, .SelectionStart) & clipText & .Text.Substring(.SelectionStart + .SelectionLength, .Text.Length - (.SelectionStart + .SelectionLength))
-                If (LongParser2.ParseLongOrZero(clipText) <> Nothing And pasted.Length <= lengthLimit And LongParser2.ParseLongOrZero(pasted) <= valueLimit) Or clipText.ToString = StringLookup.GetString2(-118234831) Then
+                If (LongParser.ParseLongOrZero(clipText) <> Nothing And pasted.Length <= lengthLimit And LongParser.ParseLongOrZero(pasted) <= valueLimit) Or clipText.ToString = StringLookup.GetString2(-118234831) Then
                     allow = True
                 End If
             End If
@@ -247,7 +247,7 @@ Friend NotInheritable Class KeyInputFilter
 
             If keyArgs.KeyCode = Keys.V And Not keyArgs.Modifiers = Nothing Then
                 Dim clipText As String = Clipboard.GetText
-                If LongParser2.ParseLongOrZero(clipText) <> Nothing Or clipText.ToString = StringLookup.GetString2(-118234831) Then
+                If LongParser.ParseLongOrZero(clipText) <> Nothing Or clipText.ToString = StringLookup.GetString2(-118234831) Then
                     allow = True
                 End If
             End If
@@ -336,7 +336,7 @@ Friend NotInheritable Class KeyInputFilter
 
                     ' A fourth digit or a value over 255 is refused; for example, 25 followed by 6
                     ' gives 256.
-                    If octet.Length > 3 Or LongParser2.ParseLongOrZero(octet.ToString) > 255 Then
+                    If octet.Length > 3 Or LongParser.ParseLongOrZero(octet.ToString) > 255 Then
                         allow = False
                     ElseIf octet.Length = 3 Then
                         If box.SelectionStart >= box.TextLength Then
@@ -350,7 +350,7 @@ Friend NotInheritable Class KeyInputFilter
                         ' A two-digit group above 25 cannot take a third digit without exceeding
                         ' 255, so the group is closed early. For example, 26 becomes 26 followed
                         ' by a separator.
-                        If LongParser2.ParseLongOrZero(octet.ToString) > 25 Then
+                        If LongParser.ParseLongOrZero(octet.ToString) > 25 Then
                             If box.SelectionStart >= box.TextLength Then
                                 If OccurrenceCounter.CountOccurrences(box.Text, StringLookup.GetString2(-118237023)) < 3 Then
                                     savedText = savedText & Chr(CInt(keyArgs.KeyCode)) & StringLookup.GetString2(-118237023)
@@ -471,7 +471,7 @@ Friend NotInheritable Class KeyInputFilter
 
                     ' Groups are compared as decimal numbers, so 11111111 is the largest
                     ' eight-digit group.
-                    If sb.Length > 8 Or LongParser2.ParseLongOrZero(sb.ToString) > 11111111 Then
+                    If sb.Length > 8 Or LongParser.ParseLongOrZero(sb.ToString) > 11111111 Then
                         allow = False
                     ElseIf sb.Length = 8 Then
                         If box.SelectionStart >= box.TextLength Then
@@ -482,7 +482,7 @@ Friend NotInheritable Class KeyInputFilter
                             End If
                         End If
                     ElseIf sb.Length = 7 Then
-                        If LongParser2.ParseLongOrZero(sb.ToString) > 1111111 Then
+                        If LongParser.ParseLongOrZero(sb.ToString) > 1111111 Then
                             If box.SelectionStart >= box.TextLength Then
                                 If OccurrenceCounter.CountOccurrences(box.Text, StringLookup.GetString2(-118237023)) < 3 Then
                                     savedText = savedText & Chr(CInt(keyArgs.KeyCode)) & StringLookup.GetString2(-118237023)

@@ -380,7 +380,7 @@ Partial Friend NotInheritable Class LookupWindow
 
         If e.Button = Windows.Forms.MouseButtons.Left Then
             If Not tmpstring.Contains("[") = True Or Not tmpstring.Contains("]") = True Then
-                TextWrapper2.SelectEnclosedText(TextEditor, "[", "]")
+                DelimitedRange.SelectEnclosedText(TextEditor, "[", "]")
             End If
         End If
 

@@ -441,16 +441,16 @@ Partial Friend NotInheritable Class LookupWindow
             Dim img_width As Integer
             ' Width and height are capped separately, so the aspect ratio is not kept. For
             ' example, a 400x100 image with a cap of 200 would be drawn at 200x100.
-            If (_pageImage.Width <= SharedState2.MaxLength) Then
+            If (_pageImage.Width <= SharedState2.LogoMaxWidth) Then
                 img_width = _pageImage.Width
             Else
-                img_width = SharedState2.MaxLength
+                img_width = SharedState2.LogoMaxWidth
             End If
             Dim img_height As Integer
-            If (_pageImage.Height <= SharedState2.DefaultWidth) Then
+            If (_pageImage.Height <= SharedState2.LogoMaxHeight) Then
                 img_height = _pageImage.Height
             Else
-                img_height = SharedState2.DefaultWidth
+                img_height = SharedState2.LogoMaxHeight
             End If
             e.Graphics.DrawImage(_pageImage, 70, 10, img_width, img_height)
         End If

@@ -608,8 +608,8 @@ Partial Friend NotInheritable Class MainWindow
             Dim imX1, imY1 As Integer
             ' Width and height are capped separately, so an oversized logo can be drawn with a
             ' different aspect ratio.
-            If _logoImage.Width <= SharedState2.MaxLength Then imX1 = _logoImage.Width Else imX1 = SharedState2.MaxLength
-            If _logoImage.Height <= SharedState2.DefaultWidth Then imY1 = _logoImage.Height Else imY1 = SharedState2.DefaultWidth
+            If _logoImage.Width <= SharedState2.LogoMaxWidth Then imX1 = _logoImage.Width Else imX1 = SharedState2.LogoMaxWidth
+            If _logoImage.Height <= SharedState2.LogoMaxHeight Then imY1 = _logoImage.Height Else imY1 = SharedState2.LogoMaxHeight
             e.Graphics.DrawImage(_logoImage, 70, 10, imX1, imY1)
         End If
 

@@ -258,7 +258,7 @@ Partial Friend NotInheritable Class MainWindow
     ''' OverflowException once it exceeds 2,147,483,647.
     ''' </summary>
     Friend _autoStopSeconds As Long
-    Private _columnSorter As New ColumnSorter2({"bytes", "bytes", "", "int", "int", "int", "int", "int", "int", "int", "int", "int", "", ""})
+    Private _columnSorter As New ListViewColumnSorter({"bytes", "bytes", "", "int", "int", "int", "int", "int", "int", "int", "int", "int", "", ""})
     Private UnnamedKeys() As String
     Private _documentLoaded As Boolean
     Private _autoPingEnabled As Boolean

@@ -686,7 +686,7 @@ Partial Friend NotInheritable Class PingWindow
             If Not (selTxt.Contains(StringLookup.GetString2(-118237532)) Or selTxt.Contains(StringLookup.GetString2(-118237532))) Then
                 ' highlight the selected area
                 targetBox = ContentRichTextBox
-                TextWrapper2.SelectEnclosedText(targetBox, StringLookup.GetString2(-118237532), StringLookup.GetString2(-118237532))
+                DelimitedRange.SelectEnclosedText(targetBox, StringLookup.GetString2(-118237532), StringLookup.GetString2(-118237532))
             End If
         End If
 

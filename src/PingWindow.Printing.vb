@@ -114,16 +114,16 @@ Partial Friend NotInheritable Class PingWindow
             ' Width and height are capped separately, so an oversized chart is squeezed rather
             ' than scaled to keep its shape. A 900 x 300 image with a width cap of 700 prints at
             ' 700 x 300.
-            If _logoImage.Width <= SharedState2.MaxLength Then
+            If _logoImage.Width <= SharedState2.LogoMaxWidth Then
                 IMAGE_WIDTH = _logoImage.Width
             Else
-                IMAGE_WIDTH = SharedState2.MaxLength
+                IMAGE_WIDTH = SharedState2.LogoMaxWidth
             End If
 
-            If _logoImage.Height <= SharedState2.DefaultWidth Then
+            If _logoImage.Height <= SharedState2.LogoMaxHeight Then
                 IMAGE_HEIGHT = _logoImage.Height
             Else
-                IMAGE_HEIGHT = SharedState2.DefaultWidth
+                IMAGE_HEIGHT = SharedState2.LogoMaxHeight
             End If
 
             Ev.Graphics.DrawImage(_logoImage, 70, 10, IMAGE_WIDTH, IMAGE_HEIGHT)

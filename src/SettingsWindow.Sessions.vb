@@ -621,8 +621,8 @@ Partial Friend NotInheritable Class SettingsWindow
         ' Emptying the start also empties the end, so an end is never left without a start.
         If BoxSessoesIPInicial.Text = String.Empty Then BoxSessoesIPFinal.Text = String.Empty
 
-        startValue = LongParser.ConvertAddress(BoxSessoesIPInicial.Text)
-        endValue = LongParser.ConvertAddress(BoxSessoesIPFinal.Text)
+        startValue = AddressNumber.ConvertAddress(BoxSessoesIPInicial.Text)
+        endValue = AddressNumber.ConvertAddress(BoxSessoesIPFinal.Text)
 
         ' An end below the start is replaced by the start text. The function returns before the
         ' size cap, which cannot apply here anyway.
@@ -639,7 +639,7 @@ Partial Friend NotInheritable Class SettingsWindow
             ' 4294967295 is the largest 32-bit value, so the capped end never goes past the top of
             ' the address space.
             If limit > 4294967295L Then limit = 4294967295L
-            BoxSessoesIPFinal.Text = LongParser.ConvertAddress(limit)
+            BoxSessoesIPFinal.Text = AddressNumber.ConvertAddress(limit)
         End If
     End Sub
 
@@ -713,16 +713,16 @@ Partial Friend NotInheritable Class SettingsWindow
         On Error Resume Next
 
         Dim bits As Integer = IntegerParser.ParseInteger(ComboSessoesMascaraMascara.Text)
-        Dim address As Long = LongParser.ConvertAddress(BoxSessoesEnderecoIPMascara.Text)
+        Dim address As Long = AddressNumber.ConvertAddress(BoxSessoesEnderecoIPMascara.Text)
         If address >= 0 And bits >= 16 And bits <= 30 Then
             Dim size As Long = CLng(2 ^ (32 - bits))
             Dim network As Long = address - (address Mod size)
-            BoxSessoesIPInicial.Text = LongParser.ConvertAddress(network + 1)
-            BoxSessoesIPFinal.Text = LongParser.ConvertAddress(network + size - 2)
+            BoxSessoesIPInicial.Text = AddressNumber.ConvertAddress(network + 1)
+            BoxSessoesIPFinal.Text = AddressNumber.ConvertAddress(network + size - 2)
         End If
 
-        Dim first As Long = LongParser.ConvertAddress(BoxSessoesIPInicial.Text)
-        Dim last As Long = LongParser.ConvertAddress(BoxSessoesIPFinal.Text)
+        Dim first As Long = AddressNumber.ConvertAddress(BoxSessoesIPInicial.Text)
+        Dim last As Long = AddressNumber.ConvertAddress(BoxSessoesIPFinal.Text)
         If first >= 0 And last >= first Then
             LabSessoesNumeroDeHosts.Text = (last - first + 1).ToString
         Else

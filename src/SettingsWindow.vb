@@ -7,7 +7,7 @@ Partial Friend NotInheritable Class SettingsWindow
 	Private _isEnabled As Boolean = True
 	Private _currentMode As EditMode = EditMode.GrowUp
 	Private _hasSessionChanges As Boolean = True
-	Private _currentMode2 As EditMode2 = EditMode2.LiveView
+	Private _currentMode2 As ViewMode = ViewMode.LiveView
 
 	Private DefaultDay As Integer = 30
 

@@ -8,6 +8,6 @@ Friend Module SharedState2
     ''' Indexed by status level, so the order matters: index 0 is White and index 3 is Black.
     ''' </summary>
     Friend StatusColors() As System.Drawing.Color = {Drawing.Color.White, Drawing.Color.Yellow, Drawing.Color.Red, Drawing.Color.Black}
-    Friend DefaultWidth As Integer = 80
-    Friend MaxLength As Integer = 200
+    Friend LogoMaxHeight As Integer = 80
+    Friend LogoMaxWidth As Integer = 200
 End Module

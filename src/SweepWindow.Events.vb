@@ -12,7 +12,7 @@ Partial Friend NotInheritable Class SweepWindow
   Private _logoImage As Image
   Private _reportTextBox As PrintableRichTextBox
   Private _isArmed As Boolean
-  Private _columnSorter As New ColumnSorter2(New String() {"int", "bytes", "", ""})
+  Private _columnSorter As New ListViewColumnSorter(New String() {"int", "bytes", "", ""})
   Private _isSorting As Boolean
   Private _reportStamp As String
   Private _lastPrintOffset As Integer
@@ -129,8 +129,8 @@ Partial Friend NotInheritable Class SweepWindow
     If Preferences.OptionEnabledD And _printImageSettings.HasImage() Then
       ' Width and height are clamped independently, so an oversized logo can change aspect ratio.
       ' For example, 400x100 with limits 200 and 150 is drawn as 200x100.
-      If _logoImage.Width <= SharedState2.MaxLength Then imgWid = _logoImage.Width Else imgWid = SharedState2.MaxLength
-      If _logoImage.Height <= SharedState2.DefaultWidth Then imgHei = _logoImage.Height Else imgHei = SharedState2.DefaultWidth
+      If _logoImage.Width <= SharedState2.LogoMaxWidth Then imgWid = _logoImage.Width Else imgWid = SharedState2.LogoMaxWidth
+      If _logoImage.Height <= SharedState2.LogoMaxHeight Then imgHei = _logoImage.Height Else imgHei = SharedState2.LogoMaxHeight
       e.Graphics.DrawImage(_logoImage, 70, 10, imgWid, imgHei)
     End If
 
@@ -675,7 +675,7 @@ Partial Friend NotInheritable Class SweepWindow
     sb = New StringBuilder
     searchText = String.Empty
     Dim position As Integer
-    Dim wrapper As TextWrapper2
+    Dim wrapper As DelimitedRange
     Dim pattern As String
     Dim cleanedTarget As String
     Dim segment As String
@@ -740,7 +740,7 @@ Partial Friend NotInheritable Class SweepWindow
         End With
         pattern = StringLookup.GetString2(-118299864)
         Do
-          wrapper = New TextWrapper2(allText, StringLookup.GetString2(-118237532), pattern, position)
+          wrapper = New DelimitedRange(allText, StringLookup.GetString2(-118237532), pattern, position)
           segment = allText.Substring(position, wrapper.RangeEnd() - wrapper.RangeStart() + 1)
           ' The same three strings are removed from both the segment and the target. This includes
           ' the padding added to wrapped lines, so wrapping does not prevent a match.
@@ -771,7 +771,7 @@ Partial Friend NotInheritable Class SweepWindow
       End With
       pattern = StringLookup.GetString2(-118299864)
       Do
-        wrapper = New TextWrapper2(allText, StringLookup.GetString2(-118237532), pattern, position)
+        wrapper = New DelimitedRange(allText, StringLookup.GetString2(-118237532), pattern, position)
         segment = allText.Substring(position, wrapper.RangeEnd() - wrapper.RangeStart() + 1)
         cleanedSegment = segment.Replace(StringLookup.GetString2(-118236826), String.Empty).Replace(StringLookup.GetString2(-118237532), String.Empty).Replace(StringLookup.GetString2(-118236818), String.Empty)
         cleanedTarget = searchText.Replace(StringLookup.GetString2(-118236826), String.Empty).Replace(StringLookup.GetString2(-118237532), String.Empty).Replace(StringLookup.GetString2(-118236818), String.Empty)

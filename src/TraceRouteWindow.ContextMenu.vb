@@ -36,7 +36,7 @@ Partial Friend NotInheritable Class TraceRouteWindow
         ' for every button.
         If e.Button = Windows.Forms.MouseButtons.Left Then
             If Not ((sText.Contains("CopyOn") = True) Or (sText.Contains("CopyOn") = True)) Then
-                TextWrapper2.SelectEnclosedText(MainRichTextBox, "CopyOn", "CopyOn")
+                DelimitedRange.SelectEnclosedText(MainRichTextBox, "CopyOn", "CopyOn")
             End If
         End If
 

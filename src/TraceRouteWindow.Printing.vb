@@ -211,19 +211,19 @@ Partial Class TraceRouteWindow
 
         If Preferences.OptionEnabledD And _logoSource.HasImage() Then
             'we Print in FULL size
-            If LogoImage.Width <= SharedState2.MaxLength Then
+            If LogoImage.Width <= SharedState2.LogoMaxWidth Then
                 intwidth = LogoImage.Width
             Else
-                intwidth = SharedState2.MaxLength
+                intwidth = SharedState2.LogoMaxWidth
             End If
 
-            If LogoImage.Height <= SharedState2.DefaultWidth Then
+            If LogoImage.Height <= SharedState2.LogoMaxHeight Then
                 inHeight = LogoImage.Height
             Else
-                inHeight = SharedState2.DefaultWidth
+                inHeight = SharedState2.LogoMaxHeight
             End If
-            ' The image is drawn at its own size but never wider than MaxLength or taller than
-            ' DefaultWidth.
+            ' The image is drawn at its own size but never wider than LogoMaxWidth or taller than
+            ' LogoMaxHeight.
             e.Graphics.DrawImage(LogoImage, 70, 10, intwidth, inHeight)
         End If
 

@@ -216,7 +216,7 @@ Partial Friend NotInheritable Class TraceRouteWindow
     ''' long as the form.
     ''' </summary>
     Dim _dataStore As New PrintableRichTextBox
-    Dim _listSorter As New ColumnSorter3
+    Dim _listSorter As New HopListSorter
     Dim IsSorting As Boolean
     Dim IsWaitingForTray As Boolean
 #End Region

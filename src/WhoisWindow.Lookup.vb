@@ -589,7 +589,7 @@ Partial Friend NotInheritable Class WhoisWindow
 
             If vstrSelectedText.Contains(StringLookup.GetString2(-118237532)) = False And vstrSelectedText.Contains(StringLookup.GetString2(-118237532)) = False Then
 
-                TextWrapper2.SelectEnclosedText(TextEditorBox, StringLookup.GetString2(-118237532), StringLookup.GetString2(-118237532))
+                DelimitedRange.SelectEnclosedText(TextEditorBox, StringLookup.GetString2(-118237532), StringLookup.GetString2(-118237532))
 
             End If
 

@@ -520,20 +520,20 @@ Partial Friend NotInheritable Class WhoisWindow
             ' image sizes
             Dim imX As Integer, imY As Integer
 
-            ' Width and height are clamped separately against SharedState2.MaxLength and
-            ' SharedState2.DefaultWidth. A logo that is too large on only one side is squeezed on
+            ' Width and height are clamped separately against SharedState2.LogoMaxWidth and
+            ' SharedState2.LogoMaxHeight. A logo that is too large on only one side is squeezed on
             ' that side, not scaled in proportion. It is drawn at 70, 10 after the page text, so
             ' it covers anything already drawn there.
-            If _logoImage.Width <= SharedState2.MaxLength Then
+            If _logoImage.Width <= SharedState2.LogoMaxWidth Then
                 imX = _logoImage.Width
             Else
-                imX = SharedState2.MaxLength
+                imX = SharedState2.LogoMaxWidth
             End If
 
-            If _logoImage.Height <= SharedState2.DefaultWidth Then
+            If _logoImage.Height <= SharedState2.LogoMaxHeight Then
                 imY = _logoImage.Height
             Else
-                imY = SharedState2.DefaultWidth
+                imY = SharedState2.LogoMaxHeight
             End If
 
             ' print image

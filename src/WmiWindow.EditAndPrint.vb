@@ -562,17 +562,17 @@ Partial Friend NotInheritable Class WmiWindow
             Dim logoHeight As Integer
             Dim logoWidth As Integer
 
-            ' Width and height are capped separately, by MaxLength and DefaultWidth. An image
+            ' Width and height are capped separately, by LogoMaxWidth and LogoMaxHeight. An image
             ' larger in only one direction is squeezed in that direction, not scaled evenly.
-            If _logoImage.Width <= SharedState2.MaxLength Then
+            If _logoImage.Width <= SharedState2.LogoMaxWidth Then
                 logoWidth = _logoImage.Width
             Else
-                logoWidth = SharedState2.MaxLength
+                logoWidth = SharedState2.LogoMaxWidth
             End If
-            If _logoImage.Height <= SharedState2.DefaultWidth Then
+            If _logoImage.Height <= SharedState2.LogoMaxHeight Then
                 logoHeight = _logoImage.Height
             Else
-                logoHeight = SharedState2.DefaultWidth
+                logoHeight = SharedState2.LogoMaxHeight
             End If
             e.Graphics.DrawImage(_logoImage, 70, 10, logoWidth, logoHeight)
         End If

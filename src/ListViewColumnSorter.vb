@@ -4,7 +4,7 @@
 ''' "ms" or "" for text). Cells of an "int" column are read with Val, so a trailing unit such as
 ''' "ms" or a percent sign does not stop the number from comparing.
 ''' </summary>
-Friend Class ColumnSorter2
+Friend Class ListViewColumnSorter
     Implements IComparer
 
     Private _column As Integer

@@ -4,7 +4,7 @@
 ''' delimiter before the position it starts at 0, without a closing one after it ends at the end
 ''' of the text. The Shared SelectEnclosedText selects that stretch in a box around its caret.
 ''' </summary>
-Friend Class TextWrapper2
+Friend Class DelimitedRange
 
     Private _rangeStart As Integer
     Private _rangeEnd As Integer
@@ -33,7 +33,7 @@ Friend Class TextWrapper2
     ''' in between, selects the text between them; otherwise leaves the selection as it is.
     ''' </summary>
     Friend Shared Sub SelectEnclosedText(ByVal box As RichTextBox, ByVal open As String, ByVal close As String)
-        Dim range As New TextWrapper2(box.Text, open, close, box.SelectionStart)
+        Dim range As New DelimitedRange(box.Text, open, close, box.SelectionStart)
         If Not range._enclosed Or range._rangeEnd < range._rangeStart Then Exit Sub
         Dim inner As String = box.Text.Substring(range._rangeStart, range._rangeEnd - range._rangeStart + 1)
         If inner.Contains(open) Or inner.Contains(close) Or inner.Contains(ControlChars.Lf) Or inner.Contains(ControlChars.Cr) Then Exit Sub

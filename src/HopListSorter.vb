@@ -4,7 +4,7 @@
 ''' arrived. Cells that both read as numbers (hop, times) compare as numbers, other cells as text
 ''' (addresses through ColumnSorter's "bytes" kind, so 10.0.0.2 comes before 10.0.0.10).
 ''' </summary>
-Friend Class ColumnSorter3
+Friend Class HopListSorter
     Implements IComparer
 
     Friend Column As Integer

@@ -1,6 +1,6 @@
 ''' <summary>
 ''' The view mode SettingsWindow starts in.
 ''' </summary>
-Friend Enum EditMode2
+Friend Enum ViewMode
     LiveView
 End Enum
