@@ -35,7 +35,7 @@ Partial Friend NotInheritable Class MainWindow
 
     ''' <summary>
     ''' Captions, dialog filters and the table headers from the language table. The host commands
-    ''' get their texts from ApplyFilter, which starts with no host chosen.
+    ''' get their texts from UpdateHostCommands, which starts with no host chosen.
     ''' </summary>
     Private Sub ApplyLocalizedText()
         On Error Resume Next
@@ -130,7 +130,7 @@ Partial Friend NotInheritable Class MainWindow
         AddColumnsTo(_mainTable)
         AddColumnsTo(_offlineTable)
         RebuildFilteredItems()
-        ApplyFilter(String.Empty)
+        UpdateHostCommands(String.Empty)
     End Sub
 
 End Class

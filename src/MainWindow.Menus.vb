@@ -21,7 +21,7 @@ Partial Friend NotInheritable Class MainWindow
     ''' menu item. All three get the same text and state, so a new command has to be added to all
     ''' four branches below. A failing statement is skipped and the next one runs.
     ''' </summary>
-    Private Sub ApplyFilter(ByVal address As String)
+    Private Sub UpdateHostCommands(ByVal address As String)
         On Error Resume Next
 
         ' The plural copy label is used only when more than one row is selected. Zero or one
@@ -669,7 +669,7 @@ Partial Friend NotInheritable Class MainWindow
             Dim keysCount As Integer
             Dim keyValue As String
 
-            ' This is the same classification as in ApplyFilter, and the two must stay in step. 0
+            ' This is the same classification as in UpdateHostCommands, and the two must stay in step. 0
             ' means an empty address, 1 an IP or the GetString2(-118236842) match, 2 a host name,
             ' and 3 neither.
             If address.Length > 0 Then

@@ -627,27 +627,27 @@ Partial Friend NotInheritable Class MainWindow
 
     End Sub
     ''' <summary>
-    ''' With a selection, this filters by the first column of the first selected result. With no
-    ''' selection, it uses an empty filter.
+    ''' With a selection, this sets the host commands for the first column of the first selected
+    ''' row. With no selection, it sets them for no host.
     ''' </summary>
-    Private Sub OpenSelectedItem(ByVal sender As Object, ByVal e As MouseEventArgs) Handles _mainTable.MouseUp
+    Private Sub UpdateHostCommandsForSelection(ByVal sender As Object, ByVal e As MouseEventArgs) Handles _mainTable.MouseUp
         On Error Resume Next
         If _mainTable.SelectedItems.Count > 0 Then
-            ApplyFilter(_mainTable.SelectedItems(0).SubItems(0).Text)
+            UpdateHostCommands(_mainTable.SelectedItems(0).SubItems(0).Text)
         Else
-            ApplyFilter(String.Empty)
+            UpdateHostCommands(String.Empty)
         End If
     End Sub
     ''' <summary>
     ''' This acts only when _pingSelectedButton is enabled and _wordListBox has a selected item whose text is
     ''' not empty.
     ''' </summary>
-    Private Sub OpenSelectedItemOnClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles _pingSelectedButton.Click
+    Private Sub OnPingSelectedClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles _pingSelectedButton.Click
         On Error Resume Next
         If _pingSelectedButton.Enabled Then
             If _wordListBox.SelectedItems.Count > 0 Then
                 If _wordListBox.SelectedItems.Item(0).ToString <> "" Then
-                    OpenSelectedItem(sender, Nothing)
+                    UpdateHostCommandsForSelection(sender, Nothing)
                 End If
             End If
         End If

@@ -222,7 +222,7 @@ Public Class MainWindowTests
         Using window As MainWindow = OpenWindow()
             PingHosts(window, "127.0.0.1")
             window._mainTable.Items(0).Selected = True
-            Run(window, "OpenSelectedItem", window._mainTable, Nothing)
+            Run(window, "UpdateHostCommandsForSelection", window._mainTable, Nothing)
             window._toolBarResolveDnsButton.PerformClick()
             Dim lookup As LookupWindow = Application.OpenForms.OfType(Of LookupWindow)().SingleOrDefault()
             Assert.NotNull(lookup)
@@ -331,11 +331,11 @@ Public Class MainWindowTests
     <Fact>
     Public Sub HostCommandsFollowTheKindOfTheSelectedHost()
         Using window As MainWindow = OpenWindow()
-            Run(window, "ApplyFilter", "127.0.0.1")
+            Run(window, "UpdateHostCommands", "127.0.0.1")
             Assert.True(window._toolBarResolveDnsButton.Enabled AndAlso Not window._toolBarAlexaButton.Enabled)
-            Run(window, "ApplyFilter", "example.com")
+            Run(window, "UpdateHostCommands", "example.com")
             Assert.True(window._toolBarResolveDnsButton.Enabled AndAlso window._toolBarAlexaButton.Enabled)
-            Run(window, "ApplyFilter", "no host here")
+            Run(window, "UpdateHostCommands", "no host here")
             Assert.False(window._toolBarResolveDnsButton.Enabled OrElse window._toolBarAlexaButton.Enabled)
         End Using
     End Sub
