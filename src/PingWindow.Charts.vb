@@ -184,7 +184,7 @@ Partial Friend NotInheritable Class PingWindow
         objGraph.SetShowMinorGridLines(False)
         objGraph.SetValueFont(New Font(StringLookup.GetString2(-118235433), 7, FontStyle.Regular))
         objGraph.SetDecimalDigits(7)
-        objGraph.SetBandWidth(_colorIndex)
+        objGraph.SetBandWidth(_bandWidth)
         objGraph.SetAxisLabelText(ResourceStrings.Texts(357))
         objGraph.SetTitleFont(New Font(StringLookup.GetString2(-118235433), 10, FontStyle.Bold))
         objGraph.SetAxisLineWidth(1)

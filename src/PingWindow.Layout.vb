@@ -355,7 +355,7 @@ Partial Friend NotInheritable Class PingWindow
          .Left = MainPanel.Left
       End With
       With SpeedTrackBar
-         .Value = _colorIndex
+         .Value = _bandWidth
          .Minimum = 1
          .Maximum = 50
          .BackColor = Color.White

@@ -517,11 +517,11 @@ Partial Friend NotInheritable Class PingWindow
         ProcessLauncher.OpenWindow(StringLookup.GetString2(-118237068), ContentRichTextBox.SelectedText)
     End Sub
 
-    Private Sub OnZoomChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SpeedTrackBar.ValueChanged
+    Private Sub OnBandWidthChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SpeedTrackBar.ValueChanged
         On Error Resume Next
-        _colorIndex = SpeedTrackBar.Value
+        _bandWidth = SpeedTrackBar.Value
         ' While a run is active and not paused, the chart is redrawn here only if
-        ' ShowHiddenCheckBox is checked; otherwise only _colorIndex changes.
+        ' ShowHiddenCheckBox is checked; otherwise only _bandWidth changes.
         If ShowHiddenCheckBox.Checked Or (Not IsRunning Or IsPaused) Then
             RenderChart()
         End If

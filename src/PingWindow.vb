@@ -283,7 +283,7 @@ Partial Friend NotInheritable Class PingWindow
     ''' </summary>
     Private _selectedSlice As Integer
     Private _autoRefresh As Boolean
-    Private _colorIndex As Integer = 10
+    Private _bandWidth As Integer = 10
     ''' <summary>
     ''' Visual Basic takes the upper index here, not the length, so this array has four elements
     ''' (indices 0 to 3). All of them start at 0.0.
