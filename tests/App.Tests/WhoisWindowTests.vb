@@ -158,6 +158,8 @@ Public Class WhoisWindowTests
         silent.Stop()
         closer.Dispose()
         Assert.True(watch.ElapsedMilliseconds < 5000)
+        ' The abandoned lookup asks its remaining servers on the stopped port, not a later test's.
+        Thread.Sleep(1000)
     End Sub
 
     ''' <summary>Runs WhoisClient.CollectWhoisResults against a listener that gives these replies in turn.</summary>
