@@ -478,10 +478,10 @@ Partial Friend NotInheritable Class TraceRouteWindow
 
                         Dim strFileNamePic As String = .FileName
 
-                        ' The two graph file names come from replacing ".xml" in the chosen name.
-                        ' If that text does not occur, Replace leaves the name unchanged.
-                        Dim strFileNamePic2 As String = strFileNamePic.Replace(".xml", StringLookup.GetString2(-118228980) + ResourceStrings.Texts(392) + ".png")
-                        Dim strSaveX_Name As String = strFileNamePic.Replace(".xml", StringLookup.GetString2(-118228980) + ResourceStrings.Texts(393) + ".png")
+                        ' The two graph file names take the place of the chosen name's extension,
+                        ' so they never equal the report's own name.
+                        Dim strFileNamePic2 As String = IO.Path.ChangeExtension(strFileNamePic, Nothing) + StringLookup.GetString2(-118228980) + ResourceStrings.Texts(392) + ".png"
+                        Dim strSaveX_Name As String = IO.Path.ChangeExtension(strFileNamePic, Nothing) + StringLookup.GetString2(-118228980) + ResourceStrings.Texts(393) + ".png"
 
                         ' The HTML refers to the images by file name only, the last segment after
                         ' "\". The report and both PNGs must stay in the same folder for the links
@@ -560,7 +560,7 @@ Partial Friend NotInheritable Class TraceRouteWindow
                         strReport.Append(StringLookup.GetString2(-118227564))
 
                         For Each s As String In statsB
-                            strReport.Append(s)
+                            strReport.Append(System.Net.WebUtility.HtmlEncode(s))
                             strReport.Append(StringLookup.GetString2(-118227571))
                             strReport.Append(vbLf)
                         Next

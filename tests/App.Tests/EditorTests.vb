@@ -17,27 +17,6 @@ Public Class EditorTests
         Return Application.OpenForms.OfType(Of EditorWindow)().Last()
     End Function
 
-    ''' <summary>
-    ''' Answers the next modal dialog once its message loop runs: types fileName, if not empty,
-    ''' into a file dialog's name box and presses the default button, or, with Nothing, closes it.
-    ''' </summary>
-    Private Shared Sub AnswerNextDialog(ByVal fileName As String)
-        Dim timer As New Timer With {.Interval = 500}
-        AddHandler timer.Tick, Sub()
-                                   Dim dialog As Form = Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(f) f.Modal)
-                                   If dialog Is Nothing Then Return
-                                   timer.Dispose()
-                                   If fileName Is Nothing Then
-                                       dialog.Close()
-                                       Return
-                                   End If
-                                   Dim accept As Control = CType(dialog.AcceptButton, Control)
-                                   If fileName <> String.Empty Then dialog.Controls.OfType(Of ComboBox)().First(Function(c) c.Top = accept.Top).Text = fileName
-                                   dialog.AcceptButton.PerformClick()
-                               End Sub
-        timer.Start()
-    End Sub
-
     <Fact>
     Public Sub EditorShowsTheTextOrTheReportItIsHanded()
         Using editor As EditorWindow = OpenEditor("127.0.0.1 replied")

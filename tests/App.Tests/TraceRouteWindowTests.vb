@@ -176,6 +176,24 @@ Public Class TraceRouteWindowTests
     End Sub
 
     <Fact>
+    Public Sub ReportSavedAsAWebPageKeepsItsTextAndItsChartsBesideIt()
+        Using window As TraceRouteWindow = Trace("127.0.0.1")
+            Dim page As String = IO.Path.Combine(IO.Path.GetTempPath(), "trace-report.html")
+            Dim chart As String = IO.Path.Combine(IO.Path.GetTempPath(), "trace-report" & StringLookup.GetString2(-118228980) & ResourceStrings.Texts(392) & ".png")
+            IO.File.Delete(page)
+            window.MainRichTextBox.AppendText(vbLf & "<b>a & b</b>")
+            ' The file types are hidden texts, so the dialog gets three of its own; the second is the
+            ' web page, and its charts are named after the page.
+            window.SaveDialog.Filter = "1|*.*|2|*.*|3|*.*"
+            window.SaveDialog.FilterIndex = 2
+            AnswerNextDialog(page)
+            window.FourthToolStripButton.PerformClick()
+            Assert.Contains("&lt;b&gt;a &amp; b&lt;/b&gt;", IO.File.ReadAllText(page))
+            Assert.True(IO.File.Exists(chart))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub TrayHidesUntilTheIconIsClickedAndExitCloses()
         Dim window As TraceRouteWindow = Trace("127.0.0.1")
         Dim hiddenInTray As Boolean
