@@ -227,7 +227,7 @@ Partial Friend NotInheritable Class LookupWindow
                     tmp4.Append(StringLookup.GetString2(-118227564))
                     Dim line As String
                     For Each line In lines
-                        tmp4.Append(line)
+                        tmp4.Append(System.Net.WebUtility.HtmlEncode(line))
                         tmp4.Append(StringLookup.GetString2(-118227571))
                         tmp4.Append(ControlChars.Lf)
                     Next

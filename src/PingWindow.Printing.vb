@@ -342,7 +342,7 @@ Partial Friend NotInheritable Class PingWindow
                         report.Append(StringLookup.GetString2(-118243313))
                         report.Append(StringLookup.GetString2(-118227564))
                         For Each line As String In ContentRichTextBox.Text.Split(ControlChars.Lf)
-                            report.Append(line)
+                            report.Append(System.Net.WebUtility.HtmlEncode(line))
                             report.Append(StringLookup.GetString2(-118227571))
                             report.Append(ControlChars.Lf)
                         Next

@@ -229,7 +229,7 @@ Partial Friend NotInheritable Class WhoisWindow
                         report.Append(StringLookup.GetString2(-118227564))
 
                         For Each line As String In lines
-                            report.Append(line)
+                            report.Append(System.Net.WebUtility.HtmlEncode(line))
                             report.Append(StringLookup.GetString2(-118227571))
                             report.Append(ControlChars.Lf)
                         Next

@@ -322,7 +322,7 @@ Partial Friend NotInheritable Class WmiWindow
                         ' Each text line is written followed by the same fixed fragment and an LF.
                         ' The page keeps the editor's line breaks one for one.
                         For Each ln In txt
-                            .Append(ln)
+                            .Append(System.Net.WebUtility.HtmlEncode(ln))
                             .Append(StringLookup.GetString2(-118227571))
                             .Append(ChrW(10))
                         Next
