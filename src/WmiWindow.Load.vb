@@ -555,7 +555,9 @@ Partial Friend NotInheritable Class WmiWindow
 
         ' The flags are named the other way round here: fs stays True only when no item is
         ' disabled, giving Checked, and fc stays True only when none is enabled, giving Unchecked.
-        ' An empty group leaves both True and shows as Checked.
+        ' An empty group leaves both True and shows as Checked. As in OnItemSelected, the flag
+        ' keeps OnItemCheck from pushing the group's new state onto its items.
+        _isScanning = True
         If fs Then
             _wmiTitlesCheckedList.SetItemCheckState(itmIndex - 1, CheckState.Checked)
         ElseIf fc Then
@@ -563,6 +565,7 @@ Partial Friend NotInheritable Class WmiWindow
         Else
             _wmiTitlesCheckedList.SetItemCheckState(itmIndex - 1, CheckState.Indeterminate)
         End If
+        _isScanning = False
 
     End Sub
 
