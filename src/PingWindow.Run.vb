@@ -8,7 +8,7 @@ Partial Friend NotInheritable Class PingWindow
         ' Any statement that raises an error is skipped, and execution continues with the next
         ' one.
         On Error Resume Next
-        Me.Focus()
+        BeginInvoke(New Func(Of Boolean)(AddressOf Focus))
 
         Dim average As Double
         Dim successCount As Long
@@ -116,8 +116,8 @@ Partial Friend NotInheritable Class PingWindow
                     PendingOutput = New StringBuilder
                 End If
                 If SaveLogsCheckBox.Checked Then AppendLog(String.Empty, True)
-                OutputLabel.Text = successCount.ToString()
-                WarningLabel.Text = TotalCount.ToString()
+                ShowLabelText(OutputLabel, successCount.ToString())
+                ShowLabelText(WarningLabel, TotalCount.ToString())
 
                 statusText = New StringBuilder
                 With statusText
@@ -127,14 +127,14 @@ Partial Friend NotInheritable Class PingWindow
                     .Append(")"c)
                 End With
 
-                StatusLabel.Text = statusText.ToString()
+                ShowLabelText(StatusLabel, statusText.ToString())
 
                 ' Skipped until a reply arrives, so the sentinel min and max never reach the
                 ' labels.
                 If successCount > 0 Then
-                    NameLabel.Text = maxTime.ToString()
-                    HintLabel.Text = minTime.ToString()
-                    ValueLabel.Text = FormatNumber(average.ToString(), 2).ToString()
+                    ShowLabelText(NameLabel, maxTime.ToString())
+                    ShowLabelText(HintLabel, minTime.ToString())
+                    ShowLabelText(ValueLabel, FormatNumber(average.ToString(), 2).ToString())
                 End If
 
                 While IsPaused And IsRunning
@@ -181,7 +181,6 @@ Partial Friend NotInheritable Class PingWindow
                 ' probe. After 3 earlier probes, bucketSize = 100 / 4 = 25, so each count times 25
                 ' gives its share of 4 probes in percent. The first probe gets 100.
                 bucketSize = 100.0# / (TotalCount + 1)
-                lossPercent = FailedCount / TotalCount * 100.0#
             Else
                 bucketSize = 100.0#
                 If probe.GetReplyAddress() <> String.Empty Then
@@ -215,6 +214,8 @@ Partial Friend NotInheritable Class PingWindow
             MidPercent = MidCount * bucketSize
             UpperPercent = UpperCount * bucketSize
             FailedPercent = FailedCount * bucketSize
+            ' The loss counts the current probe, so it is taken once FailedCount includes it.
+            If TotalCount > 0 Then lossPercent = FailedPercent
 
             ' Slot order is lower, middle, upper, failed; StartRun seeds the same layout.
             PercentBuckets(0) = LowerPercent
@@ -287,8 +288,8 @@ Partial Friend NotInheritable Class PingWindow
                 End If
 
                 If EnableCheckBox.Checked Then
-                    OutputLabel.Text = successCount.ToString()
-                    WarningLabel.Text = TotalCount.ToString()
+                    ShowLabelText(OutputLabel, successCount.ToString())
+                    ShowLabelText(WarningLabel, TotalCount.ToString())
                     statusText = New StringBuilder
                     With statusText
                         .Append(FailedCount.ToString())
@@ -297,21 +298,21 @@ Partial Friend NotInheritable Class PingWindow
                         .Append(")"c)
                     End With
 
-                    StatusLabel.Text = statusText.ToString()
+                    ShowLabelText(StatusLabel, statusText.ToString())
 
                     If successCount > 0 Then
-                        NameLabel.Text = maxTime.ToString()
-                        HintLabel.Text = minTime.ToString()
-                        ValueLabel.Text = FormatNumber(average.ToString(), 2).ToString()
+                        ShowLabelText(NameLabel, maxTime.ToString())
+                        ShowLabelText(HintLabel, minTime.ToString())
+                        ShowLabelText(ValueLabel, FormatNumber(average.ToString(), 2).ToString())
                     End If
                 End If
 
                 If ShowHiddenCheckBox.Checked Then
-                    RenderChart()
+                    Invoke(New Func(Of Boolean)(AddressOf RenderChart))
                 End If
 
                 If ReadOnlyCheckBox.Checked Then
-                    RedrawCanvas()
+                    Invoke(New Func(Of Boolean)(AddressOf RedrawCanvas))
                 End If
 
             End If
@@ -343,8 +344,8 @@ Partial Friend NotInheritable Class PingWindow
             PendingOutput = New StringBuilder
         End If
 
-        OutputLabel.Text = successCount.ToString()
-        WarningLabel.Text = TotalCount.ToString()
+        ShowLabelText(OutputLabel, successCount.ToString())
+        ShowLabelText(WarningLabel, TotalCount.ToString())
 
         statusText = New StringBuilder
 
@@ -355,16 +356,16 @@ Partial Friend NotInheritable Class PingWindow
             .Append(")"c)
         End With
 
-        StatusLabel.Text = statusText.ToString()
+        ShowLabelText(StatusLabel, statusText.ToString())
 
         If successCount > 0 Then
-            NameLabel.Text = maxTime.ToString()
-            HintLabel.Text = minTime.ToString()
-            ValueLabel.Text = FormatNumber(average.ToString(), 2).ToString()
+            ShowLabelText(NameLabel, maxTime.ToString())
+            ShowLabelText(HintLabel, minTime.ToString())
+            ShowLabelText(ValueLabel, FormatNumber(average.ToString(), 2).ToString())
         End If
 
-        RenderChart()
-        RedrawCanvas()
+        Invoke(New Func(Of Boolean)(AddressOf RenderChart))
+        Invoke(New Func(Of Boolean)(AddressOf RedrawCanvas))
         output = New StringBuilder
 
         With output
@@ -450,6 +451,17 @@ Partial Friend NotInheritable Class PingWindow
             ContentRichTextBox.SelectionStart = ContentRichTextBox.TextLength
             ContentRichTextBox.ScrollToCaret()
         End If
+    End Sub
+
+    ''' <summary>
+    ''' Sets a label's text on the window's own thread; the worker posts it, as it posts AppendLog.
+    ''' </summary>
+    Private Sub ShowLabelText(ByVal target As Label, ByVal text As String)
+        If InvokeRequired Then
+            BeginInvoke(New Action(Of Label, String)(AddressOf ShowLabelText), target, text)
+            Exit Sub
+        End If
+        target.Text = text
     End Sub
 
     Private Sub HandleFormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs) Handles Me.FormClosing
@@ -592,7 +604,7 @@ Partial Friend NotInheritable Class PingWindow
         HintLabel.Text = String.Empty
         ValueLabel.Text = String.Empty
 
-        ' ignore cases of cross thread on UI mutation
+        ' The worker reads the option boxes from its own thread; what it shows, it posts to this one.
         CheckForIllegalCrossThreadCalls = False
 
         worker = New Thread(New ThreadStart(AddressOf RunSimulation))

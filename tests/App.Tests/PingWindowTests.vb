@@ -56,6 +56,29 @@ Public Class PingWindowTests
     End Sub
 
     <Fact>
+    Public Sub TheLossShownCountsTheEchoThatFailedLast()
+        ' The loss template holds its slot alone, so the label shows the percentage itself.
+        Dim template As String = ResourceStrings.Texts(534)
+        ResourceStrings.Texts(534) = StringLookup.GetString2(-118242308)
+        Try
+            Using window As PingWindow = OpenLive("127.0.0.1", "2")
+                window.SearchTextBox.Text = "1000"
+                ' After the first reply the size goes past what an echo can carry, so the second fails.
+                Using check As New Windows.Forms.Timer With {.Interval = 20}
+                    AddHandler check.Tick, Sub()
+                                               If CLng(Value(window, "TotalCount")) = 1 Then GetType(PingWindow).GetField("Rounds", BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(window, 70000)
+                                           End Sub
+                    check.Start()
+                    WaitFor(Ended(window), 15)
+                End Using
+                Assert.Equal("1" & StringLookup.GetString2(-118228733) & FormatNumber(50, 2) & ")", window.StatusLabel.Text)
+            End Using
+        Finally
+            ResourceStrings.Texts(534) = template
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub ANameThatDoesNotResolveEndsTheRunWithoutEchoes()
         Using window As PingWindow = OpenLive("nohost.invalid", "3")
             WaitFor(Function() window.ContentRichTextBox.Text.Contains(ResourceStrings.Texts(530) & "."), 15)
