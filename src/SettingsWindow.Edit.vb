@@ -873,7 +873,7 @@ Partial Friend NotInheritable Class SettingsWindow
 
     Private Sub OnPreviewToolClick(ByVal sender As System.Object, ByVal e As System.EventArgs)
         On Error Resume Next
-        SendToFindWindow(sender, e)
+        PreviewText(sender, e)
     End Sub
 
     ''' <summary>
