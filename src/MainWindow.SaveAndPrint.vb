@@ -82,10 +82,10 @@ Partial Friend NotInheritable Class MainWindow
                     ' this format.
                     reportBox.SaveFile(dialog.FileName, RichTextBoxStreamType.TextTextOleObjs)
                 ElseIf dialog.FilterIndex = 2 Then
-                    ' Both image paths come from the chosen file name by replacing one substring.
-                    ' If that substring is absent, lineChartPath and pieChartPath equal the page path.
-                    Dim lineChartPath As String = dialog.FileName.Replace(StringLookup.GetString2(-118228989), StringLookup.GetString2(-118228980) & ResourceStrings.Texts(392) & StringLookup.GetString2(-118228748))
-                    Dim pieChartPath As String = dialog.FileName.Replace(StringLookup.GetString2(-118228989), StringLookup.GetString2(-118228980) & ResourceStrings.Texts(393) & StringLookup.GetString2(-118228748))
+                    ' Both image paths take the place of the chosen file name's extension, so they
+                    ' never equal the page path.
+                    Dim lineChartPath As String = IO.Path.ChangeExtension(dialog.FileName, Nothing) & StringLookup.GetString2(-118228980) & ResourceStrings.Texts(392) & StringLookup.GetString2(-118228748)
+                    Dim pieChartPath As String = IO.Path.ChangeExtension(dialog.FileName, Nothing) & StringLookup.GetString2(-118228980) & ResourceStrings.Texts(393) & StringLookup.GetString2(-118228748)
 
                     ' Only the last path segment goes into the page. The images must therefore be
                     ' saved in the same folder as the page for its references to resolve.
