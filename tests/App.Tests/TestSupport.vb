@@ -28,6 +28,9 @@ Friend Module TestSupport
     ''' into a file dialog's name box and presses the default button, or, with Nothing, closes it.
     ''' </summary>
     Friend Sub AnswerNextDialog(ByVal fileName As String)
+        ' A file dialog whose last folder is gone opens the desktop folder, and without one it
+        ' stops on a notice that this helper cannot reach.
+        IO.Directory.CreateDirectory(Environment.GetFolderPath(Environment.SpecialFolder.DesktopDirectory))
         Dim timer As New Timer With {.Interval = 500}
         AddHandler timer.Tick, Sub()
                                    Dim dialog As Form = Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(f) f.Modal)
